@@ -1,0 +1,9 @@
+Namespace CORE
+    ''' <summary>
+    ''' Declares no members.
+    ''' </summary>
+    Public Class GLBCore
+
+    End Class
+
+End Namespace

@@ -1,0 +1,71 @@
+Imports WellaVan.FLS
+Imports System.Collections.ObjectModel
+Imports System.Xml.Serialization
+
+Namespace BASE
+''' <summary>
+''' List of header records. Serialize joins element strings with "|#|" and Deserialize splits on it.
+''' </summary>
+<Serializable()>
+Public Class TARTIMHDRCollBase
+	Inherits Collections.ObjectModel.Collection(Of EXT.TARTImhdrExt)
+
+	'ShallowClone overridable function Clone all element values from TARTIMHDRExt to new TARTIMHDRExt element instances
+	Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of EXT.TARTImhdrExt)
+		Dim cloneTARTIMHDRColl As Collections.ObjectModel.Collection(Of EXT.TARTImhdrExt)
+		' The copy shares the inner item list with this collection, so adding or removing in one
+		' shows in the other.
+		cloneTARTIMHDRColl = MemberwiseClone()
+		Return cloneTARTIMHDRColl
+
+	End Function
+
+	'DeepClone overridable function Clone all element values from TARTIMHDRExt to new TARTIMHDRExt element instances
+	Public Overridable Function DeepClone() As Collections.ObjectModel.Collection(Of EXT.TARTImhdrExt)
+
+		Dim cloneTARTIMHDRColl As New EXT.TARTImhdrCollExt
+		Dim newTARTIMHDR As EXT.TARTImhdrExt
+		' Each element is copied by its own DeepClone, so no record instance is shared.
+		For Each TARTIMHDR In Me
+			newTARTIMHDR = New EXT.TARTImhdrExt
+			newTARTIMHDR = TARTIMHDR.DeepClone
+			cloneTARTIMHDRColl.Add(newTARTIMHDR)
+		Next
+		Return cloneTARTIMHDRColl
+
+	End Function
+
+	'Serialize  TARTIMHDRExt collection as single String and elements separated by "|#|"
+	Function Serialize() As String
+
+		Dim sElementStr As String = String.Empty
+		Dim sScriptStr As String = String.Empty
+		For Each TARTIMHDR In Me
+			sElementStr = TARTIMHDR.Serialize
+			sScriptStr = sScriptStr & sElementStr & "|#|"
+		Next
+		' An empty collection yields an empty string, and the guard keeps Remove from getting a
+		' negative index.
+		If sScriptStr.Length > 3 Then
+			sScriptStr = sScriptStr.Remove(sScriptStr.Length - 3)
+		End If
+		Return sScriptStr
+
+	End Function
+
+	'Deserialize String pString and split on Pipe characters to populate the elements of TARTIMHDRExt collection 
+	Function Deserialize(ByVal pString As String) As EXT.TARTImhdrCollExt
+		' Appends to the existing elements instead of replacing them. Each piece needs its full
+		' set of fields, so pString must not be empty.
+		Dim members() As String = Split(pString, "|#|")
+		Dim newTARTIMHDRExt As EXT.TARTImhdrExt
+		For Each member In members
+			newTARTIMHDRExt = New EXT.TARTImhdrExt
+			newTARTIMHDRExt.Deserialize(member)
+			Add(newTARTIMHDRExt)
+		Next
+
+		Return Me
+	End Function
+End Class
+End Namespace

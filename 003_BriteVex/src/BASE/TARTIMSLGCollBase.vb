@@ -1,0 +1,92 @@
+Imports System.Collections.ObjectModel
+Imports BriteVex.EXT
+
+Namespace BASE
+''' <summary>
+''' List of TARTIMSLGExt items that can be written as one text, with items joined by "|#|".
+''' </summary>
+<Serializable()> _
+Public Class TARTIMSLGCollBase
+    Inherits Collection(Of EXT.TARTIMSLGExt)
+
+    ''' <summary>
+    ''' Copies only this object's own fields, so the clone and the original share the same element
+    ''' objects.
+    ''' </summary>
+    Public Overridable Function ShallowClone() As Collection(Of TARTIMSLGExt)
+
+        Return MyBase.MemberwiseClone
+
+    End Function
+
+    ''' <summary>
+    ''' Each element is copied through its own DeepClone, so changes to the copies do not reach the
+    ''' originals.
+    ''' </summary>
+    Public Overridable Function DeepClone() As Collection(Of TARTIMSLGExt)
+
+        Dim pCollection As New EXT.TARTIMSLGCollExt
+        Dim pTARTIMSLGExt As EXT.TARTIMSLGExt
+
+        For Each TARTIMSLGExt As TARTIMSLGExt In Me
+
+            pTARTIMSLGExt = New EXT.TARTIMSLGExt
+
+            pTARTIMSLGExt = TARTIMSLGExt.DeepClone
+
+            pCollection.Add(pTARTIMSLGExt)
+
+        Next TARTIMSLGExt
+
+        Return pCollection
+
+    End Function
+
+    Public Function Serialize() As String
+
+        Dim lvSerialize As String = String.Empty
+        Dim lvSerializeTemp As String = String.Empty
+
+        For Each TARTIMSLGExt As TARTIMSLGExt In Me
+
+            lvSerialize = TARTIMSLGExt.Serialize()
+
+            lvSerializeTemp = lvSerializeTemp & lvSerialize & "|#|"
+
+        Next TARTIMSLGExt
+
+        ' Every item was followed by "|#|", and the last separator is cut here. For example,
+        ' "a|#|b|#|" becomes "a|#|b". An empty list gives "".
+        If lvSerializeTemp.Length > 3 Then
+
+            lvSerializeTemp = lvSerializeTemp.Remove(lvSerializeTemp.Length - 3)
+
+        End If
+
+        Return lvSerializeTemp
+
+    End Function
+
+    ''' <summary>
+    ''' Adds to the items already held rather than replacing them, so clear the list first to avoid
+    ''' duplicates.
+    ''' </summary>
+    Public Function Deserialize(ByVal pString As String) As EXT.TARTIMSLGCollExt
+
+        Dim lvArray As String() = Split(pString, "|#|")
+        Dim lvTARTIMSLGExt As EXT.TARTIMSLGExt
+
+        For Each item As String In lvArray
+
+            lvTARTIMSLGExt = New EXT.TARTIMSLGExt
+            lvTARTIMSLGExt.Deserialize(item)
+            Me.Add(lvTARTIMSLGExt)
+
+        Next
+
+        Return Me
+
+    End Function
+
+End Class
+End Namespace

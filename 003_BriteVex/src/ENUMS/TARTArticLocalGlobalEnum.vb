@@ -1,0 +1,10 @@
+Namespace ENUMS
+    Public Enum TARTArticLocalGlobalEnum As Short
+        ELOCAL = 1
+        EGlobal = 2
+        ''' <summary>
+        ''' EBOTH equals ELOCAL Or EGlobal, that is 1 Or 2.
+        ''' </summary>
+        EBOTH = 3
+    End Enum
+End Namespace

@@ -1,0 +1,5 @@
+Imports BriteVex.ARTICLES.V_CLASSES
+
+Partial Public Class Startup
+
+End Class

@@ -1,0 +1,23 @@
+Imports WellaVan.BASE
+
+Namespace EXT
+
+  ''' <summary>
+  ''' Adds no members; the constructor only forwards to the base.
+  ''' </summary>
+  Public Class TGLBDomaiCollExt
+
+    Inherits TGLBDomaiCollBase
+
+#Region " Public Constructor "
+
+    Public Sub New()
+      MyBase.New()
+
+    End Sub
+
+#End Region
+
+  End Class
+
+End Namespace

@@ -1,0 +1,58 @@
+Option Strict On
+Option Explicit On
+
+Imports System.Collections.ObjectModel
+Imports EvraRio.BASE
+
+Namespace BASE
+<Serializable()> Public Class TRELCCODE00CollObsBase
+    Inherits ObservableCollection(Of EXT.TRELCcode00Ext)
+
+    ''' <summary>
+    ''' The copy shares the underlying item list with this collection, so adding to either changes
+    ''' both.
+    ''' </summary>
+    Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TRELCcode00Ext)
+        Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of EXT.TRELCcode00Ext))
+    End Function
+
+    Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TRELCcode00Ext)
+        Dim cColl As New EXT.TRELCcode00CollObsExt
+        For Each cItem As EXT.TRELCcode00Ext In Me
+            Dim cEntity As New EXT.TRELCcode00Ext
+            cEntity = cItem.DeepClone
+            cColl.Add(cEntity)
+        Next
+        Return cColl
+    End Function
+
+    'Serialize
+    Public Function Serialize() As String
+        Dim cRet As String = String.Empty
+        Dim cRecord As String = String.Empty
+        For Each cItem As EXT.TRELCcode00Ext In Me
+            cRecord = cItem.Serialize
+            cRet &= cRecord & "|#|"
+        Next
+        ' Drops only the trailing "|#|"; an empty collection returns an empty string.
+        If cRet.Length > 3 Then cRet = cRet.Remove(cRet.Length - 3)
+        Return cRet
+    End Function
+
+    ' Deserialize
+    Public Function Deserialize(pString As String) As EXT.TRELCcode00CollObsExt
+        Dim cRecords() As String
+        Dim cEntity As EXT.TRELCcode00Ext
+        ' An empty input still yields one empty record. Parsed items are appended to the existing
+        ' contents, and each one raises CollectionChanged.
+        cRecords = Split(pString, "|#|")
+        For Each cItem As String In cRecords
+            cEntity = New EXT.TRELCcode00Ext
+            cEntity.Deserialize(cItem)
+            MyBase.Add(cEntity)
+        Next
+        Return DirectCast(Me, EXT.TRELCcode00CollObsExt)
+    End Function
+
+End Class
+End Namespace

@@ -1,0 +1,73 @@
+#Region " Imports "
+Imports System.Collections.ObjectModel
+Imports EvraRio.EXT
+#End Region
+
+Namespace BASE
+''' <summary>
+''' Typed set of TRELParamExt. Records are joined with "|#|", and each record keeps its own "|@|"
+''' field separators.
+''' </summary>
+<Serializable()> Public Class TRELPARAMCollBase
+   Inherits Collection(Of TRELParamExt)
+
+#Region " Constructors "
+   Public Sub New ()
+   End Sub 'New
+#End Region
+
+#Region " Methods "
+   ' Shallow copy.
+   Public Overridable Function ShallowClone() As Collection(Of TRELParamExt)
+      ' The clone shares the underlying item list, so changes made through either one show in
+      ' both.
+      Return DirectCast (Me.MemberwiseClone(), Collection (Of TRELParamExt))
+   End Function 'ShallowClone
+
+   ' Deep copy.
+   Public Overridable Function DeepClone() As Collection(Of TRELParamExt)
+      Dim pTargetTRELParamCollExt As New TRELParamCollExt()  ' Create Object.
+      Dim pTargetTRELParamExt As TRELParamExt
+      For Each pSourceTRELParamExt As TRELParamExt In Me
+         pTargetTRELParamExt = New TRELParamExt() ' Create Object.
+         ' Each record is copied through its own DeepClone, so source and target share no records.
+         pTargetTRELParamExt = pSourceTRELParamExt.DeepClone()
+         pTargetTRELParamCollExt.Add (pTargetTRELParamExt)
+      Next pSourceTRELParamExt
+
+      Return pTargetTRELParamCollExt
+   End Function 'DeepClone
+
+   Public Function Serialize() As String
+      Dim pString As String = String.Empty
+      Dim psString As String = String.Empty
+      For Each pParamExt As TRELParamExt In Me
+         pString = pParamExt.Serialize()
+         psString &= pString & "|#|"
+      Next pParamExt
+      ' Drops the trailing "|#|". An empty collection gives String.Empty.
+      If psString.Length > 3 Then psString = psString.Remove (psString.Length - 3)
+
+      Return psString
+   End Function
+
+   ''' <summary>
+   ''' Appends without clearing. String.Empty still yields one element with no "|@|", and reading
+   ''' its second part throws.
+   ''' </summary>
+   Public Function Deserialize (pString As String) As TRELParamCollExt
+      Dim ArrayString() As String = Split (pString, "|#|")
+      Dim pTRELParamExt As TRELParamExt
+
+      For Each strTRELParamExt In ArrayString
+         pTRELParamExt = New TRELParamExt()
+         pTRELParamExt.Deserialize (strTRELParamExt)
+         Me.Add (pTRELParamExt)
+      Next
+
+      Return Me
+   End Function
+
+#End Region
+End Class 'TRELPARAMCollBase
+End Namespace 'EvraRio.BASE

@@ -1,0 +1,15 @@
+Namespace CD
+
+    ''' <summary>
+    ''' Same ACT, BLK and DEL codes as the other state classes.
+    ''' </summary>
+    Public Class TCDResouState
+
+        ' State
+        Public Const cActive As String = "ACT"
+        Public Const cBlocked As String = "BLK"
+        Public Const cDeleted As String = "DEL"
+
+    End Class
+
+End Namespace

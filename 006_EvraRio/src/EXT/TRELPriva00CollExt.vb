@@ -1,0 +1,109 @@
+Namespace EXT
+''' <summary>
+''' Adds no members; all behaviour comes from the base collection.
+''' </summary>
+<System.Serializable()> Public Class TRELPrivaCollExt : Inherits BASE.TRELPRIVACollBase
+End Class
+
+<System.Serializable()>
+Public Class TRELPrivaCollObsExt : Inherits BASE.TRELPRIVACollObsBase
+End Class
+
+''' <summary>
+''' Private person record whose IBAN is kept as a country part and an account part.
+''' </summary>
+Public Class TRELPrivaExt : Inherits BASE.TRELPRIVABase
+    ''' <summary>
+    ''' Stored IBAN is always the country part followed by the account part, e.g. "XX" and "1234"
+    ''' give "XX1234".
+    ''' </summary>
+    Public Property fldIban As String
+        Get
+            Return IbanCountry + IbanAccount
+        End Get
+        Set(value As String)
+            ' The first two characters go to the country and the rest to the account. A shorter
+            ' value, or Nothing, goes wholly to the country and leaves the account unchanged.
+            If Len(value) >= 2 Then
+                ' Backing fields are set directly, because the part setters call back into this
+                ' setter.
+                pvIbanCountry = value.Substring(0, 2)
+                MyBase.NotifyPropertyChanged("IbanCountry")
+                pvIbanAccount = value.Substring(2)
+                MyBase.NotifyPropertyChanged("IbanAccount")
+            Else
+                pvIbanCountry = value
+                MyBase.NotifyPropertyChanged("IbanCountry")
+            End If
+
+            MyBase.NotifyPropertyChanged("fldIban")
+        End Set
+    End Property
+
+    Private pvIbanCountry As String
+    Public Property IbanCountry As String
+        Get
+            Return pvIbanCountry
+        End Get
+        Set(value As String)
+            pvIbanCountry = value
+            MyBase.NotifyPropertyChanged("IbanCountry")
+            ' The joined value is split again at two characters, so a one-character country takes
+            ' the first character of the account.
+            Me.fldIban = IbanCountry + IbanAccount
+        End Set
+    End Property
+
+    Private pvIbanAccount As String
+    Public Property IbanAccount As String
+        Get
+            Return pvIbanAccount
+        End Get
+        Set(value As String)
+            pvIbanAccount = value
+            MyBase.NotifyPropertyChanged("IbanAccount")
+            Me.fldIban = IbanCountry + IbanAccount
+        End Set
+    End Property
+
+    Private pvIsSelected As Boolean
+    Public Property IsSelected As Boolean
+        Get
+            Return pvIsSelected
+        End Get
+        Set(value As Boolean)
+            pvIsSelected = value
+            MyBase.NotifyPropertyChanged("IsSelected")
+        End Set
+    End Property
+
+    Private pvCountryName As String
+    Public Property CountryName As String
+        Get
+            Return pvCountryName
+        End Get
+        Set(value As String)
+            pvCountryName = value
+            MyBase.NotifyPropertyChanged("CountryName")
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The base reset runs first, then the screen defaults and IBAN parts are set.
+    ''' </summary>
+    Public Overrides Sub Clear()
+        MyBase.Clear()
+        Me.fldStateCd = "ACT"
+
+        Me.fldCountryIsoCd = String.Empty
+        Me.fldLanguageCd = String.Empty
+        ' This blanks only the country part, so the account part is cleared separately.
+        Me.fldIban = String.Empty
+        Me.fldVatCountryCd = String.Empty
+        Me.IbanAccount = String.Empty
+        Me.IbanCountry = String.Empty
+        Me.IsSelected = False
+        Me.CountryName = String.Empty
+    End Sub
+End Class
+End Namespace

@@ -1,0 +1,15 @@
+Imports WellaVan.STRUCT
+
+Namespace STRUCT
+
+    ''' <summary>
+    ''' This represents a TRELPRPASColllStruct struct.
+    ''' </summary>
+    <Serializable()> Public Structure TRELPRPASCollStruct
+        Public TGLBReturn As TGLBReturnStruct
+        ''' <summary>
+        ''' Nothing until assigned; test for Nothing before reading any element.
+        ''' </summary>
+        Public TRELPRPASStructColl() As TRELPRPASStruct
+    End Structure
+End Namespace

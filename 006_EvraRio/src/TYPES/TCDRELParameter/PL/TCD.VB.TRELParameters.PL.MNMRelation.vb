@@ -1,0 +1,34 @@
+Namespace TYPES.TCDRELParameter.PL
+''' <summary>
+''' KeyUid constants for relation parameters. Any constant that shares a name with a ParameterCd
+''' registered in TRELParameterDescriptionType must carry the same KeyUid.
+''' </summary>
+Public Class MNMRelation
+
+#Region " Parameter Constants "
+
+    Public Const cREL_COMMDOCSPATH As String = "{3B1F0B03-07CF-4E55-8664-E15D8832B364}"
+    Public Const cREL_DISABLEMAP As String = "{21AC428E-7C20-4FD9-B036-D3BFE6CC3E62}"
+    Public Const cREL_DOCPATH As String = "{9FD44996-CAC0-463D-A405-712A9521CDA9}"
+    Public Const cREL_EMAILBODYLIC As String = "{957CF58D-6A46-4E82-90DB-6B5AF72065C9}"
+    Public Const cREL_EMAILPASSWLIC As String = "{2BA81425-CD33-4DB6-B1C8-42E1FC70E345}"
+    Public Const cREL_EMAILSUBJLIC As String = "{CE1190F0-850D-4B71-9C02-11CFA37B90CD}"
+    Public Const cREL_HIDESEARCH As String = "{831C1166-4944-4D49-94E2-4CB27D4119FA}"
+    Public Const cREL_LICTMPLPATH As String = "{F7D2899B-E7D5-4B91-A89F-2A35720C93D1}"
+    Public Const cREL_MAPQUESTKEY As String = "{1E447E39-13B4-4FBD-9AF7-FA3B62D619BA}"
+    Public Const cREL_MASTERADDRL As String = "{E6B195D8-0D37-4DDD-81BF-28C94E946764}"
+    Public Const cREL_SMTPHOSTLIC As String = "{1CA6D8CB-728F-4352-A028-4A2D52CF55CF}"
+    Public Const cREL_SMTPPORTLIC As String = "{96440751-ECAB-48FD-8E35-486BB3FE0B33}"
+    Public Const cREL_VIESENDPOINT As String = "{842416E3-F677-4A47-BA60-B5B0E445E226}"
+    Public Const cREL_REPORTPATH As String = "{C3270A11-CA2C-441D-8C38-6A653499346A}"
+    Public Const cREL_PRINTERNAME As String = "{44F9F341-7E2B-498B-BEB1-3A4AD3A82564}"
+    Public Const cREL_PRINTERMODE As String = "{3D72745F-600D-499F-8CA4-370DF01CE119}"
+    Public Const cREL_PRINTERIPADRESS As String = "{BDADDD73-6E8B-4FAF-AEDC-6D79C392D977}"
+    Public Const cREL_PRINTERIPPORT As String = "{EFC26298-2456-4733-9508-20F7B70FCDFB}"
+    Public Const cREL_BATCHTPL As String = "{98DEE82E-1F21-4313-BE09-31090AFB5A2E}"
+    Public Const cREL_BATCHIMG As String = "{EC6E9CA1-4356-414D-96E5-3EAC2BCE5CAB}"
+
+#End Region
+
+End Class
+End Namespace

@@ -1,0 +1,70 @@
+Imports System.Collections.ObjectModel
+Imports LyPAR_TYPES.EXT
+
+Namespace BASE
+<Serializable>
+Public Class TPARPARVACollBase
+    Inherits Collection(Of TPARPARVAExt)
+
+    ''' <summary>
+    ''' The copy is a new wrapper over the same item list, so adding, removing or changing items
+    ''' through either one shows in the other.
+    ''' </summary>
+    Public Overridable Function ShallowClone() As Collection(Of TPARPARVAExt)
+        Return CType(MyBase.MemberwiseClone(), Collection(Of TPARPARVAExt))
+    End Function
+
+    ''' <summary>
+    ''' Returns a TPARPARVACollExt that holds a DeepClone of each item, so edits to the copy never
+    ''' reach this collection.
+    ''' </summary>
+    Public Overridable Function DeepClone() As Collection(Of TPARPARVAExt)
+        Dim CollClone As TPARPARVACollExt
+        Dim ItemClone As TPARPARVAExt
+
+        CollClone = New TPARPARVACollExt
+
+        For Each Item As TPARPARVAExt In Me
+            ItemClone = New TPARPARVAExt()
+            ItemClone = Item.DeepClone()
+            CollClone.Add(ItemClone)
+        Next
+
+        Return CollClone
+    End Function
+
+    Public Function Serialize() As String
+        Dim SerializeString As String = String.Empty
+        Dim tmp As String = String.Empty
+
+        For Each item As TPARPARVAExt In Me
+            tmp = item.Serialize
+            SerializeString += tmp + "|#|"
+        Next
+        ' Items are joined with "|#|" and the trailing separator is cut off, so "a" and "b" give
+        ' "a|#|b". An empty collection gives an empty string.
+        If SerializeString.Length > 3 Then
+            SerializeString = SerializeString.Remove(SerializeString.Length - 3)
+        End If
+
+        Return SerializeString
+    End Function
+    ''' <summary>
+    ''' Appends to this collection instead of replacing it, and returns Me. Item text must not
+    ''' contain "|#|". An empty input still adds one item, deserialized from an empty string.
+    ''' </summary>
+    Public Function Deserialize(ByVal pString As String) As TPARPARVACollExt
+        Dim tmpColl As String()
+
+        tmpColl = Split(pString, "|#|")
+        For Each item As String In tmpColl
+            Dim pTPARPARVAExt As New TPARPARVAExt
+            pTPARPARVAExt.Deserialize(item)
+            MyBase.Add(pTPARPARVAExt)
+        Next
+        Return Me
+    End Function
+
+End Class
+
+End Namespace

@@ -1,0 +1,70 @@
+Imports System.Collections.ObjectModel
+Imports LyPAR_TYPES.EXT
+
+Namespace BASE
+<Serializable>
+Public Class TPARPARVACollObsBase
+    Inherits ObservableCollection(Of TPARPARVAExt)
+
+    ''' <summary>
+    ''' The copy shares the item list and the CollectionChanged handlers already attached to this
+    ''' instance, so a change through either one reaches both.
+    ''' </summary>
+    Public Overridable Function ShallowClone() As ObservableCollection(Of TPARPARVAExt)
+        Return CType(MyBase.MemberwiseClone(), ObservableCollection(Of TPARPARVAExt))
+    End Function
+
+    ''' <summary>
+    ''' Returns a TPARPARVACollObsExt that holds a DeepClone of each item. Handlers on this
+    ''' collection are not carried over.
+    ''' </summary>
+    Public Overridable Function DeepClone() As ObservableCollection(Of TPARPARVAExt)
+        Dim CollClone As TPARPARVACollObsExt
+        Dim ItemClone As TPARPARVAExt
+
+        CollClone = New TPARPARVACollObsExt
+
+        For Each Item As TPARPARVAExt In Me
+            ItemClone = New TPARPARVAExt()
+            ItemClone = Item.DeepClone()
+            CollClone.Add(ItemClone)
+        Next
+
+        Return CollClone
+    End Function
+
+    Public Function Serialize() As String
+        Dim SerializeString As String = String.Empty
+        Dim tmp As String = String.Empty
+
+        For Each item As TPARPARVAExt In Me
+            tmp = item.Serialize
+            SerializeString += tmp + "|#|"
+        Next
+        ' Items are joined with "|#|" and the trailing separator is cut off, so "a" and "b" give
+        ' "a|#|b". An empty collection gives an empty string.
+        If SerializeString.Length > 3 Then
+            SerializeString = SerializeString.Remove(SerializeString.Length - 3)
+        End If
+
+        Return SerializeString
+    End Function
+    ''' <summary>
+    ''' Appends to this collection and returns Me. Each added item raises CollectionChanged. An
+    ''' empty input adds one item.
+    ''' </summary>
+    Public Function Deserialize(ByVal pString As String) As TPARPARVACollObsExt
+        Dim tmpColl As String()
+
+        tmpColl = Split(pString, "|#|")
+        For Each item As String In tmpColl
+            Dim pTPARPARVAExt As New TPARPARVAExt
+            pTPARPARVAExt.Deserialize(item)
+            MyBase.Add(pTPARPARVAExt)
+        Next
+        Return Me
+    End Function
+
+End Class
+
+End Namespace

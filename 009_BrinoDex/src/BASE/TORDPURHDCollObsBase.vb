@@ -1,0 +1,67 @@
+Imports BrinoDex.EXT
+Imports System.Runtime.Serialization.Formatters.Binary
+Imports System.IO
+
+Namespace BASE
+<Serializable()> _
+Public Class TORDPURHDCollObsBase
+ Inherits System.Collections.ObjectModel.ObservableCollection(Of TORDPURHDExt)
+ Public Sub New()
+
+ End Sub
+ Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of TORDPURHDExt)
+  Return CType(Me.MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of TORDPURHDExt))
+ End Function
+ Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of TORDPURHDExt)
+  Dim TORDPURHDCollTmp As TORDPURHDCollObsExt
+  TORDPURHDCollTmp = New TORDPURHDCollObsExt
+
+  Dim TORDPURHDTmp As TORDPURHDExt
+  For Each TORDPURHD In Me
+   TORDPURHDTmp = New TORDPURHDExt
+   TORDPURHDTmp = TORDPURHD.DeepClone
+   TORDPURHDCollTmp.Add(TORDPURHDTmp)
+  Next
+  Return TORDPURHDCollTmp
+ End Function
+ Public Overridable Function Serialize() As String
+  Dim StringPadre As String = String.Empty
+  Dim StringData As String = String.Empty
+
+  For Each TORDPURHD In Me
+   StringData = TORDPURHD.Serialize
+   StringPadre = StringPadre & StringData & "|#|"
+  Next
+  If StringPadre.Length > 3 Then
+   StringPadre = StringPadre.Remove(StringPadre.Length - 3)
+  End If
+  Return StringPadre
+ End Function
+ Public Overridable Function Deserialize(pString As String) As TORDPURHDCollObsExt
+  Dim StringPadre() As String = Split(pString, "|#|")
+  Dim TORDPURHD As TORDPURHDExt
+  For Each StringData In StringPadre
+   TORDPURHD = New TORDPURHDExt
+   TORDPURHD.Deserialize(StringData)
+   MyBase.Add(TORDPURHD)
+  Next
+  Return Me
+ End Function
+ Public Overridable Function FromByteArray(pByteArray As Byte()) As TORDPURHDCollObsExt
+  Dim formatter As New BinaryFormatter
+  Dim Result As TORDPURHDCollObsExt
+  Using memStream As New MemoryStream(pByteArray)
+   memStream.Position = 0
+   Result = CType(formatter.Deserialize(memStream), TORDPURHDCollObsExt)
+  End Using
+  Return Result
+ End Function
+ Public Overridable Function ToByteArray() As Byte()
+  Dim formatter As New BinaryFormatter
+  Using memStream As New MemoryStream
+   formatter.Serialize(memStream, Me)
+   Return memStream.ToArray
+  End Using
+ End Function
+End Class
+End Namespace

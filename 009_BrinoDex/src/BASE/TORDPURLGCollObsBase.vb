@@ -1,0 +1,50 @@
+Imports BrinoDex.EXT
+
+Namespace BASE
+<Serializable()> _
+Public Class TORDPURLGCollObsBase
+ Inherits System.Collections.ObjectModel.ObservableCollection(Of TORDPURLGExt)
+ Public Sub New()
+
+ End Sub
+ Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of TORDPURLGExt)
+  Return CType(Me.MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of TORDPURLGExt))
+ End Function
+ Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of TORDPURLGExt)
+  Dim TORDPURLGCollTmp As TORDPURLGCollObsExt
+  TORDPURLGCollTmp = New TORDPURLGCollObsExt
+
+  Dim TORDPURLGTmp As TORDPURLGExt
+  For Each TORDPURLG In Me
+   TORDPURLGTmp = New TORDPURLGExt
+   TORDPURLGTmp = TORDPURLG.DeepClone
+   TORDPURLGCollTmp.Add(TORDPURLGTmp)
+  Next
+  Return TORDPURLGCollTmp
+ End Function
+ 'SERIALIZEDESERIALIZE
+ Public Function Serialize() As String
+  Dim StringPadre As String = String.Empty
+  Dim StringData As String = String.Empty
+
+  For Each TORDPURLG In Me
+   StringData = TORDPURLG.Serialize
+   StringPadre = StringPadre & StringData & "|#|"
+  Next
+  If StringPadre.Length > 3 Then
+   StringPadre = StringPadre.Remove(StringPadre.Length - 3)
+  End If
+  Return StringPadre
+ End Function
+ Public Function Deserialize(pString As String) As TORDPURLGCollObsExt
+  Dim StringPadre() As String = Split(pString, "|#|")
+  Dim TORDPURLG As TORDPURLGExt
+  For Each StringData In StringPadre
+   TORDPURLG = New TORDPURLGExt
+   TORDPURLG.Deserialize(StringData)
+   MyBase.Add(TORDPURLG)
+  Next
+  Return Me
+ End Function
+End Class
+End Namespace

@@ -1,0 +1,15 @@
+Imports CalsaZo00T
+
+Namespace EXT
+
+
+''' <summary>
+''' Serializable is not inherited, so each derived type must declare it itself.
+''' </summary>
+<Serializable()> _
+Public Class TORDCUSUPCollExt
+    Inherits BASE.TORDCUSUPCollBase
+
+End Class
+
+End Namespace

@@ -1,0 +1,13 @@
+Namespace STRUCT
+Partial Public Structure TORDCATEG00Struct
+#Region "Constructor -------------------------------------------------------------------"
+#End Region
+
+#Region "Public Methods ---------------------------------------------------------------"
+#End Region
+
+#Region "Private Methods --------------------------------------------------------------"
+#End Region
+
+End Structure
+End Namespace

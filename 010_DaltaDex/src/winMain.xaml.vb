@@ -1,0 +1,4 @@
+Partial Public Class k
+    Inherits Telerik.Windows.Controls.RadWindow
+
+End Class
