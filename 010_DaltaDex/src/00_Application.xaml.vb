@@ -64,7 +64,7 @@ Partial Public Class Application
       ' Polls once a second until the installer exits; its exit code is not read, so startup goes
       ' on whether or not the install succeeded.
       While (Not webView2Process.HasExited)
-        Threading.Thread.Sleep(1000)
+        Thread.Sleep(1000)
       End While
 
       webView2Process.Dispose()

@@ -1,0 +1,19 @@
+Namespace My
+
+    ''' <summary>
+    ''' The program's settings class behind My.Settings; the program keeps its settings in ShopSettings.xml and
+    ''' declares none here.
+    ''' </summary>
+    Partial Friend NotInheritable Class MySettings
+        Inherits Global.System.Configuration.ApplicationSettingsBase
+
+        Private Shared defaultInstance As MySettings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New MySettings()), MySettings)
+
+        Public Shared ReadOnly Property [Default]() As MySettings
+            Get
+                Return defaultInstance
+            End Get
+        End Property
+
+    End Class
+End Namespace
