@@ -5,7 +5,7 @@ Imports Telerik.Windows.Controls.GridView
 Imports System.Windows.Input
 Imports System.Windows
 
-Partial Public Class MainWindow
+Partial Public Class k
     Inherits Telerik.Windows.Controls.RadWindow
 
     ''' <summary>
@@ -412,7 +412,7 @@ Partial Public Class MainWindow
     ''' After a swap the cart contents differ, so the minimal delivery date of the active cart is
     ''' worked out again.
     ''' </summary>
-    Private Sub UCRadGridViewShoppingCartItems_SwapWithAlternative(sender As Object, ByRef e As TSwapWithAlternativeEventArgs)
+    Private Sub UCRadGridViewShoppingCartItems_SwapWithAlternative(sender As Object, ByRef e As TSwapWithAlternativeEventArgs) Handles UCRadGridViewShoppingCartItems.SwapWithAlternative, UCRadGridViewShoppingCartItems2.SwapWithAlternative, UCRadGridViewShoppingCartItemsOrderOverview.SwapWithAlternative
         Dim myMethod As String = "?.?"
         Dim result As Short
         Dim u As UCRadGridViewShoppingCartItems = Nothing
@@ -429,7 +429,7 @@ Partial Public Class MainWindow
         End If
     End Sub
 
-    Private Sub UCRadGridViewShoppingCartItems_DeleteShoppingCartItem(sender As Object, ByRef e As TShoppingCartItemCollObsDeleteEventArgs)
+    Private Sub UCRadGridViewShoppingCartItems_DeleteShoppingCartItem(sender As Object, ByRef e As TShoppingCartItemCollObsDeleteEventArgs) Handles UCRadGridViewShoppingCartItems.ShoppingCartItemCollObsDelete, UCRadGridViewShoppingCartItems2.ShoppingCartItemCollObsDelete, UCRadGridViewShoppingCartItemsOrderOverview.ShoppingCartItemCollObsDelete
         Dim myMethod As String = "?.?"
         Dim result As Short
         myMethod = "1.0"
@@ -448,7 +448,7 @@ Partial Public Class MainWindow
         End If
     End Sub
 
-    Private Sub UCRadGridViewShoppingCartItems_ShowImageOfArticle(sender As Object, ByRef e As TArticleEventArgs)
+    Private Sub UCRadGridViewShoppingCartItems_ShowImageOfArticle(sender As Object, ByRef e As TArticleEventArgs) Handles UCRadGridViewShoppingCartItems.ShowImageOfArticle, UCRadGridViewShoppingCartItems2.ShowImageOfArticle, UCRadGridViewShoppingCartItemsOrderOverview.ShowImageOfArticle
         Dim myMethod As String = "?.?"
         Dim result As Short
         myMethod = "1.0"
@@ -468,7 +468,7 @@ Partial Public Class MainWindow
     ''' here.
     ''' </summary>
     Private Sub UCRadGridViewShoppingCartItems_ShoppingCartItemQuantityChanged(sender As Object,
-                                                                            ByRef e As TShoppingCartItemQuantityChangedEventArgs)
+                                                                            ByRef e As TShoppingCartItemQuantityChangedEventArgs) Handles UCRadGridViewShoppingCartItems.ShoppingCartItemQuantityChanged, UCRadGridViewShoppingCartItems2.ShoppingCartItemQuantityChanged, UCRadGridViewShoppingCartItemsOrderOverview.ShoppingCartItemQuantityChanged
 
         Dim myMethod As String = "?.?"
         Dim result As Short
@@ -560,7 +560,7 @@ Partial Public Class MainWindow
     ''' <summary>
     ''' A changed cart description is saved by rewriting the whole cart collection.
     ''' </summary>
-    Private Sub UCRadGridViewShoppingCartItems_ShoppingCartDescriptionChanged(sender As Object)
+    Private Sub UCRadGridViewShoppingCartItems_ShoppingCartDescriptionChanged(sender As Object) Handles UCRadGridViewShoppingCartItems.ShoppingCartDescriptionChanged, UCRadGridViewShoppingCartItems2.ShoppingCartDescriptionChanged, UCRadGridViewShoppingCartItemsOrderOverview.ShoppingCartDescriptionChanged
         Dim myMethod As String = "?.?"
         Dim result As Short
         If TypeOf sender Is UCRadGridViewShoppingCartItems Then

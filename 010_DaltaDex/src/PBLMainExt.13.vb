@@ -565,7 +565,7 @@ Partial Public Class PBLMainExt
         Dim pErr As Int16
 
         Try
-            Dim pWINPrinterSettings As New WINPrinterSettings
+            Dim pWINPrinterSettings As New WINSelectPrinter
             pWINPrinterSettings.Owner = WINMain
             pWINPrinterSettings.PrinterName = DefaultPrinter
             pWINPrinterSettings.ShowDialog()

@@ -264,7 +264,7 @@ Partial Public Class PBLMainExt
     'For the ViewModel, it is better to create non-dependency properties (with static tag). These ones have to be used
     ' like normal property. NotifyPropertyChanged has to be called in the set. Accessing also to WINMain.MyControl.Set/GetValue(Dependency.MyModuleVariable, Value)
     ' PLEASE RESPECT THAT RULE BECAUSE IT IS NOT 100% SAFE (THREAD SAFE) TO INVOKE DIRECTLY THE DP FROM VIEWMODEL
-    Private Property WINMain As WINMain
+    Private Property WINMain As k
 
     ''' <summary>
     ''' The value lives in a dependency property on WINMain. WINMain stays Nothing until
@@ -283,7 +283,7 @@ Partial Public Class PBLMainExt
 
 #Region "INTIALIZE THE VIEW MODEL BASE"
 
-    Public Sub New(ByRef pWINMain As WINMain)
+    Public Sub New(ByRef pWINMain As k)
         ' Das ergänzte Fenster wird an den Konstruktor übergeben.
         ' Dieser wird zurweiteren Initialisierung zum Constructor übertragen, wo die Initialisierung fortgesetzt werden kann.
         Dim lPosition As String = "?.?"
@@ -307,7 +307,7 @@ Partial Public Class PBLMainExt
     ''' step runs only if the previous one returned 0, and lPosition records the last step
     ''' reached for the log entry.
     ''' </summary>
-    Public Function Constructor(ByRef pWINMain As WINMain) As Int16
+    Public Function Constructor(ByRef pWINMain As k) As Int16
         Dim lFriendlyCode As Int16
         Dim lPosition As String = "?.?"
         Try

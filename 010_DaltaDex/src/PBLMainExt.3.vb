@@ -173,8 +173,8 @@ Partial Public Class PBLMainExt : Inherits PBLMainBase
 
 
     ''' <summary>
-    ''' Validates TShoppingCartToAddReference, adds a new cart and activates it. Returns -100 on
-    ''' validation failure and -1 on exception.
+    ''' Validates TShoppingCartToAddReference, asks WINCreateShoppingCart to confirm, adds a new cart and
+    ''' activates it. Returns -100 on validation failure or when not confirmed and -1 on exception.
     ''' </summary>
     Public Function CreateShoppingCart() As Short
         Dim mPosition As String = "?.?"
@@ -197,6 +197,16 @@ Partial Public Class PBLMainExt : Inherits PBLMainBase
                 UpdateStatusBarMessage(NotValidReferenceMessage, DaltaDex.ENUMS.TStatusBarMessageTypeEnum.Validation, 0)
                 mReturnCode = -100
 
+            End If
+
+            If mReturnCode = 0 Then
+                mPosition = "1.9"
+                ' The cart is made only when the user confirms it in the create dialog.
+                Dim mWINCreateShoppingCart As New WINCreateShoppingCart
+                mWINCreateShoppingCart.ShoppingCartReference = TShoppingCartToAddReference.Trim
+                mWINCreateShoppingCart.Owner = Window.GetWindow(WINMain)
+                mWINCreateShoppingCart.ShowDialog()
+                If mWINCreateShoppingCart.DialogResult <> True Then mReturnCode = -100
             End If
 
             If mReturnCode = 0 Then
@@ -263,7 +273,7 @@ Partial Public Class PBLMainExt : Inherits PBLMainBase
         Dim mTShoppingCart As TShoppingCartType
 
         Try
-            Dim mSelectShoppingCartReference As New SelectShoppingCartReference
+            Dim mSelectShoppingCartReference As New WINSelectShoppingCart
             mSelectShoppingCartReference.TShoppingCartCollObs = New TShoppingCartCollObsType(TShoppingCartCollObs.Where(Function(s) s.TSearchMethod = LastTSearchMethod).ToList)
 
             mSelectShoppingCartReference.Owner = Window.GetWindow(WINMain)

@@ -39,7 +39,7 @@ Partial Public Class PBLMainExt
     ''' throws. No change callback is attached, so a new value triggers no code from this
     ''' registration.
     ''' </summary>
-    Public Shared ReadOnly CommandsProperty As DependencyProperty = DependencyProperty.Register("Commands", GetType(CustomCommands), GetType(WINMain), New PropertyMetadata(CType(Nothing, PropertyChangedCallback)))
+    Public Shared ReadOnly CommandsProperty As DependencyProperty = DependencyProperty.Register("Commands", GetType(CustomCommands), GetType(k), New PropertyMetadata(CType(Nothing, PropertyChangedCallback)))
 
 #End Region 'Commands
 

@@ -12,49 +12,8 @@ Imports TRF03_PriceComputerWrap
 Imports System.Windows.Automation.Peers
 Imports DaltaDex.YQService
 Imports Telerik.Windows.Data
-Partial Public Class WINMain
+Partial Public Class k
    Inherits Telerik.Windows.Controls.RadWindow
-
-   Friend WithEvents WINMain As WINMain
-   Friend WithEvents GridRoot As System.Windows.Controls.Grid
-   Friend WithEvents RadBusyIndicatorLoading As RadBusyIndicator
-   Friend WithEvents ImageLogo As System.Windows.Controls.Image
-   Friend WithEvents RadButtonHome As RadButton
-   Friend WithEvents RadButtonOrderOverview As RadButton
-   Friend WithEvents RadButtonDocuments As RadButton
-   Friend WithEvents RadButtonMessages As RadButton
-   Friend WithEvents RadButtonPriceLists As RadButton
-   Friend WithEvents RadButtonBatteries As RadButton
-   Friend WithEvents ImageNameLogo As System.Windows.Controls.Image
-   Friend WithEvents RadSplitButtonShoppingCarts As RadSplitButton
-   Friend WithEvents RadButtonLastCarSearchedActiveShoppingCart As RadButton
-   Friend WithEvents RadWatermarkTextBoxNewShoppingCartReference As RadWatermarkTextBox
-   Friend WithEvents RadButtonAddShoppingCart As RadButton
-   Friend WithEvents RadButtonSettings As RadButton
-   Friend WithEvents GridContent As System.Windows.Controls.Grid
-   Friend WithEvents GridSearchAndShoppingCarts As System.Windows.Controls.Grid
-   Friend WithEvents RadTabControlSearch As RadTabControl
-   Friend WithEvents RadTabItemVIN As RadTabItem
-   Friend WithEvents RadWatermarkTextBoxVINToSearch As RadWatermarkTextBox
-   Friend WithEvents RadButtonSearchByVIN As RadButton
-   Friend WithEvents RadTabItemModel As RadTabItem
-   Friend WithEvents RadComboBoxBrandMMT As RadComboBox
-   Friend WithEvents RadComboBoxModelMMT As RadComboBox
-   Friend WithEvents RadButtonSearchByModel As RadButton
-   Friend WithEvents RadTabItemArticleCode As RadTabItem
-   Friend WithEvents RadComboBoxBrand As RadComboBox
-   Friend WithEvents RadWatermarkTextBoxArticleNameToSearch As RadWatermarkTextBox
-   Friend WithEvents RadButtonAddArticle As RadButton
-   Friend WithEvents RadTabItemPriceRequest As RadTabItem
-   Friend WithEvents TextBoxPriceRequestFileLocation As RadWatermarkTextBox
-   Friend WithEvents RadButtonPriceRequestFileLocation As RadButton
-   Friend WithEvents RadButtonDownloadPriceRequestTemplate As RadButton
-   Friend WithEvents RadButtonSendPriceRequest As RadButton
-   Friend WithEvents RadButtonAddPriceRequestToCart As RadButton
-   Friend WithEvents RadWatermarkTextBoxTShoppingCartActiveNewReference2 As RadWatermarkTextBox
-   Friend WithEvents RadButtonEditReference2 As RadButton
-   Friend WithEvents RadButtonCancelReference2 As RadButton
-   Friend WithEvents RadButtonSaveReference2 As RadButton
 
    Private Sub RadTabControl_SelectionChanged(sender As Object, e As RadSelectionChangedEventArgs)
       Dim RadTabControl As RadTabControl = Nothing

@@ -19,7 +19,7 @@ Imports Telerik.Windows.Documents.Spreadsheet.FormatProviders
 Imports Telerik.Windows.Documents.Spreadsheet.FormatProviders.OpenXml.Xlsx
 Imports Telerik.Windows.Controls.GridView
 
-Partial Public Class WINMain
+Partial Public Class k
     Inherits Telerik.Windows.Controls.RadWindow
 
 #Region "Properties"
@@ -52,7 +52,7 @@ Partial Public Class WINMain
         Dim RetGlob As Int16 = 0
         ' Instantiation of Business logic Layer Class
         ' The PBLMain constructor delivers a reference to this form.
-        Dim AWINMain As WINMain = Me
+        Dim AWINMain As k = Me
         ' PBLMain has to exist before the culture step, because it supplies
         ' SelectedLanguageOnStartUp, and before DataContext is set below.
         PBLMain = New PBLMainExt(AWINMain)

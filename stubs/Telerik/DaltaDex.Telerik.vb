@@ -26,6 +26,14 @@ Namespace Telerik.Windows.Controls
 
         Public Property CanClose As Boolean = True
 
+        ''' <summary>As Telerik's: set by the window's own code and read after ShowDialog; setting it does not close the window.</summary>
+        Public Shadows Property DialogResult As Boolean?
+
+        Public Shadows Function ShowDialog() As Boolean?
+            MyBase.ShowDialog()
+            Return DialogResult
+        End Function
+
         Public ReadOnly Property IsOpen As Boolean
             Get
                 Return IsVisible
@@ -67,6 +75,7 @@ Namespace Telerik.Windows.Controls
 
         Public Sub New()
             fldPopup.PlacementTarget = Me
+            AddLogicalChild(fldPopup)
             AddHandler fldPopup.Closed, Sub() IsOpen = False
         End Sub
 
