@@ -1,4 +1,5 @@
 Imports System.ComponentModel
+Imports System.Runtime.CompilerServices
 
 ''' <summary>
 ''' Base for bindable data records. The event is marked NonSerialized so serializing a record does
@@ -53,7 +54,7 @@ Public MustInherit Class GLBTypeBase : Implements INotifyPropertyChanged
         Constructor(Nothing)
     End Sub
 
-    Protected Sub Constructor(ByRef pException As GLBExceptionBase)
+    Protected Sub Constructor(Optional ByRef pException As GLBExceptionBase = Nothing)
         Clear()
     End Sub
 
@@ -65,7 +66,7 @@ Public MustInherit Class GLBTypeBase : Implements INotifyPropertyChanged
     <NonSerialized()>
     Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
 
-    Protected Sub NotifyPropertyChanged(ByVal info As String)
+    Protected Sub NotifyPropertyChanged(<CallerMemberName> Optional ByVal info As String = Nothing)
         RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(info))
     End Sub
 

@@ -20,7 +20,7 @@ Namespace TYPES
 	End Class
 
 	Public Class GLBPrinterType
-		Inherits TYPES.GLBTypeBase
+		Inherits Global.WellaVan.GLBTypeBase
 
 		Private pvName As String
 		''' <summary>
@@ -252,7 +252,7 @@ Namespace TYPES
 	''' Type für den Eingabeteil einer Step
 	''' </summary>
 	Public MustInherit Class GLBInputStep
-		Inherits TYPES.GLBTypeBase
+		Inherits Global.WellaVan.GLBTypeBase
 
 		''' <summary>
 		''' ScannerBarcode
