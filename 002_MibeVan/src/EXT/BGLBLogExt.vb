@@ -881,10 +881,9 @@ Namespace EXT
       ''' This looks up one entry by id. pTGLBLog is only assigned when the row is found. Otherwise
       ''' it keeps the caller's value and the read status is returned.
       ''' </summary>
-      Public Shared Function GetGLBLog(ByVal pLogId As Long, ByRef pTGLBLog As WellaVan.GLBLog, ByRef pException As WellaVan.GLBExceptionBase) As Short
+      Public Shared Function GetGLBLog(ByVal pLogId As Long, ByRef pTGLBLog As WellaVan.EXT.TGLBLogExt, ByRef pException As WellaVan.GLBExceptionBase) As Short
          Dim lTableName As String
          Dim lDGLBLog As LyGLB00D.tblGLBLOG2 = New LyGLB00D.tblGLBLOG2
-         Dim lTGLBLog As WellaVan.GLBLog = Nothing
          Try
             lTableName = "GLBLog2.lxd"
             GetGLBLog = MibeVan.CORE.GLBSharedCore.GetTable(WellaVan.DomainInfo.DomainUid, WellaVan.DomainInfo.DomainUid, String.Empty, lTableName, lDGLBLog, WellaVan.GLBDomainInfo.GetClientId, pException)
@@ -892,7 +891,7 @@ Namespace EXT
                lDGLBLog.Keys.Idx0.sgm00_Id = pLogId
                GetGLBLog = lDGLBLog.btrGetEqual(LyGLB00D.tblGLBLOG2.KeyName.Idx0_GLBLog2, WellaVan.GLBDomainInfo.GetClientId)
                If GetGLBLog = 0 Then
-                  pTGLBLog = CType(FillTypeShared(lDGLBLog, pException), WellaVan.GLBLog)
+                  pTGLBLog = CType(FillTypeShared(lDGLBLog, pException), WellaVan.EXT.TGLBLogExt)
                End If
             Else
                ' A GetTable failure or a missing table object is reported as -1.
@@ -913,6 +912,8 @@ Namespace EXT
             lLocation = "1.0"
 
             Dim lTGLBLog As WellaVan.EXT.TGLBLogExt = New WellaVan.EXT.TGLBLogExt
+            lTGLBLog.fldTypeCd = "EXCEPTION"
+            lTGLBLog.fldException = pEx
 
             lLocation = "2.0"
             SetGLBLog = SetGLBLog(lTGLBLog, pException)
