@@ -350,6 +350,24 @@ Public Class TPARPARPABase
 
         End Set
     End Property
+    Private pvDefaultValue As Byte()
+
+    ''' <summary>
+    ''' Default value in binary, as the struct carries it.
+    ''' </summary>
+    Public Overridable Property fldDefaultValue() As Byte()
+        Get
+
+            Return pvDefaultValue
+
+        End Get
+        Set(value As Byte())
+
+            pvDefaultValue = value
+            NotifyPropertyChanged("fldDefaultValue")
+
+        End Set
+    End Property
     Private pvDummy200 As String
 
     Public Overridable Property fldDummy200() As String
@@ -370,7 +388,7 @@ Public Class TPARPARPABase
 
     ''' <summary>
     ''' Resets the strings to String.Empty rather than Nothing, because Serialize calls ToString on
-    ''' each field. Every assignment goes through a setter, so this raises 12 change notifications.
+    ''' each field. Every assignment goes through a setter, so this raises 13 change notifications.
     ''' </summary>
     Public Overrides Sub Clear()
 
@@ -385,6 +403,7 @@ Public Class TPARPARPABase
         fldGroupId = 0
         fldSequence = 0
         fldStateCd = 0
+        fldDefaultValue = New Byte() {}
         fldDummy200 = String.Empty
 
     End Sub
@@ -417,6 +436,7 @@ Public Class TPARPARPABase
         aRes.fldGroupId = fldGroupId
         aRes.fldSequence = fldSequence
         aRes.fldStateCd = fldStateCd
+        aRes.fldDefaultValue = fldDefaultValue
         aRes.fldDummy200 = fldDummy200
 
         Return aRes
@@ -499,6 +519,7 @@ Public Class TPARPARPABase
         aRes.fldDescription = Me.fldDescription
         aRes.fldDataType = Me.fldDataType
         aRes.fldDisplayDataType = Me.fldDisplayDataType
+        aRes.fldDefaultValue = Me.fldDefaultValue
         aRes.fldFlagset1 = Me.fldFlagset1
         aRes.fldGroupId = Me.fldGroupId
         aRes.fldSequence = Me.fldSequence
@@ -516,24 +537,22 @@ Public Class TPARPARPABase
         Me.fldVariableName = pTPARPARPAStruct.fldVariableName
         Me.fldName = pTPARPARPAStruct.fldName
         Me.fldDescription = pTPARPARPAStruct.fldDescription
-        Me.fldDataType = pTPARPARPAStruct.fldDataType
-        Me.fldDisplayDataType = pTPARPARPAStruct.fldDisplayDataType
+        Me.fldDataType = Val(pTPARPARPAStruct.fldDataType)
+        Me.fldDisplayDataType = Val(pTPARPARPAStruct.fldDisplayDataType)
+        Me.fldDefaultValue = pTPARPARPAStruct.fldDefaultValue
         Me.fldFlagset1 = pTPARPARPAStruct.fldFlagset1
         Me.fldGroupId = pTPARPARPAStruct.fldGroupId
         Me.fldSequence = pTPARPARPAStruct.fldSequence
-        Me.fldStateCd = pTPARPARPAStruct.fldStateCd
+        Me.fldStateCd = Val(pTPARPARPAStruct.fldStateCd)
         Me.fldDummy200 = pTPARPARPAStruct.fldDummy200
 
     End Sub
 
     ''' <summary>
-    ''' The parameter is ByRef, so the caller's variable ends up referring to the object assigned on
-    ''' the next line, not the one passed in. Property names are resolved at run time through late
-    ''' binding.
+    ''' Fills the Thrift struct the caller hands in. Property names are resolved at run time through
+    ''' late binding.
     ''' </summary>
     Public Sub FillStructThrift(ByRef pTPARPARPAStruct As Object)
-
-        pTPARPARPAStruct = New Object
 
         pTPARPARPAStruct.fldDomainUid = Me.fldDomainUid
         pTPARPARPAStruct.fldParameterId = Me.fldParameterId
@@ -542,6 +561,7 @@ Public Class TPARPARPABase
         pTPARPARPAStruct.fldDescription = Me.fldDescription
         pTPARPARPAStruct.fldDataType = Me.fldDataType
         pTPARPARPAStruct.fldDisplayDataType = Me.fldDisplayDataType
+        pTPARPARPAStruct.fldDefaultValue = Me.fldDefaultValue
         pTPARPARPAStruct.fldFlagset1 = Me.fldFlagset1
         pTPARPARPAStruct.fldGroupId = Me.fldGroupId
         pTPARPARPAStruct.fldSequence = Me.fldSequence
@@ -551,7 +571,7 @@ Public Class TPARPARPABase
     End Sub
 
     ''' <summary>
-    ''' Members are looked up by name at run time. The source must expose all 12 names, or a
+    ''' Members are looked up by name at run time. The source must expose all 13 names, or a
     ''' MissingMemberException is thrown. Each value is converted to the property's type when it is
     ''' assigned.
     ''' </summary>
@@ -564,6 +584,7 @@ Public Class TPARPARPABase
         Me.fldDescription = pTPARPARPAStruct.fldDescription
         Me.fldDataType = pTPARPARPAStruct.fldDataType
         Me.fldDisplayDataType = pTPARPARPAStruct.fldDisplayDataType
+        Me.fldDefaultValue = pTPARPARPAStruct.fldDefaultValue
         Me.fldFlagset1 = pTPARPARPAStruct.fldFlagset1
         Me.fldGroupId = pTPARPARPAStruct.fldGroupId
         Me.fldSequence = pTPARPARPAStruct.fldSequence

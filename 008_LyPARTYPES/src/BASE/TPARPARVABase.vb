@@ -203,12 +203,10 @@ Public Class TPARPARVABase
     End Sub
 
     ''' <summary>
-    ''' The parameter is ByRef, so the caller's variable ends up referring to the object created on
-    ''' the next line. Members are resolved by name through late binding.
+    ''' Fills the Thrift struct the caller hands in. Members are resolved by name through late
+    ''' binding.
     ''' </summary>
     Public Sub FillStructThrift(ByRef pTPARPARVAStruct As Object)
-
-        pTPARPARVAStruct = New Object
 
         pTPARPARVAStruct.fldDomainUid = Me.fldDomainUid
         pTPARPARVAStruct.fldParameterId = Me.fldParameterId

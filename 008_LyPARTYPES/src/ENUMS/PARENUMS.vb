@@ -64,6 +64,23 @@ Namespace ENUMS
         <ma_Description("Uri")> Uri = 11
         <ma_Description("Path")> Path = 12
         <ma_Description("File")> File = 13
+        <ma_Description("List")> LIST = 14
+        <ma_Description("_Boolean")> dtBoolean = [Boolean]
+        <ma_Description("_Boolean")> BooleanCheckBox = [Boolean]
+        <ma_Description("_Integer")> IntegerSpinBox = [Integer]
+        <ma_Description("_Long")> dtLong = [Long]
+        <ma_Description("_Decimal")> NUMERIC = [Decimal]
+        <ma_Description("_Decimal")> Number = [Decimal]
+        <ma_Description("_String")> TextBox = [String]
+        <ma_Description("_String")> ShortDescription = [String]
+        <ma_Description("Password")> dtPassword = Password
+        <ma_Description("Uri")> dtUrl = Uri
+        <ma_Description("Path")> dtpath = Path
+        <ma_Description("Path")> PATH_FOLDER = Path
+        <ma_Description("File")> dtFile = File
+        <ma_Description("File")> FileSelection = File
+        <ma_Description("List")> dtShortList = LIST
+        <ma_Description("List")> StringComboBox = LIST
     End Enum
 
     ''' <summary>

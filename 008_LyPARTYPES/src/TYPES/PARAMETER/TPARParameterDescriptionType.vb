@@ -33,7 +33,7 @@ Namespace TYPES.PARAMETER
 
         ''' <summary>
         ''' Registers one definition and returns -1 if the parameter key already exists or any step
-        ''' throws. The group steps below still run for a duplicate key.
+        ''' throws. A duplicate key leaves the registry as it was.
         ''' </summary>
         Public Function AddPParameterInfo(
                                        ByVal pDomainUid As Guid,
@@ -63,6 +63,7 @@ Namespace TYPES.PARAMETER
                 Else
                     GLBMThrowCodeRet.ReturnCode = -1
                     'Parameter already exists
+                    Return GLBMThrowCodeRet
                 End If
 
                 ' Keyed by group id without the domain, so the same group id in two domains shares
