@@ -77,48 +77,15 @@ Public Class TPARPARAMBase
 
 End Class
 
-''' <summary>
-''' Items joined by "|#|", as in the other PAR collections.
-''' </summary>
 <Serializable()> _
 Public Class TPARPARAMCollBase
     Inherits Collection(Of TPARPARAMExt)
-
-    Public Function Serialize() As String
-
-        Return String.Join("|#|", Me.Select(Function(aData) aData.Serialize()))
-
-    End Function
-
-    Public Function Deserialize(ByVal pString As String) As TPARPARAMCollExt
-
-        For Each aStr As String In Split(pString, "|#|")
-            Add(New TPARPARAMExt().Deserialize(aStr))
-        Next
-        Return Me
-
-    End Function
 
 End Class
 
 <Serializable()> _
 Public Class TPARPARAMCollObsBase
     Inherits ObservableCollection(Of TPARPARAMExt)
-
-    Public Function Serialize() As String
-
-        Return String.Join("|#|", Me.Select(Function(aData) aData.Serialize()))
-
-    End Function
-
-    Public Function Deserialize(ByVal pString As String) As TPARPARAMCollObsExt
-
-        For Each aStr As String In Split(pString, "|#|")
-            Add(New TPARPARAMExt().Deserialize(aStr))
-        Next
-        Return Me
-
-    End Function
 
 End Class
 

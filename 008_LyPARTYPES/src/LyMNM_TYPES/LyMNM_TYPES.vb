@@ -101,6 +101,7 @@ Namespace Global.LyMNM_TYPES.TYPES
         Public Property Description As String = String.Empty
         Public Property Syntax As String = String.Empty
         Public Property Example As String = String.Empty
+        Public Property HelpLocation As String = String.Empty
         Public Property GroupName As String = String.Empty
         Public Property KeyUid As String = String.Empty
         Public Property HasCustomValue As Boolean
