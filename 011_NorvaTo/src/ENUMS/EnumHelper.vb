@@ -12,9 +12,7 @@ Public Class EnumHelper
   End Function
   'Get Enum Description
   Public Shared Function GetEnumDescription(ByVal pEnumType As System.Collections.IEnumerable, ByVal pEnumConstant As [Enum]) As String
-    ' The field is looked up on the runtime type of pEnumType, not on the enum type of
-    ' pEnumConstant.
-    Dim fi As FieldInfo = pEnumType.GetType().GetField(pEnumConstant.ToString())
+    Dim fi As FieldInfo = pEnumConstant.GetType().GetField(pEnumConstant.ToString())
     Dim attr() As DescriptionAttribute = CType(fi.GetCustomAttributes(GetType(DescriptionAttribute), False), DescriptionAttribute())
     If attr.Length > 0 Then
       GetEnumDescription = attr(0).Description

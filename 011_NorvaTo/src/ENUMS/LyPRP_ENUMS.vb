@@ -149,7 +149,7 @@ Namespace ENUMS
         ''' NString
         ''' </summary>
         <ma_Description("NString")>
-        NString = 17
+        NString = 18
 
 
         ''' <summary>
@@ -399,6 +399,46 @@ Namespace ENUMS
         ''' </summary>
         <ma_Description("R_ETA")>
         R_ETA = 71
+
+        ' Names other modules give the same types; each equals the member of the same meaning.
+        <ma_Description("NString")>
+        wideString = NString
+        <ma_Description("ByteArray")>
+        Image = ByteArray
+        <ma_Description("_Long")>
+        Int64 = [Long]
+        <ma_Description("_String")>
+        STRING50 = [String]
+        <ma_Description("_String")>
+        Text = [String]
+        <ma_Description("_String")>
+        URL = [String]
+        <ma_Description("DateCust")>
+        [DATE] = DateCust
+        <ma_Description("_Decimal")>
+        Decimal33 = [Decimal]
+        <ma_Description("Coordinate")>
+        [Double] = Coordinate
+        <ma_Description("PointerUSR")>
+        User = PointerUSR
+        <ma_Description("PointerUSR")>
+        Employee = PointerUSR
+        <ma_Description("Password")>
+        Encrypted54 = Password
+        <ma_Description("DateTime")>
+        TIMESTAMP = DateTime
+        <ma_Description("DateTime")>
+        TIME = DateTime
+        <ma_Description("PointerRELList")>
+        LIST_OF_TRANSPORTERS = PointerRELList
+        <ma_Description("VOList")>
+        LIST_OF_CODES = VOList
+        <ma_Description("VOList")>
+        EnumeratedString = VOList
+        <ma_Description("VOList")>
+        EnumeratedStringList = VOList
+        <ma_Description("VOList")>
+        WideStringList = VOList
     End Enum
 #End Region
 
