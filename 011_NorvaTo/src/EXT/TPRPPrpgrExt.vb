@@ -193,7 +193,10 @@ Public Class TPRPPrpgrExt
     lTPRPPrpgrExt.fldDummy_198 = fldDummy_198
     ' The child collection is copied through its own DeepClone, so it must be set before cloning.
     lTPRPPrpgrExt.TPRPPrpprCollObs = CType(TPRPPrpprCollObs.DeepClone, TPRPPrpprCollObsExt)
-    lTPRPPrpgrExt.IsOrderPropertyGroup = IsOrderPropertyGroup
+    lTPRPPrpgrExt.fldFlagset1 = fldFlagset1
+    lTPRPPrpgrExt.IsChecked = IsChecked
+    lTPRPPrpgrExt.CanAssign = CanAssign
+    lTPRPPrpgrExt.IsExternal = IsExternal
     lTPRPPrpgrExt.ExternalDomainUid = ExternalDomainUid
     Return lTPRPPrpgrExt
   End Function

@@ -299,6 +299,7 @@ Public Class TPRPPrpprExt
         pTPRPPrpprClone.fldIsMandatory = Me.fldIsMandatory
         pTPRPPrpprClone.fldImageUrl = Me.fldImageUrl
         pTPRPPrpprClone.fldGroupId = Me.fldGroupId
+        pTPRPPrpprClone.fldFlagset1 = Me.fldFlagset1
         pTPRPPrpprClone.fldSequence = Me.fldSequence
         pTPRPPrpprClone.fldCategoryId = Me.fldCategoryId
         pTPRPPrpprClone.fldDummy174 = Me.fldDummy174

@@ -3,7 +3,6 @@ Namespace TYPES
     <Serializable>
     Public Class TETAItemCollType
         Inherits ObjectModel.ObservableCollection(Of TETAItem)
-        Implements INotifyPropertyChanged
 
 #Region " Methods "
         ''' <summary>
@@ -80,10 +79,8 @@ Namespace TYPES
         End Property
 
 #Region " Implements INotifyPropertyChanged "
-        Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
-
         Private Sub NotifyPropertyChanged(ByVal name As String)
-            RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(name))
+            OnPropertyChanged(New PropertyChangedEventArgs(name))
         End Sub
 #End Region
 

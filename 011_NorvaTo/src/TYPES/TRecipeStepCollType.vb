@@ -3,7 +3,6 @@ Namespace TYPES
     <Serializable>
     Public Class TRecipeStepCollType
         Inherits ObjectModel.ObservableCollection(Of TRecipeStep)
-        Implements INotifyPropertyChanged
 
 #Region " Methods "
         ''' <summary>
@@ -77,10 +76,8 @@ Namespace TYPES
         End Property
 
 #Region " Implements INotifyPropertyChanged "
-        Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
-
         Private Sub NotifyPropertyChanged(ByVal name As String)
-            RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(name))
+            OnPropertyChanged(New PropertyChangedEventArgs(name))
         End Sub
 #End Region
 

@@ -206,34 +206,35 @@ Namespace TYPES.ADMINISTRATION
                 ' way.
                 Select Case Me.DataType.ToString
                     Case "Boolean", "R_Boolean" : vConvType = GLBConvert.ConversionType.DB_Boolean
-                    Case "ByteArray", "R_ByteArray" : vConvType = GLBConvert.ConversionType.DB_ByteArray
-                    Case "Coordinate", "R_Coordinate" : vConvType = GLBConvert.ConversionType.DB_Coordinate
-                    Case "DateCust", "R_DateCust" : vConvType = GLBConvert.ConversionType.DB_DateCust
-                    Case "DateTime", "R_DateTime" : vConvType = GLBConvert.ConversionType.DB_DateTime
+                    Case "ByteArray", "R_ByteArray", "Image" : vConvType = GLBConvert.ConversionType.DB_ByteArray
+                    Case "Coordinate", "R_Coordinate", "Double" : vConvType = GLBConvert.ConversionType.DB_Coordinate
+                    Case "DateCust", "R_DateCust", "DATE" : vConvType = GLBConvert.ConversionType.DB_DateCust
+                    Case "DateTime", "R_DateTime", "TIMESTAMP", "TIME" : vConvType = GLBConvert.ConversionType.DB_DateTime
                     Case "Integer", "R_Integer" : vConvType = GLBConvert.ConversionType.DB_Integer
                     Case "LNString", "R_LNString" : vConvType = GLBConvert.ConversionType.DB_LNString
-                    Case "Long", "R_Long" : vConvType = GLBConvert.ConversionType.DB_Long
+                    Case "Long", "R_Long", "Int64" : vConvType = GLBConvert.ConversionType.DB_Long
                     Case "LString", "R_LString" : vConvType = GLBConvert.ConversionType.DB_LString
                     Case "MLNString", "R_MLNString" : vConvType = GLBConvert.ConversionType.DB_MLNString
                     Case "MLString", "R_MLString" : vConvType = GLBConvert.ConversionType.DB_MLString
                     Case "MNString", "R_MNString" : vConvType = GLBConvert.ConversionType.DB_MNString
                     Case "MString", "R_MString" : vConvType = GLBConvert.ConversionType.DB_MString
-                    Case "NString", "R_NString" : vConvType = GLBConvert.ConversionType.DB_NString
+                    Case "NString", "R_NString", "wideString" : vConvType = GLBConvert.ConversionType.DB_NString
                     ' All pointer kinds share one stored form, whichever target they point at.
-                    Case "PointerART", "PointerREL", "R_Pointer", "PointerUSR", "R_PointerUSR"
+                    Case "PointerART", "PointerREL", "R_Pointer", "PointerUSR", "R_PointerUSR", "User", "Employee", "PointerARTwCAT", "PointerRELwCAT"
                         vConvType = GLBConvert.ConversionType.DB_Pointer
                     Case "R_ShortData" : vConvType = GLBConvert.ConversionType.DB_Short
                     Case "Short", "R_Short" : vConvType = GLBConvert.ConversionType.DB_Short
-                    Case "String", "R_String" : vConvType = GLBConvert.ConversionType.DB_String
+                    Case "String", "R_String", "STRING50", "Text", "URL", "Guid" : vConvType = GLBConvert.ConversionType.DB_String
                     ' Icons are stored as their Long number, not as a dedicated type.
                     Case "PredefinedIcon", "R_PredefinedIcon" : vConvType = GLBConvert.ConversionType.DB_Long
                     Case "DynamicColumn", "ColumnTemplateField" : vConvType = GLBConvert.ConversionType.DB_String
                     Case "DataPath", "R_DataPath" : vConvType = GLBConvert.ConversionType.DB_String
-                    Case "Decimal", "R_Decimal" : vConvType = GLBConvert.ConversionType.DB_Decimal
-                    Case "R_VOList" : vConvType = GLBConvert.ConversionType.TXT_Binary
-                    Case "VOList" : vConvType = GLBConvert.ConversionType.TXT_Binary
+                    Case "Decimal", "R_Decimal", "Decimal33" : vConvType = GLBConvert.ConversionType.DB_Decimal
+                    Case "R_VOList", "PointerARTList", "PointerRELList", "R_PointerARTList", "R_PointerRELList", "LIST_OF_TRANSPORTERS" : vConvType = GLBConvert.ConversionType.TXT_Binary
+                    Case "VOList", "LIST_OF_CODES", "EnumeratedString", "EnumeratedStringList", "WideStringList" : vConvType = GLBConvert.ConversionType.TXT_Binary
                     Case "Email" : vConvType = GLBConvert.ConversionType.TXT_Email
                     Case "Enum" : vConvType = GLBConvert.ConversionType.DB_Enum
+                    Case "Recipe", "R_Recipe", "ETA", "R_ETA" : vConvType = GLBConvert.ConversionType.Recipe
                 End Select
 
                 ' A DataType not listed above, including Undefined, leaves vConvType at its zero
@@ -251,31 +252,32 @@ Namespace TYPES.ADMINISTRATION
                 ' both.
                 Select Case Me.DataType.ToString
                     Case "Boolean", "R_Boolean" : vConvType = GLBConvert.ConversionType.DB_Boolean
-                    Case "ByteArray", "R_ByteArray" : vConvType = GLBConvert.ConversionType.DB_ByteArray
-                    Case "Coordinate", "R_Coordinate" : vConvType = GLBConvert.ConversionType.DB_Coordinate
-                    Case "DateCust", "R_DateCust" : vConvType = GLBConvert.ConversionType.DB_DateCust
-                    Case "DateTime", "R_DateTime" : vConvType = GLBConvert.ConversionType.DB_DateTime
+                    Case "ByteArray", "R_ByteArray", "Image" : vConvType = GLBConvert.ConversionType.DB_ByteArray
+                    Case "Coordinate", "R_Coordinate", "Double" : vConvType = GLBConvert.ConversionType.DB_Coordinate
+                    Case "DateCust", "R_DateCust", "DATE" : vConvType = GLBConvert.ConversionType.DB_DateCust
+                    Case "DateTime", "R_DateTime", "TIMESTAMP", "TIME" : vConvType = GLBConvert.ConversionType.DB_DateTime
                     Case "Integer", "R_Integer" : vConvType = GLBConvert.ConversionType.DB_Integer
                     Case "LNString", "R_LNString" : vConvType = GLBConvert.ConversionType.DB_LNString
-                    Case "Long", "R_Long" : vConvType = GLBConvert.ConversionType.DB_Long
+                    Case "Long", "R_Long", "Int64" : vConvType = GLBConvert.ConversionType.DB_Long
                     Case "LString", "R_LString" : vConvType = GLBConvert.ConversionType.DB_LString
                     Case "MLNString", "R_MLNString" : vConvType = GLBConvert.ConversionType.DB_MLNString
                     Case "MLString", "R_MLString" : vConvType = GLBConvert.ConversionType.DB_MLString
                     Case "MNString", "R_MNString" : vConvType = GLBConvert.ConversionType.DB_MNString
                     Case "MString", "R_MString" : vConvType = GLBConvert.ConversionType.DB_MString
-                    Case "NString", "R_NString" : vConvType = GLBConvert.ConversionType.DB_NString
-                    Case "PointerART", "PointerREL", "R_Pointer", "PointerUSR", "R_PointerUSR"
+                    Case "NString", "R_NString", "wideString" : vConvType = GLBConvert.ConversionType.DB_NString
+                    Case "PointerART", "PointerREL", "R_Pointer", "PointerUSR", "R_PointerUSR", "User", "Employee", "PointerARTwCAT", "PointerRELwCAT"
                         vConvType = GLBConvert.ConversionType.DB_Pointer
-                    Case "Short", "R_Short" : vConvType = GLBConvert.ConversionType.DB_Short
-                    Case "String", "R_String" : vConvType = GLBConvert.ConversionType.DB_String
+                    Case "Short", "R_Short", "R_ShortData" : vConvType = GLBConvert.ConversionType.DB_Short
+                    Case "String", "R_String", "STRING50", "Text", "URL", "Guid" : vConvType = GLBConvert.ConversionType.DB_String
                     Case "PredefinedIcon", "R_PredefinedIcon" : vConvType = GLBConvert.ConversionType.DB_Long
                     Case "DynamicColumn", "ColumnTemplateField" : vConvType = GLBConvert.ConversionType.DB_String
-                    Case "DataPath" : vConvType = GLBConvert.ConversionType.DB_String
-                    Case "Decimal" : vConvType = GLBConvert.ConversionType.DB_Decimal
-                    Case "R_VOList" : vConvType = GLBConvert.ConversionType.TXT_Binary
-                    Case "VOList" : vConvType = GLBConvert.ConversionType.TXT_Binary
+                    Case "DataPath", "R_DataPath" : vConvType = GLBConvert.ConversionType.DB_String
+                    Case "Decimal", "R_Decimal", "Decimal33" : vConvType = GLBConvert.ConversionType.DB_Decimal
+                    Case "R_VOList", "PointerARTList", "PointerRELList", "R_PointerARTList", "R_PointerRELList", "LIST_OF_TRANSPORTERS" : vConvType = GLBConvert.ConversionType.TXT_Binary
+                    Case "VOList", "LIST_OF_CODES", "EnumeratedString", "EnumeratedStringList", "WideStringList" : vConvType = GLBConvert.ConversionType.TXT_Binary
                     Case "Email" : vConvType = GLBConvert.ConversionType.TXT_Email
                     Case "Enum" : vConvType = GLBConvert.ConversionType.DB_Enum
+                    Case "Recipe", "R_Recipe", "ETA", "R_ETA" : vConvType = GLBConvert.ConversionType.Recipe
                 End Select
 
                 ' For an unlisted DataType the assignment is ignored and DefaultValue keeps its
