@@ -54,7 +54,7 @@ Namespace TYPES
             Dim Encoding As New System.Text.UTF8Encoding
             Dim MemStream As New IO.MemoryStream
 
-            For Each Command In pCommandsCollObs
+            For Each Command As TBASScriptCommandType In pCommandsCollObs
                 ' GetCommandLine appends to its argument, so the line must start empty for each
                 ' command.
                 CommandLine = String.Empty
@@ -205,7 +205,7 @@ Namespace TYPES
 
                 ' Every command runs whatever the earlier results were. The code reported and
                 ' returned is the last command's, or the default one when there are no commands.
-                For Each Command In Commands
+                For Each Command As TBASScriptCommandType In Commands
                     ' Handlers are attached only while this command runs, so its events are
                     ' forwarded through this script's events.
                     AddHandler Command.CommandExecuteStart, AddressOf OnCommandExecuteStart
