@@ -4,7 +4,7 @@ Public Class TBASEmailCollObsType
     Inherits ObservableCollection(Of TBASEmailType)
 
     ''' <summary>
-    ''' Splits on ";" when the text has one, otherwise on ":". Entries are not trimmed and empty
+    ''' Splits on ";" when the text has one, otherwise on ",". Entries are not trimmed and empty
     ''' segments are kept, so "a;b;" adds three entries, the last one empty. Every added entry
     ''' starts checked. Nothing throws a NullReferenceException at Contains.
     ''' </summary>
@@ -14,7 +14,7 @@ Public Class TBASEmailCollObsType
         If (pEmailAddress.Contains(";")) Then
             lEmailAddressArray = Split(pEmailAddress, ";")
         Else
-            lEmailAddressArray = Split(pEmailAddress, ":")
+            lEmailAddressArray = Split(pEmailAddress, ",")
         End If
 
         Dim lEmail As TBASEmailType

@@ -39,7 +39,8 @@ Namespace TYPES
                         Message = Param.Value
 
                     Case "BUTTONS"
-                        Buttons = CType(Param.Value, MsgBoxStyle)
+                        ' GetCommandLine writes the style by name (YesNo); a number is read as well.
+                        Buttons = [Enum].Parse(GetType(MsgBoxStyle), Param.Value, True)
 
                     Case "RESULTVARIABLE"
                         ' The variable is looked up when Fill runs, so it must already be in
@@ -80,7 +81,7 @@ Namespace TYPES
         Public Overrides Function GetSyntax(ByRef pSyntax As String) As GLBReturnCode
             Dim vReturnCode As New GLBReturnCode
 
-            pSyntax = "MSGBOX|@|TITLE=<TitleText>|@|MESSAGE=<MessageText>|@|BUTTONS<MsgBoxStyle>|@|RESULTVARIABLE=<VariableName>"
+            pSyntax = "MSGBOX|@|TITLE=<TitleText>|@|MESSAGE=<MessageText>|@|BUTTONS=<MsgBoxStyle>|@|RESULTVARIABLE=<VariableName>"
 
             Return vReturnCode
         End Function

@@ -5,6 +5,7 @@ Namespace TYPES
 Public Class TBASScriptCommandZipFolder
     Inherits TBASScriptCommandType
 
+    Public Property Source As String
     Public Property Destination As String
     Public Property FileName As String
     Public Property DeleteBeforeOverwrite As Boolean
@@ -24,6 +25,9 @@ Public Class TBASScriptCommandZipFolder
         For Each lParameter In Parameters
 
             Select Case lParameter.Name
+                Case "SOURCE"
+                    Me.Source = lParameter.Value
+
                 Case "DESTINATION"
                     Me.Destination = lParameter.Value
 
@@ -48,15 +52,18 @@ Public Class TBASScriptCommandZipFolder
 
         Dim InProcessing As Boolean
 
+        Dim lSourcePath = ParseVariable(Source, Variables)
         Dim lDestinationPath = ParseVariable(Destination, Variables)
         Dim lZipFileName = ParseVariable(FileName, Variables)
 
         '/// Check if destination already exists
-        If Directory.Exists(lDestinationPath) Then
+        If File.Exists(Path.Combine(lDestinationPath, lZipFileName)) Then
             If Not (DeleteBeforeOverwrite) Then
                 Execute.ReturnCode = -100
                 Execute.ReturnInfo = $"Destination file already exists ({lDestinationPath})"
                 OnNotify(Execute.ReturnInfo)
+            Else
+                File.Delete(Path.Combine(lDestinationPath, lZipFileName))
             End If
         End If
 
@@ -71,6 +78,8 @@ Public Class TBASScriptCommandZipFolder
 
             ' The result report runs only while the return code is still 0.
             If Execute.ReturnCode = 0 Then
+
+                Compression.ZipFile.CreateFromDirectory(lSourcePath, Path.Combine(lDestinationPath, lZipFileName))
 
                 If File.Exists(Path.Combine(lDestinationPath, lZipFileName)) Then
 
@@ -94,20 +103,23 @@ Public Class TBASScriptCommandZipFolder
 
         GetSyntax = New GLBReturnCode
 
-        pSyntax = "CREATEFILE|@|DESTINATION=<DestinationPath>|@|FILENAME=<FileName>|@|DATA=<data>|@|DELETEBEFOREOVERWRITE=<DeleteBeforeOverwrite>|@|IGNOREERRORS=<IgnoreErrors>"
+        pSyntax = "ZIPFOLDER|@|SOURCE=<SourcePath>|@|DESTINATION=<DestinationPath>|@|FILENAME=<FileName>|@|DELETEBEFOREOVERWRITE=<DeleteBeforeOverwrite>|@|IGNOREERRORS=<IgnoreErrors>"
 
     End Function
 
     ''' <summary>
     ''' The text is appended to whatever pCommandLine already holds. Empty or Nothing strings and
     ''' False flags are left out. For example, Destination "out" and FileName "a.zip" give
-    ''' "CREATEFILE|@|DESTINATION=out|@|FILENAME=a.zip". A set flag is written as "True".
+    ''' "ZIPFOLDER|@|DESTINATION=out|@|FILENAME=a.zip". A set flag is written as "True".
     ''' </summary>
     Public Overrides Function GetCommandLine(ByRef pCommandLine As String) As GLBReturnCode
 
         GetCommandLine = New GLBReturnCode
 
-        pCommandLine += "CREATEFILE|@|"
+        pCommandLine += "ZIPFOLDER|@|"
+        If Source <> String.Empty Then
+            pCommandLine += $"SOURCE={Source}|@|"
+        End If
         If Destination <> String.Empty Then
             pCommandLine += $"DESTINATION={Destination}|@|"
         End If

@@ -123,10 +123,11 @@ Namespace TYPES
                     Case "MSGBOX"
                         Dim CommandMessageBox = New TBASScriptCommandMessageBoxType
 
-                        CommandMessageBox.Parse(BASCommandParts)
                         ' Every command gets the same Variables instance, so variables declared on
-                        ' later lines are already in it when Run executes the command.
+                        ' later lines are already in it when Run executes the command. It is set
+                        ' before Parse, whose Fill looks up RESULTVARIABLE in it.
                         CommandMessageBox.Variables = Variables
+                        CommandMessageBox.Parse(BASCommandParts)
 
                         Commands.Add(CommandMessageBox)
                     Case "VARIABLE"
