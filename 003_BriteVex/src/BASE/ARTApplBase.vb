@@ -159,7 +159,6 @@ Namespace BASE
 
         Public Sub FillStructThrift(ByRef pTARTREPLIStruct As Object)
 
-            pTARTREPLIStruct = New Object
 
             pTARTREPLIStruct.fldARTName = Me.fldARTName
             pTARTREPLIStruct.fldId = Me.fldId
@@ -640,7 +639,6 @@ Namespace BASE
 
         Public Sub FillStructThrift(ByRef pTARTREPVNStruct As Object)
 
-            pTARTREPVNStruct = New Object
 
             pTARTREPVNStruct.fldBrand = Me.fldBrand
             pTARTREPVNStruct.fldType = Me.fldType

@@ -242,7 +242,6 @@ Public Class TARTTRANSBase
         Me.fldDummy8 = pTARTTRANSStruct.fldDummy10
     End Sub
     Public Sub FillStructThrift(ByRef pTARTTRANSStruct As Object)
-        pTARTTRANSStruct = New Object
         pTARTTRANSStruct.fldType = Me.fldType
         pTARTTRANSStruct.fldStateCd = Me.fldStateCd
         pTARTTRANSStruct.fldCode = Me.fldCode
@@ -563,7 +562,6 @@ Public Class TARTVALDHBase
         Me.fldDummy_20 = pTARTVALDHStruct.fldDummy_20
     End Sub
     Public Sub FillStructThrift(ByRef pTARTVALDHStruct As Object)
-        pTARTVALDHStruct = New Object
         pTARTVALDHStruct.fldSectionGuid = Me.fldSectionGuid
         pTARTVALDHStruct.fldBrandShortCode = Me.fldBrandShortCode
         pTARTVALDHStruct.fldVersionNr = Me.fldVersionNr

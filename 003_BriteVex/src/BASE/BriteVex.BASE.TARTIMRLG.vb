@@ -233,7 +233,6 @@ Namespace BASE
 		End Sub
 
 		Public Sub FillStructThrift(ByRef pTARTIMRLGStruct As Object)
-			pTARTIMRLGStruct = New Object
 			pTARTIMRLGStruct.fldStatus = Me.fldStatus
 			pTARTIMRLGStruct.fldBrandShortCode = Me.fldBrandShortCode
 			pTARTIMRLGStruct.fldVersionId = Me.fldVersionId

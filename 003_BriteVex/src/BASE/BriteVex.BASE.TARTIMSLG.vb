@@ -200,7 +200,6 @@ Namespace BASE
 		End Sub
 
 		Public Sub FillStructThrift(ByRef pTARTIMSLGStruct As Object)
-			pTARTIMSLGStruct = New Object
 			pTARTIMSLGStruct.fldStatus = Me.fldStatus
 			pTARTIMSLGStruct.fldBrandShortCode = Me.fldBrandShortCode
 			pTARTIMSLGStruct.fldRegionCode = Me.fldRegionCode

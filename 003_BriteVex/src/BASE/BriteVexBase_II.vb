@@ -236,7 +236,6 @@ Namespace BASE
 
         ''' Fill in Thrift struct
         Public Sub FillStructThrift(ByRef pTARTBRLANStruct As Object)
-            pTARTBRLANStruct = New Object
             pTARTBRLANStruct.fldBrand = fldBrand
             pTARTBRLANStruct.fldSeqNr = fldSeqNr
             pTARTBRLANStruct.fldLanguage = fldLanguage
@@ -644,7 +643,6 @@ Namespace BASE
 
         ''' Fill in Thrift struct
         Public Sub FillStructThrift(ByRef pTARTBRSUPStruct As Object)
-            pTARTBRSUPStruct = New Object
             pTARTBRSUPStruct.fldType = fldType
             pTARTBRSUPStruct.fldShortcodeBrand = fldShortcodeBrand
             pTARTBRSUPStruct.fldSupplierPointerTable = fldSupplierPointerTable

@@ -314,7 +314,6 @@ Public Class TARTPURCHBase
     '      ^^^^^^^^^^^^^^^^^^^^^^^^^
     Public Sub FillStructThrift(ByRef pTARTPURCHStruct As Object)
 
-        pTARTPURCHStruct = New Object
 
         pTARTPURCHStruct.fldSupplierPointerTable = Me.fldSupplierPointerTable
         pTARTPURCHStruct.fldSupplierPointerCd = Me.fldSupplierPointerCd

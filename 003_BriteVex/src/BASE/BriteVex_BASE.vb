@@ -401,7 +401,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTARTPARPRStruct As Object)
-            pTARTPARPRStruct = New Object
             pTARTPARPRStruct.fldType = Me.fldType
             pTARTPARPRStruct.fldShortcodeBrand = Me.fldShortcodeBrand
             pTARTPARPRStruct.fldSupplierPointerTable = Me.fldSupplierPointerTable
@@ -476,7 +475,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift_V1(ByRef pTARTPARPRStruct As Object)
-            pTARTPARPRStruct = New Object
             pTARTPARPRStruct.fldType = Me.fldType
             pTARTPARPRStruct.fldShortcodeBrand = Me.fldShortcodeBrand
             pTARTPARPRStruct.fldSupplierPointerTable = Me.fldSupplierPointerTable

@@ -383,7 +383,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTARTARTICStruct As Object)
-            pTARTARTICStruct = New Object
             With pTARTARTICStruct
                 .fldId = Me.fldId
                 .fldName = Me.fldName
@@ -712,7 +711,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTARTARTIHStruct As Object)
-            pTARTARTIHStruct = New Object
             With pTARTARTIHStruct
                 .fldParentPointerTable = Me.fldParentPointerTable
                 .fldParentPointerCd = Me.fldParentPointerCd

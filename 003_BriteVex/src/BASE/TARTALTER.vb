@@ -220,7 +220,6 @@ Namespace BASE
 
         End Sub
         Public Sub FillStructThrift(ByRef pTARTALTERStruct As Object)
-            pTARTALTERStruct = New Object
             pTARTALTERStruct.fldOriginalId = fldOriginalId
             pTARTALTERStruct.fldAlterId = fldAlterId
             pTARTALTERStruct.fldEncryptedId = fldEncryptedId

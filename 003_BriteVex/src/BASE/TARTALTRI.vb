@@ -171,7 +171,6 @@ Namespace BASE
 
         End Sub
         Public Sub FillStructThrift(ByRef pTARTALTRIStruct As Object)
-            pTARTALTRIStruct = New Object
             pTARTALTRIStruct.fldARTName = fldARTName
             pTARTALTRIStruct.fldId = fldId
             pTARTALTRIStruct.fldDummy20 = fldDummy20

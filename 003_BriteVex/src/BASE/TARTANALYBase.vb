@@ -287,7 +287,6 @@ Public Class TARTANALYBase
 
         Public Sub FillStructThrift(ByRef pTARTANALYStruct)
 
-            pTARTANALYStruct = New Object
 
             pTARTANALYStruct.fldLastArticleName = fldLastArticleName
             pTARTANALYStruct.fldCreatedDT = fldCreatedDT

@@ -141,7 +141,6 @@ Public Class TARTBARANBase
     End Sub
 
     Public Sub FillStructThrift(ByRef pTARTBARANStruct As Object)
-        pTARTBARANStruct = New Object
         pTARTBARANStruct.fldARTARTIC_Name = fldARTARTIC_Name
         pTARTBARANStruct.fldBarcode = fldBarcode
         pTARTBARANStruct.fldAscii = fldAscii

@@ -147,7 +147,6 @@ Public Class TARTBARCTBase
     End Sub
 
     Public Sub FillStructThrift(ByRef pTARTBARCTStruct As Object)
-        pTARTBARCTStruct = New Object
         pTARTBARCTStruct.fldBarcode = fldBarcode
         pTARTBARCTStruct.fldARTARTIC_Id = fldARTARTIC_Id
         pTARTBARCTStruct.fldDateTimeFirtReg = fldDateTimeFirtReg

@@ -137,7 +137,6 @@ Public Class TARTBBXHDBase
     End Sub
 
     Public Sub FillStructThrift(ByRef pTARTBBXHDStruct As Object)
-        pTARTBBXHDStruct = New Object
         pTARTBBXHDStruct.fldBlackBoxId = fldBlackBoxId
         pTARTBBXHDStruct.fldName = fldName
         pTARTBBXHDStruct.fldFilePath = fldFilePath

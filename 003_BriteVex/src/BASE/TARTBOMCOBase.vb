@@ -249,7 +249,6 @@ Public Class TARTBOMCOBase
     ''' </summary>
     ''' Erzeugt einen structthrift mit inhalt
     Public Sub FillStructThrift(ByRef pTARTBOMCOStruct As Object)
-        pTARTBOMCOStruct = New Object
         pTARTBOMCOStruct.fldBOMST_PointerTable = Me.fldBOMST_PointerTable
         pTARTBOMCOStruct.fldBOMST_PointerCd = Me.fldBOMST_PointerCd
         pTARTBOMCOStruct.fldBOMST_BomId = Me.fldBOMST_BomId

@@ -181,7 +181,6 @@ Public Class TARTBOMSTBase
     ''' </summary>
     ''' Erzeugt einen structthrift mit inhalt
     Public Sub FillStructThrift(ByRef pTARTBOMSTStruct As Object)
-        pTARTBOMSTStruct = New Object
         pTARTBOMSTStruct.fldPointerTable = Me.fldPointerTable
         pTARTBOMSTStruct.fldPointerCd = Me.fldPointerCd
         pTARTBOMSTStruct.fldPointerId = Me.fldPointerId

@@ -287,7 +287,6 @@ Namespace BASE
 
 #Region "FillStructThrift"
         Public Overridable Sub FillStructThrift(ByRef pTARTCSALEStruct As Object)
-            pTARTCSALEStruct = New Object()
             pTARTCSALEStruct.fldArticleName = me.fldArticleName
             pTARTCSALEStruct.fldPeriod = me.fldPeriod
             pTARTCSALEStruct.fldCalculatedSale = me.fldCalculatedSale
@@ -345,7 +344,6 @@ Namespace BASE
 
 #Region "FillStructThrift_V1"
         Public Sub FillStructThrift_V1(ByRef pTARTCSALEStruct As Object)
-            pTARTCSALEStruct = New Object()
             pTARTCSALEStruct.fldArticleName = me.fldArticleName
             pTARTCSALEStruct.fldPeriod = me.fldPeriod
             pTARTCSALEStruct.fldCalculatedSale = me.fldCalculatedSale

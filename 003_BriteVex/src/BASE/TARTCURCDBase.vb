@@ -134,7 +134,6 @@ Namespace BASE
 
 #Region "FillStructThrift"
         Public Sub FillStructThrift(ByRef pTARTCURCDStruct As Object)
-            pTARTCURCDStruct = New Object()
             pTARTCURCDStruct.fldCurrencyCode = me.fldCurrencyCode
             pTARTCURCDStruct.fldDescription = me.fldDescription
             pTARTCURCDStruct.fldDummy10 = me.fldDummy10

@@ -212,7 +212,6 @@ Namespace BASE
     End Sub
 
     Public Sub FillStructThrift(ByRef pTARTDCGRPStruct As Object)
-      pTARTDCGRPStruct = New Object
       pTARTDCGRPStruct.fldSupplierPointerTable = fldSupplierPointerTable
       pTARTDCGRPStruct.fldSupplierPointerCd = fldSupplierPointerCd
       pTARTDCGRPStruct.fldSupplierPointerId = fldSupplierPointerId

@@ -263,7 +263,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTARTDOCUMStruct As Object)
-            pTARTDOCUMStruct = New Object
             pTARTDOCUMStruct.fldId = Me.fldId
             pTARTDOCUMStruct.fldStateCd = Me.fldStateCd
             pTARTDOCUMStruct.fldDescription = Me.fldDescription

@@ -99,7 +99,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTARTEOLIFStruct As Object)
-            pTARTEOLIFStruct = New Object
             pTARTEOLIFStruct.fldARTName = Me.fldARTName
             pTARTEOLIFStruct.fldEndOfLifeDate = Me.fldEndOfLifeDate
             pTARTEOLIFStruct.fldDummy20 = Me.fldDummy20

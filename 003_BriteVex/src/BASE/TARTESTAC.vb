@@ -235,7 +235,6 @@ Namespace BASE
 
 		Public Sub FillStructThrift(ByRef pTARTESTACStruct As Object)
 
-			pTARTESTACStruct = New Object
 
 			pTARTESTACStruct.fldStateCd = Me.fldStateCd
 			pTARTESTACStruct.fldSupplierPointerTable = Me.fldSupplierPointerTable

@@ -166,7 +166,6 @@ Namespace BASE
 
 		Public Sub FillStructThrift(ByRef pTARTEXCHGStruct As Object)
 
-			pTARTEXCHGStruct = New Object
 
 			pTARTEXCHGStruct.fldActiveFromDateTime = Me.fldActiveFromDateTime
 			pTARTEXCHGStruct.fldFromCurrencyCd = Me.fldFromCurrencyCd

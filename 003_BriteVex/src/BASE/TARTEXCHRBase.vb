@@ -145,7 +145,6 @@ Namespace BASE
 
     Public Sub FillStructThrift(ByRef pTARTEXCHRStruct As Object)
 
-        pTARTEXCHRStruct = New Object
 
         pTARTEXCHRStruct.fldCurrency1 = fldCurrency1
         pTARTEXCHRStruct.fldCurrency2 = fldCurrency2

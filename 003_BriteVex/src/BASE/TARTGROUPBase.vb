@@ -144,7 +144,6 @@ Namespace BASE
 
     Public Sub FillStructThrift(ByRef pTARTGROUPStruct As Object)
 
-        pTARTGROUPStruct = New Object
 
         pTARTGROUPStruct.fldId = fldId
         pTARTGROUPStruct.fldStateCd = fldStateCd

@@ -132,7 +132,6 @@ Namespace BASE
 
     Public Sub FillStructThrift(ByRef pTARTGRPIDStruct As Object)
 
-        pTARTGRPIDStruct = New Object
 
         pTARTGRPIDStruct.fldGroupId = fldGroupId
         pTARTGRPIDStruct.fldStateCd = fldStateCd

@@ -277,7 +277,6 @@ Public Class TARTIMHDRBase
 		fldDummy200 = pTARTIMHDRStruct.fldDummy200
 	End Sub
 	Public Sub FillStructThrift(ByRef pTARTIMHDRStruct As Object)
-		pTARTIMHDRStruct = New Object
 		pTARTIMHDRStruct.fldBrand = fldBrand
 		pTARTIMHDRStruct.fldHeaderNormalized = fldHeaderNormalized
 		pTARTIMHDRStruct.fldSupplierPointerTable = fldSupplierPointerTable

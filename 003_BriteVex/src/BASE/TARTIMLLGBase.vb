@@ -181,7 +181,6 @@ Public Class TARTIMLLGBase
 		fldDummy12 = pTARTIMLLGStruct.fldDummy12
 	End Sub
 	Public Sub FillStructThrift(ByRef pTARTIMLLGStruct As Object)
-		pTARTIMLLGStruct = New Object
 		pTARTIMLLGStruct.fldStatus = fldStatus
 		pTARTIMLLGStruct.fldBrandShortCode = fldBrandShortCode
 		pTARTIMLLGStruct.fldLanguageCode = fldLanguageCode

@@ -134,7 +134,6 @@ Namespace BASE
 #Region " Thrift "
 
         Public Sub FillStructThrift(ByRef pTARTIMPCHStruct As Object)
-            pTARTIMPCHStruct = New Object
             pTARTIMPCHStruct.fldType = fldType
             pTARTIMPCHStruct.fldImportName = fldImportName
             pTARTIMPCHStruct.fldName = fldName

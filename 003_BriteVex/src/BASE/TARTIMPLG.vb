@@ -246,7 +246,6 @@ Namespace BASE
 #Region " Thrift "
 
         Public Sub FillStructThrift(ByRef pTARTIMPLGStruct As Object)
-            pTARTIMPLGStruct = New Object
             pTARTIMPLGStruct.fldStatus = fldStatus
             pTARTIMPLGStruct.fldBrandShortCode = fldBrandShortCode
             pTARTIMPLGStruct.fldVersionId = fldVersionId

@@ -302,7 +302,6 @@ Public Class TARTLOGCHBase
 
 	Public Sub FillStructThrift(ByRef pTARTLOGCHStruct As Object)
 
-		pTARTLOGCHStruct = New Object()
 		pTARTLOGCHStruct.fldUserName = Me.fldUserName
         pTARTLOGCHStruct.fldType = Me.fldType
         pTARTLOGCHStruct.fldRegion = Me.fldRegion

@@ -199,7 +199,6 @@ Public Class TARTNAMXXBase
 
 	Public Sub FillStructThrift(ByRef pTARTNAMXXStruct As Object)
 
-		pTARTNAMXXStruct = New Object()
 		pTARTNAMXXStruct.fldArticleName = Me.fldArticleName
         pTARTNAMXXStruct.fldDescription1 = Me.fldDescription1
         pTARTNAMXXStruct.fldDescription2 = Me.fldDescription2

@@ -257,7 +257,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTARTPRSMPStruct As Object)
-            pTARTPRSMPStruct = New Object
 
             pTARTPRSMPStruct.fldStatus = fldStatus
             pTARTPRSMPStruct.fldBrandShortCode = fldBrandShortCode

@@ -251,7 +251,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTARTPTLOGStruct As Object)
-            pTARTPTLOGStruct = New Object
 
             pTARTPTLOGStruct.fldBrand = Me.fldBrand
             pTARTPTLOGStruct.fldARTCatId = Me.fldARTCatId

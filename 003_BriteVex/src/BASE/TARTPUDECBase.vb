@@ -522,7 +522,6 @@ Public Class TARTPUDECBase
     End Sub
 
     Public Sub FillStructThrift(ByRef pTARTPUDECStruct As Object)
-        pTARTPUDECStruct = New Object
         pTARTPUDECStruct.fldBrand = Me.fldBrand
         pTARTPUDECStruct.fldARTCatId = Me.fldARTCatId
         pTARTPUDECStruct.fldSupplPointerTable = Me.fldSupplPointerTable

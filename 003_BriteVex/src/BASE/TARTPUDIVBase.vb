@@ -280,7 +280,6 @@ Namespace BASE
 #Region " Structure Methods for Thrift Contracts"
 
         Public Sub FillStructThrift(ByRef pTARTPUDIVStruct As Object)
-            pTARTPUDIVStruct = New Object
 
             pTARTPUDIVStruct.fldBrand = fldBrand
             pTARTPUDIVStruct.fldARTCatId = fldARTCatId

@@ -419,7 +419,6 @@ Public Class TARTPURPRBase
   End Sub
  
   Public Sub FillStructThrift(ByRef pTARTPURPRStruct As Object) 
-    pTARTPURPRStruct = New Object()
     pTARTPURPRStruct.fldLastArticleName = fldLastArticleName
     pTARTPURPRStruct.fldCreatedDT = fldCreatedDT
     pTARTPURPRStruct.fldForecast = fldForecast

@@ -255,7 +255,6 @@ Public Class TARTPUTIMBase
     End Sub
 
     Public Sub FillStructThrift(ByRef pTARTPUTIMStruct As Object)
-        pTARTPUTIMStruct = New Object
         pTARTPUTIMStruct.fldBrand = fldBrand
         pTARTPUTIMStruct.fldARTCatId = fldARTCatId
 
@@ -307,9 +306,9 @@ Public Class TARTPUTIMCollBase
     Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of TARTPUTIMExt)
         Dim cloned As New TARTPUTIMCollExt
         Dim enumClone As TARTPUTIMExt
-        For Each item In Me
+        For Each lvItem As TARTPUTIMExt In Me
             enumClone = New TARTPUTIMExt
-            enumClone = item.DeepClone
+            enumClone = lvItem.DeepClone
             cloned.Add(enumClone)
         Next
         Return cloned
@@ -366,9 +365,9 @@ Public Class TARTPUTIMCollObsBase
     Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of TARTPUTIMExt)
         Dim cloned As New TARTPUTIMCollObsExt
         Dim enumClone As TARTPUTIMExt
-        For Each item In Me
+        For Each lvItem As TARTPUTIMExt In Me
             enumClone = New TARTPUTIMExt
-            enumClone = item.DeepClone
+            enumClone = lvItem.DeepClone
             cloned.Add(enumClone)
         Next
         Return cloned

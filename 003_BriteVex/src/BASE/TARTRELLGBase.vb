@@ -201,7 +201,6 @@ Public Class TARTRELLGBase
     End Sub
 
     Public Sub FillStructThrift(ByRef pTARTRELLGStruct As Object)
-        pTARTRELLGStruct = New Object
         pTARTRELLGStruct.fldRELUid = fldRELUid
         pTARTRELLGStruct.fldPointerTable = fldPointerTable
         pTARTRELLGStruct.fldPointerCd = fldPointerCd

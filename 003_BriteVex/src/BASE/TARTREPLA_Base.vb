@@ -234,7 +234,6 @@ Namespace BASE
         ''' <summary> Fill using a Struct a Type to be used with Thrift </summary>> 
         Public Sub FillStructThrift(ByRef pTARTREPLAStruct As Object)
 
-            pTARTREPLAStruct = New Object
             pTARTREPLAStruct.fldId = Me.fldId
             pTARTREPLAStruct.fldReplacedById = Me.fldReplacedById
             pTARTREPLAStruct.fldInsertDate = Me.fldInsertDate
@@ -299,7 +298,6 @@ Namespace BASE
         ''' <summary> Fill using a Struct a Type to be used with Thrift </summary>> 
         Public Sub FillStructThrift_V1(ByRef pTARTREPLAStruct As Object)
 
-            pTARTREPLAStruct = New Object
             pTARTREPLAStruct.fldId = Me.fldId
             pTARTREPLAStruct.fldReplacedById = Me.fldReplacedById
             pTARTREPLAStruct.fldInsertDate = Me.fldInsertDate

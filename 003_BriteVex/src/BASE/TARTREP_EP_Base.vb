@@ -230,7 +230,6 @@ Namespace BASE
         ''' <summary> Fill using a Struct a Type to be used with Thrift </summary>
         Public Sub FillStructThrift(ByRef pTARTREPEPStruct As Object)
 
-            pTARTREPEPStruct = New Object
             ' These member names are resolved at run time, so a name the target object lacks
             ' throws MissingMemberException instead of failing at compile time.
             pTARTREPEPStruct.fldState = Me.fldState

@@ -204,7 +204,6 @@ Public Class TARTSALESBase
     End Sub
 
     Public Sub FillStructThrift(ByRef pTARTSALESStruct As Object)
-        pTARTSALESStruct = New Object
         pTARTSALESStruct.fldRegionCode = Me.fldRegionCode
         pTARTSALESStruct.fldArticleName = Me.fldArticleName
         pTARTSALESStruct.fldSalesPrice = Me.fldSalesPrice

@@ -200,7 +200,6 @@ Public Class TARTSARULBase
     End Sub
 
     Public Sub FillStructThrift(ByRef pTARTSARULStruct As Object)
-        pTARTSARULStruct = New Object
         pTARTSARULStruct.fldRuleId = Me.fldRuleId
         pTARTSARULStruct.fldSequenceId = Me.fldSequenceId
         pTARTSARULStruct.fldMask = Me.fldMask

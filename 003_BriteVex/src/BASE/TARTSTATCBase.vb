@@ -268,7 +268,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTARTSTATCStruct As Object)
-            pTARTSTATCStruct = New Object()
             pTARTSTATCStruct.fldBrandShortCode = Me.fldBrandShortCode
             pTARTSTATCStruct.fldArticleName = Me.fldArticleName
             pTARTSTATCStruct.fldVar1 = Me.fldVar1

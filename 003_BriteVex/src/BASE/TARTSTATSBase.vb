@@ -182,7 +182,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTARTSTATSStruct As Object)
-            pTARTSTATSStruct = New Object()
             pTARTSTATSStruct.fldBrandShortCode = Me.fldBrandShortCode
             pTARTSTATSStruct.fldArticleName = Me.fldArticleName
             pTARTSTATSStruct.fldSalesQuantity = Me.fldSalesQuantity

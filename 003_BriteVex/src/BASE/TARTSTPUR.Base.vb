@@ -304,7 +304,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTARTSTPURStruct As Object)
-            pTARTSTPURStruct = New Object
             pTARTSTPURStruct.fldSupplierPointerTable = Me.fldSupplierPointerTable
             pTARTSTPURStruct.fldSupplierPointerCd = Me.fldSupplierPointerCd
             pTARTSTPURStruct.fldSupplierPointerId = Me.fldSupplierPointerId

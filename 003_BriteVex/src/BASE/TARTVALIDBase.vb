@@ -415,7 +415,6 @@ Public Class TARTVALIDBase
 #Region "Serialize/deserialize Thrift"
     'genera version for Thrift (generico ritorna oggetto "vuoto" colonne a null) 
     Public Sub FillStructThrift(ByRef pTARTVALIDStruct As Object)
-        pTARTVALIDStruct = New Object
 
         pTARTVALIDStruct.fldBrandShortCode = fldBrandShortCode
 

@@ -177,7 +177,6 @@ Namespace BASE
 
 
         Public Sub FillStructThrift(ByRef pTARTSETDTStruct As Object)
-            pTARTSETDTStruct = New Object
 
             pTARTSETDTStruct.fldStatus = Me.fldStatus
             pTARTSETDTStruct.fldSetId = Me.fldSetId

@@ -173,7 +173,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTARTSETHDStruct As Object)
-            pTARTSETHDStruct = New Object
 
             pTARTSETHDStruct.fldStatus = Me.fldStatus
             pTARTSETHDStruct.fldSetId = Me.fldSetId

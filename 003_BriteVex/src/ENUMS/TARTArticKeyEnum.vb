@@ -1,5 +1,6 @@
 Namespace ENUMS
     Public Enum TARTArticKeyEnum As Short
+        None = 0
         Name = 2
         Description1 = 3
         Description2 = 4

@@ -141,14 +141,16 @@ Public Class TARTArticExt
         End Get
         Set(value As Short)
             MyBase.fldFlagSet1 = value
-            NotifyPropertyChanged("IsSalesArticle")
-            NotifyPropertyChanged("IsStockArticle")
-            NotifyPropertyChanged("IsPurchaseArticle")
+            NotifyPropertyChanged("IsNoSalesArticle")
+            NotifyPropertyChanged("IsNoStockArticle")
+            NotifyPropertyChanged("IsNoPurchaseArticle")
             NotifyPropertyChanged("IsProductionArticle")
             NotifyPropertyChanged("HasBom")
             NotifyPropertyChanged("IsCall")
             NotifyPropertyChanged("IsTask")
             NotifyPropertyChanged("IsComment")
+            NotifyPropertyChanged("IsService")
+            NotifyPropertyChanged("IsExternalService")
         End Set
     End Property
 
@@ -507,8 +509,6 @@ Public Class TARTArticExt
 
     Sub FillStructThrift(ByRef pTARTARTICStruct As Object)
 
-        ' struct allokieren
-        pTARTARTICStruct = New Object
 
         ' Artikelkopf kopieren 
         pTARTARTICStruct.fldId = fldId
@@ -612,8 +612,6 @@ Public Class TARTArticExt
 
     Sub FillStructThrift_V1(ByRef pTARTARTICStruct As Object)
 
-        ' struct allokieren
-        pTARTARTICStruct = New Object
 
         ' Artikelkopf kopieren 
         pTARTARTICStruct.fldId = fldId

@@ -108,7 +108,6 @@ Namespace EXT
         ''' <remarks></remarks>
         <Obsolete("There is a newer version of FillStructThrift methode available use FillStructThrift_V1 instead")>
         Public Sub FillStructThrift(ByRef pTARTPURCHStruct As Object)
-            ' initialise
             pTARTPURCHStruct.fldSupplierPointerTable = fldSupplierPointerTable
             ' The parameter is late bound. Each member is found by name at run time, so a missing
             ' field throws MissingMemberException, and fields assigned before it stay written.
@@ -216,7 +215,6 @@ Namespace EXT
         ''' <param name="pTARTPURCHStruct"></param>
         ''' <remarks></remarks>
         Public Sub FillStructThrift_V1(ByRef pTARTPURCHStruct As Object)
-            ' initialise
             pTARTPURCHStruct.fldSupplierPointerTable = fldSupplierPointerTable
             ' This is late bound like FillStructThrift. The target must expose
             ' fldDiscountCodeSuppl and fldDummy30, or the call throws partway through.

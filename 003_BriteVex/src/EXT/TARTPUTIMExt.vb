@@ -1,4 +1,5 @@
 Imports BriteVex.BASE
+Imports BriteVex.ENUMS
 
 Namespace EXT
 <Serializable()> Public Class TARTPUTIMExt

@@ -189,7 +189,6 @@ Namespace EXT
     End Sub
     Public Sub FillStructThrift(ByRef pTARTSETHDStruct As Object)
 
-        pTARTSETHDStruct = New Object
         pTARTSETHDStruct.fldStatus = Me.fldStatus
         pTARTSETHDStruct.fldSetId = Me.fldSetId
         pTARTSETHDStruct.fldSetName = Me.fldSetName
@@ -232,7 +231,6 @@ Namespace EXT
     End Sub
     Public Sub FillStructThrift_V1(ByRef pTARTSETHDStruct_V1 As Object)
 
-        pTARTSETHDStruct_V1 = New Object
         pTARTSETHDStruct_V1.fldStatus = Me.fldStatus
         pTARTSETHDStruct_V1.fldSetId = Me.fldSetId
         pTARTSETHDStruct_V1.fldSetName = Me.fldSetName

@@ -10,7 +10,7 @@ Namespace TYPES
   ''' <summary>
   ''' Declares every setting of the article module. Each entry carries its description, data type,
   ''' display type, help text and default, and is registered under its domain, group and parameter
-  ''' id. Entries are grouped by the Groupid member of their enum (GENERAL, SEARCH, PURCHASE, SALES,
+  ''' id. Entries are grouped by their group code in PARPARGR (GENERAL, SEARCH, PURCHASE, SALES,
   ''' TRANSLATIONS, REPLACEMENTS, REPOSITORY). Inside a group they are ordered by flxSequence.
   ''' </summary>
   Public Class TARTParameterDescription2Type
@@ -59,7 +59,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxDefaultValueObject = 0
       ' The group decides where the entry is listed. flxSequence gives its position in that group,
       ' counting from 0.
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.GENERAL.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.GENERAL, Long)
       newTPARParameterInfoType.flxSequence = 0
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -85,7 +85,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.GENERAL.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.GENERAL, Long)
       newTPARParameterInfoType.flxSequence = 1
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -105,7 +105,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.GENERAL.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.GENERAL, Long)
       newTPARParameterInfoType.flxSequence = 2
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -125,7 +125,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.GENERAL.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.GENERAL, Long)
       newTPARParameterInfoType.flxSequence = 3
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -146,7 +146,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.SEARCH.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.SEARCH, Long)
       newTPARParameterInfoType.flxSequence = 0
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -164,7 +164,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.SEARCH.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.SEARCH, Long)
       newTPARParameterInfoType.flxSequence = 1
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -182,7 +182,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.SEARCH.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.SEARCH, Long)
       newTPARParameterInfoType.flxSequence = 2
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -203,7 +203,7 @@ Namespace TYPES
       ' The only non-zero numeric default in this constructor. Unless changed, a search returns at
       ' most 100 articles.
       newTPARParameterInfoType.flxDefaultValueObject = 100
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.SEARCH.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.SEARCH, Long)
       newTPARParameterInfoType.flxSequence = 3
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -225,7 +225,7 @@ Namespace TYPES
       ' Both limits default to 0. What 0 means is decided by the code that reads the value, not
       ' here.
       newTPARParameterInfoType.flxDefaultValueObject = 0
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.SEARCH.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.SEARCH, Long)
       newTPARParameterInfoType.flxSequence = 4
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -243,7 +243,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = 0
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.SEARCH.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.SEARCH, Long)
       newTPARParameterInfoType.flxSequence = 5
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -266,7 +266,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.PURCHASE.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.PURCHASE, Long)
       newTPARParameterInfoType.flxSequence = 0
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -288,7 +288,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.PURCHASE.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.PURCHASE, Long)
       newTPARParameterInfoType.flxSequence = 0
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -308,7 +308,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.SALES.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.SALES, Long)
       newTPARParameterInfoType.flxSequence = 0
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -328,7 +328,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.TRANSLATIONS.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.TRANSLATIONS, Long)
       newTPARParameterInfoType.flxSequence = 0
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -348,7 +348,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.REPLACEMENTS.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.REPLACEMENTS, Long)
       newTPARParameterInfoType.flxSequence = 0
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -370,7 +370,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.REPOSITORY.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.REPOSITORY, Long)
       newTPARParameterInfoType.flxSequence = 0
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -388,7 +388,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.REPOSITORY.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.REPOSITORY, Long)
       newTPARParameterInfoType.flxSequence = 1
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -406,7 +406,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.REPOSITORY.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.REPOSITORY, Long)
       newTPARParameterInfoType.flxSequence = 2
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -426,7 +426,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.REPOSITORY.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.REPOSITORY, Long)
       newTPARParameterInfoType.flxSequence = 3
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -444,7 +444,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.REPOSITORY.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.REPOSITORY, Long)
       newTPARParameterInfoType.flxSequence = 4
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -466,7 +466,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.REPOSITORY.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.REPOSITORY, Long)
       newTPARParameterInfoType.flxSequence = 5
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -486,7 +486,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = 0
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.REPOSITORY.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.REPOSITORY, Long)
       newTPARParameterInfoType.flxSequence = 6
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -505,7 +505,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = 0
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.REPOSITORY.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.REPOSITORY, Long)
       newTPARParameterInfoType.flxSequence = 7
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
@@ -525,7 +525,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxHasVariable = False
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = 0
-      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPA.REPOSITORY.Groupid, Long)
+      newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.REPOSITORY, Long)
       newTPARParameterInfoType.flxSequence = 8
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
