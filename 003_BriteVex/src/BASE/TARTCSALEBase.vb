@@ -460,13 +460,13 @@ Namespace BASE
 #End Region
 
 #Region "FromByteArray"
-        Public Overridable Function FromByteArray(pByteArray As Byte()) As TARTCSALECollObsExt
+        Public Overridable Function FromByteArray(pByteArray As Byte()) As TARTCSALECollExt
             Dim lvBinaryFormatter As New BinaryFormatter()
-            Dim lvCollObsExt As TARTCSALECollObsExt
+            Dim lvCollObsExt As TARTCSALECollExt
 
             Using lvMemoryStream As New MemoryStream(pByteArray)
                 lvMemoryStream.Position = 0
-                lvCollObsExt = CType(lvBinaryFormatter.Deserialize(lvMemoryStream), TARTCSALECollObsExt)
+                lvCollObsExt = CType(lvBinaryFormatter.Deserialize(lvMemoryStream), TARTCSALECollExt)
             End Using
 
             Return lvCollObsExt

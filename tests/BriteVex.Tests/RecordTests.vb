@@ -1,0 +1,65 @@
+Imports BriteVex.EXT
+Imports BriteVex.STRUCT
+Imports Xunit
+
+Public Class RecordTests
+
+    <Fact>
+    Public Sub CollectionTextRoundTripAndDeepCloneKeepEveryRecord()
+        Dim lColl As New TARTBARANCollExt
+        lColl.Add(New TARTBARANExt With {.fldARTARTIC_Name = "A1", .fldBarcode = "5400", .fldAscii = "x", .fldDummy_100 = ""})
+        lColl.Add(New TARTBARANExt With {.fldARTARTIC_Name = "B2", .fldBarcode = "5401", .fldAscii = "y", .fldDummy_100 = "d"})
+
+        Dim lBack As TARTBARANCollExt = New TARTBARANCollExt().Deserialize(lColl.Serialize())
+        Dim lClone = lColl.DeepClone()
+        lClone(1).fldBarcode = "changed"
+
+        Assert.Equal(2, lBack.Count)
+        Assert.Equal("B2|@|5401|@|y|@|d", lBack(1).Serialize())
+        Assert.Equal("5401", lColl(1).fldBarcode)
+    End Sub
+
+    <Fact>
+    Public Sub SetHeaderGoesThroughItsV1StructWithFlags()
+        Dim lSet As New TARTSETHDExt With {.fldStatus = 2, .fldSetId = 77, .fldSetName = "Art_PURCH_GAU_20201021T000000",
+            .fldImportDateTime = New Date(2020, 10, 21, 8, 30, 0), .fldFlagSet1 = 4, .fldDummy_48 = "d"}
+
+        Dim lBack As New TARTSETHDExt
+        lBack.FillType_V1(lSet.FillStruct_V1())
+
+        Assert.Equal(lSet.Serialize(), lBack.Serialize())
+    End Sub
+
+    <Fact>
+    Public Sub ThriftFillWritesIntoTheStructTheCallerHandsIn()
+        Dim lRecord As New TARTBARANExt With {.fldARTARTIC_Name = "A1", .fldBarcode = "5400", .fldAscii = "x", .fldDummy_100 = "d"}
+        Dim lStruct As Object = New TARTBARANStruct
+
+        lRecord.FillStructThrift(lStruct)
+        Dim lBack As New TARTBARANExt
+        lBack.FillTypeThrift(lStruct)
+
+        Assert.IsType(Of TARTBARANStruct)(lStruct)
+        Assert.Equal(lRecord.Serialize(), lBack.Serialize())
+    End Sub
+
+    <Fact>
+    Public Sub CustomerSaleSurvivesTheByteArray()
+        Dim lSale As New TARTCSALEExt With {.fldArticleName = "A1", .fldPeriod = "2020-10", .fldCalculatedSale = 12.5D,
+            .fldUserId = 3, .fldOrderCount = 4, .fldCustRELPointerId = 9, .fldAverageNetPrice = 1.25D, .fldCategoryId = 6}
+        Dim lColl As New TARTCSALECollExt From {lSale}
+
+        Dim lBack As TARTCSALEExt = New TARTCSALEExt().FromByteArray(lSale.ToByteArray())
+        Dim lCollBack = New TARTCSALECollExt().FromByteArray(lColl.ToByteArray())
+
+        Assert.Equal(lSale.Serialize(), lBack.Serialize())
+        Assert.Equal(lSale.Serialize(), lCollBack(0).Serialize())
+    End Sub
+
+    <Fact>
+    Public Sub EnumTextsComeFromTheResources()
+        Assert.Equal("Search", BriteVex.ENUMS.EnumHelper.GetEnumDescription(BriteVex.ENUMS.PAR.ART.PARPARGR.SEARCH))
+        Assert.Equal("Default_group_id0", BriteVex.ENUMS.EnumHelper.GetEnumDescription(BriteVex.ENUMS.PAR.ART.PARPA.GENERAL.DefaultGroupId))
+    End Sub
+
+End Class
