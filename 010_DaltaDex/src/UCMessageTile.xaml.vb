@@ -84,7 +84,7 @@ Public Class UCMessageTile
 
       ' When the message is Nothing, ImageSource keeps its previous value.
       If Not IsNothing(TMessage) Then
-        Select Case TMessage.ki
+        Select Case TMessage.TMessageType
           Case ENUMS.TMessageTypeEnum.PriceUpdate
             ImageSource = "..\Images\actionpricegroup-pricegroup\actionpricegroup-pricegroup_16_16_32.png"
           Case ENUMS.TMessageTypeEnum.ProgramInfo
