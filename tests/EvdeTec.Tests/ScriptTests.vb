@@ -66,7 +66,10 @@ Public Class ScriptTests
             lCommands.Add(lCommand)
         Next
         Dim lSecond As New TBASScriptScriptType
+        Dim lParsed = 0
+        AddHandler lSecond.CommandParseFinished, Sub() lParsed += 1
         Assert.Equal(0, lSecond.Load(lCommands).ReturnCode)
+        Assert.Equal(5, lParsed)
 
         Dim lMessageBox = CType(lSecond.Commands(4), TBASScriptCommandMessageBoxType)
         Assert.Equal(MsgBoxStyle.YesNo, lMessageBox.Buttons)

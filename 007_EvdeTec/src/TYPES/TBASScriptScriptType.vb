@@ -127,7 +127,7 @@ Namespace TYPES
                         ' later lines are already in it when Run executes the command. It is set
                         ' before Parse, whose Fill looks up RESULTVARIABLE in it.
                         CommandMessageBox.Variables = Variables
-                        CommandMessageBox.Parse(BASCommandParts)
+                        ParseCommand(CommandMessageBox, BASCommandParts)
 
                         Commands.Add(CommandMessageBox)
                     Case "VARIABLE"
@@ -140,7 +140,7 @@ Namespace TYPES
                     Case "DELETEFOLDER"
                         Dim CommandFolderDelete = New TBASScriptCommandDeleteFolderType
 
-                        CommandFolderDelete.Parse(BASCommandParts)
+                        ParseCommand(CommandFolderDelete, BASCommandParts)
                         CommandFolderDelete.Variables = Variables
 
                         Commands.Add(CommandFolderDelete)
@@ -148,7 +148,7 @@ Namespace TYPES
                     Case "COPY"
                         Dim CommandCopy = New TBASScriptCommandCopyType
 
-                        CommandCopy.Parse(BASCommandParts)
+                        ParseCommand(CommandCopy, BASCommandParts)
                         CommandCopy.Variables = Variables
 
                         Commands.Add(CommandCopy)
@@ -156,7 +156,7 @@ Namespace TYPES
                     Case "CREATEFILE"
                         Dim CommandFile = New TBASScriptCommandCreateFile
 
-                        CommandFile.Parse(BASCommandParts)
+                        ParseCommand(CommandFile, BASCommandParts)
                         CommandFile.Variables = Variables
 
                         Commands.Add(CommandFile)
@@ -164,7 +164,7 @@ Namespace TYPES
                     Case "ZIPFOLDER"
                         Dim CommandZipFolder = New TBASScriptCommandZipFolder
 
-                        CommandZipFolder.Parse(BASCommandParts)
+                        ParseCommand(CommandZipFolder, BASCommandParts)
                         CommandZipFolder.Variables = Variables
 
                         Commands.Add(CommandZipFolder)
@@ -180,6 +180,20 @@ Namespace TYPES
             IsLoaded = True
 
             Return Response
+        End Function
+
+        ''' <summary>
+        ''' Parses one command while its parse events are handed on through this script's events.
+        ''' </summary>
+        Private Function ParseCommand(pCommand As TBASScriptCommandType, pParts As String()) As WellaVan.GLBReturnCode
+            AddHandler pCommand.CommandParseStart, AddressOf OnCommandParseStart
+            AddHandler pCommand.CommandParseFinished, AddressOf OnCommandParseFinished
+            Try
+                Return pCommand.Parse(pParts)
+            Finally
+                RemoveHandler pCommand.CommandParseStart, AddressOf OnCommandParseStart
+                RemoveHandler pCommand.CommandParseFinished, AddressOf OnCommandParseFinished
+            End Try
         End Function
 
         Public Function Run() As WellaVan.GLBReturnCode
