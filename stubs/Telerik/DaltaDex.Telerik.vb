@@ -101,16 +101,16 @@ Namespace Telerik.Windows.Controls
     Public Class RadWatermarkTextBox
         Inherits TextBox
 
-        Public Shared ReadOnly WatermarkProperty As DependencyProperty = DependencyProperty.Register("Watermark", GetType(Object), GetType(RadWatermarkTextBox))
-
         ''' <summary>Shown as the tool tip (the stand-in draws no watermark).</summary>
+        Public Shared ReadOnly WatermarkProperty As DependencyProperty = DependencyProperty.Register("Watermark", GetType(Object), GetType(RadWatermarkTextBox),
+            New PropertyMetadata(Nothing, Sub(d, e) CType(d, RadWatermarkTextBox).ToolTip = e.NewValue))
+
         Public Property Watermark As Object
             Get
                 Return GetValue(WatermarkProperty)
             End Get
             Set(value As Object)
                 SetValue(WatermarkProperty, value)
-                ToolTip = value
             End Set
         End Property
     End Class
@@ -245,7 +245,6 @@ Namespace Telerik.Windows.Controls
             If Double.TryParse(Text, lValue) Then
                 Value = Math.Max(Minimum, Math.Round(lValue, NumberDecimalDigits))
             Else
-                Value = Value
                 Text = If(Value.HasValue, Value.Value.ToString("F" & NumberDecimalDigits), String.Empty)
             End If
         End Sub
