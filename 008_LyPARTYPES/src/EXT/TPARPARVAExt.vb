@@ -40,7 +40,7 @@ Public Class TPARPARVAExt
 
 
     ''' <summary>
-    ''' For typeByteArray, the text of fldDomainUid followed by fldParameterId becomes a 32-byte
+    ''' For NullableBinary, the text of fldDomainUid followed by fldParameterId becomes a 32-byte
     ''' header in front of fldValue before decoding. Text longer than 32 characters is cut to 32.
     ''' Text of 10 characters is padded with '0' up to 32.
     ''' </summary>
@@ -48,7 +48,7 @@ Public Class TPARPARVAExt
         Get
             Dim pfldvalue As Object = Nothing
             Dim pfldBytevalue As Byte() = fldValue
-            If flxDataType = ConversionType.typeByteArray Then
+            If flxDataType = ConversionType.NullableBinary Then
                 Dim tempName As String = String.Format("{0}{1}", fldDomainUid.ToString(), fldParameterId.ToString()).PadRight(32, "0"c)
                 Dim tempNameArray As Byte() = System.Text.Encoding.ASCII.GetBytes(tempName)
                 ReDim Preserve tempNameArray(32)
@@ -75,7 +75,7 @@ Public Class TPARPARVAExt
 
             ' value is cast to String, so for byte arrays it must be text or Nothing. Nothing
             ' results in the 32-character header alone.
-            If flxDataType = ConversionType.typeByteArray Then
+            If flxDataType = ConversionType.NullableBinary Then
                 pClientShortName = String.Format("{0}{1}", fldDomainUid.ToString(), fldParameterId.ToString()).PadRight(32, "0"c)
                 pClientData = pClientShortName.Substring(0, 32) + CType(value, String)
                 inputValue = pClientData

@@ -17,14 +17,14 @@ Namespace Global.LyMNM_TYPES.ENUMS
         eMNMNumeric = 1
         N = eMNMNumeric
         ltNumeric = eMNMNumeric
+        ltInteger = eMNMNumeric
+        ptInteger = eMNMNumeric
         eMNMBoolean = 2
         L = eMNMBoolean
         ptBoolean = eMNMBoolean
         eMNMList = 3
         E = eMNMList
-        ltInteger = 4
-        ptInteger = ltInteger
-        ptFolder = 5
+        ptFolder = 4
     End Enum
 
 End Namespace
