@@ -106,7 +106,7 @@ Public Class PassWordBoxAssistant
             "BoundPassword",
             GetType(String),
             GetType(PassWordBoxAssistant),
-            New PropertyMetadata(String.Empty, AddressOf OnBindPasswordChanged))
+            New PropertyMetadata(String.Empty, AddressOf OnBoundPasswordChanged))
 
     ''' <summary>
     ''' The bind password property path

@@ -32,11 +32,18 @@ Public Class IbanValidationRule
 
         Dim lBankaccount As String = String.Empty
 
-        ' Assigning to the function name sets the result that is returned below. It is never
-        ' changed afterwards, so every value, including Nothing, is reported as valid.
+        ' Assigning to the function name sets the result that is returned below: valid unless
+        ' the IBAN check (ISO 13616 format, country length, mod 97) or the country code fails.
         Validate = New ValidationResult(True, Nothing)
         If value IsNot Nothing Then
             lBankaccount = value.ToString
+        End If
+
+        Dim lResult As IbanNet.ValidationResult = New IbanNet.IbanValidator().Validate(lBankaccount)
+        If Not lResult.IsValid Then
+            Validate = New ValidationResult(False, lResult.Error.ErrorMessage)
+        ElseIf IsoCcode <> String.Empty AndAlso String.Compare(lResult.Country.TwoLetterISORegionName, IsoCcode, True) <> 0 Then
+            Validate = New ValidationResult(False, String.Format("The IBAN is not one of country {0}.", IsoCcode))
         End If
 
         Return Validate

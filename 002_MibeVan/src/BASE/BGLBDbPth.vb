@@ -65,7 +65,7 @@ Public Class BGLBDbPth
             wPosition = "1.0"
             ' Any non-zero open status, or a missing table object, becomes -1 below, so the open's
             ' own status is not returned.
-            GetGLBDbPth = GetTable(WellaVan.DomainInfo.DomainUid, WellaVan.DomainInfo.DomainUid, String.Empty, "GLBDBPth.lxd", wGLBDbPth, pClientId, pException)
+            GetGLBDbPth = GetTable(WellaVan.DomainInfo.DomainUid, WellaVan.DomainInfo.DomainUid, String.Empty, "GLBDbPth.lxd", wGLBDbPth, pClientId, pException)
             If GetGLBDbPth = 0 AndAlso wGLBDbPth IsNot Nothing Then
                 wPosition = "1.1"
                 ' Mode codes are matched exactly and case-sensitively; any other mode does no
@@ -198,6 +198,7 @@ Public Class BGLBDbPth
                     wTGLBDbPth = New WellaVan.EXT.TGLBDbpthExt
                     GetGLBDomaiColl = wDGLBDbPth.btrGetNext(CalsaZo00D.tblGLBDBPTH.KeyName.Idx0, WellaVan.GLBDomainInfo.GetClientId())
                 Loop
+                If GetGLBDomaiColl = 9 Then GetGLBDomaiColl = 0
             End If
         Catch ex As Exception
         End Try

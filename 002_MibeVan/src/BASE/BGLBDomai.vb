@@ -60,14 +60,15 @@ Namespace BASE
                 End If
                 If mRetVal = 0 Then
                     mPosition = "2.0"
+                    mRetVal = 9
                     For Each mGLBDomai In GLBDomaiColl
                         mPosition = "2.1"
                         ' This is a linear scan in GLBDomaiColl order, and the first match wins. A
-                        ' miss leaves pTGLBDomai unchanged and still returns 0, so callers must
-                        ' check the record itself.
+                        ' miss leaves pTGLBDomai unchanged and returns 9.
                         If mGLBDomai.fldDomainId = pDomainId Then
                             mPosition = "2.2"
                             pTGLBDomai = mGLBDomai
+                            mRetVal = 0
                             Exit For
                         End If
                     Next
@@ -287,7 +288,7 @@ Namespace BASE
         End Function
         ''' <summary>
         ''' Looks up the upper-cased uid in GLBDomaiDict. A miss leaves pTGLBDomai unchanged and
-        ''' returns 0.
+        ''' returns 9.
         ''' </summary>
         Public Shared Function GetGLBDomai(pDomainUid As String, ByRef pTGLBDomai As WellaVan.GLBDomai, pClientId As Byte(), ByRef pException As GLBExceptionBase) As Int16
             '---------------------------------------------------------------------------------------------------------------------------
@@ -313,12 +314,11 @@ Namespace BASE
                 End If
                 If mRetVal = 0 Then
                     mPosition = "1.3"
-                    ' The uid is upper-cased before the lookup, but the dictionary keys are
-                    ' fldDomainUid exactly as stored. A record is therefore found only if its uid
-                    ' is stored in upper case. Example: "{0b43c6d4-2f2c-44f2-9fd3-355d226681d2}"
-                    ' is looked up as "{0B43C6D4-2F2C-44F2-9FD3-355D226681D2}".
+                    ' The dictionary keys are the upper-cased uids, so the case of the uid does not matter.
                     If GLBDomaiDict.ContainsKey(pDomainUid.ToUpper) Then
                         pTGLBDomai = GLBDomaiDict(pDomainUid.ToUpper)
+                    Else
+                        mRetVal = 9
                     End If
                 End If
             Catch ex As Exception
@@ -394,9 +394,8 @@ Namespace BASE
 
                         If mRetVal = 0 Then
                             mPosition = "3.1"
-                            ' Idx1 is keyed by the uid text, so the stored uid must match the "B"
-                            ' format exactly, including braces and letter case.
-                            mDGLBDomai.Keys.Idx1.sgm00_DomainUid = pDomainUid.ToString("B")
+                            ' Idx1 is keyed by the uid text: braced and upper-case, as the uids are stored.
+                            mDGLBDomai.Keys.Idx1.sgm00_DomainUid = pDomainUid.ToString("B").ToUpper
                             ' Btrieve status 4 (key not found) or any other non-zero status skips
                             ' the update. It reaches Finally through ende and end_error, where the
                             ' transaction is aborted and the error is logged.
@@ -663,8 +662,9 @@ end_error:
                 If mRetVal = 0 Then
                     mPosition = "2.0"
                     ' Unlike the lookups by id and short name, the result is cleared first. A miss
-                    ' here therefore returns 0 with an empty record, not the caller's value.
+                    ' here therefore returns 9 with an empty record, not the caller's value.
                     pTGLBDomai.Clear()
+                    mRetVal = 9
                     If IsLoaded Then
                         mPosition = "2.1"
                         ' The file name must match exactly as it appears in the library fields.
@@ -675,9 +675,10 @@ end_error:
                             ' A uid that maps to an empty string is treated as a miss.
                             If mDomainUid <> String.Empty Then
                                 mPosition = "2.3"
-                                If GLBDomaiDict.ContainsKey(mDomainUid) Then
+                                If GLBDomaiDict.ContainsKey(mDomainUid.ToUpper) Then
                                     mPosition = "2.4"
-                                    pTGLBDomai = GLBDomaiDict(mDomainUid)
+                                    pTGLBDomai = GLBDomaiDict(mDomainUid.ToUpper)
+                                    mRetVal = 0
                                 End If
                             End If
                         End If
@@ -746,13 +747,15 @@ end_error:
                 End If
                 If mRetVal = 0 Then
                     mPosition = "2.0"
+                    mRetVal = 9
                     For Each mGLBDomai In GLBDomaiColl
                         mPosition = "2.1"
                         ' The first module with this short name in GLBDomaiColl order wins. A miss
-                        ' leaves pTGLBDomai unchanged and returns 0.
+                        ' leaves pTGLBDomai unchanged and returns 9.
                         If mGLBDomai.fldDomainShort = pDomainShort Then
                             mPosition = "2.2"
                             pTGLBDomai = mGLBDomai
+                            mRetVal = 0
                             Exit For
                         End If
                     Next
@@ -929,9 +932,9 @@ end_error:
                                 ' order goes into the dictionary. The duplicate stays in
                                 ' GLBDomaiColl, so lookups by id or short name can return a record
                                 ' that the uid lookups never return.
-                                If Not GLBDomaiDict.ContainsKey(mDomai.fldDomainUid) Then
+                                If Not GLBDomaiDict.ContainsKey(mDomai.fldDomainUid.ToUpper) Then
                                     mPosition = "1.4.1"
-                                    GLBDomaiDict.TryAdd(mDomai.fldDomainUid, mDomai)
+                                    GLBDomaiDict.TryAdd(mDomai.fldDomainUid.ToUpper, mDomai)
                                 End If
                                 ' Each of the seven library fields maps its file name to the
                                 ' owning module's uid. Empty names are skipped. A file name
@@ -1450,8 +1453,7 @@ end_error:
         End Function
         ''' <summary>
         ''' Insert or update keyed by pTGLBDomai.fldDomainUid; pDomainUid only appears in the log
-        ''' text. The write goes straight to the table and does not touch IsLoaded, so cached
-        ''' lookups keep returning the old data until the next reload.
+        ''' text. A successful write clears IsLoaded, so the next lookup reloads the cache.
         ''' </summary>
         Public Shared Function SetGLBDomai(pDomainUid As String, pTGLBDomai As GLBDomai, ByRef pException As GLBExceptionBase) As Int16
             '---------------------------------------------------------------------------------------------------------------------------
@@ -1487,6 +1489,7 @@ end_error:
                             ' that status, so it is what the caller gets back.
                             Throw New Exception("Data Error [" & mRetVal & "]")
                     End Select
+                    If mRetVal = 0 Then IsLoaded = False
                 Else
                     ' Reached only when GetTable set the record to Nothing. The method returns -1
                     ' without setting pException.
@@ -1803,7 +1806,7 @@ end_error:
                     ' The uid is used exactly as passed, with no upper-casing, against the
                     ' first-uid-wins keys. If loading fails, pExists is left unchanged. The return
                     ' code reports only the load, not whether the module exists.
-                    pExists = GLBDomaiDict.ContainsKey(pDomainUid)
+                    pExists = GLBDomaiDict.ContainsKey(pDomainUid.ToUpper)
                     If pExists Then
                         mPosition = "1.4"
                         ' Error Domain existiert bereits

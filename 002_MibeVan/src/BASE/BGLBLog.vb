@@ -36,7 +36,7 @@ Public Class BGLBLog
         Try
             Dim lGLBLog = New GLBLog()
 
-            lGLBLog.fldLogTypeCd = "TRACE"
+            lGLBLog.fldLogTypeCd = "DEBUG"
             lGLBLog.fldDomainUid = pDomainUid
             lGLBLog.fldUserId = pUserId
             lGLBLog.fldLocation = Environment.MachineName
@@ -125,7 +125,7 @@ Public Class BGLBLog
         Try
             Dim lGLBLog = New GLBLog()
 
-            lGLBLog.fldLogTypeCd = "INFORMATION"
+            lGLBLog.fldLogTypeCd = "WARNING"
             lGLBLog.fldDomainUid = pDomainUid
             lGLBLog.fldUserId = pUserId
             lGLBLog.fldLocation = Environment.MachineName
@@ -347,27 +347,26 @@ Public Class BGLBLog
             CurrentGLBLog = pTGLBLog
             ' Counters are raised before the setting check, so an entry is counted and kept in
             ' memory even when it is not written to the table. When a setting is off, Exit
-            ' Function returns lResult, which is still 0. The setting checked for each type is
-            ' exactly as listed below.
+            ' Function returns lResult, which is still 0.
             Select Case pTGLBLog.fldLogTypeCd
                 Case "EXCEPTION"
                     GLBLog.CountException += 1
-                    If Not BGLBSetting.LogUndefined Then Exit Function
+                    If Not BGLBSetting.LogException Then Exit Function
                 Case "WARNING"
                     GLBLog.CountWarning += 1
-                    If Not BGLBSetting.LogDebug Then Exit Function
+                    If Not BGLBSetting.LogWarning Then Exit Function
                 Case "INFORMATION"
                     GLBLog.CountInformation += 1
                     If Not BGLBSetting.LogInformation Then Exit Function
                 Case "MESSAGE"
                     GLBLog.CountMessage += 1
-                    If Not BGLBSetting.LogWarning Then Exit Function
+                    If Not BGLBSetting.LogMessag Then Exit Function
                 Case "TRACE"
                     GLBLog.CountTrace += 1
-                    If Not BGLBSetting.LogInformation Then Exit Function
+                    If Not BGLBSetting.LogTrace Then Exit Function
                 Case "DEBUG"
                     GLBLog.CountDebug += 1
-                    If Not BGLBSetting.LogStatistic Then Exit Function
+                    If Not BGLBSetting.LogDebug Then Exit Function
                 Case "TRANSLATION"
                     GLBLog.CountTranslation += 1
                     If Not BGLBSetting.LogTranslation Then Exit Function

@@ -650,12 +650,11 @@ Public Class BGLBSetting : Inherits MibeVan.CORE.GLBCore
       Else
         position = "1.2"
         ' A relative pIniPath is first checked against the working directory, then against
-        ' BaseDirectory, then against BaseDirectory plus "bin\". BaseDirectory ends with a
-        ' separator, so plain concatenation gives "...\bin\".
+        ' BaseDirectory, then against BaseDirectory plus "bin".
         targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, pIniPath)
         If Not System.IO.File.Exists(targetPath) Then
           position = "1.3"
-          targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory + "bin\", pIniPath)
+          targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "bin", pIniPath)
         End If
       End If
 
@@ -817,7 +816,7 @@ Public Class BGLBSetting : Inherits MibeVan.CORE.GLBCore
         position = "1.2"
         targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, pIniPath)
         If Not System.IO.File.Exists(targetPath) Then
-          targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory + "bin\", pIniPath)
+          targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "bin", pIniPath)
         End If
       End If
 
@@ -859,7 +858,7 @@ Public Class BGLBSetting : Inherits MibeVan.CORE.GLBCore
         targetPath = pIniPath
       Else
         targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, pIniPath)
-        If Not System.IO.File.Exists(targetPath) Then targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory + "bin\", pIniPath)
+        If Not System.IO.File.Exists(targetPath) Then targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "bin", pIniPath)
       End If
 
       If System.IO.File.Exists(targetPath) Then
@@ -913,7 +912,7 @@ Public Class BGLBSetting : Inherits MibeVan.CORE.GLBCore
         targetPath = pIniPath
       Else
         targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, pIniPath)
-        If Not System.IO.File.Exists(targetPath) Then targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory + "bin\", pIniPath)
+        If Not System.IO.File.Exists(targetPath) Then targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "bin", pIniPath)
       End If
 
       If System.IO.File.Exists(targetPath) Then
@@ -992,7 +991,7 @@ Public Class BGLBSetting : Inherits MibeVan.CORE.GLBCore
         targetPath = pIniPath
       Else
         targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, pIniPath)
-        If Not System.IO.File.Exists(targetPath) Then targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory + "bin\", pIniPath)
+        If Not System.IO.File.Exists(targetPath) Then targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "bin", pIniPath)
       End If
 
       If System.IO.File.Exists(targetPath) Then
@@ -1058,7 +1057,7 @@ Public Class BGLBSetting : Inherits MibeVan.CORE.GLBCore
         targetPath = pIniPath
       Else
         targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, pIniPath)
-        If Not System.IO.File.Exists(targetPath) Then targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory + "bin\", pIniPath)
+        If Not System.IO.File.Exists(targetPath) Then targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "bin", pIniPath)
       End If
 
       ' A file that is not found leaves response at 0 and writes nothing.
@@ -1117,7 +1116,7 @@ Public Class BGLBSetting : Inherits MibeVan.CORE.GLBCore
         targetPath = pIniPath
       Else
         targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, pIniPath)
-        If Not System.IO.File.Exists(targetPath) Then targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory + "bin\", pIniPath)
+        If Not System.IO.File.Exists(targetPath) Then targetPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "bin", pIniPath)
       End If
 
       If System.IO.File.Exists(targetPath) Then

@@ -37,6 +37,32 @@ Public Class GLBConvert
         cRecipe = 22
         cPassword = 23
         cUndefined = 0
+        ' The same conversions under the names the callers use.
+        None = cUndefined
+        [Boolean] = cBoolean : W_BOOLEAN = cBoolean : ctBooleanType = cBoolean : DB_Boolean = cBoolean
+        ByteArray = cByteArray : DB_ByteArray = cByteArray
+        DateCust = cDateCust : DB_DateCust = cDateCust
+        DateTime = cDateTime : DB_DateTime = cDateTime
+        [Integer] = cInteger : W_INT32 = cInteger : DB_Integer = cInteger
+        LNString = cLNString : DB_LNString = cLNString
+        [Long] = cLong : ctLong = cLong : DB_Long = cLong
+        LString = cLString : DB_LString = cLString
+        MLNString = cMLNString : DB_MLNString = cMLNString
+        MLString = cMLString : DB_MLString = cMLString
+        MNString = cMNString : DB_MNString = cMNString
+        MString = cMString : DB_MString = cMString
+        NString = cNString : DB_NString = cNString
+        [Short] = cShortCust : W_INT16 = cShortCust : ctShort = cShortCust : DB_Short = cShortCust
+        [String] = cString : W_STRING = cString : ctString = cString : DB_String = cString
+        Coordinate = cCoordinate : DB_Coordinate = cCoordinate
+        Pointer = cPointer : DB_Pointer = cPointer
+        [Decimal] = cDecimal : [DOUBLE] = cDecimal : DB_Decimal = cDecimal
+        VOList = cVOList : TXT_Binary = cVOList
+        Email = cEmail : TXT_Email = cEmail
+        [Enum] = cEnum : EnumData = cEnum : DB_Enum = cEnum
+        Recipe = cRecipe
+        ' An encrypted value behind a 32-character key prefix, as cPassword.
+        Password = cPassword : NullableBinary = cPassword
     End Enum
 
     Public Shared Function ConvertFromByteArray(pConversionType As ConversionType, pByteArray() As Byte, Optional pRemoveNullChar As Boolean = True, Optional pDefaultInd As String = "F") As Object
@@ -61,7 +87,7 @@ Public Class GLBConvert
                     Else 'Empty value
                         vDefaultIndication = pDefaultInd.ToUpper
                         Select Case vDefaultIndication
-                            Case "1", " T"
+                            Case "1", "T"
                                 vRetVal = Now.Date
                             Case Else
                                 vRetVal = Date.MinValue
@@ -79,7 +105,7 @@ Public Class GLBConvert
                         vRetVal = Now
                         vDefaultIndication = pDefaultInd.ToUpper
                         Select Case vDefaultIndication
-                            Case "1", " T"
+                            Case "1", "T"
                                 vRetVal = Now
                             Case Else
                                 vRetVal = Date.MinValue

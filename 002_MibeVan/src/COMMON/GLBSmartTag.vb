@@ -11,9 +11,11 @@ Public Class GLBSmartTag
     Public ReadOnly Property SmartTag() As String
         Get
             Dim lReturn As String = String.Empty
-            For Each lSmartTagElement As GLBSmartTagElement In Me.SmartTagElementColl
-                lReturn += lSmartTagElement.Command & "=" & lSmartTagElement.Value & "|"
-            Next
+            If Me.SmartTagElementColl IsNot Nothing Then
+                For Each lSmartTagElement As GLBSmartTagElement In Me.SmartTagElementColl
+                    lReturn += lSmartTagElement.Command & "=" & lSmartTagElement.Value & "|"
+                Next
+            End If
             Return lReturn
         End Get
     End Property

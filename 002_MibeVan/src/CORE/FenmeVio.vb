@@ -10,7 +10,6 @@ Imports System.Text
 Imports System.Windows.Data
 Imports System.Windows
 
-Imports MibeVan.BASE
 Imports MibeVan.EXT
 Imports WellaVan
 Imports WellaVan.ENUM
@@ -391,7 +390,7 @@ Public Module GLBApplicationExtension
 
                                 lPosition = "1.6"
 
-                                lAuxillaryDatapath = BGLBSetting.GetSetting("FenmeVio.ini", "GLB", "AuxillaryDatapath")
+                                lAuxillaryDatapath = BGLBSetting.AuxiliaryDatapath
 
                                 If lAuxillaryDatapath <> String.Empty Then
                                     lAssemblyFilename = System.IO.Path.Combine(lAuxillaryDatapath, String.Format("{0}.dll", lAssemblyName))
@@ -433,7 +432,7 @@ Public Module GLBApplicationExtension
                         Case 9
 
                             lPosition = "1.8"
-                            lAuxillaryDatapath = BGLBSetting.GetSetting("FenmeVio.ini", "GLB", "AuxillaryDatapath")
+                            lAuxillaryDatapath = BGLBSetting.AuxiliaryDatapath
                             lAssemblyFilename = System.IO.Path.Combine(lAuxillaryDatapath, String.Format("{0}.dll", lAssemblyName))
 
                             If System.IO.File.Exists(lAssemblyFilename) = True Then

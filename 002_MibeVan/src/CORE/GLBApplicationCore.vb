@@ -1,4 +1,3 @@
-Imports MibeVan.BASE
 Imports MibeVan.EXT
 Imports WellaVan
 Imports System.Windows
@@ -11,6 +10,10 @@ Namespace CORE
     ''' </summary>
     Public Class GLBApplicationCore
         Inherits Application
+
+        Public Sub New()
+            AddHandler AppDomain.CurrentDomain.AssemblyResolve, AddressOf ResolveAssembly
+        End Sub
 
 
         ''' <summary>
@@ -189,9 +192,7 @@ Namespace CORE
                                 ' AssemblyNameDLL is included in the path
                                 lPosition = "1.7"
 
-                                ' Section "GLB" and key "AuxillaryDatapath" must match the ini
-                                ' file exactly, including this spelling.
-                                Dim lCurrentWorkspace As String = BGLBSetting.GetSetting("LyGLB00B.ini", "GLB", "AuxillaryDatapath")
+                                Dim lCurrentWorkspace As String = BGLBSetting.AuxiliaryDatapath
 
                                 lPath = System.IO.Path.Combine(lCurrentWorkspace, lAssemblyName & ".dll")
 

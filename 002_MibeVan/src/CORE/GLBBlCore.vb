@@ -2,7 +2,6 @@ Imports System.IO
 Imports LyBTRCOM
 Imports LyGLB00D
 Imports LyGLB00T
-Imports MibeVan.BASE
 Imports MibeVan.EXT
 Imports WellaVan
 Imports WellaVan.EXT

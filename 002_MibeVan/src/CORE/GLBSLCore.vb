@@ -201,14 +201,14 @@ Namespace CORE
         End Sub
 
         ''' <summary>
-        ''' Replaces TGLBDomai and ThriftEndpointColl with new empty instances. An override that
-        ''' does not call this leaves them unchanged.
+        ''' Gives TGLBDomai an empty record when the DomainUid setter found none, and a new empty
+        ''' ThriftEndpointColl. An override that does not call this leaves them unchanged.
         ''' </summary>
         Protected Overridable Sub Constructor(ByRef pException As WellaVan.GLBExceptionBase)
 
             Dim lerrorCollBase As WellaVan.GLBExceptionBase = Nothing
 
-            TGLBDomai = New WellaVan.GLBDomai
+            If TGLBDomai Is Nothing Then TGLBDomai = New WellaVan.GLBDomai
             ThriftEndpointColl = New WellaVan.TYPES.GLBThriftEndpointCollType
         End Sub
 

@@ -23,6 +23,13 @@ Namespace CORE
             Dim lPosition As String = "1.0"
             Try
                 Dim lFolder As String = BGLBSetting.DataPath
+                If pTableDomainUid <> DomainInfo.DomainUid Then
+                    lPosition = "1.1"
+                    Dim lDomai As GLBDomai = Nothing
+                    Dim lRetVal As Short = BGLBDomai.GetGLBDomai(pTableDomainUid, lDomai, pClientId, pException)
+                    If lRetVal <> 0 Then Return lRetVal
+                    lFolder = lDomai.fldDomainPathData
+                End If
                 Return OpenTable(lFolder, pExtra, pFileName, pTable, pClientId)
             Catch ex As Exception
                 pException = New GLBExceptionBase(ex, "GetTable", lPosition)

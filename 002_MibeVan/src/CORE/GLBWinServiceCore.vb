@@ -7,6 +7,10 @@ Namespace CORE
     Public Class GLBWinServiceCore
         Inherits ServiceProcess.ServiceBase
 
+        Public Sub New()
+            AddHandler AppDomain.CurrentDomain.AssemblyResolve, AddressOf ResolveAssembly
+        End Sub
+
         ''' <summary>
         ''' Handler with the AssemblyResolve signature. Returning Nothing leaves the load
         ''' unresolved, and the runtime then reports the original load failure.

@@ -5,7 +5,7 @@ Imports WellaVan.BASE
 
 Namespace EXT
     ''' <summary>
-    ''' Issues and looks up GLBUIDAS records in the GLBUIDAS.LXD table. Every method returns 0 on
+    ''' Issues and looks up GLBUIDAS records in the GLBUIDAS.lxd table. Every method returns 0 on
     ''' success, the Btrieve status on a database error, or -1 after an exception.
     ''' </summary>
     Public Class BGLBUIDASExt
@@ -43,7 +43,7 @@ Namespace EXT
                 BGLBLogExt.TGLBLog.fldMethodName = System.Reflection.MethodInfo.GetCurrentMethod.Name.ToString
 
                 lPosition = "1.1"
-                lRetval = CORE.GLBSharedCore.GetTable(DomainInfo.DomainUid, DomainInfo.DomainUid, "", "GLBUIDAS.LXD", lDGLBUIDAS, GLBDomainInfo.GetClientId(), pException)
+                lRetval = CORE.GLBSharedCore.GetTable(DomainInfo.DomainUid, DomainInfo.DomainUid, "", "GLBUIDAS.lxd", lDGLBUIDAS, GLBDomainInfo.GetClientId(), pException)
                 If (lRetval = 0) AndAlso (lDGLBUIDAS IsNot Nothing) Then
                     ' Guid.NewGuid gives the candidate identifier; the Idx0 lookup below checks
                     ' whether the table already holds it.
@@ -53,7 +53,7 @@ Namespace EXT
                     ' Status 0 means the key already exists, so the loop runs again for as long as
                     ' the lookup keeps finding it.
                     While lRetval = 0
-                        pTGLBUIDAS.fldUID = Nothing
+                        pTGLBUIDAS.fldUID = Guid.NewGuid
                         lDGLBUIDAS.Keys.Idx0.sgm00_UID = pTGLBUIDAS.fldUID
                         lRetval = lDGLBUIDAS.btrGetEqual(tblGLBUIDAS.KeyName.Idx0, GLBDomainInfo.GetClientId)
                     End While
@@ -152,7 +152,7 @@ Namespace EXT
 
                 lPosition = "1.1"
                 lDGLBUIDAS = New tblGLBUIDAS
-                lRetval = CORE.GLBSharedCore.GetTable(DomainInfo.DomainUid, DomainInfo.DomainUid, "", "GLBUIDAS.LXD", lDGLBUIDAS, GLBDomainInfo.GetClientId(), pException)
+                lRetval = CORE.GLBSharedCore.GetTable(DomainInfo.DomainUid, DomainInfo.DomainUid, "", "GLBUIDAS.lxd", lDGLBUIDAS, GLBDomainInfo.GetClientId(), pException)
                 If (lRetval = 0) AndAlso (lDGLBUIDAS IsNot Nothing) Then
                     lPosition = "1.2"
                     lDGLBUIDAS.Keys.Idx5.sgm00_OwnerDomainUid = pOwnerDomainUid
