@@ -30,8 +30,8 @@ Public Class DevicePrinter
 
     ''' <summary>
     ''' pDeviceType picks the transport: "SER" expects GLBSerialParameters and "TCP" expects
-    ''' GLBTCPParameters. Any other value sends nothing. No path assigns the result, so callers
-    ''' get 0, and errors come back only through pException.
+    ''' GLBTCPParameters. Any other value sends nothing and returns 0. Returns the write or send
+    ''' code; errors come back through pException and DeviceException.
     ''' </summary>
     Public Function Print(ByVal pDeviceParam As GLBTypeBase, ByVal pPrintValue As String, ByVal pDeviceType As String, ByRef pPrintResponse As String, ByRef pException As GLBExceptionBase) As Short
 
@@ -48,7 +48,7 @@ Public Class DevicePrinter
                 SerialDevice = New SerialDeviceClass()
                 SerialDevice.InitSerialPort(SerialParameters)
                 SerialDevice.SerialDeviceOpen(pException)
-                SerialDevice.SerialDeviceWrite(pPrintValue, pException)
+                Print = SerialDevice.SerialDeviceWrite(pPrintValue, pException)
                 SerialDevice.SerialDeviceClose(pException)
 
             Case "TCP"
@@ -57,9 +57,9 @@ Public Class DevicePrinter
                 TCPParameters = TryCast(pDeviceParam, GLBTCPParameters)
 
                 TCPDevice = New TCPDeviceClass(TCPParameters.IpAddress, TCPParameters.IpPort, pException)
-                ' pPrintResponse receives whatever TCPDevice_Sent returns as the device reply.
-                TCPDevice.TCPDevice_Sent(pPrintValue, pPrintResponse)
                 AddHandler TCPDevice.DeviceException, AddressOf DeviceExceptionOccured
+                ' pPrintResponse receives whatever TCPDevice_Sent returns as the device reply.
+                Print = TCPDevice.TCPDevice_Sent(pPrintValue, pPrintResponse)
 
         End Select
 

@@ -50,6 +50,10 @@ Public Class GLBDeviceCommunication
 
     End Sub
 
+    Private Sub SerialDevice_DataReceived(pReceivedData As String) Handles pvSerialDevice.SerialDeviceDataReceivedEvent
+        ReceivedData = pReceivedData
+    End Sub
+
 
     ''' <summary>
     ''' Wraps one SerialPort. HandlerType at open time decides how incoming bytes are framed into
@@ -191,7 +195,8 @@ Public Class GLBDeviceCommunication
 
         ''' <summary>
         ''' Returns 0 on success or -2 on failure, with an error event on failure. When the port is
-        ''' open, the caller is blocked for one second before the port is closed.
+        ''' open, the caller is blocked for one second before the port is closed; a fresh port with
+        ''' the same settings takes the closed one's place, so the device can be opened again.
         ''' </summary>
         Public Function SerialDeviceClose(ByRef pException As GLBExceptionBase) As Int16
             Dim xReturnCode As Int16
@@ -210,6 +215,8 @@ Public Class GLBDeviceCommunication
                     Threading.Thread.Sleep(1000)
                     SerialPort.Close()
                     SerialPort.Dispose()
+                    SerialPort = New SerialPort
+                    InitSerialPort(SerialDeviceParameters)
                 End If
             Catch ex As Exception
                 pException = New GLBExceptionBase(ex)
@@ -271,8 +278,9 @@ Public Class GLBDeviceCommunication
             RaiseEvent SerialDeviceDataReceivedEvent(wReceivedValue)
         End Sub
         ''' <summary>
-        ''' Reads byte by byte and drops every StartChar and EndChar. After EndChar the rest of the
-        ''' buffer is read and thrown away. Example: with "&lt;" and "&gt;", bytes "&lt;0123&gt;"
+        ''' Reads byte by byte and drops every StartChar and EndChar. Once a frame has begun it waits
+        ''' for its remaining bytes; a call that finds no bytes returns at once. After EndChar the
+        ''' rest of the buffer is thrown away. Example: with "&lt;" and "&gt;", bytes "&lt;0123&gt;"
         ''' give "0123".
         ''' </summary>
         Private Sub SerialDeviceDataReceiveFixed(sender As Object, e As SerialDataReceivedEventArgs)
@@ -280,11 +288,12 @@ Public Class GLBDeviceCommunication
             Dim vBtChar As Integer
             Dim vNoEndSigne As Boolean = True
 
-            While vNoEndSigne = (SerialPort.BytesToRead > 0)
+            While vNoEndSigne AndAlso (SerialPort.BytesToRead > 0 OrElse vBtChar <> 0)
                 vBtChar = SerialPort.ReadByte
                 If vBtChar <> Asc(StartChar) And vBtChar <> Asc(EndChar) Then vTextToFormNumber = vTextToFormNumber & Chr(vBtChar).ToString
-                If vBtChar = Asc(EndChar) Then vNoEndSigne = False : SerialPort.ReadExisting()
+                If vBtChar = Asc(EndChar) Then vNoEndSigne = False : SerialPort.DiscardInBuffer()
             End While
+            If vNoEndSigne Then Return
             Dim xValue As String = vTextToFormNumber
             RaiseEvent SerialDeviceDataReceivedEvent(xValue)
             If IsClosed Then
@@ -392,10 +401,13 @@ Public Class GLBDeviceCommunication
         End Function
 
         ''' <summary>
-        ''' Returns 0 on every path. Errors surface only through DeviceException. Characters outside
-        ''' ASCII are sent as "?".
+        ''' Returns 0, or -1 when the send fails; errors surface through DeviceException. Characters
+        ''' outside ASCII are sent as "?". pResponse gets what the device answers until it closes
+        ''' the connection or is silent for a second.
         ''' </summary>
         Public Function TCPDevice_Sent(pTCPString As String, ByRef pResponse As String) As Int16
+            TCPDevice_Sent = 0
+            pResponse = String.Empty
             Try
                 If TCPDevice_Connect() Then
                     Dim xNetworkStream As NetworkStream = TCPClient.GetStream
@@ -403,6 +415,18 @@ Public Class GLBDeviceCommunication
 
                         Dim sendBytes = Text.Encoding.ASCII.GetBytes(pTCPString)
                         xNetworkStream.Write(sendBytes, 0, sendBytes.Length)
+                        TCPClient.Client.Shutdown(SocketShutdown.Send)
+                        xNetworkStream.ReadTimeout = 1000
+                        Dim xBuffer(1023) As Byte
+                        Dim xCount As Integer = 1
+                        While xCount > 0
+                            Try
+                                xCount = xNetworkStream.Read(xBuffer, 0, xBuffer.Length)
+                            Catch ex As IO.IOException
+                                xCount = 0
+                            End Try
+                            pResponse &= Text.Encoding.ASCII.GetString(xBuffer, 0, xCount)
+                        End While
                     End If
                     ' Closing after each send makes the next call reconnect.
                     TCPClient.Close()
@@ -410,6 +434,7 @@ Public Class GLBDeviceCommunication
                 End If
 
             Catch ex As Exception
+                TCPDevice_Sent = -1
                 RaiseEvent DeviceException(Me, New GLBExceptionBase(ex))
             End Try
         End Function

@@ -10,16 +10,16 @@ Public Class GLBDeviceScanner
     End Sub
 
     ''' <summary>
-    ''' The port opens before Constructor attaches the forwarding handler. Values framed in that gap
-    ''' reach no listener.
+    ''' Constructor attaches the forwarding handler before the port opens, so no framed value is
+    ''' lost.
     ''' </summary>
     Public Sub New(pGLBSerialParameters As GLBSerialParameters, ByRef pException As GLBExceptionBase, Optional pOpenSerialDevice As Boolean = True)
         SerialDevice = New SerialDeviceClass
         SerialDevice.SerialDeviceParameters = pGLBSerialParameters
+        Constructor(pException)
         If pOpenSerialDevice Then
             SerialDevice.SerialDeviceOpen(pException)
         End If
-        Constructor(pException)
 
     End Sub
     Protected Sub Constructor(ByRef pException As GLBExceptionBase)

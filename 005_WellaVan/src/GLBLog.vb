@@ -184,7 +184,7 @@ Public Class GLBLog
             Return lvStr
         End Get
         Set(value As String)
-            NotifyPropertyChanged("ToolTip")
+            NotifyPropertyChanged("Tooltip")
         End Set
     End Property
 

@@ -106,7 +106,7 @@ Public Class GLBPbl
             Return Not pvCanSave
         End Get
         Set(ByVal value As Boolean)
-            If Not IsLoading Then pvCanSave = Not value Else pvCanSave = True
+            If Not IsLoading Then pvCanSave = Not value Else pvCanSave = False
             NotifyPropertyChanged("CanSave")
             NotifyPropertyChanged("CanNotSave")
         End Set

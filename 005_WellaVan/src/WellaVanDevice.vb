@@ -26,6 +26,8 @@ Namespace DEVICES
 
 #Region " PROPERTIES "
 
+        Public Property TCPParameters As GLBTCPParameters
+
 #End Region
 
 #Region " CONSTRUCTORS "
@@ -40,10 +42,19 @@ Namespace DEVICES
 #Region " PUBLIC METHODS "
 
         Public Overrides Sub Clear()
-            Throw New NotImplementedException()
+            TCPParameters = New GLBTCPParameters
         End Sub
 
+        ''' <summary>
+        ''' Sends the same frame as GLBDeviceRS232.WriteEANCode to TCPParameters' address. Returns -1
+        ''' when the device can't be reached or the send fails, otherwise 0.
+        ''' </summary>
         Public Function WriteEANCode(ByVal pEANCode As String) As Short
+            Dim lException As GLBExceptionBase = Nothing
+            Dim lResponse As String = String.Empty
+            Dim lTCPDevice As New GLBDeviceCommunication.TCPDeviceClass(TCPParameters.IpAddress, TCPParameters.IpPort, lException)
+            If lException IsNot Nothing Then Return -1
+            Return lTCPDevice.TCPDevice_Sent(ChrW(2) + "RS1307" + pEANCode + vbCrLf, lResponse)
         End Function
 
 #End Region
@@ -83,13 +94,13 @@ Namespace DEVICES
 #Region " PUBLIC METHODS "
 
         Public Overrides Sub Clear()
-            Throw New NotImplementedException()
         End Sub
 
         ''' <summary>
         ''' pParity 0-4 maps to None, Odd, Even, Mark and Space. For pStopBits, 1 means One, 2
         ''' means Two and 3 means OnePointFive. Values outside these keep the SerialPort
-        ''' defaults. Returns -1 with pException set on failure, otherwise 0.
+        ''' defaults. Returns -1 with pException set on failure, otherwise 0. The port is closed
+        ''' again before returning.
         ''' </summary>
         Public Function WriteEANCode(ByVal pPortName As String, ByVal pBaudRate As Integer, ByVal pParity As Integer, ByVal pDatabits As Integer,
                                      ByVal pStopBits As Integer, ByVal pEANCode As String, ByRef pException As GLBExceptionBase) As Short
@@ -164,6 +175,8 @@ Namespace DEVICES
                 pException = New GLBExceptionBase(ex)
                 pException.FriendlyCode = 0
                 WriteEANCode = -1
+            Finally
+                If pvSerialDevice IsNot Nothing Then pvSerialDevice.Close()
             End Try
 
         End Function

@@ -374,13 +374,13 @@ Namespace BASE
             fldDomainUid = String.Empty
             fldDummy200 = String.Empty
 
-            If logException.InnerException IsNot Nothing Then
-                fldExInner = logException.InnerException.Message.ToString
+            If pException.InnerException IsNot Nothing Then
+                fldExInner = pException.InnerException.Message.ToString
             Else
                 fldExInner = String.Empty
             End If
 
-            If pException.InnerException IsNot Nothing Then
+            If pException.Message IsNot Nothing Then
                 fldExMessage = pException.Message.ToString
             Else
                 fldExMessage = String.Empty
@@ -455,7 +455,7 @@ Namespace BASE
             ' Only the first inner exception's message is kept; deeper inner exceptions are not
             ' recorded.
             If pLogException.InnerException IsNot Nothing Then fldExInner = pLogException.InnerException.Message.ToString Else fldExInner = String.Empty
-            If pLogException.InnerException IsNot Nothing Then fldExMessage = pLogException.Message.ToString Else fldExMessage = String.Empty
+            If pLogException.Message IsNot Nothing Then fldExMessage = pLogException.Message.ToString Else fldExMessage = String.Empty
             If pLogException.Source IsNot Nothing Then fldExSource = pLogException.Source.ToString
             If pLogException.StackTrace IsNot Nothing Then fldExStackTrace = pLogException.StackTrace.ToString
             fldId = Nothing
