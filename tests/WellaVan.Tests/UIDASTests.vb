@@ -16,4 +16,17 @@ Public Class UIDASTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub CollectionSerializeThenDeserializeGivesBackEachItem()
+        Dim lColl As New TGLBUIDASCollBase
+        For Each lCd In {"A-1", "A-2"}
+            lColl.Add(New WellaVan.EXT.TGLBUIDASExt With {.fldSourcePointerCd = lCd, .fldUID = Guid.NewGuid()})
+        Next
+        Dim lBack As TGLBUIDASCollBase = New TGLBUIDASCollBase().Deserialize(lColl.Serialize())
+        Assert.Equal(2, lBack.Count)
+        For i = 0 To 1
+            Assert.Equal(lColl(i).Serialize(), lBack(i).Serialize())
+        Next
+    End Sub
+
 End Class
