@@ -54,7 +54,7 @@ Namespace TYPES
             Dim Encoding As New System.Text.UTF8Encoding
             Dim MemStream As New IO.MemoryStream
 
-            For Each Command In pCommandsCollObs
+            For Each Command As TBASScriptCommandType In pCommandsCollObs
                 ' GetCommandLine appends to its argument, so the line must start empty for each
                 ' command.
                 CommandLine = String.Empty
@@ -123,10 +123,11 @@ Namespace TYPES
                     Case "MSGBOX"
                         Dim CommandMessageBox = New TBASScriptCommandMessageBoxType
 
-                        CommandMessageBox.Parse(BASCommandParts)
                         ' Every command gets the same Variables instance, so variables declared on
-                        ' later lines are already in it when Run executes the command.
+                        ' later lines are already in it when Run executes the command. It is set
+                        ' before Parse, whose Fill looks up RESULTVARIABLE in it.
                         CommandMessageBox.Variables = Variables
+                        ParseCommand(CommandMessageBox, BASCommandParts)
 
                         Commands.Add(CommandMessageBox)
                     Case "VARIABLE"
@@ -139,7 +140,7 @@ Namespace TYPES
                     Case "DELETEFOLDER"
                         Dim CommandFolderDelete = New TBASScriptCommandDeleteFolderType
 
-                        CommandFolderDelete.Parse(BASCommandParts)
+                        ParseCommand(CommandFolderDelete, BASCommandParts)
                         CommandFolderDelete.Variables = Variables
 
                         Commands.Add(CommandFolderDelete)
@@ -147,7 +148,7 @@ Namespace TYPES
                     Case "COPY"
                         Dim CommandCopy = New TBASScriptCommandCopyType
 
-                        CommandCopy.Parse(BASCommandParts)
+                        ParseCommand(CommandCopy, BASCommandParts)
                         CommandCopy.Variables = Variables
 
                         Commands.Add(CommandCopy)
@@ -155,7 +156,7 @@ Namespace TYPES
                     Case "CREATEFILE"
                         Dim CommandFile = New TBASScriptCommandCreateFile
 
-                        CommandFile.Parse(BASCommandParts)
+                        ParseCommand(CommandFile, BASCommandParts)
                         CommandFile.Variables = Variables
 
                         Commands.Add(CommandFile)
@@ -163,7 +164,7 @@ Namespace TYPES
                     Case "ZIPFOLDER"
                         Dim CommandZipFolder = New TBASScriptCommandZipFolder
 
-                        CommandZipFolder.Parse(BASCommandParts)
+                        ParseCommand(CommandZipFolder, BASCommandParts)
                         CommandZipFolder.Variables = Variables
 
                         Commands.Add(CommandZipFolder)
@@ -179,6 +180,20 @@ Namespace TYPES
             IsLoaded = True
 
             Return Response
+        End Function
+
+        ''' <summary>
+        ''' Parses one command while its parse events are handed on through this script's events.
+        ''' </summary>
+        Private Function ParseCommand(pCommand As TBASScriptCommandType, pParts As String()) As WellaVan.GLBReturnCode
+            AddHandler pCommand.CommandParseStart, AddressOf OnCommandParseStart
+            AddHandler pCommand.CommandParseFinished, AddressOf OnCommandParseFinished
+            Try
+                Return pCommand.Parse(pParts)
+            Finally
+                RemoveHandler pCommand.CommandParseStart, AddressOf OnCommandParseStart
+                RemoveHandler pCommand.CommandParseFinished, AddressOf OnCommandParseFinished
+            End Try
         End Function
 
         Public Function Run() As WellaVan.GLBReturnCode
@@ -205,7 +220,7 @@ Namespace TYPES
 
                 ' Every command runs whatever the earlier results were. The code reported and
                 ' returned is the last command's, or the default one when there are no commands.
-                For Each Command In Commands
+                For Each Command As TBASScriptCommandType In Commands
                     ' Handlers are attached only while this command runs, so its events are
                     ' forwarded through this script's events.
                     AddHandler Command.CommandExecuteStart, AddressOf OnCommandExecuteStart
