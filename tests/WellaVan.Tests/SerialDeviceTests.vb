@@ -18,9 +18,9 @@ Public Class SerialDeviceTests
         Using lPty As New PtyPair
             Dim lException As GLBExceptionBase = Nothing
             Dim lValues As New BlockingCollection(Of String)
-            Dim lScanner As New GLBDeviceScanner(Parameters(lPty.PortA, pMode), lException, False)
+            Dim lScanner As New GLBDeviceScanner(Parameters(lPty.PortA, pMode), lException)
+            Assert.Null(lException)
             AddHandler lScanner.DataReceivedEvent, Sub(pData) lValues.Add(pData)
-            Assert.Equal(0S, lScanner.SerialDevice.SerialDeviceOpen(lException))
             For Each lRound In {1, 2}
                 lPty.Write(pFrame)
                 PtyPair.RaiseDataReceived(lScanner.SerialDevice.SerialPort)
