@@ -31,11 +31,10 @@ Public Class GLBAction
     End Sub
     Public Sub New(pText As String, pActionCd As String)
         Dim GLBExceptionObj As GLBExceptionBase = Nothing
-        ' Text and ActionCd are set before Constructor is called, so it runs with them already in
-        ' place.
+        ' Constructor clears the record, so Text and ActionCd are set after it.
+        Constructor(GLBExceptionObj)
         Me.Text = pText
         Me.ActionCd = pActionCd
-        Constructor(GLBExceptionObj)
     End Sub
     Public Overrides Sub Clear()
         Text = String.Empty
