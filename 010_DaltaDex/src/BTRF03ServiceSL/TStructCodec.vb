@@ -97,6 +97,7 @@ Namespace Global.BTRF03ServiceSL
                 DirectCast(lValue, TBase).Read(pTProtocol)
                 Return lValue
             End If
+            Dim lStructValue As ValueType = TryCast(lValue, ValueType)
             Dim lMembers As List(Of MemberInfo) = GetMembers(pType)
             pTProtocol.IncrementRecursionDepth()
             Try
@@ -107,8 +108,15 @@ Namespace Global.BTRF03ServiceSL
                     Dim lMember As MemberInfo = If(lField.ID >= 1 AndAlso lField.ID <= lMembers.Count, lMembers(lField.ID - 1), Nothing)
                     If lMember IsNot Nothing AndAlso GetTType(GetMemberType(lMember)) = lField.Type Then
                         Dim lItem As Object = ReadValue(pTProtocol, GetMemberType(lMember))
-                        If TypeOf lMember Is FieldInfo Then
-                            DirectCast(lMember, FieldInfo).SetValue(lValue, lItem)
+                        Dim lFieldInfo As FieldInfo = TryCast(lMember, FieldInfo)
+                        ' A structure is set through lStructValue: passing it as Object would hand
+                        ' SetValue a copy of the box.
+                        If lStructValue IsNot Nothing AndAlso lFieldInfo IsNot Nothing Then
+                            lFieldInfo.SetValue(lStructValue, lItem)
+                        ElseIf lStructValue IsNot Nothing Then
+                            DirectCast(lMember, PropertyInfo).SetValue(lStructValue, lItem, Nothing)
+                        ElseIf lFieldInfo IsNot Nothing Then
+                            lFieldInfo.SetValue(lValue, lItem)
                         Else
                             DirectCast(lMember, PropertyInfo).SetValue(lValue, lItem, Nothing)
                         End If
@@ -121,7 +129,7 @@ Namespace Global.BTRF03ServiceSL
             Finally
                 pTProtocol.DecrementRecursionDepth()
             End Try
-            Return lValue
+            Return If(lStructValue, lValue)
         End Function
 
         Public Shared Sub WriteValue(ByVal pTProtocol As TProtocol, ByVal pValue As Object, ByVal pType As Type)
