@@ -11,11 +11,17 @@ Imports WellaVan.STRUCT
 Namespace Global.PriceServer
 
     ''' <summary>
-    ''' What the server knows: companies and stock per article (also read from data.xml).
+    ''' What the server knows: companies, stock per article, rights, sales category, currency,
+    ''' brands and news (read from data.xml).
     ''' </summary>
     Public Class TServerData
         Public Property Companies As New List(Of TRELCOMPAStruct)
         Public Property Stock As New List(Of TStockEntry)
+        Public Property Rights As New List(Of Int16)
+        Public Property CategoryId As Int64
+        Public Property Currency As String = String.Empty
+        Public Property Brands As New List(Of LyREL00T.TARTTRANSStruct)
+        Public Property News As String = String.Empty
     End Class
 
     Public Class TStockEntry
@@ -54,6 +60,34 @@ Namespace Global.PriceServer
             If lTRELCOMPAStruct Is Nothing Then Return New TRELCOMPAStruct With {.TGLBReturn = Answer(1, "Unknown RELUid " & pRELUid)}
             lTRELCOMPAStruct.TGLBReturn = Answer(0, String.Empty)
             Return lTRELCOMPAStruct
+        End Function
+
+        Public Function REL00_GetWiuseRightsByRELUID_V0(ByVal pRELUid As String, ByVal pRELPointer As String) As List(Of Int16)
+            Return Data.Rights
+        End Function
+
+        Public Function GetWiuseCategoryIdByRELPointer(ByVal pRELUid As String, ByVal pPointerTable As String, ByVal pPointerCd As String, ByVal pPointerId As Int64) As Int64
+            Return Data.CategoryId
+        End Function
+
+        Public Function INV00_GetCustomerCurrencyByRELUid_V0(ByVal pRELUid As String) As String
+            Return Data.Currency
+        End Function
+
+        Public Function GetWiuseBrandCollByRELPointer(ByVal pRELUid As String, ByVal pRELPointer As String) As LyREL00T.TARTTRANSStructColl
+            Return New LyREL00T.TARTTRANSStructColl With {.TGLBReturn = Answer(0, String.Empty), .TARTTRANSStructColl_ = Data.Brands}
+        End Function
+
+        Public Function GetChildrenByRelPointer(ByVal pRELUid As String, ByVal pPointerTable As String, ByVal pPointerCd As String, ByVal pPointerId As Int64) As TRELRelationInfoStructColl
+            Return New TRELRelationInfoStructColl With {.TGLBReturn = Answer(0, String.Empty), .TRELRelationInfoStructColl_ = New List(Of TRELRelationInfoStruct)}
+        End Function
+
+        Public Function WIU00_GetNews(ByVal pRELUid As String, ByVal pLanguage As String) As String
+            Return Data.News
+        End Function
+
+        Public Function WIU00_SetCurrentWiuseVersionForRELCompa(ByVal pRELUid As String, ByVal pVersion As String) As TGLBReturnStruct
+            Return Answer(0, String.Empty)
         End Function
 
         Public Function WMS01_GetStockInformationByArticleName_V3(ByVal pRELUid As String, ByVal pArticleName As String) As TWMSStockInformationStruct_V2
@@ -100,6 +134,13 @@ Namespace Global.PriceServer
                     .FldQuantityOrdered = lLine.Quantity, .FldGrossPrice = lLine.EndCustomerGrossPrice, .FldCalcPrice = lLine.CustomerPurchasePrice}})
             Next
             Return lTORDORDERInfoStructExt
+        End Function
+
+        Public Function ORD00_GetOrderLineStatusForCustomer(ByVal pRELUid As String, ByVal pSalesCategoryId As Int64, ByVal pOrderId As Int64, ByVal pOrderLineId As Int64) As TORDORDEDCustomerStatusStruct
+            Dim lLine As TORDORDEDStructExt = ORD00_GetCompleteOrderAndDetailInformation(pRELUid, pSalesCategoryId, pOrderId).TORDORDEDCollStruct?.FirstOrDefault(Function(lItem) lItem.TORDORDEDStruct.FldOrderLine = pOrderLineId)
+            If lLine Is Nothing Then Return New TORDORDEDCustomerStatusStruct With {.TGLBReturn = Answer(1, "Unknown order line " & pOrderLineId)}
+            ' Nothing is shipped by a stand-in: the whole quantity stays in handling.
+            Return New TORDORDEDCustomerStatusStruct With {.TGLBReturn = Answer(0, String.Empty), .TORDORDEDStruct = lLine.TORDORDEDStruct, .QuantityInHandling = lLine.TORDORDEDStruct.FldQuantityOrdered}
         End Function
 
         Public Function INV00_GetPricelistEnpointCollByRELUid_V0(ByVal pRELUid As String) As TINVPricelistEndpointCollStruct

@@ -163,7 +163,7 @@ Public Class ServerLinkTests
     <Fact>
     Public Sub CallTheServerDoesNotServeRaisesItsException()
         Using lClient = mFixture.NewClient()
-            Assert.Throws(Of TApplicationException)(Sub() lClient.GetWiuseCategoryIdByRELPointer("REL1", "RELCOMPA", "CompaId", 1))
+            Assert.Throws(Of TApplicationException)(Sub() lClient.GetImageFromUri("REL1", "http://127.0.0.1/a.png"))
         End Using
     End Sub
 
