@@ -39,14 +39,20 @@ Namespace Global.PriceServer
                 Catch ex As Exception When Not mHttpListener.IsListening
                     Exit Do
                 End Try
-                Using lRequest As New MemoryStream
-                    lContext.Request.InputStream.CopyTo(lRequest)
-                    Dim lAnswer() As Byte = Serve(lRequest.ToArray)
-                    lContext.Response.ContentType = "application/x-thrift"
-                    lContext.Response.ContentLength64 = lAnswer.Length
-                    lContext.Response.OutputStream.Write(lAnswer, 0, lAnswer.Length)
+                Try
+                    Using lRequest As New MemoryStream
+                        lContext.Request.InputStream.CopyTo(lRequest)
+                        Dim lAnswer() As Byte = Serve(lRequest.ToArray)
+                        lContext.Response.ContentType = "application/x-thrift"
+                        lContext.Response.ContentLength64 = lAnswer.Length
+                        lContext.Response.OutputStream.Write(lAnswer, 0, lAnswer.Length)
+                    End Using
+                Catch ex As Exception
+                    ' A request that is no Thrift message gets an HTTP error, and the server goes on.
+                    lContext.Response.StatusCode = 500
+                Finally
                     lContext.Response.Close()
-                End Using
+                End Try
             Loop
         End Sub
 
