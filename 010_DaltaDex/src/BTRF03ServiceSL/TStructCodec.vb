@@ -11,7 +11,7 @@ Namespace Global.BTRF03ServiceSL
     ''' Read/Write of each struct (the IDL is not in the code base). A record's public fields, then
     ''' its public read/write properties, are its Thrift fields 1, 2, 3... in declaration order;
     ''' a field that is Nothing is left out, as an unset optional field. Date goes as I64
-    ''' (Date.ToBinary), Decimal, Guid and Version as text, Byte() as binary, arrays and lists as
+    ''' (Date.ToBinary), Decimal and Guid as text, Byte() as binary, arrays and lists as
     ''' list, dictionaries as map, enums as I32. A type that is a TBase writes and reads itself.
     ''' </summary>
     Public NotInheritable Class TStructCodec
@@ -27,7 +27,7 @@ Namespace Global.BTRF03ServiceSL
             If pType Is GetType(Int64) OrElse pType Is GetType(Date) Then Return TType.I64
             If pType Is GetType(Double) OrElse pType Is GetType(Single) Then Return TType.Double
             If pType Is GetType(String) OrElse pType Is GetType(Byte()) OrElse pType Is GetType(Decimal) OrElse
-               pType Is GetType(Guid) OrElse pType Is GetType(Version) Then Return TType.String
+               pType Is GetType(Guid) Then Return TType.String
             If GetType(IDictionary).IsAssignableFrom(pType) Then Return TType.Map
             If GetType(IList).IsAssignableFrom(pType) Then Return TType.List
             Return TType.Struct
@@ -165,7 +165,7 @@ Namespace Global.BTRF03ServiceSL
                     Next
                     pTProtocol.WriteListEnd()
                 Case TType.Map
-                    Dim lArguments() As Type = If(pType.IsGenericType, pType.GetGenericArguments, {GetType(String), GetType(String)})
+                    Dim lArguments() As Type = pType.GetGenericArguments
                     Dim lMap As IDictionary = If(DirectCast(pValue, IDictionary), New Hashtable)
                     pTProtocol.WriteMapBegin(New TMap(GetTType(lArguments(0)), GetTType(lArguments(1)), lMap.Count))
                     For Each lEntry As DictionaryEntry In lMap
@@ -205,7 +205,6 @@ Namespace Global.BTRF03ServiceSL
                     Dim lText As String = pTProtocol.ReadString()
                     If pType Is GetType(Decimal) Then Return Decimal.Parse(lText, CultureInfo.InvariantCulture)
                     If pType Is GetType(Guid) Then Return Guid.Parse(lText)
-                    If pType Is GetType(Version) Then Return Version.Parse(lText)
                     Return lText
                 Case TType.List
                     Dim lElementType As Type = GetElementType(pType)
