@@ -30,6 +30,11 @@ Public Class DomainRegistryTests
         Dim lColl As New GLBDomaiColl
         Assert.Equal(0, BGLBDomai.GetGLBDomaiCollByDomainType("M", lColl, lException))
         Assert.Single(lColl)
+        Dim lExists As Boolean
+        Assert.Equal(0, BGLBDomai.DoesDomainExist(cUid.ToLower, lExists, lException))
+        Assert.True(lExists)
+        Assert.Equal(0, BGLBDomai.DoesDomainExist(Guid.Empty.ToString("B"), lExists, lException))
+        Assert.False(lExists)
     End Sub
 
     <Fact>
