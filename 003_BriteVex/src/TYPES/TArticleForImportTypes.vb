@@ -115,7 +115,7 @@ Public Class ArticleForImport
         End Get
         Set(ByVal value As Decimal)
             pvDiscountPerc = value
-            NotifyPropertyChanged("fldDiscountPerc")
+            NotifyPropertyChanged()
         End Set
     End Property
     Private pvDiscountGroup As String
@@ -189,16 +189,13 @@ Public Class ArticleForImport
         End Set
     End Property
     Private pvRepla As String
-    ''' <summary>
-    ''' The change is raised under the name "fldRepla", not this property's name.
-    ''' </summary>
     Public Overridable Property fldReplacement() As String
         Get
             Return pvRepla
         End Get
         Set(ByVal value As String)
             pvRepla = value
-            NotifyPropertyChanged("fldRepla")
+            NotifyPropertyChanged()
         End Set
     End Property
 
