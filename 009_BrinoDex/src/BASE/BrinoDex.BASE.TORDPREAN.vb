@@ -414,7 +414,6 @@ Namespace BASE
 
         Public Sub FillStructThrift(ByRef pTORDPREANStruct As Object)
 
-            pTORDPREANStruct = New Object
 
             pTORDPREANStruct.fldState = fldState
             pTORDPREANStruct.fldBrand = fldBrand

@@ -156,7 +156,6 @@ Public Class TORDARCHLBase
         fldDummy10 = pTORDARCHLStruct.fldDummy10
     End Sub
     Public Sub FillStructThrift(ByRef pTORDARCHLStruct As Object)
-        pTORDARCHLStruct = New Object
         pTORDARCHLStruct.fldTBL_ORDORDTY = Me.fldTBL_ORDORDTY
         pTORDARCHLStruct.fldCategoryId = Me.fldCategoryId
         pTORDARCHLStruct.fldMinOrderId = Me.fldMinOrderId

@@ -169,7 +169,6 @@ Inherits WellaVan.GLBTypeBase
 
 
     Public Sub FillStructThrift(ByRef pTORDARCHVStruct As Object)
-        pTORDARCHVStruct = New Object
         pTORDARCHVStruct.fldCategoryId = Me.fldCategoryId
         pTORDARCHVStruct.fldOrderId = Me.fldOrderId
         pTORDARCHVStruct.fldYear = Me.fldYear

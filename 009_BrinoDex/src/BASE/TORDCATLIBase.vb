@@ -244,7 +244,6 @@ Inherits WellaVan.GLBTypeBase
 
 
     Public Sub FillStructThrift(ByRef pTORDCATLIStruct As Object)
-        pTORDCATLIStruct = New Object
         pTORDCATLIStruct.fldTBL_ORDCATEG00 = Me.fldTBL_ORDCATEG00
         pTORDCATLIStruct.fldTBL_ARTCATEG00 = Me.fldTBL_ARTCATEG00
         pTORDCATLIStruct.fldTBL_RELCATEG00_CLI = Me.fldTBL_RELCATEG00_CLI

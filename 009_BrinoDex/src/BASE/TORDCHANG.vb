@@ -199,7 +199,6 @@ Namespace BASE
         End Sub
         '=========================
         Public Sub FillStructThrift(ByRef pTORDCHANGStruct As Object)
-            pTORDCHANGStruct = New Object()
             pTORDCHANGStruct.fldCategoryId = fldCategoryId
             pTORDCHANGStruct.fldOrderId = fldOrderId
             pTORDCHANGStruct.fldOrderLine = fldOrderLine

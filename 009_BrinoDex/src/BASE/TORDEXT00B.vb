@@ -325,7 +325,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTORDTGEVOStruct As Object)
-            pTORDTGEVOStruct = New Object
             pTORDTGEVOStruct.fldBrand = Me.fldBrand
             pTORDTGEVOStruct.fldPointerTable = Me.fldPointerTable
             pTORDTGEVOStruct.fldPointerCd = Me.fldPointerCd
@@ -617,7 +616,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTORDTGSGRStruct As Object)
-            pTORDTGSGRStruct = New Object
             pTORDTGSGRStruct.fldId = Me.fldId
             pTORDTGSGRStruct.fldPointerTable = Me.fldPointerTable
             pTORDTGSGRStruct.fldPointerCd = Me.fldPointerCd

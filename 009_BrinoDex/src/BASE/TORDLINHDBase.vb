@@ -245,7 +245,6 @@ Public Class TORDLINHDBase
     End Sub
 
     Public Sub FillStructThrift(ByRef pTORDLINHDStruct As Object)
-        pTORDLINHDStruct = New Object
         pTORDLINHDStruct.fldCategoryId = fldCategoryId
         pTORDLINHDStruct.fldOrderId = fldOrderId
         pTORDLINHDStruct.fldOrderLine = fldOrderLine

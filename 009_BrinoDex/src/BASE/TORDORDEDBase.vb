@@ -473,7 +473,6 @@ Public Class TORDORDEDBase : Inherits GLBTypeBase
     End Sub
 
     Public Sub FillStructThrift(ByRef pTORDORDEDStruct As Object)
-        pTORDORDEDStruct = New Object
         pTORDORDEDStruct.fldCategoryId = Me.fldCategoryId
         pTORDORDEDStruct.fldOrderId = Me.fldOrderId
         pTORDORDEDStruct.fldOrderLine = Me.fldOrderLine

@@ -180,7 +180,6 @@ Public Class TORDPREASBase
 
     Public Sub FillStructThrift(ByRef pTORDPREASStruct As Object)
 
-        pTORDPREASStruct = New Object()
 
         pTORDPREASStruct.fldBrand = fldBrand
         pTORDPREASStruct.fldSupplPointerTable = fldSupplPointerTable

@@ -158,7 +158,6 @@ Public Class TORDPURLGBase : Inherits WellaVan.GLBTypeBase
   Me.fldDUMMY_100 = pTORDPURLGStruct.fldDUMMY_100
  End Sub
  Public Sub FillStructThrift(ByRef pTORDPURLGStruct As Object)
-  pTORDPURLGStruct = New Object
   pTORDPURLGStruct.fldPurchOrderCategoryId = Me.fldPurchOrderCategoryId
   pTORDPURLGStruct.fldPurchOrderId = Me.fldPurchOrderId
   pTORDPURLGStruct.fldPurchOrderLine = Me.fldPurchOrderLine

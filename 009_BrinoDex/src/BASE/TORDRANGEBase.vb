@@ -110,7 +110,6 @@ Public Class TORDRANGEBase : Inherits WellaVan.GLBTypeBase
   Me.fldDummy20 = pTORDRANGEStruct.fldDummy20
  End Sub
  Public Sub FillStructThrift(ByRef pTORDRANGEStruct As Object)
-  pTORDRANGEStruct = New Object
   pTORDRANGEStruct.fldTBL_ORDORDTY = Me.fldTBL_ORDORDTY
   pTORDRANGEStruct.fldStatus = Me.fldStatus
   pTORDRANGEStruct.fldMinOrderNr = Me.fldMinOrderNr

@@ -231,7 +231,6 @@ Namespace BASE
 		''' </summary>
 		Public Sub FillStructThrift(ByRef pTORDREPLYStruct As Object)
 			
-			pTORDREPLYStruct = New Object
 			pTORDREPLYStruct.fldCategoryId = fldCategoryId
 			pTORDREPLYStruct.fldOrderId = fldOrderId
 			pTORDREPLYStruct.fldReplyState = fldReplyState

@@ -293,7 +293,6 @@ Namespace BASE
 		''' </summary>
 		Public Sub FillStructThrift(ByRef pTORDSAPULStruct As Object)
 			
-			pTORDSAPULStruct = New Object
 			pTORDSAPULStruct.fldState = fldState
 			pTORDSAPULStruct.fldOrderCategoryId = fldOrderCategoryId
 			pTORDSAPULStruct.fldOrderId = fldOrderId

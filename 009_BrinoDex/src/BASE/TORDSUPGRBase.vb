@@ -229,7 +229,6 @@ Namespace BASE
 
         Public Sub FillStructThrift(ByRef pTORDSUPGRStruct As Object)
 
-            pTORDSUPGRStruct = New Object
             With pTORDSUPGRStruct
                 .fldBrand = Me.fldBrand
                 .fldSupplPointerTable1 = Me.fldSupplPointerTable1

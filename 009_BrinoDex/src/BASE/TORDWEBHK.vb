@@ -246,7 +246,6 @@ Public Class TORDWEBHKBase
     End Sub
 
     Public Sub FillStructThrift(ByRef pTORDWEBHKStruct As Object)
-        pTORDWEBHKStruct = New Object
         pTORDWEBHKStruct.fldCategoryId = Me.fldCategoryId
         pTORDWEBHKStruct.fldOrderId = Me.fldOrderId
         pTORDWEBHKStruct.fldExternalSupplierCd = Me.fldExternalSupplierCd

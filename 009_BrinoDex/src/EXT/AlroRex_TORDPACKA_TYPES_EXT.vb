@@ -120,7 +120,6 @@ Partial Public Class TORDPACKAExt
         Me.fldDummy_50 = pTORDPACKAStruct.fldDummy_50  '87 'As String '51 Dummy_50
     End Sub
     Public Sub FillStructThrift(ByRef pTORDPACKAStruct As Object)
-        pTORDPACKAStruct = New Object
         pTORDPACKAStruct.fldState = Me.fldState  '0 'As Short '2 Record State
         pTORDPACKAStruct.fldCategoryId = Me.fldCategoryId  '4 'As Int32 '6 Id of the Category
         pTORDPACKAStruct.fldOrderId = Me.fldOrderId  '10 'As Int64 '14 Order Id
@@ -186,7 +185,6 @@ Partial Public Class TORDPACKAExt
         Me.fldDummy_50 = pTORDPACKAStruct.fldDummy_50  '87 'As String '51 Dummy_50
     End Sub
     Public Sub FillStructThrift_V1(ByRef pTORDPACKAStruct As Object)
-        pTORDPACKAStruct = New Object
         pTORDPACKAStruct.fldId = Me.fldId  '0 'As Int64 '0 unique id (on client + table / or combination of values)
         pTORDPACKAStruct.fldState = Me.fldState  '8 'As Short '2 Record State
         pTORDPACKAStruct.fldCategoryId = Me.fldCategoryId  '10 'As Int32 '6 Id of the Category

@@ -93,7 +93,6 @@ Public Class TORDCATLIExt
 
     <Obsolete("There is a newer version of FillStructThrift method available use FillStructThrift_V1 instead")>
     Public Sub FillStructThrift(ByRef pTORDCATLIStruct As Object)
-        pTORDCATLIStruct = New Object
         With pTORDCATLIStruct
             .fldTBL_ORDCATEG00 = fldTBL_ORDCATEG00
             .fldTBL_ARTCATEG00 = fldTBL_ARTCATEG00
@@ -154,7 +153,6 @@ Public Class TORDCATLIExt
     End Sub
     
     Public Sub FillStructThrift_V1(ByRef pTORDCATLIStruct As Object)
-        pTORDCATLIStruct = New Object
         With pTORDCATLIStruct
             .fldTBL_ORDCATEG00 = fldTBL_ORDCATEG00
             .fldTBL_ARTCATEG00 = fldTBL_ARTCATEG00

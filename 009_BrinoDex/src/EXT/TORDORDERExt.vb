@@ -215,11 +215,9 @@ Namespace EXT
                 If value Then
                     fldFlagSet1 = fldFlagSet1 Or 1
                 Else
-                    ' The clear masks span only the low eight bits: &HFE is 254, so clearing one
-                    ' flag also zeroes any bit from 256 upward. Flags in fldFlagSet1 must stay
-                    ' within 1 to 128 for these setters to leave the others intact. For example,
-                    ' 13 (stock, prepayment, special purchase) And 254 gives 12.
-                    fldFlagSet1 = fldFlagSet1 And &HFE
+                    ' Clearing one flag leaves every other bit as it is. For example, 13 (stock,
+                    ' prepayment, special purchase) gives 12.
+                    fldFlagSet1 = fldFlagSet1 And Not 1
                 End If
 
                 NotifyPropertyChanged("IsStockOrder")
@@ -235,7 +233,7 @@ Namespace EXT
                 If value Then
                     fldFlagSet1 = fldFlagSet1 Or 8
                 Else
-                    fldFlagSet1 = fldFlagSet1 And &HF7
+                    fldFlagSet1 = fldFlagSet1 And Not 8
                 End If
 
                 NotifyPropertyChanged("IsSpecialPurchaseHandling")
@@ -251,7 +249,7 @@ Namespace EXT
                 If value Then
                     fldFlagSet1 = fldFlagSet1 Or 16
                 Else
-                    fldFlagSet1 = fldFlagSet1 And &HEF
+                    fldFlagSet1 = fldFlagSet1 And Not 16
                 End If
 
                 NotifyPropertyChanged("PriceCalcBasedOnSupplier")
@@ -267,7 +265,7 @@ Namespace EXT
                 If value Then
                     fldFlagSet1 = fldFlagSet1 Or 2
                 Else
-                    fldFlagSet1 = fldFlagSet1 And &HFD
+                    fldFlagSet1 = fldFlagSet1 And Not 2
                 End If
                 NotifyPropertyChanged("IsPublished")
             End Set
@@ -282,7 +280,7 @@ Namespace EXT
                 If value Then
                     fldFlagSet1 = fldFlagSet1 Or 4
                 Else
-                    fldFlagSet1 = fldFlagSet1 And &HFB
+                    fldFlagSet1 = fldFlagSet1 And Not 4
                 End If
                 NotifyPropertyChanged("IsPrePayment")
             End Set
@@ -529,11 +527,9 @@ Namespace EXT
 
 
         ''' <summary>
-        ''' The parameter is ByRef because the caller's reference is replaced with the newly created
-        ''' object. Whatever the caller passed in is discarded.
+        ''' Fills the Thrift struct the caller hands in.
         ''' </summary>
         Public Sub FillStructThrift(ByRef pTORDORDERStruct As Object)
-            pTORDORDERStruct = New Object()
             pTORDORDERStruct.fldCategoryId = Me.fldCategoryId
             pTORDORDERStruct.fldOrderId = Me.fldOrderId
             pTORDORDERStruct.fldOriginalOrderId = Me.fldOriginalOrderId
@@ -656,7 +652,6 @@ Namespace EXT
 
 
         Public Sub FillStructThrift_V1(ByRef pTORDORDERStruct As Object)
-            pTORDORDERStruct = New Object()
             pTORDORDERStruct.fldCategoryId = Me.fldCategoryId
             pTORDORDERStruct.fldOrderId = Me.fldOrderId
             pTORDORDERStruct.fldOriginalOrderId = Me.fldOriginalOrderId

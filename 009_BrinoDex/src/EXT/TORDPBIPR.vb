@@ -63,9 +63,6 @@ Namespace EXT
         ''' time. A misspelt name still compiles.
         ''' </summary>
         Public Sub FillStructThrift(ByRef pTORDPBIPRStruct As Object)
-            ' The ByRef argument is replaced by a new instance, so whatever the caller passed in
-            ' is discarded.
-            pTORDPBIPRStruct = New Object
             pTORDPBIPRStruct.fldCreatedDt = fldCreatedDt
             pTORDPBIPRStruct.fldCategoryId = fldCategoryId
             pTORDPBIPRStruct.fldOrderId = fldOrderId
@@ -131,7 +128,6 @@ Namespace EXT
         ''' own name.
         ''' </summary>
         Public Sub FillStructThrift_V1(ByRef pTORDPBIPRStruct As Object)
-            pTORDPBIPRStruct = New Object
             pTORDPBIPRStruct.fldCreatedDt = fldCreatedDt
             pTORDPBIPRStruct.fldCategoryId = fldCategoryId
             pTORDPBIPRStruct.fldOrderId = fldOrderId

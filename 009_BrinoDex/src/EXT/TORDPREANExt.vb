@@ -149,11 +149,10 @@ Namespace EXT
         End Sub
 
         ''' <summary>
-        ''' The caller's variable is replaced because it is passed ByRef. Members are assigned by
+        ''' Fills the struct the caller passed. Members are assigned by
         ''' late binding, which needs Option Strict Off.
         ''' </summary>
         Public Sub FillStructThrift(ByRef pTORDPREANStruct As Object)
-            pTORDPREANStruct = New Object
             pTORDPREANStruct.fldState = Me.fldState
             pTORDPREANStruct.fldBrand = Me.fldBrand
             pTORDPREANStruct.fldPurchOrderCategoryId = Me.fldPurchOrderCategoryId
@@ -251,11 +250,10 @@ Namespace EXT
         End Sub
 
         ''' <summary>
-        ''' The caller's variable is replaced because it is passed ByRef. Members are assigned by
+        ''' Fills the struct the caller passed. Members are assigned by
         ''' late binding, and fldFlagSet1 is included as in FillStruct_V1.
         ''' </summary>
         Public Sub FillStructThrift_V1(ByRef pTORDPREANStruct As Object)
-            pTORDPREANStruct = New Object
             pTORDPREANStruct.fldState = Me.fldState
             pTORDPREANStruct.fldBrand = Me.fldBrand
             pTORDPREANStruct.fldPurchOrderCategoryId = Me.fldPurchOrderCategoryId

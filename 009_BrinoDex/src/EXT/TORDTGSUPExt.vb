@@ -196,11 +196,10 @@ Namespace EXT
 
 
         ''' <summary>
-        ''' Whatever the caller passed is replaced by a new object. Its members are then set by late
+        ''' Fills the struct the caller passed. Its members are set by late
         ''' binding, so the names are resolved only at run time.
         ''' </summary>
         Public Sub FillStructThrift(ByRef pTORDTGSUPStruct As Object)
-            pTORDTGSUPStruct = New Object
             pTORDTGSUPStruct.fldBrand = fldBrand
             pTORDTGSUPStruct.fldPointerTable = fldPointerTable
             pTORDTGSUPStruct.fldPointerCd = fldPointerCd
@@ -284,7 +283,6 @@ Namespace EXT
         ''' Same late-bound contract as FillStructThrift, using the version 1 member names.
         ''' </summary>
         Public Sub FillStructThrift_V1(ByRef pTORDTGSUPStruct As Object)
-            pTORDTGSUPStruct = New Object
             pTORDTGSUPStruct.fldBrand = fldBrand
             pTORDTGSUPStruct.fldPointerTable = fldPointerTable
             pTORDTGSUPStruct.fldPointerCd = fldPointerCd
@@ -367,7 +365,6 @@ Namespace EXT
         ''' Same late-bound contract as FillStructThrift, using the version 2 member names.
         ''' </summary>
         Public Sub FillStructThrift_V2(ByRef pTORDTGSUPStruct As Object)
-            pTORDTGSUPStruct = New Object
             pTORDTGSUPStruct.fldBrand = fldBrand
             pTORDTGSUPStruct.fldPointerTable = fldPointerTable
             pTORDTGSUPStruct.fldPointerCd = fldPointerCd

@@ -3,6 +3,8 @@
 Imports BriteVex.ENUMS
 Imports MibeVan.COMMON
 Imports BrinoDex.ENUMS
+' BriteVex and LyPAR_TYPES declare an EnumHelper too; this part's own is meant.
+Imports EnumHelper = BrinoDex.ENUMS.EnumHelper
 Imports BrinoDex.ENUMS.PAR.ORD
 Imports LyPAR_TYPES.ENUMS
 Imports LyPAR_TYPES.TYPES.ADMINISTRATION

@@ -1449,6 +1449,57 @@ Public Class TORDParameterDescriptionType
         _ParInfo.Value = String.Empty
         _ParInfo.DefaultValue = String.Empty
         MyBase.AddParameterInfo(_ParInfo.KeyUid, _ParInfo)
+
+        _ParInfo = New MNMParameterInfoType
+        _ParInfo.ParameterCd = CD.TCDParam.pORD_EMAILPASSWORD
+        _ParInfo.ParameterType = TMNMParameterTypeEnum.eMNMGeneral
+        _ParInfo.DomainUid = DomainInfo.DomainUid
+        _ParInfo.Title = "Email password"
+        _ParInfo.Description = "Password of the mail account orders are sent with"
+        _ParInfo.Syntax = String.Empty
+        _ParInfo.GroupName = "EMAIL"
+        _ParInfo.KeyUid = TCDORDParameter.PL.MNMOrder.cORD_EMAILPASSWORD
+        _ParInfo.HasCustomValue = False
+        _ParInfo.IsReserved = False
+        _ParInfo.IsHidden = False
+        _ParInfo.DataType = GLBDataTypeEnum.eGLBString
+        _ParInfo.Value = String.Empty
+        _ParInfo.DefaultValue = String.Empty
+        MyBase.AddParameterInfo(_ParInfo.KeyUid, _ParInfo)
+
+        _ParInfo = New MNMParameterInfoType
+        _ParInfo.ParameterCd = CD.TCDParam.cEBDMBSeqNr
+        _ParInfo.ParameterType = TMNMParameterTypeEnum.eMNMNumeric
+        _ParInfo.DomainUid = DomainInfo.DomainUid
+        _ParInfo.Title = "DMB sequence number"
+        _ParInfo.Description = "Last sequence number given to a DMB export"
+        _ParInfo.Syntax = String.Empty
+        _ParInfo.GroupName = "REPORTING-COMMUNICATION"
+        _ParInfo.KeyUid = TCDORDParameter.PL.MNMOrder.cORD_EBDMBSEQNR
+        _ParInfo.HasCustomValue = False
+        _ParInfo.IsReserved = False
+        _ParInfo.IsHidden = False
+        _ParInfo.DataType = GLBDataTypeEnum.eGLBInteger
+        _ParInfo.Value = CStr(0)
+        _ParInfo.DefaultValue = CStr(0)
+        MyBase.AddParameterInfo(_ParInfo.KeyUid, _ParInfo)
+
+        _ParInfo = New MNMParameterInfoType
+        _ParInfo.ParameterCd = "USERSETTINGSPATH"
+        _ParInfo.ParameterType = TMNMParameterTypeEnum.eMNMGeneral
+        _ParInfo.DomainUid = DomainInfo.DomainUid
+        _ParInfo.Title = "User settings path"
+        _ParInfo.Description = "Location of the users' order screen settings"
+        _ParInfo.Syntax = String.Empty
+        _ParInfo.GroupName = "GENERAL"
+        _ParInfo.KeyUid = TCDORDParameter.PL.MNMOrder.cORD_USERSETTINGSPATH
+        _ParInfo.HasCustomValue = False
+        _ParInfo.IsReserved = False
+        _ParInfo.IsHidden = False
+        _ParInfo.DataType = GLBDataTypeEnum.eGLBString
+        _ParInfo.Value = String.Empty
+        _ParInfo.DefaultValue = String.Empty
+        MyBase.AddParameterInfo(_ParInfo.KeyUid, _ParInfo)
     End Sub
 
 End Class
