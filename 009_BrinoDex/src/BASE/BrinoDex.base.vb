@@ -591,14 +591,14 @@ Public Class TORDESTMGCollBase
 
     End Function
 
-    Public Overridable Function FromByteArray(ByVal pByteArray() As Byte) As EXT.TORDESTMGCollObsExt
+    Public Overridable Function FromByteArray(ByVal pByteArray() As Byte) As EXT.TORDESTMGCollExt
 
         Dim bf As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
 
         Using MemStr As New MemoryStream(pByteArray)
 
             MemStr.Position = 0
-            Return DirectCast(bf.Deserialize(MemStr), EXT.TORDESTMGCollObsExt)
+            Return DirectCast(bf.Deserialize(MemStr), EXT.TORDESTMGCollExt)
 
         End Using
 

@@ -571,13 +571,13 @@ Namespace BASE
 
         End Function
 
-        Public Overridable Function FromByteArray(pByteArray As Byte()) As BrinoDex.EXT.TORDPURCHCollObsExt
+        Public Overridable Function FromByteArray(pByteArray As Byte()) As BrinoDex.EXT.TORDPURCHCollExt
             Dim BinaryRead As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-            Dim pTYPE_00X As BrinoDex.EXT.TORDPURCHCollObsExt
+            Dim pTYPE_00X As BrinoDex.EXT.TORDPURCHCollExt
 
             Using ms = New System.IO.MemoryStream(pByteArray)
                 ms.Position = 0
-                pTYPE_00X = CType(BinaryRead.Deserialize(ms), BrinoDex.EXT.TORDPURCHCollObsExt)
+                pTYPE_00X = CType(BinaryRead.Deserialize(ms), BrinoDex.EXT.TORDPURCHCollExt)
             End Using
 
             Return pTYPE_00X

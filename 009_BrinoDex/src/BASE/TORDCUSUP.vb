@@ -245,11 +245,11 @@ Namespace BASE
         End Function
 
         '=========================
-        Public Overridable Function FromByteArray(pByteArray As Byte()) As EXT.TORDCUSUPCollObsExt
+        Public Overridable Function FromByteArray(pByteArray As Byte()) As EXT.TORDCUSUPCollExt
             Dim tBinaryFormatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
             Using tMemoryStream As New System.IO.MemoryStream(pByteArray)
                 tMemoryStream.Position = 0
-                Return DirectCast(tBinaryFormatter.Deserialize(tMemoryStream), EXT.TORDCUSUPCollObsExt)
+                Return DirectCast(tBinaryFormatter.Deserialize(tMemoryStream), EXT.TORDCUSUPCollExt)
             End Using
         End Function
         '=========================

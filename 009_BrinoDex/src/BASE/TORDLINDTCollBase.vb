@@ -62,12 +62,12 @@ Public Class TORDLINDTCollBase
     ''' <param name="pByteArray"></param>
     ''' <returns>Collezione di oggetti TORDLINDT</returns>
     ''' <remarks></remarks>
-    Public Overridable Function FromByteArray(pByteArray() As Byte) As EXT.TORDLINDTCollObsExt
-        Dim mObjForm As EXT.TORDLINDTCollObsExt
+    Public Overridable Function FromByteArray(pByteArray() As Byte) As EXT.TORDLINDTCollExt
+        Dim mObjForm As EXT.TORDLINDTCollExt
         Dim BF As BinaryFormatter = New BinaryFormatter
         Using MS As MemoryStream = New MemoryStream(pByteArray)
             MS.Position = 0
-            mObjForm = DirectCast(BF.Deserialize(MS), EXT.TORDLINDTCollObsExt)
+            mObjForm = DirectCast(BF.Deserialize(MS), EXT.TORDLINDTCollExt)
         End Using
         Return mObjForm
     End Function

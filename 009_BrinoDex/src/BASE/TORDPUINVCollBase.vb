@@ -55,12 +55,12 @@ Public Class TORDPUINVCollBase
         Return Me
     End Function
 
-      Public Overridable Function FromByteArray(pByteArray As Byte()) As EXT.TORDPUINVCollObsExt
+      Public Overridable Function FromByteArray(pByteArray As Byte()) As EXT.TORDPUINVCollExt
         Dim formatter As BinaryFormatter = New BinaryFormatter()
 
         Using stream As MemoryStream = New MemoryStream(pByteArray)
             stream.Position = 0
-            Return CType(formatter.Deserialize(stream), EXT.TORDPUINVCollObsExt)
+            Return CType(formatter.Deserialize(stream), EXT.TORDPUINVCollExt)
         End Using
     End Function
 

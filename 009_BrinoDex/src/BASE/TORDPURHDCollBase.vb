@@ -47,12 +47,12 @@ Public Class TORDPURHDCollBase
   Next
   Return Me
  End Function
- Public Overridable Function FromByteArray(pByteArray As Byte()) As TORDPURHDCollObsExt
+ Public Overridable Function FromByteArray(pByteArray As Byte()) As TORDPURHDCollExt
   Dim formatter As New BinaryFormatter
-  Dim Result As TORDPURHDCollObsExt
+  Dim Result As TORDPURHDCollExt
   Using memStream As New MemoryStream(pByteArray)
    memStream.Position = 0
-   Result = CType(formatter.Deserialize(memStream), TORDPURHDCollObsExt)
+   Result = CType(formatter.Deserialize(memStream), TORDPURHDCollExt)
   End Using
   Return Result
  End Function

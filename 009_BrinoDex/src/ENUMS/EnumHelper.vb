@@ -17,9 +17,9 @@ Public Class EnumHelper
     ''' <returns>The description or the name of the constant</returns>
     Public Shared Function GetEnumDescription(ByVal EnumConstant As [Enum]) As String
         ' The field is found by the constant's name. A value with no named member, such as an
-        ' undefined number or a combination of flags, gives Nothing here, and the attribute lookup
-        ' below throws NullReferenceException.
+        ' undefined number or a combination of flags, has none and gives its own text.
         Dim fi As System.Reflection.FieldInfo = EnumConstant.[GetType]().GetField(EnumConstant.ToString())
+        If fi Is Nothing Then Return EnumConstant.ToString()
 
         Dim aattr As DescriptionAttribute() = DirectCast(fi.GetCustomAttributes(GetType(DescriptionAttribute), False), DescriptionAttribute())
 

@@ -404,9 +404,7 @@ Namespace EXT
 
         Public ReadOnly Property OrderLineStatus As String
             Get
-                ' Line states are read with the same enum as the order state, so a line value is
-                ' labelled as if it were an order state.
-                Return EnumHelper.GetEnumDescription(CType(OrderLineState, TORDOrderStateEnum))
+                Return EnumHelper.GetEnumDescription(CType(OrderLineState, TORDOrdlineStateEnum))
             End Get
         End Property
 

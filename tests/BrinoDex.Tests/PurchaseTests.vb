@@ -1,0 +1,40 @@
+Imports BrinoDex.EXT
+Imports Xunit
+
+Public Class PurchaseTests
+
+    Private Shared Function NewLine(pId As Long, pBrand As String) As TORDPURCHExt
+        Return New TORDPURCHExt With {.fldBrand = pBrand, .fldPurchOrderId = pId, .fldPurchOrderLine = 1,
+            .fldQuantityOrdered = 12D, .fldNetPrice = 2.5D, .fldETA = New Date(2024, 3, 1), .fldFlagSet1 = 5}
+    End Function
+
+    <Fact>
+    Public Sub PurchaseLinesGoThroughTextAndBytesAndBack()
+        Dim lColl As New TORDPURCHCollExt
+        lColl.Add(NewLine(10, "GAU"))
+        lColl.Add(NewLine(11, "ABC"))
+
+        Dim lText As TORDPURCHCollExt = New TORDPURCHCollExt().Deserialize(lColl.Serialize())
+        Dim lBytes As TORDPURCHCollExt = New TORDPURCHCollExt().FromByteArray(lColl.ToByteArray())
+
+        Assert.Equal(lColl(1).Serialize(), lText(1).Serialize())
+        Assert.Equal(2, lBytes.Count)
+        Assert.Equal("ABC", lBytes(1).fldBrand)
+        Assert.Equal(30D, lBytes(0).TotalCost)
+    End Sub
+
+    <Fact>
+    Public Sub KeepOrCancelIsItsOwnBitAndStatusTextComesFromTheResources()
+        Dim lLine As TORDPURCHExt = NewLine(10, "GAU")
+        lLine.fldFlagSet1 = 256 Or 5
+        lLine.IsKeepOrCancel = True
+        Assert.Equal(256L Or 7L, lLine.fldFlagSet1)
+        lLine.IsKeepOrCancel = False
+        Assert.Equal(256L Or 5L, lLine.fldFlagSet1)
+
+        lLine.fldState = 2
+        Assert.NotNull(BrinoDex.My.Resources.Sent_to_Supplier)
+        Assert.Equal(BrinoDex.My.Resources.Sent_to_Supplier, lLine.Status)
+    End Sub
+
+End Class
