@@ -1420,6 +1420,196 @@ Public Class TORDParameterDescription2Type
 
     MyBase.AddPParameterInfo(paramInfo.flxDomainUid, paramInfo.flxGroupId, paramInfo.flxParameterId, paramInfo)
 
+    paramInfo = New TPARParameterInfoType()
+    paramInfo.flxDomainUid = New Guid(DomainInfo.DomainUid)
+    paramInfo.flxParameterId = 9013
+    paramInfo.flxName = EnumHelper.GetEnumDescription(PARPA.CMR.CanDriverSign)
+    paramInfo.flxDescription = "CMR can driver sign document on driver screen"
+    paramInfo.flxDataType = GLBConvert.ConversionType.Boolean
+    paramInfo.flxDisplayDataType = TPARDisplayDataTypeEnum.BooleanCheckBox
+    paramInfo.flxExtraInformation = String.Empty
+    paramInfo.flxHasVariable = False
+    paramInfo.flxVariableDescription = String.Empty
+    paramInfo.flxDefaultValueObject = False
+    paramInfo.flxGroupId = 9000
+    paramInfo.flxSequence = 13
+    paramInfo.flxState = 1
+    paramInfo.flxFlagset1 = 0
+    paramInfo.flxTPARParameterOptionCollObs = New TPARParameterOptionCollObsType()
+
+    MyBase.AddPParameterInfo(paramInfo.flxDomainUid, paramInfo.flxGroupId, paramInfo.flxParameterId, paramInfo)
+
+    paramInfo = New TPARParameterInfoType()
+    paramInfo.flxDomainUid = New Guid(DomainInfo.DomainUid)
+    paramInfo.flxParameterId = 9014
+    paramInfo.flxName = EnumHelper.GetEnumDescription(PARPA.CMR.CanSenderSign)
+    paramInfo.flxDescription = "CMR can sender sign document on screen"
+    paramInfo.flxDataType = GLBConvert.ConversionType.Boolean
+    paramInfo.flxDisplayDataType = TPARDisplayDataTypeEnum.BooleanCheckBox
+    paramInfo.flxExtraInformation = String.Empty
+    paramInfo.flxHasVariable = False
+    paramInfo.flxVariableDescription = String.Empty
+    paramInfo.flxDefaultValueObject = False
+    paramInfo.flxGroupId = 9000
+    paramInfo.flxSequence = 14
+    paramInfo.flxState = 1
+    paramInfo.flxFlagset1 = 0
+    paramInfo.flxTPARParameterOptionCollObs = New TPARParameterOptionCollObsType()
+
+    MyBase.AddPParameterInfo(paramInfo.flxDomainUid, paramInfo.flxGroupId, paramInfo.flxParameterId, paramInfo)
+
+    paramInfo = New TPARParameterInfoType()
+    paramInfo.flxDomainUid = New Guid(DomainInfo.DomainUid)
+    paramInfo.flxParameterId = 9015
+    paramInfo.flxName = EnumHelper.GetEnumDescription(PARPA.CMR.CertificateContentPath)
+    paramInfo.flxDescription = "Path to the encrypted CMR"
+    paramInfo.flxDataType = GLBConvert.ConversionType.String
+    paramInfo.flxDisplayDataType = TPARDisplayDataTypeEnum.Path
+    paramInfo.flxExtraInformation = String.Empty
+    paramInfo.flxHasVariable = False
+    paramInfo.flxVariableDescription = String.Empty
+    paramInfo.flxDefaultValueObject = String.Empty
+    paramInfo.flxGroupId = 9000
+    paramInfo.flxSequence = 15
+    paramInfo.flxState = 1
+    paramInfo.flxFlagset1 = 0
+    paramInfo.flxTPARParameterOptionCollObs = New TPARParameterOptionCollObsType()
+
+    MyBase.AddPParameterInfo(paramInfo.flxDomainUid, paramInfo.flxGroupId, paramInfo.flxParameterId, paramInfo)
+
+    paramInfo = New TPARParameterInfoType()
+    paramInfo.flxDomainUid = New Guid(DomainInfo.DomainUid)
+    paramInfo.flxParameterId = 9016
+    paramInfo.flxName = EnumHelper.GetEnumDescription(PARPA.CMR.ScreenPosition)
+    paramInfo.flxDescription = "Position of the screen for a CMR"
+    paramInfo.flxDataType = GLBConvert.ConversionType.String
+    paramInfo.flxDisplayDataType = TPARDisplayDataTypeEnum.TextBox
+    paramInfo.flxExtraInformation = String.Empty
+    paramInfo.flxHasVariable = False
+    paramInfo.flxVariableDescription = String.Empty
+    paramInfo.flxDefaultValueObject = "1|CenterOwner|800|1000"
+    paramInfo.flxGroupId = 9000
+    paramInfo.flxSequence = 16
+    paramInfo.flxState = 1
+    paramInfo.flxFlagset1 = 0
+    paramInfo.flxTPARParameterOptionCollObs = New TPARParameterOptionCollObsType()
+
+    MyBase.AddPParameterInfo(paramInfo.flxDomainUid, paramInfo.flxGroupId, paramInfo.flxParameterId, paramInfo)
+
+    paramInfo = New TPARParameterInfoType()
+    paramInfo.flxDomainUid = New Guid(DomainInfo.DomainUid)
+    paramInfo.flxParameterId = 9017
+    paramInfo.flxName = EnumHelper.GetEnumDescription(PARPA.CMR.ScreenPositionDriver)
+    paramInfo.flxDescription = "Position of the driver screen for a CMR"
+    paramInfo.flxDataType = GLBConvert.ConversionType.String
+    paramInfo.flxDisplayDataType = TPARDisplayDataTypeEnum.TextBox
+    paramInfo.flxExtraInformation = String.Empty
+    paramInfo.flxHasVariable = False
+    paramInfo.flxVariableDescription = String.Empty
+    paramInfo.flxDefaultValueObject = String.Empty
+    paramInfo.flxGroupId = 9000
+    paramInfo.flxSequence = 17
+    paramInfo.flxState = 1
+    paramInfo.flxFlagset1 = 0
+    paramInfo.flxTPARParameterOptionCollObs = New TPARParameterOptionCollObsType()
+
+    MyBase.AddPParameterInfo(paramInfo.flxDomainUid, paramInfo.flxGroupId, paramInfo.flxParameterId, paramInfo)
+
+    paramInfo = New TPARParameterInfoType()
+    paramInfo.flxDomainUid = New Guid(DomainInfo.DomainUid)
+    paramInfo.flxParameterId = 9018
+    paramInfo.flxName = EnumHelper.GetEnumDescription(PARPA.CMR.OffsetTop)
+    paramInfo.flxDescription = "CMR top offset"
+    paramInfo.flxDataType = GLBConvert.ConversionType.Integer
+    paramInfo.flxDisplayDataType = TPARDisplayDataTypeEnum.IntegerSpinBox
+    paramInfo.flxExtraInformation = String.Empty
+    paramInfo.flxHasVariable = False
+    paramInfo.flxVariableDescription = String.Empty
+    paramInfo.flxDefaultValueObject = 0
+    paramInfo.flxGroupId = 9000
+    paramInfo.flxSequence = 18
+    paramInfo.flxState = 1
+    paramInfo.flxFlagset1 = 0
+    paramInfo.flxTPARParameterOptionCollObs = New TPARParameterOptionCollObsType()
+
+    MyBase.AddPParameterInfo(paramInfo.flxDomainUid, paramInfo.flxGroupId, paramInfo.flxParameterId, paramInfo)
+
+    paramInfo = New TPARParameterInfoType()
+    paramInfo.flxDomainUid = New Guid(DomainInfo.DomainUid)
+    paramInfo.flxParameterId = 9019
+    paramInfo.flxName = EnumHelper.GetEnumDescription(PARPA.CMR.OffsetLeft)
+    paramInfo.flxDescription = "CMR left offset"
+    paramInfo.flxDataType = GLBConvert.ConversionType.Integer
+    paramInfo.flxDisplayDataType = TPARDisplayDataTypeEnum.IntegerSpinBox
+    paramInfo.flxExtraInformation = String.Empty
+    paramInfo.flxHasVariable = False
+    paramInfo.flxVariableDescription = String.Empty
+    paramInfo.flxDefaultValueObject = 0
+    paramInfo.flxGroupId = 9000
+    paramInfo.flxSequence = 19
+    paramInfo.flxState = 1
+    paramInfo.flxFlagset1 = 0
+    paramInfo.flxTPARParameterOptionCollObs = New TPARParameterOptionCollObsType()
+
+    MyBase.AddPParameterInfo(paramInfo.flxDomainUid, paramInfo.flxGroupId, paramInfo.flxParameterId, paramInfo)
+
+    paramInfo = New TPARParameterInfoType()
+    paramInfo.flxDomainUid = New Guid(DomainInfo.DomainUid)
+    paramInfo.flxParameterId = 9020
+    paramInfo.flxName = EnumHelper.GetEnumDescription(PARPA.CMR.Background)
+    paramInfo.flxDescription = "CMR full path of background image"
+    paramInfo.flxDataType = GLBConvert.ConversionType.String
+    paramInfo.flxDisplayDataType = TPARDisplayDataTypeEnum.Path
+    paramInfo.flxExtraInformation = String.Empty
+    paramInfo.flxHasVariable = False
+    paramInfo.flxVariableDescription = String.Empty
+    paramInfo.flxDefaultValueObject = String.Empty
+    paramInfo.flxGroupId = 9000
+    paramInfo.flxSequence = 20
+    paramInfo.flxState = 1
+    paramInfo.flxFlagset1 = 0
+    paramInfo.flxTPARParameterOptionCollObs = New TPARParameterOptionCollObsType()
+
+    MyBase.AddPParameterInfo(paramInfo.flxDomainUid, paramInfo.flxGroupId, paramInfo.flxParameterId, paramInfo)
+
+    paramInfo = New TPARParameterInfoType()
+    paramInfo.flxDomainUid = New Guid(DomainInfo.DomainUid)
+    paramInfo.flxParameterId = 9021
+    paramInfo.flxName = EnumHelper.GetEnumDescription(PARPA.CMR.ShowPrevious)
+    paramInfo.flxDescription = "CMR can view and print previous versions"
+    paramInfo.flxDataType = GLBConvert.ConversionType.Boolean
+    paramInfo.flxDisplayDataType = TPARDisplayDataTypeEnum.BooleanCheckBox
+    paramInfo.flxExtraInformation = String.Empty
+    paramInfo.flxHasVariable = False
+    paramInfo.flxVariableDescription = String.Empty
+    paramInfo.flxDefaultValueObject = False
+    paramInfo.flxGroupId = 9000
+    paramInfo.flxSequence = 21
+    paramInfo.flxState = 1
+    paramInfo.flxFlagset1 = 0
+    paramInfo.flxTPARParameterOptionCollObs = New TPARParameterOptionCollObsType()
+
+    MyBase.AddPParameterInfo(paramInfo.flxDomainUid, paramInfo.flxGroupId, paramInfo.flxParameterId, paramInfo)
+
+    paramInfo = New TPARParameterInfoType()
+    paramInfo.flxDomainUid = New Guid(DomainInfo.DomainUid)
+    paramInfo.flxParameterId = 9022
+    paramInfo.flxName = EnumHelper.GetEnumDescription(PARPA.CMR.Version)
+    paramInfo.flxDescription = "CMR version"
+    paramInfo.flxDataType = GLBConvert.ConversionType.String
+    paramInfo.flxDisplayDataType = TPARDisplayDataTypeEnum.TextBox
+    paramInfo.flxExtraInformation = String.Empty
+    paramInfo.flxHasVariable = False
+    paramInfo.flxVariableDescription = String.Empty
+    paramInfo.flxDefaultValueObject = String.Empty
+    paramInfo.flxGroupId = 9000
+    paramInfo.flxSequence = 22
+    paramInfo.flxState = 1
+    paramInfo.flxFlagset1 = 0
+    paramInfo.flxTPARParameterOptionCollObs = New TPARParameterOptionCollObsType()
+
+    MyBase.AddPParameterInfo(paramInfo.flxDomainUid, paramInfo.flxGroupId, paramInfo.flxParameterId, paramInfo)
+
 #End Region
 
 #Region "ORD019P - Keep or cancel"

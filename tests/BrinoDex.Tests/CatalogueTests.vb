@@ -1,0 +1,28 @@
+Imports BrinoDex.TYPES
+Imports Xunit
+
+Public Class CatalogueTests
+
+    <Fact>
+    Public Sub EveryDeclaredOrderSettingKeyIsRegistered()
+        Dim lCatalogue As New TORDParameterDescriptionType
+        For Each lField As Reflection.FieldInfo In GetType(TCDORDParameter.PL.MNMOrder).GetFields()
+            Dim lKey As String = CStr(lField.GetValue(Nothing))
+            Assert.True(lCatalogue.InfoDict.ContainsKey(lKey), lField.Name)
+            Assert.Equal(lKey, lCatalogue.GetInfo(lKey).KeyUid)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub EveryOrderParameterOfTheSecondGenerationIsFoundUnderItsGroupAndId()
+        Dim lCatalogue As New TORDParameterDescription2Type
+        Dim lDomain As New Guid(BrinoDex.DomainInfo.DomainUid)
+        For Each lEnum As Type In GetType(TORDParameterDescription2Type).Assembly.GetTypes().Where(Function(t) t.IsEnum AndAlso t.Namespace = "BrinoDex.ENUMS.PAR.ORD.PARPA")
+            For Each lMember As [Enum] In [Enum].GetValues(lEnum)
+                Dim lId As Long = Convert.ToInt64(lMember)
+                Assert.Equal(BrinoDex.ENUMS.EnumHelper.GetEnumDescription(lMember), lCatalogue.GetInfo(lDomain, (lId \ 1000) * 1000, lId).flxName)
+            Next
+        Next
+    End Sub
+
+End Class
