@@ -25,4 +25,14 @@ Public Class CatalogueTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub EveryOrderErrorKeyHasItsText()
+        Dim lErrors As New BrinoDex.TORDErrorHandling.ErrorDescription
+        For Each lClass As Type In GetType(TORDParameterDescriptionType).Assembly.GetTypes().Where(Function(t) t.Namespace IsNot Nothing AndAlso t.Namespace.StartsWith("BrinoDex.TORDErrorHandling."))
+            For Each lField As Reflection.FieldInfo In lClass.GetFields()
+                Assert.False(String.IsNullOrEmpty(lErrors.ErrorHandlerDict(CStr(lField.GetValue(Nothing))).ErrorDescription), lClass.Name & "." & lField.Name)
+            Next
+        Next
+    End Sub
+
 End Class
