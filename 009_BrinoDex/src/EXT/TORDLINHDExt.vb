@@ -395,7 +395,7 @@ Public Class TORDLINHDExt
         End Get
         Set(ByVal value As String)
             pvPreferredSupplierPointerCd = value
-            NotifyPropertyChanged("PreferredSupplierPointerCD")
+            NotifyPropertyChanged("PreferredSupplierPointerCd")
         End Set
     End Property
 

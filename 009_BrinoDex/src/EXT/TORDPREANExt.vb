@@ -69,7 +69,7 @@ Namespace EXT
             End Get
             Set(ByVal value As String)
                 Me.pvMessage = value
-                NotifyPropertyChanged("ErrorDescription")
+                NotifyPropertyChanged("Message")
             End Set
         End Property
 

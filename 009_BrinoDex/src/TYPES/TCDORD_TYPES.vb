@@ -279,7 +279,7 @@ Public Class TORDPurchOrderTransferType
     End Get
     Set(ByVal value As TORDPurchOrderType)
       pvflxPurchaseOrder = value
-      NotifyPropertyChanged("flxOrder")
+      NotifyPropertyChanged("flxPurchaseOrder")
     End Set
   End Property
 
@@ -351,7 +351,7 @@ Public Class TORDPurchOrderType
     End Get
     Set(ByVal value As ObservableCollection(Of TORDPurchOrderDetailType))
       pvflxTORDPurchOrderDetailCollObs = value
-      NotifyPropertyChanged("flxTORDOrderDetailMinimalCollObs")
+      NotifyPropertyChanged("flxTORDPurchOrderDetailCollObs")
     End Set
   End Property
   <XmlElement("Remark")> _
@@ -674,7 +674,7 @@ Public Class TORDOrderType
     End Get
     Set(ByVal value As Date)
       pvCreatedDt = value
-      NotifyPropertyChanged("CreatedDT")
+      NotifyPropertyChanged("CreatedDt")
     End Set
   End Property
 
