@@ -511,7 +511,7 @@ Namespace TYPES
 
             pi = New TPRPPropertyInfoType()
             pi.KeyUid = "{F4226DD7-D0CC-48DD-90B2-A51A93EF1B33}"
-            pi.Key = String.Format("ORD|{0}|{1}", PRP.ORD.PRPGR.CYCLICORDER, PRP.ORD.PRPPR.ORDERDETAIL.ActualETA)
+            pi.Key = String.Format("ORD|{0}|{1}", PRP.ORD.PRPGR.ORDERDETAIL, PRP.ORD.PRPPR.ORDERDETAIL.ActualETA)
             pi.GroupId = 50100
             pi.Id = 50210
             pi.Name = "15 - Actual ETA"
@@ -530,7 +530,7 @@ Namespace TYPES
 
             pi = New TPRPPropertyInfoType()
             pi.KeyUid = "{EFF7F28F-6238-4491-8E3A-259C6CF6BBB5}"
-            pi.Key = String.Format("ORD|{0}|{1}", PRP.ORD.PRPGR.CYCLICORDER, PRP.ORD.PRPPR.ORDERDETAIL.PreviousETA)
+            pi.Key = String.Format("ORD|{0}|{1}", PRP.ORD.PRPGR.ORDERDETAIL, PRP.ORD.PRPPR.ORDERDETAIL.PreviousETA)
             pi.GroupId = 50100
             pi.Id = 50211
             pi.Name = "16 - Previous ETA"
@@ -549,7 +549,7 @@ Namespace TYPES
 
             pi = New TPRPPropertyInfoType()
             pi.KeyUid = "{071D7443-479B-498B-8FAC-73B587531F99}"
-            pi.Key = String.Format("ORD|{0}|{1}", PRP.ORD.PRPGR.CYCLICORDER, PRP.ORD.PRPPR.ORDERDETAIL.LastETAUpdate)
+            pi.Key = String.Format("ORD|{0}|{1}", PRP.ORD.PRPGR.ORDERDETAIL, PRP.ORD.PRPPR.ORDERDETAIL.LastETAUpdate)
             pi.GroupId = 50100
             pi.Id = 50212
             pi.Name = "17 - Last ETA Update"
