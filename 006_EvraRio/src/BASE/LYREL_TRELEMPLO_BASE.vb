@@ -386,7 +386,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTRELEMPLOStruct As Object)
-            pTRELEMPLOStruct = New Object
             pTRELEMPLOStruct.fldId = Me.fldId
             pTRELEMPLOStruct.fldStateCd = Me.fldStateCd
             pTRELEMPLOStruct.fldLanguageCd = Me.fldLanguageCd

@@ -150,7 +150,6 @@ Namespace BASE
         Me.fldDummy200 = pTRELRESOUStruct.fldDummy200
     End Sub
     Sub FillStructThrift(ByRef pTRELRESOUStruct As Object)
-        pTRELRESOUStruct = New Object
         pTRELRESOUStruct.fldId = Me.fldId
         pTRELRESOUStruct.fldStateCd = Me.fldStateCd
         pTRELRESOUStruct.fldName = Me.fldName
@@ -464,7 +463,6 @@ End Class
         Me.fldDummy50 = pTRELSTATSStruct.fldDummy50
     End Sub
     Sub FillStructThrift(ByRef pTRELSTATSStruct As Object)
-        pTRELSTATSStruct = New Object
         pTRELSTATSStruct.fldRelPointerTable = Me.fldRelPointerTable
         pTRELSTATSStruct.fldRelPointerCd = Me.fldRelPointerCd
         pTRELSTATSStruct.fldRelPointerId = Me.fldRelPointerId

@@ -311,7 +311,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTRELCONTAStruct As Object)
-            pTRELCONTAStruct = New Object
             pTRELCONTAStruct.fldContactId = fldContactId
             pTRELCONTAStruct.fldPointerTable = fldPointerTable
             pTRELCONTAStruct.fldPointerCd = fldPointerCd
@@ -647,7 +646,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTRELCONTYStruct As Object)
-            pTRELCONTYStruct = New Object
             pTRELCONTYStruct.fldId = fldId
             pTRELCONTYStruct.fldTrCd = fldTrCd
             pTRELCONTYStruct.fldDescription = fldDescription

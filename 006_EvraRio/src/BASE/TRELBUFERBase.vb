@@ -276,7 +276,6 @@ Public Class TRELBUFERBase
     End Sub
 
     Public Sub FillStructThrift(ByRef pTRELBUFERStruct As Object)
-        pTRELBUFERStruct = New Object
 
         pTRELBUFERStruct.fldId = Me.fldId
         pTRELBUFERStruct.fldPointerTable = Me.fldPointerTable

@@ -147,7 +147,6 @@ Public Class TRELCATEG00Base
     End Sub
 
     Public Sub FillStructThrift(ByRef pTRELCATEG00Struct As Object)
-        pTRELCATEG00Struct = New Object
 
         pTRELCATEG00Struct.fldId = Me.fldId
         pTRELCATEG00Struct.fldDescription = Me.fldDescription

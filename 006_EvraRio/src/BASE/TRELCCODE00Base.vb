@@ -167,7 +167,6 @@ Namespace BASE
 
     'FillStructThrift
     Public Sub FillStructThrift(ByRef pTRELCCODE00Struct As Object)
-        pTRELCCODE00Struct = New Object
         pTRELCCODE00Struct.fldId = fldId
         pTRELCCODE00Struct.fldDescription = fldDescription
         pTRELCCODE00Struct.fldReserved = fldReserved

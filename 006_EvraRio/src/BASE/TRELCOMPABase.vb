@@ -537,7 +537,6 @@ Namespace BASE
 
         Public Sub FillStructThrift(ByRef pTRELCOMPAStruct As Object)
 
-            pTRELCOMPAStruct = New Object
 
             pTRELCOMPAStruct.fldId = fldId
             pTRELCOMPAStruct.fldStateCd = fldStateCd

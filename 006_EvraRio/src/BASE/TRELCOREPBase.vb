@@ -252,7 +252,6 @@ Inherits WellaVan.GLBTypeBase
     End Sub
 
     Public Sub FillStructThrift(ByRef pTRELCOREPStruct As Object)
-        pTRELCOREPStruct = New Object
         pTRELCOREPStruct.fldPointerTable = Me.fldPointerTable
         pTRELCOREPStruct.fldPointerCd = Me.fldPointerCd
         pTRELCOREPStruct.fldPointerId = Me.fldPointerId
@@ -299,7 +298,7 @@ Inherits ObjectModel.Collection(Of EvraRio.EXT.TRELCOREPExt)
     Public Overridable Function DeepClone() As ObjectModel.Collection(Of EvraRio.EXT.TRELCOREPExt)
         Dim clone As New EvraRio.EXT.TRELCOREPCollExt
         Dim cln As EvraRio.EXT.TRELCOREPExt
-        For Each item In Me
+        For Each item As EvraRio.EXT.TRELCOREPExt In Me
             cln = New EvraRio.EXT.TRELCOREPExt
             cln = item.DeepClone
             clone.Add(cln)
@@ -310,7 +309,7 @@ Inherits ObjectModel.Collection(Of EvraRio.EXT.TRELCOREPExt)
     Public Function Serialize() As String
         Dim ser As String = String.Empty
         Dim strOut As String = String.Empty
-        For Each item In Me
+        For Each item As EvraRio.EXT.TRELCOREPExt In Me
             ser = item.Serialize
             strOut += ser + "|#|"
         Next
@@ -353,7 +352,7 @@ Inherits ObjectModel.ObservableCollection(Of EvraRio.EXT.TRELCOREPExt)
     Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EvraRio.EXT.TRELCOREPExt)
         Dim clone As New EvraRio.EXT.TRELCOREPCollObsExt
         Dim cln As EvraRio.EXT.TRELCOREPExt
-        For Each item In Me
+        For Each item As EvraRio.EXT.TRELCOREPExt In Me
             cln = New EvraRio.EXT.TRELCOREPExt
             cln = item.DeepClone
             clone.Add(cln)
@@ -364,7 +363,7 @@ Inherits ObjectModel.ObservableCollection(Of EvraRio.EXT.TRELCOREPExt)
     Public Function Serialize() As String
         Dim ser As String = String.Empty
         Dim strOut As String = String.Empty
-        For Each item In Me
+        For Each item As EvraRio.EXT.TRELCOREPExt In Me
             ser = item.Serialize
             strOut += ser + "|#|"
         Next

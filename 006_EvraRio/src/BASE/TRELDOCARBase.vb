@@ -334,7 +334,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTRELDOCARStruct As Object)
-            pTRELDOCARStruct = New Object
             pTRELDOCARStruct.fldId = fldId
             pTRELDOCARStruct.fldDocGUID = fldDocGUID
             pTRELDOCARStruct.fldPointerTable = fldPointerTable

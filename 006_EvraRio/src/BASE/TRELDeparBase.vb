@@ -364,7 +364,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTRELDEPARStruct As Object)
-            pTRELDEPARStruct = New Object
             pTRELDEPARStruct.fldId = fldId
             pTRELDEPARStruct.fldStateCd = fldStateCd
             pTRELDEPARStruct.fldLanguageCd = fldLanguageCd

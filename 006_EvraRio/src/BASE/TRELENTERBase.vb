@@ -622,7 +622,6 @@ Public Class TRELENTERBase
 
     'structure used for thrift transfer
     Sub FillStructThrift(ByRef pTRELENTERStruct As Object)
-        pTRELENTERStruct = New Object()
         pTRELENTERStruct.fldId = Me.fldId
         pTRELENTERStruct.fldStateCd = Me.fldStateCd
         pTRELENTERStruct.fldLanguageCd = Me.fldLanguageCd

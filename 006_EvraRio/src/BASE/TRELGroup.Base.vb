@@ -156,9 +156,6 @@ Namespace BASE
 
       ' FillStructThrift from Type.
       Public Sub FillStructThrift (ByRef pTRELGROUPStruct As Object)
-         ' The caller's variable is replaced, so any object passed in is discarded. The member
-         ' sets below are late-bound and need Option Strict Off.
-         pTRELGROUPStruct = New Object()
 
          pTRELGROUPStruct.fldId = fldId
          pTRELGROUPStruct.fldStateCd = fldStateCd

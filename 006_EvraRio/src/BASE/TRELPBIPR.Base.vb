@@ -137,9 +137,6 @@ Namespace BASE
 
       ' FillStructThrift from Type.
       Public Sub FillStructThrift (ByRef pTRELPBIPRStruct As Object)
-         ' The caller's variable is replaced, so any object passed in is discarded. The member
-         ' sets below are late-bound and need Option Strict Off.
-         pTRELPBIPRStruct = New Object()
 
          pTRELPBIPRStruct.fldRELCompaId = fldRELCompaId
          pTRELPBIPRStruct.fldSalesGroupSequence = fldSalesGroupSequence

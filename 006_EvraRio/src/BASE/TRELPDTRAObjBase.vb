@@ -159,12 +159,10 @@ Namespace BASE
 
         '****** FillStructThrift ******
         Public Sub FillStructThrift(ByRef pTRELPDTRAStruct As Object)
-            pTRELPDTRAStruct = New Object With {
-                .fldGroup = Me.fldGroup,
-                .fldCode = Me.fldCode,
-                .fldDescription = Me.fldDescription,
-                .fldDummy20 = Me.fldDummy20
-            }
+            pTRELPDTRAStruct.fldGroup = Me.fldGroup
+            pTRELPDTRAStruct.fldCode = Me.fldCode
+            pTRELPDTRAStruct.fldDescription = Me.fldDescription
+            pTRELPDTRAStruct.fldDummy20 = Me.fldDummy20
         End Sub
 
         '****** FillTypeThrift ******

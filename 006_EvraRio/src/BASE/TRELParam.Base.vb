@@ -157,9 +157,6 @@ Namespace BASE
 
       ' FillStructThrift from Type.
       Public Sub FillStructThrift (ByRef pTRELPARAMStruct As Object)
-         ' The caller's variable is replaced, so any object passed in is discarded. The member
-         ' sets below are late-bound and need Option Strict Off.
-         pTRELPARAMStruct = New Object()
 
          pTRELPARAMStruct.fldType = fldType
          pTRELPARAMStruct.fldValue = fldValue

@@ -414,7 +414,6 @@ Inherits WellaVan.GLBTypeBase
         End Sub
 
         Public Sub FillStructThrift(ByRef pTRELRELAT00Struct As Object)
-            pTRELRELAT00Struct = New Object
             pTRELRELAT00Struct.fldId = fldId
             pTRELRELAT00Struct.fldParentId = fldParentId
             pTRELRELAT00Struct.fldPointerTable = fldPointerTable

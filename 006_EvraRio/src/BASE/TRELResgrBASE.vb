@@ -173,7 +173,6 @@ Inherits WellaVan.GLBTypeBase
         End Sub
 
         Public Sub FillStructThrift(ByRef pTRELRESGRStruct As Object)
-            pTRELRESGRStruct = New Object
             pTRELRESGRStruct.fldId = fldId
             pTRELRESGRStruct.fldStateCd = fldStateCd
             pTRELRESGRStruct.fldDescription = fldDescription

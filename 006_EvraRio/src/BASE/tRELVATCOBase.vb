@@ -118,7 +118,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTRELVATCOStruct As Object)
-            pTRELVATCOStruct = New Object
             pTRELVATCOStruct.fldVatCode = Me.fldVatCode
             pTRELVATCOStruct.fldVAT = Me.fldVAT
             pTRELVATCOStruct.fldDummy20 = Me.fldDummy20

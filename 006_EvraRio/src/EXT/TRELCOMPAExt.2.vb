@@ -246,7 +246,6 @@ Public Class TRELCompaExt
 
     <Obsolete("There is a newer version of FillStructThrift methode available use FillStructThrift_V1 instead")>
     Public Sub FillStructThrift(ByRef pTRELCOMPAStruct As Object)
-        pTRELCOMPAStruct = New Object
 
         pTRELCOMPAStruct.fldId = fldId
         pTRELCOMPAStruct.fldStateCd = fldStateCd
@@ -275,7 +274,6 @@ Public Class TRELCompaExt
 
     End Sub
     Public Sub FillStructThrift_V1(ByRef pTRELCOMPAStruct As Object)
-        pTRELCOMPAStruct = New Object
 
         pTRELCOMPAStruct.fldId = fldId
         pTRELCOMPAStruct.fldStateCd = fldStateCd

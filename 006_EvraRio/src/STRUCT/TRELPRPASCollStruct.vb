@@ -10,6 +10,6 @@ Namespace STRUCT
         ''' <summary>
         ''' Nothing until assigned; test for Nothing before reading any element.
         ''' </summary>
-        Public TRELPRPASStructColl() As TRELPRPASStruct
+        Public TRELPRPASStructColl() As NorvaTo.STRUCT.TPRPPRPASStruct
     End Structure
 End Namespace

@@ -10,6 +10,6 @@ Namespace STRUCT
         ''' <summary>
         ''' Nothing by default in a structure; check before iterating its items.
         ''' </summary>
-        Public TRELPRPGRStructColl() As TRELPRPGRStruct
+        Public TRELPRPGRStructColl() As NorvaTo.STRUCT.TPRPPRPGRStruct
     End Structure
 End Namespace

@@ -10,6 +10,6 @@ Namespace STRUCT
         ''' <summary>
         ''' Nothing in a new instance; test for Nothing before reading Length.
         ''' </summary>
-        Public TRELPRPIHStructColl() As TRELPRPIHStruct
+        Public TRELPRPIHStructColl() As NorvaTo.STRUCT.TPRPPRPIHStruct
     End Structure
 End Namespace

@@ -10,6 +10,6 @@ Namespace STRUCT
         ''' <summary>
         ''' Nothing until assigned; guard against Nothing before looping over items.
         ''' </summary>
-        Public TRELPRPIT00StructColl() As TRELPRPIT00Struct
+        Public TRELPRPIT00StructColl() As NorvaTo.STRUCT.TPRPPRPIT00Struct
     End Structure
 End Namespace

@@ -10,6 +10,6 @@ Namespace STRUCT
         ''' <summary>
         ''' Nothing by default; check for Nothing before reading any element.
         ''' </summary>
-        Public TRELPRPLNStructColl() As TRELPRPLNStruct
+        Public TRELPRPLNStructColl() As NorvaTo.STRUCT.TPRPPRPLNStruct
     End Structure
 End Namespace

@@ -46,7 +46,7 @@ Public Class TRELParameterDescription2Type
         ' The default is a Boolean to match the ctBooleanType data type. Unchecked means the
         ' search window is shown.
         pvTPARParameterInfo.flxDefaultValueObject = False
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPA.PARGROUP.General
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.General
         ' Sequence orders the parameters inside their group. It starts at 0 in each group and
         ' rises by one per parameter.
         pvTPARParameterInfo.flxSequence = 0
@@ -70,7 +70,7 @@ Public Class TRELParameterDescription2Type
         pvTPARParameterInfo.flxHasVariable = False
         pvTPARParameterInfo.flxVariableDescription = String.Empty
         pvTPARParameterInfo.flxDefaultValueObject = String.Empty
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPA.PARGROUP.General
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.General
         ' Sequence 1 places this after HideSearch within General.
         pvTPARParameterInfo.flxSequence = 1
         pvTPARParameterInfo.flxState = WellaVan.ENUMS.TGLBItemStateEnum.Active
@@ -89,7 +89,7 @@ Public Class TRELParameterDescription2Type
         pvTPARParameterInfo.flxHasVariable = False
         pvTPARParameterInfo.flxVariableDescription = String.Empty
         pvTPARParameterInfo.flxDefaultValueObject = "http://ec.europa.eu/taxation_customs/vies/services/checkVatService"
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPA.PARGROUP.General
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.General
         ' The default is the public VIES checkVatService address. It is used until another
         ' endpoint is stored.
         pvTPARParameterInfo.flxSequence = 2
@@ -113,7 +113,7 @@ Public Class TRELParameterDescription2Type
         pvTPARParameterInfo.flxVariableDescription = String.Empty
         ' By default the map is enabled.
         pvTPARParameterInfo.flxDefaultValueObject = False
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPA.PARGROUP.Map
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.Map
         ' Sequence restarts at 0 because this is the first parameter of the Map group.
         pvTPARParameterInfo.flxSequence = 0
         pvTPARParameterInfo.flxState = WellaVan.ENUMS.TGLBItemStateEnum.Active
@@ -140,7 +140,7 @@ Public Class TRELParameterDescription2Type
         ' the ctShort data type.
         pvTPARParameterInfo.flxDefaultValueObject = pvMapAddressLine
         'Options
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPA.PARGROUP.Map
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.Map
         pvTPARParameterInfo.flxSequence = 1
         pvTPARParameterInfo.flxState = WellaVan.ENUMS.TGLBItemStateEnum.Active
         pvTPARParameterInfo.flxFlagset1 = 0
@@ -203,7 +203,7 @@ Public Class TRELParameterDescription2Type
         pvTPARParameterInfo.flxHasVariable = False
         pvTPARParameterInfo.flxVariableDescription = String.Empty
         pvTPARParameterInfo.flxDefaultValueObject = False
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPA.PARGROUP.Map
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.Map
         pvTPARParameterInfo.flxSequence = 2
         pvTPARParameterInfo.flxState = WellaVan.ENUMS.TGLBItemStateEnum.Active
         pvTPARParameterInfo.flxFlagset1 = 0
@@ -224,7 +224,7 @@ Public Class TRELParameterDescription2Type
         pvTPARParameterInfo.flxHasVariable = False
         pvTPARParameterInfo.flxVariableDescription = String.Empty
         pvTPARParameterInfo.flxDefaultValueObject = String.Empty
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPA.PARGROUP.Printer
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.Printer
         ' First parameter of the Printer group, so the sequence restarts at 0.
         pvTPARParameterInfo.flxSequence = 0
         pvTPARParameterInfo.flxState = WellaVan.ENUMS.TGLBItemStateEnum.Active
@@ -243,7 +243,7 @@ Public Class TRELParameterDescription2Type
         pvTPARParameterInfo.flxHasVariable = False
         pvTPARParameterInfo.flxVariableDescription = String.Empty
         pvTPARParameterInfo.flxDefaultValueObject = String.Empty
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPA.PARGROUP.Printer
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.Printer
         pvTPARParameterInfo.flxSequence = 1
         pvTPARParameterInfo.flxState = WellaVan.ENUMS.TGLBItemStateEnum.Active
         pvTPARParameterInfo.flxFlagset1 = 0
@@ -261,7 +261,7 @@ Public Class TRELParameterDescription2Type
         pvTPARParameterInfo.flxHasVariable = False
         pvTPARParameterInfo.flxVariableDescription = String.Empty
         pvTPARParameterInfo.flxDefaultValueObject = String.Empty
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPA.PARGROUP.Printer
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.Printer
         pvTPARParameterInfo.flxSequence = 2
         pvTPARParameterInfo.flxState = WellaVan.ENUMS.TGLBItemStateEnum.Active
         pvTPARParameterInfo.flxFlagset1 = 0
@@ -280,7 +280,7 @@ Public Class TRELParameterDescription2Type
         pvTPARParameterInfo.flxHasVariable = False
         pvTPARParameterInfo.flxVariableDescription = String.Empty
         pvTPARParameterInfo.flxDefaultValueObject = 0
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPA.PARGROUP.Printer
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.Printer
         ' Sequences 0 to 5 order the six printer settings: mode, name, address, port, template,
         ' logo.
         pvTPARParameterInfo.flxSequence = 3
@@ -301,7 +301,7 @@ Public Class TRELParameterDescription2Type
         pvTPARParameterInfo.flxHasVariable = False
         pvTPARParameterInfo.flxVariableDescription = String.Empty
         pvTPARParameterInfo.flxDefaultValueObject = String.Empty
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPA.PARGROUP.Printer
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.Printer
         pvTPARParameterInfo.flxSequence = 4
         pvTPARParameterInfo.flxState = WellaVan.ENUMS.TGLBItemStateEnum.Active
         pvTPARParameterInfo.flxFlagset1 = 0
@@ -319,7 +319,7 @@ Public Class TRELParameterDescription2Type
         pvTPARParameterInfo.flxHasVariable = False
         pvTPARParameterInfo.flxVariableDescription = String.Empty
         pvTPARParameterInfo.flxDefaultValueObject = String.Empty
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPA.PARGROUP.Printer
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.Printer
         pvTPARParameterInfo.flxSequence = 5
         pvTPARParameterInfo.flxState = WellaVan.ENUMS.TGLBItemStateEnum.Active
         pvTPARParameterInfo.flxFlagset1 = 0
@@ -337,7 +337,7 @@ Public Class TRELParameterDescription2Type
         pvTPARParameterInfo.flxHasVariable = False
         pvTPARParameterInfo.flxVariableDescription = String.Empty
         pvTPARParameterInfo.flxDefaultValueObject = String.Empty
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPA.PARGROUP.DocumentsGroup
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.DocumentsGroup
         ' Only parameter in DocumentsGroup, so sequence 0.
         pvTPARParameterInfo.flxSequence = 0
         pvTPARParameterInfo.flxState = WellaVan.ENUMS.TGLBItemStateEnum.Active
@@ -356,7 +356,7 @@ Public Class TRELParameterDescription2Type
         pvTPARParameterInfo.flxHasVariable = False
         pvTPARParameterInfo.flxVariableDescription = String.Empty
         pvTPARParameterInfo.flxDefaultValueObject = String.Empty
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPA.PARGROUP.LICENSE
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.LICENSE
         ' Only parameter in the LICENSE group, so sequence 0.
         pvTPARParameterInfo.flxSequence = 0
         pvTPARParameterInfo.flxState = WellaVan.ENUMS.TGLBItemStateEnum.Active
@@ -375,7 +375,7 @@ Public Class TRELParameterDescription2Type
         pvTPARParameterInfo.flxHasVariable = False
         pvTPARParameterInfo.flxVariableDescription = String.Empty
         pvTPARParameterInfo.flxDefaultValueObject = String.Empty
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPA.PARGROUP.LICENSEEMAIL
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.LICENSEEMAIL
         ' Subject is placed before the body (sequence 1) in the LICENSEEMAIL group.
         pvTPARParameterInfo.flxSequence = 0
         pvTPARParameterInfo.flxState = WellaVan.ENUMS.TGLBItemStateEnum.Active
@@ -394,7 +394,7 @@ Public Class TRELParameterDescription2Type
         pvTPARParameterInfo.flxHasVariable = False
         pvTPARParameterInfo.flxVariableDescription = String.Empty
         pvTPARParameterInfo.flxDefaultValueObject = String.Empty
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPA.PARGROUP.LICENSEEMAIL
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.LICENSEEMAIL
         pvTPARParameterInfo.flxSequence = 1
         pvTPARParameterInfo.flxState = WellaVan.ENUMS.TGLBItemStateEnum.Active
         pvTPARParameterInfo.flxFlagset1 = 0
