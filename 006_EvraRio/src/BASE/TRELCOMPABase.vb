@@ -537,7 +537,6 @@ Namespace BASE
 
         Public Sub FillStructThrift(ByRef pTRELCOMPAStruct As Object)
 
-
             pTRELCOMPAStruct.fldId = fldId
             pTRELCOMPAStruct.fldStateCd = fldStateCd
             pTRELCOMPAStruct.fldLanguageCd = fldLanguageCd

@@ -46,11 +46,9 @@ Public Class TRELCompaExt
         End Set
     End Property
     ''' <summary>
-    ''' This hides the base fldIban, so a reference typed as the base class reads and writes the
-    ''' base property, not these two parts. Here the value is never stored, only joined from the
-    ''' parts.
+    ''' The value is never stored, only joined from the parts.
     ''' </summary>
-    Public Overloads Property fldIban As String
+    Public Overrides Property fldIban As String
         Get
             Return IbanCountry & IbanAccount
         End Get

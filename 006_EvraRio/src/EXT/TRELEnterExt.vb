@@ -8,7 +8,7 @@ Public Class TRELEnterExt : Inherits BASE.TRELENTERBase
     ''' <summary>
     ''' Stored IBAN is always rebuilt from the two parts, e.g. "XX" and "1234" give "XX1234".
     ''' </summary>
-    Public Property fldIban As String
+    Public Overrides Property fldIban As String
         Get
             Return IbanCountry + IbanAccount
         End Get

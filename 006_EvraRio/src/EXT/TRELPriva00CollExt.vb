@@ -17,7 +17,7 @@ Public Class TRELPrivaExt : Inherits BASE.TRELPRIVABase
     ''' Stored IBAN is always the country part followed by the account part, e.g. "XX" and "1234"
     ''' give "XX1234".
     ''' </summary>
-    Public Property fldIban As String
+    Public Overrides Property fldIban As String
         Get
             Return IbanCountry + IbanAccount
         End Get

@@ -149,7 +149,7 @@ Namespace TYPES
     End Class
 
     Public Class TRELLicenseTemplateContentCollObsType
-        Inherits ObjectModel.ObservableCollection(Of TRELLicenseTemplateContentCollObsType)
+        Inherits ObjectModel.ObservableCollection(Of TRELLicenseTemplateContentLineType)
 
         Public Sub New()
             MyBase.New
