@@ -337,8 +337,8 @@ Public Class TRELParameterDescription2Type
         pvTPARParameterInfo.flxHasVariable = False
         pvTPARParameterInfo.flxVariableDescription = String.Empty
         pvTPARParameterInfo.flxDefaultValueObject = String.Empty
-        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.DocumentsGroup
-        ' Only parameter in DocumentsGroup, so sequence 0.
+        pvTPARParameterInfo.flxGroupId = PAR.REL.PARPARGR.Documents
+        ' Only parameter in the Documents group, so sequence 0.
         pvTPARParameterInfo.flxSequence = 0
         pvTPARParameterInfo.flxState = WellaVan.ENUMS.TGLBItemStateEnum.Active
         pvTPARParameterInfo.flxFlagset1 = 0
