@@ -1046,6 +1046,10 @@ Namespace TYPES
             VATCountry = String.Empty
             VATNr = String.Empty
             IBAN = String.Empty
+            Name = String.Empty
+            RelUid = String.Empty
+            EnableInformex = False
+            CanOrder = False
         End Sub
     End Class
 

@@ -15,6 +15,6 @@ Namespace TYPES
         Public Property NettPrice As Decimal
         Public Property Vat As Decimal
         Public Property TotalInvoicePrice As Decimal
-        Public Property TEIFInvoiceDetailCollObs As TAPPreannouncementRequestInvoiceDetailCollobsType
+        Public Property TEIFInvoiceDetailCollObs As New TAPPreannouncementRequestInvoiceDetailCollobsType
     End Class
 End Namespace

@@ -333,9 +333,9 @@ Namespace TYPES
                 ' OriginalArticleNetPrice
                 pPrpInfo = New LyADM.TPRPPropertyInfoType
                 pPrpInfo.KeyUid = "{0FA3E6CB-11A5-4477-B76F-7474113F1832}"
-                pPrpInfo.Key = $"ORD|{AlroRex.PRPGR.WIUSEORDERDETAIL}|{AlroRex.PRPPR.WIUSEORDERDETAIL.OriginalArticleName}"
+                pPrpInfo.Key = $"ORD|{AlroRex.PRPGR.WIUSEORDERDETAIL}|{AlroRex.PRPPR.WIUSEORDERDETAIL.OriginalArticleGrossPrice}"
                 pPrpInfo.GroupId = AlroRex.PRPGR.WIUSEORDERDETAIL
-                pPrpInfo.Id = AlroRex.PRPPR.WIUSEORDERDETAIL.OriginalArticleName
+                pPrpInfo.Id = AlroRex.PRPPR.WIUSEORDERDETAIL.OriginalArticleGrossPrice
                 pPrpInfo.Name = "02 - Original Article Gross Price"
                 pPrpInfo.DataType = LyGLB.PRPDTP.CRCY
                 pPrpInfo.Description = ""

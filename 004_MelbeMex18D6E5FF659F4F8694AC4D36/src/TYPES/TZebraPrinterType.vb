@@ -222,6 +222,7 @@ Namespace TYPES
             Me.Quantity = 0
             Me.QuantityStock = 0
             Me.Region = String.Empty
+            Me.ScanPost = String.Empty
             Me.SalesOrderId = 0
             Me.SalesOrderLine = 0
             Me.SupplierArticleName = String.Empty

@@ -43,8 +43,8 @@ Namespace ENUMS.PRP.ORD.PRPPR
 
     <Description("Wiuse order detail information")>
     Public Enum WIUSEORDERDETAIL As Long
-        <Description("Original article name")> OriginalArticleName = 300100    'risky if we use both values for description this way??
-        <Description("Original article gross price")> OriginalArticleGrossPrice = 300100
+        <Description("Original article name")> OriginalArticleName = 300100
+        <Description("Original article gross price")> OriginalArticleGrossPrice = 300101
     End Enum
 
     ''' <summary>
