@@ -52,4 +52,14 @@ Public Class OrderTypeTests
         Assert.Equal("A2", lOrder.TExternalOrderDetailsStructColl(1).ArticleNumber)
     End Sub
 
+    <Fact>
+    Public Sub OrderPropertyListFindsItsEntries()
+        Dim lList As New TORDPropertyDescriptionType
+        Assert.Equal(41, lList.PropertyHandlerDict.Count)
+        Assert.Equal(6, lList.PropertyGroupDict.Count)
+        Assert.Equal("01 - Order Date", lList.GetInfo(TCDProperty.PL.ORD.WIUSEORDER.OrderDate).Name)
+        Assert.Equal("02 - Original Article Gross Price", lList.GetInfoByGroupIdAndPropertyId("ORD", 300100, 300101).Name)
+        Assert.Equal(NorvaTo.ENUMS.TPRPPropertyDataTypeEnum.DateCust, lList.GetInfo(TCDProperty.PL.ORD.WIUSEORDER.OrderDate).DataType)
+    End Sub
+
 End Class
