@@ -1,6 +1,7 @@
 Imports System.ComponentModel
 Imports System.Reflection
 
+Namespace ENUMS
 Public Class EnumHelper
   ''' <summary>
   ''' Returns the DescriptionAttribute text, or else the member name. The value must be a single
@@ -19,3 +20,4 @@ Public Class EnumHelper
     End If
   End Function
 End Class
+End Namespace

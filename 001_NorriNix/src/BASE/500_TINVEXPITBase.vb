@@ -134,7 +134,6 @@ Public Class TINVEXPITBase
     End Sub
     Public Sub FillStructThrift(ByRef pTINVEXPITStruct As Object)
 
-        pTINVEXPITStruct = New Object
         pTINVEXPITStruct.fldState = fldState
         pTINVEXPITStruct.fldTBL_INVPRGRP_ID = fldTBL_INVPRGRP_ID
         pTINVEXPITStruct.fldRegionCode = fldRegionCode

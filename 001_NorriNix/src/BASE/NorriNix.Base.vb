@@ -364,7 +364,6 @@ Namespace BASE
 
 #Region "FillStructThrift"
     Public Sub FillStructThrift(ByRef pTINVLOGACStruct As Object)
-      pTINVLOGACStruct = New Object
       pTINVLOGACStruct.fldInvoiceCategoryId = fldInvoiceCategoryId
       pTINVLOGACStruct.fldInvoiceId = fldInvoiceId
       pTINVLOGACStruct.fldInvoiceLineId = fldInvoiceLineId
@@ -756,7 +755,6 @@ Namespace BASE
 
 #Region "FillStructThrift"
     Public Sub FillStructThrift(ByRef pTINVPRCALStruct As Object)
-      pTINVPRCALStruct = New Object
       pTINVPRCALStruct.fldTBL_CATEG_ID = fldTBL_CATEG_ID
       pTINVPRCALStruct.fldTBL_INVPRGRP00_ID = fldTBL_INVPRGRP00_ID
       pTINVPRCALStruct.fldARTPRICEGROUP = fldARTPRICEGROUP

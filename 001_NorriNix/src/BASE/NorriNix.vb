@@ -493,7 +493,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTINVINVDTStruct As Object)
-            pTINVINVDTStruct = New Object
             pTINVINVDTStruct.fldInvoiceId = Me.fldInvoiceId
             pTINVINVDTStruct.fldLineId = Me.fldLineId
             pTINVINVDTStruct.fldARTPointerTable = Me.fldARTPointerTable

@@ -209,7 +209,6 @@ Namespace BASE
 
         Public Sub FillStructThrift(ByRef pTINVARTGRStruct As Object)
 
-            pTINVARTGRStruct = New Object()
 
             With pTINVARTGRStruct
                 .fldARTBrandShortCode = fldARTBrandShortCode
@@ -603,7 +602,6 @@ Namespace BASE
 
         Public Sub FillStructThrift(ByRef pTINVARTPGStruct As Object)
 
-            pTINVARTPGStruct = New Object()
 
             With pTINVARTPGStruct
                 .fldARTBrandShortCode = fldARTBrandShortCode

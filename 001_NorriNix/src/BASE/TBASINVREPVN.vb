@@ -171,7 +171,6 @@ Namespace BASE
 
     Public Sub FillStructThrift(ByRef pTINVREPVNStruct As Object)
 
-        pTINVREPVNStruct = New Object
         With pTINVREPVNStruct
             .fldVersionNr = fldVersionNr
             .fldStateCd = fldStateCd

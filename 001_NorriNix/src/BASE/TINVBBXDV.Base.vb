@@ -206,7 +206,6 @@ Namespace BASE
 
         'Fill Structure Object Thrift
         Public Sub FillStructThrift(ByRef pTINVBBXDVStruct As Object)
-            pTINVBBXDVStruct = New Object
 
             'Load Data
             pTINVBBXDVStruct.fldBrand = fldBrand

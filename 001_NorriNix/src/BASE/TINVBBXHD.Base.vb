@@ -158,7 +158,6 @@ Namespace BASE
 
         'Fill Structure Object Thrift
         Public Sub FillStructThrift(ByRef pTINVBBXHDStruct As Object)
-            pTINVBBXHDStruct = New Object
 
             'Load Data
             pTINVBBXHDStruct.fldId = fldId

@@ -132,7 +132,6 @@ Namespace BASE
 
         'Fill Structure Object Thrift
         Public Sub FillStructThrift(ByRef pTINVCATPGStruct As Object)
-            pTINVCATPGStruct = New Object
 
             'Load Data
             pTINVCATPGStruct.fldTBL_CATEG_ID = fldTBL_CATEG_ID

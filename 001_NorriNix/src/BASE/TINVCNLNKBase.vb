@@ -221,12 +221,10 @@ Namespace BASE
     End Sub
 
     ''' <summary>
-    ''' The variable passed in is overwritten with the object created here, so whatever the caller
-    ''' held is replaced.
+    ''' Fills the struct the caller hands in, by member name.
     ''' </summary>
     Public Sub FillStructThrift(ByRef pTINVCNLNKStruct As Object)
 
-      pTINVCNLNKStruct = New Object
 
       pTINVCNLNKStruct.fldCreditnoteId = Me.fldCreditnoteId
       pTINVCNLNKStruct.fldSeqId = Me.fldSeqId

@@ -160,8 +160,6 @@ Namespace BASE
 
     Public Sub FillStructThrift(ByRef pTINVCOLDTStruct As Object)
 
-      ' Replaces whatever the caller's variable held.
-      pTINVCOLDTStruct = New Object
 
       pTINVCOLDTStruct.fldRELCustPointerTable = Me.fldRELCustPointerTable
       pTINVCOLDTStruct.fldRELCustPointerCd = Me.fldRELCustPointerCd

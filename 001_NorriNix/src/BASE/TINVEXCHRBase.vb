@@ -151,7 +151,6 @@ Namespace BASE
 
         Public Sub FillStructThrift(ByRef pTINVEXCHRStruct As Object)
 
-            pTINVEXCHRStruct = New Object
             pTINVEXCHRStruct.fldCurrency1 = Me.fldCurrency1
             pTINVEXCHRStruct.fldCurrency2 = Me.fldCurrency2
             pTINVEXCHRStruct.fldExchangeRate = Me.fldExchangeRate

@@ -226,7 +226,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTINVEXPLGStruct As Object)
-            pTINVEXPLGStruct = New Object
             pTINVEXPLGStruct.fldArtBrandShortCode = Me.fldArtBrandShortCode
             pTINVEXPLGStruct.fldVersion = Me.fldVersion
             pTINVEXPLGStruct.fldTBL_INVPRGRP_ID = Me.fldTBL_INVPRGRP_ID

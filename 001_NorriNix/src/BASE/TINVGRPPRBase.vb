@@ -239,7 +239,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTINVGRPPRStruct As Object)
-            pTINVGRPPRStruct = New Object
             pTINVGRPPRStruct.fldTBL_INVPRCGR00 = Me.fldTBL_INVPRCGR00
             pTINVGRPPRStruct.fldARTCategCD = Me.fldARTCategCD
             pTINVGRPPRStruct.fldARTPointerTable = Me.fldARTPointerTable

@@ -745,7 +745,6 @@ Namespace BASE
         End Sub
 
         Public Sub FillStructThrift(ByRef pTINVINVDT2Struct As Object)
-            pTINVINVDT2Struct = New Object
             With Me
                 pTINVINVDT2Struct.fldInvoiceId = .fldInvoiceId
                 pTINVINVDT2Struct.fldLineId = .fldLineId

@@ -503,7 +503,6 @@ Namespace BASE
 
         Public Sub FillStructThrift(ByRef pTINVINVHDStruct As Object)
 
-            pTINVINVHDStruct = New Object()
 
             pTINVINVHDStruct.fldInvoiceId = Me.fldInvoiceId
             pTINVINVHDStruct.fldInvoiceNr = Me.fldInvoiceNr

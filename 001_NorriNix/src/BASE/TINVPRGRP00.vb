@@ -146,7 +146,6 @@ Public Class TINVPRGRP00Base
     End Sub
 
     Public Sub FillStructThrift(ByRef pTINVPRGRP00Struct As Object)
-        pTINVPRGRP00Struct = New Object
         pTINVPRGRP00Struct.fldId = fldId
         pTINVPRGRP00Struct.fldDescription = fldDescription
         pTINVPRGRP00Struct.fldReserved = fldReserved

@@ -218,7 +218,6 @@ Public Class TINVPRICEBase
     End Sub
 
     Public Sub FillStructThrift(ByRef pTINVPRICEStruct As Object)
-        pTINVPRICEStruct = New Object
         pTINVPRICEStruct.fldTBL_CATEG_ID = fldTBL_CATEG_ID
         pTINVPRICEStruct.fldTBL_INVPRGRP00_ID = fldTBL_INVPRGRP00_ID
         pTINVPRICEStruct.fldARTPointerTable = fldARTPointerTable

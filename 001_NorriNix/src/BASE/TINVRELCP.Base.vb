@@ -147,7 +147,6 @@ Namespace BASE
 
         Public Sub FillStructThrift(ByRef pTINVRELCPStruct As Object)
 
-            pTINVRELCPStruct = New Object
             pTINVRELCPStruct.fldRELPointerTable = Me.fldRELPointerTable
             pTINVRELCPStruct.fldRELPointerCd = Me.fldRELPointerCd
             pTINVRELCPStruct.fldRELPointerId = Me.fldRELPointerId

@@ -42,7 +42,6 @@ Namespace EXT
     End Sub
 
     Public Overridable Sub FillStructThrift(ByRef pTINVEXPFSStruct As Object)
-      pTINVEXPFSStruct = New Object
 
       '      ' syntax: destination = source
 

@@ -87,9 +87,9 @@ Public Class TINVInvdtExt
         End Get
         Set(value As Decimal)
             MyBase.fldQuant = value
-            Me.NotifyPropertyChanged("CalculatedTotalPriceInclVAT")
+            Me.NotifyPropertyChanged("CalculatedTotalVAT")
             Me.NotifyPropertyChanged("CalculatedTotalPriceExclVAT")
-            Me.NotifyPropertyChanged("CalculatedUnitPrice")
+            Me.NotifyPropertyChanged("CalculatedUnitPriceInclDiscount")
         End Set
     End Property
 
@@ -102,9 +102,9 @@ Public Class TINVInvdtExt
         End Get
         Set(value As Decimal)
             MyBase.fldDiscountPerc = value
-            Me.NotifyPropertyChanged("CalculatedTotalPriceInclVAT")
+            Me.NotifyPropertyChanged("CalculatedTotalVAT")
             Me.NotifyPropertyChanged("CalculatedTotalPriceExclVAT")
-            Me.NotifyPropertyChanged("CalculatedUnitPrice")
+            Me.NotifyPropertyChanged("CalculatedUnitPriceInclDiscount")
         End Set
     End Property
 
@@ -117,9 +117,9 @@ Public Class TINVInvdtExt
         End Get
         Set(value As Decimal)
             MyBase.fldDiscount = value
-            Me.NotifyPropertyChanged("CalculatedTotalPriceInclVAT")
+            Me.NotifyPropertyChanged("CalculatedTotalVAT")
             Me.NotifyPropertyChanged("CalculatedTotalPriceExclVAT")
-            Me.NotifyPropertyChanged("CalculatedUnitPrice")
+            Me.NotifyPropertyChanged("CalculatedUnitPriceInclDiscount")
         End Set
     End Property
 

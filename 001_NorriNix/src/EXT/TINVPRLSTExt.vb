@@ -50,7 +50,6 @@ Public Class TINVPRLSTExt
     End Sub
     ''' <summary>Fill a TINVPrlstStruct structure</summary>
     Public Sub FillStructThrift(ByRef pTINVPRLSTStruct As Object)
-        pTINVPRLSTStruct = New Object
 
         pTINVPRLSTStruct.fldBrand = fldBrand
         pTINVPRLSTStruct.fldTBL_INVPRGRP00_ID = fldTBL_INVPRGRP00_ID
@@ -117,7 +116,6 @@ Public Class TINVPRLSTExt
     ''' <summary>Fill a TINVPrlstStruct structure</summary>
     Public Sub FillStructThrift_V1(ByRef pTINVPRLSTStruct As Object)
 
-        pTINVPRLSTStruct = New Object
 
         pTINVPRLSTStruct.fldBrand = fldBrand
         pTINVPRLSTStruct.fldTBL_INVPRGRP00_ID = fldTBL_INVPRGRP00_ID

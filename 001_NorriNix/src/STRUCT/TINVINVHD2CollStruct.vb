@@ -5,6 +5,6 @@ Namespace STRUCT
     ''' <summary>
     ''' Row array starts as Nothing; check before indexing.
     ''' </summary>
-    Public TINVINVHD2StructColl() As TINVINVHD2Struct
+    Public TINVINVHD2StructColl() As TINVINVHD2Struct_V1
   End Structure
 End Namespace

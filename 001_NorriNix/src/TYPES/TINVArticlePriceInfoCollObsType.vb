@@ -27,7 +27,7 @@ Namespace TYPES
 
         ''' <summary>
         ''' Converts the whole list. Each item goes through FillStruct, so its alternatives are
-        ''' included. With no items the struct array is empty, not Nothing.
+        ''' included. With no items the struct list is empty, not Nothing.
         ''' </summary>
         Public Function FillStruct() As STRUCT.TYPES.TINVArticlePriceInfoCollStruct
 
@@ -36,14 +36,12 @@ Namespace TYPES
             vTINVArticlePriceInfoCollStruct.flxAlternativesRequestUid = Me.flxAlternativesRequestUid
             vTINVArticlePriceInfoCollStruct.flxTGLBReturn = New WellaVan.STRUCT.TGLBReturnStruct()
 
-            ReDim vTINVArticlePriceInfoCollStruct.flxTINVArticlePriceInfoStructColl(Me.Items.Count - 1)
-
             Dim vTINVArticlePriceInfoStruct As NorriNix.STRUCT.TYPES.TINVArticlePriceInfoStruct
 
             For vIndex As Integer = 0 To Me.Items.Count - 1
 
                 vTINVArticlePriceInfoStruct = Me.Items(vIndex).FillStruct
-                vTINVArticlePriceInfoCollStruct.flxTINVArticlePriceInfoStructColl(vIndex) = vTINVArticlePriceInfoStruct
+                vTINVArticlePriceInfoCollStruct.flxTINVArticlePriceInfoStructColl.Add(vTINVArticlePriceInfoStruct)
 
             Next
 

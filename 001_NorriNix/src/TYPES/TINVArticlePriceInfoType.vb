@@ -230,16 +230,12 @@ Namespace TYPES
             vTINVArticlePriceInfoStruct.flxTARTARTICStruct_V1 = Me.flxTARTArtic.FillStruct_V1
             vTINVArticlePriceInfoStruct.flxTGLBReturn = New WellaVan.STRUCT.TGLBReturnStruct()
 
-            ' The array's upper bound is Count - 1, so it holds exactly Count items. With no
-            ' alternatives the bound is -1, which gives an empty array rather than Nothing.
-            ReDim vTINVArticlePriceInfoStruct.flxTINVArticlePriceInfoAlternativesStructColl(Me.flxTINVArticlePriceInfoCollObsAlternatives.Count - 1)
-
             Dim vSTINVArticlePriceInfoCollItemStruct As NorriNix.STRUCT.TYPES.TINVArticlePriceInfoCollItemStruct
 
             For vIndex As Integer = 0 To Me.flxTINVArticlePriceInfoCollObsAlternatives.Count - 1
 
                 vSTINVArticlePriceInfoCollItemStruct = Me.flxTINVArticlePriceInfoCollObsAlternatives(vIndex).FillCollItemStruct
-                vTINVArticlePriceInfoStruct.flxTINVArticlePriceInfoAlternativesStructColl(vIndex) = vSTINVArticlePriceInfoCollItemStruct
+                vTINVArticlePriceInfoStruct.flxTINVArticlePriceInfoAlternativesStructColl.Add(vSTINVArticlePriceInfoCollItemStruct)
 
             Next
 
@@ -248,7 +244,7 @@ Namespace TYPES
         End Function
 
         ''' <summary>
-        ''' Flat form of this article, used as one element of an alternatives array. It copies the
+        ''' Flat form of this article, used as one element of an alternatives list. It copies the
         ''' same fields as FillStruct but leaves out the alternatives, so conversion never goes
         ''' deeper than one level and alternatives that refer to each other cannot loop.
         ''' </summary>

@@ -14,8 +14,8 @@ Namespace CD.TCDINVErrorHandling
 
         Public Sub New()
 
-            ' A new dictionary per instance, so every construction rebuilds the whole table.
-            ErrorDictionary = New Generic.Dictionary(Of String, WellaVan.TYPES.GLBErrorInfoType)
+            ' The base's dictionary, so GetInfo finds every code added below.
+            ErrorDictionary = ErrorHandlerDict
 
             Dim lErrorInfo As WellaVan.TYPES.GLBErrorInfoType
 

@@ -21,10 +21,10 @@ Namespace STRUCT.TYPES
         Public flxTARTARTICStruct_V1 As TARTARTICStruct_V1
 
         ''' <summary>
-        ''' Alternatives use the item structure, which has no alternatives array of its own, so
+        ''' Alternatives use the item structure, which has no alternatives list of its own, so
         ''' nesting stops at one level.
         ''' </summary>
-        Public flxTINVArticlePriceInfoAlternativesStructColl() As TINVArticlePriceInfoCollItemStruct
+        Public flxTINVArticlePriceInfoAlternativesStructColl As List(Of TINVArticlePriceInfoCollItemStruct)
 
         Public Property flxArticleName As String
         Public Property flxCalculatedPrice As Decimal
@@ -58,9 +58,9 @@ Namespace STRUCT.TYPES
             flxScrapValueInclVat = Decimal.Zero
             flxTARTARTICStruct_V1 = New TARTARTICStruct_V1
             flxTGLBReturn = New TGLBReturnStruct
-            ' An empty array rather than Nothing, so Length and For Each work without a null check
+            ' An empty list rather than Nothing, so Count and For Each work without a null check
             ' on instances made here.
-            flxTINVArticlePriceInfoAlternativesStructColl = New TINVArticlePriceInfoCollItemStruct() {}
+            flxTINVArticlePriceInfoAlternativesStructColl = New List(Of TINVArticlePriceInfoCollItemStruct)
         End Sub
 
     End Structure
@@ -71,18 +71,18 @@ Namespace STRUCT.TYPES
         Public flxTGLBReturn As TGLBReturnStruct
         Public Property flxAlternativesRequestUid As String
 
-        Public flxTINVArticlePriceInfoStructColl() As TINVArticlePriceInfoStruct
+        Public flxTINVArticlePriceInfoStructColl As List(Of TINVArticlePriceInfoStruct)
 
         Public Sub New(pInitialize As Boolean)
             flxTGLBReturn = New TGLBReturnStruct
             flxAlternativesRequestUid = String.Empty
-            flxTINVArticlePriceInfoStructColl = New TINVArticlePriceInfoStruct() {}
+            flxTINVArticlePriceInfoStructColl = New List(Of TINVArticlePriceInfoStruct)
         End Sub
 
     End Structure
 
     ''' <summary>
-    ''' Same price fields and defaults as TINVArticlePriceInfoStruct, minus the alternatives array.
+    ''' Same price fields and defaults as TINVArticlePriceInfoStruct, minus the alternatives list.
     ''' </summary>
     <Serializable()>
     Public Structure TINVArticlePriceInfoCollItemStruct

@@ -1,0 +1,62 @@
+Imports System.ComponentModel
+Imports NorriNix.EXT
+Imports Xunit
+
+Public Class InvoiceTests
+
+    <Fact>
+    Public Sub HeaderAndLinesGoThroughTextCloneAndStruct()
+        Dim lHeader As New TINVInvhdExt With {.fldInvoiceId = 12, .fldInvoiceNr = "F-12", .fldTotalExclVat = 100.5D,
+            .fldInvoiceDate = New Date(2024, 3, 1, 10, 0, 0), .fldTBL_CURCD00 = "EUR"}
+        Dim lLines As New TINVINVDT2CollExt
+        lLines.Add(New TINVINVDT2Ext With {.fldInvoiceId = 12, .fldLineId = 1, .fldARTName = "A1", .fldQuant = 2D})
+        lLines.Add(New TINVINVDT2Ext With {.fldInvoiceId = 12, .fldLineId = 2, .fldARTName = "B2", .fldQuant = 3D})
+
+        Dim lHeaderBack As New TINVInvhdExt
+        lHeaderBack.FillType(lHeader.DeepClone().FillStruct())
+        Dim lLinesBack As TINVINVDT2CollExt = New TINVINVDT2CollExt().Deserialize(lLines.Serialize())
+        Dim lLineBack As New TINVINVDT2Ext
+        lLineBack.FillType(lLinesBack(1).DeepClone().FillStruct())
+
+        Assert.Equal(lHeader.Serialize(), New TINVInvhdExt().Deserialize(lHeaderBack.Serialize()).Serialize())
+        Assert.Equal(2, lLinesBack.Count)
+        Assert.Equal(lLines(1).Serialize(), lLineBack.Serialize())
+    End Sub
+
+    <Fact>
+    Public Sub HeaderSurvivesTheByteArray()
+        Dim lHeader As New TINVINVHD2Ext With {.fldInvoiceId = 7, .fldInvoiceNr = "F-7", .fldTotalVat = 21D}
+
+        Assert.Equal(lHeader.Serialize(), New TINVINVHD2Ext().FromByteArray(lHeader.ToByteArray()).Serialize())
+    End Sub
+
+    <Fact>
+    Public Sub ChangeNoticesNameExistingProperties()
+        Dim lNames As New List(Of String)
+        Dim lHeader As New TINVINVHD2Ext
+        Dim lLine As New TINVInvdtExt
+        AddHandler lHeader.PropertyChanged, Sub(s As Object, e As PropertyChangedEventArgs) lNames.Add("H." & e.PropertyName)
+        AddHandler lLine.PropertyChanged, Sub(s As Object, e As PropertyChangedEventArgs) lNames.Add("L." & e.PropertyName)
+
+        lHeader.fldTotalDiscount = 5D
+        lLine.fldQuant = 2D
+
+        For Each lName As String In lNames
+            Dim lType As Type = If(lName.StartsWith("H."), GetType(TINVINVHD2Ext), GetType(TINVInvdtExt))
+            Assert.True(lType.GetProperty(lName.Substring(2)) IsNot Nothing, lName)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub CreditNoteLinkFillsTheStructTheCallerHandsIn()
+        Dim lLink As New TINVCNLNKExt With {.fldCreditnoteId = 3, .fldInvoiceId = 12, .fldLineId = 2, .fldNewCreditNoteId = 4}
+        Dim lStruct As Object = New NorriNix.STRUCT.TINVCNLNKStruct
+
+        lLink.FillStructThrift(lStruct)
+        Dim lBack As New TINVCNLNKExt
+        lBack.FillTypeThrift(lStruct)
+
+        Assert.Equal(lLink.Serialize(), lBack.Serialize())
+    End Sub
+
+End Class
