@@ -26,8 +26,10 @@ Public Class InvoiceTests
     <Fact>
     Public Sub HeaderSurvivesTheByteArray()
         Dim lHeader As New TINVINVHD2Ext With {.fldInvoiceId = 7, .fldInvoiceNr = "F-7", .fldTotalVat = 21D}
+        Dim lHeaders As New TINVINVHD2CollExt From {lHeader}
 
         Assert.Equal(lHeader.Serialize(), New TINVINVHD2Ext().FromByteArray(lHeader.ToByteArray()).Serialize())
+        Assert.Equal(lHeaders.Serialize(), New TINVINVHD2CollExt().FromByteArray(lHeaders.ToByteArray()).Serialize())
     End Sub
 
     <Fact>

@@ -277,12 +277,12 @@ Namespace BASE
 
 			Return DirectCast(Me, NorriNix.EXT.TINVEXPFSCollExt)
 		End Function
-		Public Overridable Function FromByteArray(ByVal pByteArray() As Byte) As NorriNix.EXT.TINVEXPFSCollObsExt
+		Public Overridable Function FromByteArray(ByVal pByteArray() As Byte) As NorriNix.EXT.TINVEXPFSCollExt
 			Dim lBinaryFmatter As BinaryFormatter = New BinaryFormatter()
-			Dim lRet As NorriNix.EXT.TINVEXPFSCollObsExt
+			Dim lRet As NorriNix.EXT.TINVEXPFSCollExt
 			Using lMemoryStream As MemoryStream = New MemoryStream(pByteArray)
 				lMemoryStream.Position = 0
-				lRet = DirectCast(lBinaryFmatter.Deserialize(lMemoryStream), NorriNix.EXT.TINVEXPFSCollObsExt)
+				lRet = DirectCast(lBinaryFmatter.Deserialize(lMemoryStream), NorriNix.EXT.TINVEXPFSCollExt)
 			End Using
 			Return lRet
 		End Function

@@ -61,15 +61,15 @@ Namespace BASE
             Return CType(Me, TINVCUSUPCollExt)
         End Function
 
-        Public Overridable Function FromByteArray(pByteArray As Byte()) As TINVCUSUPCollObsExt
+        Public Overridable Function FromByteArray(pByteArray As Byte()) As TINVCUSUPCollExt
 
             Dim bf As New BinaryFormatter
 
-            Dim _ReturnColl As TINVCUSUPCollObsExt
+            Dim _ReturnColl As TINVCUSUPCollExt
 
             Using ms As New MemoryStream(pByteArray)
                 ms.Position = 0
-                _ReturnColl = CType(bf.Deserialize(ms), TINVCUSUPCollObsExt)
+                _ReturnColl = CType(bf.Deserialize(ms), TINVCUSUPCollExt)
             End Using
 
             Return _ReturnColl

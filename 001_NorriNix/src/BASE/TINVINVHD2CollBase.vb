@@ -45,12 +45,12 @@ Public Class TINVINVHD2CollBase
         Next item
         Return CType(CObj(Me), EXT.TINVINVHD2CollExt)
     End Function
-    Public Overridable Function FromByteArray(pByteArray() As Byte) As EXT.TINVINVHD2CollObsExt
+    Public Overridable Function FromByteArray(pByteArray() As Byte) As EXT.TINVINVHD2CollExt
         Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-        Dim retObj As EXT.TINVINVHD2CollObsExt
+        Dim retObj As EXT.TINVINVHD2CollExt
         Using ms As New System.IO.MemoryStream(pByteArray)
             ms.Position = 0
-            retObj = CType(bf.Deserialize(ms), EXT.TINVINVHD2CollObsExt)
+            retObj = CType(bf.Deserialize(ms), EXT.TINVINVHD2CollExt)
         End Using
         Return retObj
     End Function

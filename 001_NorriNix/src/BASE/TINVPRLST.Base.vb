@@ -249,12 +249,12 @@ Namespace BASE
 
         End Function
 
-        Public Overridable Function FromByteArray(ByVal pByteArray As Byte()) As EXT.TINVPRLSTCollObsExt
+        Public Overridable Function FromByteArray(ByVal pByteArray As Byte()) As EXT.TINVPRLSTCollExt
             Dim binaryFormatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
-            Dim temp As EXT.TINVPRLSTCollObsExt
+            Dim temp As EXT.TINVPRLSTCollExt
             Using ms As New System.IO.MemoryStream(pByteArray)
                 ms.Position = 0
-                temp = DirectCast(binaryFormatter.Deserialize(ms), EXT.TINVPRLSTCollObsExt)
+                temp = DirectCast(binaryFormatter.Deserialize(ms), EXT.TINVPRLSTCollExt)
             End Using
             Return temp
         End Function
