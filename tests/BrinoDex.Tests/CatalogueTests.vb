@@ -35,4 +35,16 @@ Public Class CatalogueTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub EveryOrderPropertyStandsUnderTheGroupAndIdItsKeyNames()
+        Dim lCatalogue As New TORDPropertyDescriptionType
+        For Each lInfo As NorvaTo.TYPES.ADMINISTRATION.TPRPPropertyInfoType In lCatalogue.PropertyHandlerDict.Values
+            Dim lKey() As String = lInfo.Key.Split("|"c)
+            Dim lMembers As Type = GetType(TORDPropertyDescriptionType).Assembly.GetType("BrinoDex.ENUMS.PRP.ORD.PRPPR." & lKey(1))
+            Assert.Equal(lInfo.GroupId, CLng([Enum].Parse(GetType(BrinoDex.ENUMS.PRP.ORD.PRPGR), lKey(1))))
+            Assert.Equal(lInfo.Id, CLng([Enum].Parse(lMembers, lKey(2))))
+            Assert.Equal(lInfo.KeyUid, lCatalogue.GetInfoByGroupIdAndPropertyId("ORD", lInfo.GroupId, lInfo.Id).KeyUid)
+        Next
+    End Sub
+
 End Class

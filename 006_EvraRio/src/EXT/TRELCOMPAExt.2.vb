@@ -46,11 +46,9 @@ Public Class TRELCompaExt
         End Set
     End Property
     ''' <summary>
-    ''' This hides the base fldIban, so a reference typed as the base class reads and writes the
-    ''' base property, not these two parts. Here the value is never stored, only joined from the
-    ''' parts.
+    ''' The value is never stored, only joined from the parts.
     ''' </summary>
-    Public Overloads Property fldIban As String
+    Public Overrides Property fldIban As String
         Get
             Return IbanCountry & IbanAccount
         End Get
@@ -246,7 +244,6 @@ Public Class TRELCompaExt
 
     <Obsolete("There is a newer version of FillStructThrift methode available use FillStructThrift_V1 instead")>
     Public Sub FillStructThrift(ByRef pTRELCOMPAStruct As Object)
-        pTRELCOMPAStruct = New Object
 
         pTRELCOMPAStruct.fldId = fldId
         pTRELCOMPAStruct.fldStateCd = fldStateCd
@@ -275,7 +272,6 @@ Public Class TRELCompaExt
 
     End Sub
     Public Sub FillStructThrift_V1(ByRef pTRELCOMPAStruct As Object)
-        pTRELCOMPAStruct = New Object
 
         pTRELCOMPAStruct.fldId = fldId
         pTRELCOMPAStruct.fldStateCd = fldStateCd
