@@ -20,4 +20,37 @@ Public Class CatalogueTests
         Assert.Equal(ControlChars.Tab, lInfo.Delimiter)
     End Sub
 
+    <Fact>
+    Public Sub ParameterCatalogueFindsAnEntryByDomainGroupAndId()
+        Dim lInfo = New BriteVex.TYPES.TARTParameterDescription2Type().GetInfo(New Guid(BriteVex.DomainInfo.DomainUid),
+            BriteVex.ENUMS.PAR.ART.PARPARGR.SEARCH, BriteVex.ENUMS.PAR.ART.PARPA.SEARCH.SearchLimit)
+
+        Assert.Equal("Search_limit", lInfo.flxName)
+        Assert.Equal(3, lInfo.flxSequence)
+    End Sub
+
+    <Fact>
+    Public Sub OldParameterCatalogueFindsAnEntryByKey()
+        Dim lInfo = New BriteVex.TYPES.TARTParameterDescriptionType().GetInfo(BriteVex.TYPES.TCDARTParameter.PL.MNMArticle.cART_DEFAULTGROUPID)
+
+        Assert.Equal("pART_DEFAULTGROUPID", lInfo.ParameterCd)
+        Assert.Equal("Default_group_id0", lInfo.Title)
+    End Sub
+
+    <Fact>
+    Public Sub RightsCatalogueFindsARightByKey()
+        Dim lInfo = New BriteVex.TYPES.TARTSecurityDescriptionType().GetInfo(BriteVex.TYPES.TCDARTSecurity.PL.MNMArticle2.CanOpen)
+
+        Assert.Equal("ARTArticOpen", lInfo.RightCd)
+        Assert.Equal(1000L, lInfo.RightId)
+    End Sub
+
+    <Fact>
+    Public Sub PropertyCatalogueFindsAPropertyByKeyAndByGroupAndId()
+        Dim lCatalogue As New BriteVex.TYPES.TARTPropertyDescriptionType
+
+        Assert.Equal("ART|STOCK_INFORMATION|QuantityInStock", lCatalogue.GetInfo("{537A5050-231D-46A0-B60C-9047FED2AD23}").Key)
+        Assert.Equal("QuantityReserved", lCatalogue.GetInfoByGroupIdAndPropertyId("ART", 10000, 10001).Name)
+    End Sub
+
 End Class
