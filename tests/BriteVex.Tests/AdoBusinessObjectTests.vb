@@ -1,0 +1,78 @@
+Imports BriteVex.ARTICLES.M_CLASSES
+Imports BriteVex.CODES.EFTCO.M_CLASSES
+Imports BriteVex.CODES.EFTCO.V_CLASSES
+Imports BriteVex.LANGUAGES.M_CLASSES
+Imports BriteVex.SUPPLIERS.M_CLASSES
+Imports BriteVex.SUPPLIERS.V_CLASSES
+Imports LyGLB00T.Errors
+Imports LyGLB00T.Scopes
+Imports Xunit
+
+' The business objects on A_ADO against the PostgreSQL database that .ci/run starts.
+Public Class AdoBusinessObjectTests
+
+    Private Shared Function UniqueCode() As String
+        Return Guid.NewGuid().ToString("N").Substring(0, 8)
+    End Function
+
+    <Fact>
+    Public Sub NewLanguageIsActiveAndIsFoundAgainAfterSave()
+        Dim lLanguage As New B_LANGUAGE With {.CODE = UniqueCode()}
+        Assert.True(lLanguage.ACTIVE)
+        Assert.True(lLanguage.CLASS_DB_MAIN.SAVE())
+
+        Dim lRead As New B_LANGUAGE
+        Assert.True(lRead.CLASS_DB_MAIN.LOAD(lLanguage.ID.Value))
+        Assert.Equal(lLanguage.CODE, lRead.CODE)
+        Assert.True(lRead.ACTIVE)
+    End Sub
+
+    <Fact>
+    Public Sub SupplierSavedIsFilteredAndReadBack()
+        Dim lName = UniqueCode()
+        Assert.True(New B_SUPPLIERS With {.CODE = "S1", .NAME = lName}.CLASS_DB_MAIN.SAVE())
+
+        Dim lView As New VF_SUPPLIERS
+        lView.CLASS_DB.SET_FILTER("NAME", lName)
+        Assert.True(lView.FILL())
+        Assert.Equal("S1", Assert.Single(lView).CODE)
+    End Sub
+
+    <Fact>
+    Public Sub EftcoCodeSavedIsFilteredAndReadBack()
+        Dim lCode = UniqueCode()
+        Assert.True(New B_EFTCO With {.CODE = lCode, .DESCRIPTION = "Food grade"}.CLASS_DB_MAIN.SAVE())
+
+        Dim lView As New V_CLASS_EFTCO
+        lView.CLASS_DB.SET_FILTER("CODE", lCode)
+        Assert.True(lView.FILL())
+        Assert.Equal("Food grade", Assert.Single(lView).DESCRIPTION)
+    End Sub
+
+    <Fact>
+    Public Sub PeriodFromAfterToIsRefusedAndOtherwiseSaved()
+        Dim lInfo As New B_GLOBAL_STOCK_INFO With {.FROM_DATE = #2026-03-01#, .TO_DATE = #2026-02-01#}
+        Assert.False(lInfo.CLASS_DB_MAIN.SAVE())
+        Assert.Null(lInfo.ID)
+        Assert.Equal("INVALID_INPUT", LAST_ERROR)
+
+        lInfo.TO_DATE = #2026-03-31#
+        Assert.True(lInfo.CLASS_DB_MAIN.SAVE())
+        Dim lRead As New B_GLOBAL_STOCK_INFO
+        Assert.True(lRead.CLASS_DB_MAIN.LOAD(lInfo.ID.Value))
+        Assert.Equal(#2026-03-31#, lRead.TO_DATE.Value)
+    End Sub
+
+    <Fact>
+    Public Sub PrivateFilterIsReadForItsUserOnly()
+        Dim lUser = New Random().Next(1000, 1000000)
+        Dim lFilter As New B_FILTER_USER With {.USER_ID = lUser, .NAME = "Mine"}
+        Assert.True(lFilter.CLASS_DB_MAIN.SAVE())
+
+        CLASS_SESSION.CURRENT_SESSION.CURRENT_USER.ID = lUser
+        Assert.Equal(lFilter.ID, lFilter.GET_PRIVATE_FILTERS())
+        CLASS_SESSION.CURRENT_SESSION.CURRENT_USER.ID = lUser + 1
+        Assert.Null(lFilter.GET_PRIVATE_FILTERS())
+    End Sub
+
+End Class
