@@ -28,25 +28,17 @@ Public Class AdoBusinessObjectTests
     End Sub
 
     <Fact>
-    Public Sub SupplierSavedIsFilteredAndReadBack()
-        Dim lName = UniqueCode()
-        Assert.True(New B_SUPPLIERS With {.CODE = "S1", .NAME = lName}.CLASS_DB_MAIN.SAVE())
-
-        Dim lView As New VF_SUPPLIERS
-        lView.CLASS_DB.SET_FILTER("NAME", lName)
-        Assert.True(lView.FILL())
-        Assert.Equal("S1", Assert.Single(lView).CODE)
-    End Sub
-
-    <Fact>
-    Public Sub EftcoCodeSavedIsFilteredAndReadBack()
+    Public Sub SupplierAndEftcoCodeAreSavedFilteredAndReadBack()
         Dim lCode = UniqueCode()
+        Assert.True(New B_SUPPLIERS With {.CODE = "S1", .NAME = lCode}.CLASS_DB_MAIN.SAVE())
         Assert.True(New B_EFTCO With {.CODE = lCode, .DESCRIPTION = "Food grade"}.CLASS_DB_MAIN.SAVE())
 
-        Dim lView As New V_CLASS_EFTCO
-        lView.CLASS_DB.SET_FILTER("CODE", lCode)
-        Assert.True(lView.FILL())
-        Assert.Equal("Food grade", Assert.Single(lView).DESCRIPTION)
+        Dim lSuppliers As New VF_SUPPLIERS, lCodes As New V_CLASS_EFTCO
+        lSuppliers.CLASS_DB.SET_FILTER("NAME", lCode)
+        lCodes.CLASS_DB.SET_FILTER("CODE", lCode)
+        Assert.True(lSuppliers.FILL() AndAlso lCodes.FILL())
+        Assert.Equal("S1", Assert.Single(lSuppliers).CODE)
+        Assert.Equal("Food grade", Assert.Single(lCodes).DESCRIPTION)
     End Sub
 
     <Fact>
