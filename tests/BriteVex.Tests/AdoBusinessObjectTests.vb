@@ -20,10 +20,14 @@ Public Class AdoBusinessObjectTests
         Dim lLanguage As New B_LANGUAGE With {.CODE = UniqueCode()}
         Assert.True(lLanguage.ACTIVE)
         Assert.True(lLanguage.CLASS_DB_MAIN.SAVE())
+        Dim lID = lLanguage.ID
+        lLanguage.DESCRIPTION = "Dutch"
+        Assert.True(lLanguage.CLASS_DB_MAIN.SAVE())
+        Assert.Equal(lID, lLanguage.ID)
 
         Dim lRead As New B_LANGUAGE
-        Assert.True(lRead.CLASS_DB_MAIN.LOAD(lLanguage.ID.Value))
-        Assert.Equal(lLanguage.CODE, lRead.CODE)
+        Assert.True(lRead.CLASS_DB_MAIN.LOAD(lID.Value))
+        Assert.Equal("Dutch", lRead.DESCRIPTION)
         Assert.True(lRead.ACTIVE)
     End Sub
 
