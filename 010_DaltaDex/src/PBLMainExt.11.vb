@@ -47,7 +47,7 @@ Partial Public Class PBLMainExt
 
                         tTOrder.Reference = rTORDORDERStruct.FldTag
                         tTOrder.OrderId = rTORDORDERStruct.FldOrderId
-                        tTOrder.OrderStatus = CType(rTORDORDERStruct.FldTBL_ORDSTATE, ENUMS.TORDOrderStateEnum)
+                        tTOrder.OrderStatus = CType(rTORDORDERStruct.FldTBL_ORDSTATE, BrinoDex.ENUMS.TORDOrderStateEnum)
                         tTOrder.CreationDate = DateTime.FromOADate(rTORDORDERStruct.FldCreatedDt)
                         tTOrder.SalesCategoryId = rTORDORDERStruct.FldCategoryId
                         tTOrder.Currency = rTORDORDERStruct.FldCurrencyCd
@@ -130,7 +130,7 @@ Partial Public Class PBLMainExt
 
                         tTOrder.Reference = rTORDORDERStruct.FldTag
                         tTOrder.OrderId = rTORDORDERStruct.FldOrderId
-                        tTOrder.OrderStatus = CType(rTORDORDERStruct.FldTBL_ORDSTATE, ENUMS.TORDOrderStateEnum)
+                        tTOrder.OrderStatus = CType(rTORDORDERStruct.FldTBL_ORDSTATE, BrinoDex.ENUMS.TORDOrderStateEnum)
                         tTOrder.CreationDate = DateTime.FromOADate(rTORDORDERStruct.FldCreatedDt)
                         tTOrder.SalesCategoryId = rTORDORDERStruct.FldCategoryId
                         tTOrder.Currency = rTORDORDERStruct.FldCurrencyCd
@@ -228,7 +228,7 @@ Partial Public Class PBLMainExt
 
                             tTOrder.Reference = rTORDORDERStruct.FldTag
                             tTOrder.OrderId = rTORDORDERStruct.FldOrderId
-                            tTOrder.OrderStatus = CType(rTORDORDERStruct.FldTBL_ORDSTATE, ENUMS.TORDOrderStateEnum)
+                            tTOrder.OrderStatus = CType(rTORDORDERStruct.FldTBL_ORDSTATE, BrinoDex.ENUMS.TORDOrderStateEnum)
                             tTOrder.CreationDate = DateTime.FromOADate(rTORDORDERStruct.FldCreatedDt)
                             tTOrder.SalesCategoryId = rTORDORDERStruct.FldCategoryId
                             tTOrder.Currency = rTORDORDERStruct.FldCurrencyCd

@@ -241,8 +241,8 @@ Partial Public Class PBLMainExt
                 TTOrder.TExternalOrderHeaderStruct.Licenseplate = TShoppingCartActive.LicensePlate
                 TTOrder.TExternalOrderHeaderStruct.Make = TShoppingCartActive.Brand
                 TTOrder.TExternalOrderHeaderStruct.Model = TShoppingCartActive.Model
-                TTOrder.TExternalOrderHeaderStruct.OrderDate = Today.ToOADate
-                TTOrder.TExternalOrderHeaderStruct.PreferredSupplyDate = TShoppingCartActive.PrefferedDeliveryDate.ToOADate
+                TTOrder.TExternalOrderHeaderStruct.OrderDate = Today
+                TTOrder.TExternalOrderHeaderStruct.PreferredSupplyDate = TShoppingCartActive.PrefferedDeliveryDate
                 TTOrder.TExternalOrderHeaderStruct.Remark = TShoppingCartActive.Comment
                 TTOrder.TExternalOrderHeaderStruct.SearchMethod = TShoppingCartActive.TSearchMethod.ToString
                 TTOrder.TExternalOrderHeaderStruct.Tag = TShoppingCartActive.OrderReference
@@ -276,7 +276,7 @@ Partial Public Class PBLMainExt
 
                 TTOrder.TExternalOrderTPRPPRPVAStructColl = New TPRPPRPVAStructColl
                 TTOrder.TExternalOrderTPRPPRPVAStructColl.TGLBReturn = New TGLBReturnStruct
-                TTOrder.TExternalOrderTPRPPRPVAStructColl.TPRPPRPVAStructColl_ = New List(Of TPRPPRPVAStruct)
+                TTOrder.TExternalOrderTPRPPRPVAStructColl.TPRPPRPVAStructColl = New TPRPPRPVAStruct() {}
 
                 If FriendlyCode = 0 Then
 
@@ -303,7 +303,7 @@ Partial Public Class PBLMainExt
 
                     Position = "3.4"
 
-                    TTOrder.TExternalOrderTPRPPRPVAStructColl.TPRPPRPVAStructColl_.Add(TPRPPRPVAStruct)
+                    TTOrder.TExternalOrderTPRPPRPVAStructColl.TPRPPRPVAStructColl = TTOrder.TExternalOrderTPRPPRPVAStructColl.TPRPPRPVAStructColl.Append(TPRPPRPVAStruct).ToArray
 
                 End If
 
@@ -332,11 +332,11 @@ Partial Public Class PBLMainExt
 
                     Position = "3.4"
 
-                    TTOrder.TExternalOrderTPRPPRPVAStructColl.TPRPPRPVAStructColl_.Add(TPRPPRPVAStruct)
+                    TTOrder.TExternalOrderTPRPPRPVAStructColl.TPRPPRPVAStructColl = TTOrder.TExternalOrderTPRPPRPVAStructColl.TPRPPRPVAStructColl.Append(TPRPPRPVAStruct).ToArray
 
                 End If
 
-                TTOrder.TExternalOrderDetailsStructColl = New List(Of TExternalOrderDetailsStruct_V4)
+                TTOrder.TExternalOrderDetailsStructColl = New TExternalOrderDetailsStruct_V4() {}
 
                 Position_ = 1
 
@@ -359,9 +359,9 @@ Partial Public Class PBLMainExt
                     TTOrderDetails.Quantity = TShoppingCartItem.Quantity
                     TTOrderDetails.TExternalOrderTPRPPRPVAStructColl = New TPRPPRPVAStructColl
                     TTOrderDetails.TExternalOrderTPRPPRPVAStructColl.TGLBReturn = New TGLBReturnStruct
-                    TTOrderDetails.TExternalOrderTPRPPRPVAStructColl.TPRPPRPVAStructColl_ = New List(Of TPRPPRPVAStruct)
+                    TTOrderDetails.TExternalOrderTPRPPRPVAStructColl.TPRPPRPVAStructColl = New TPRPPRPVAStruct() {}
 
-                    TTOrder.TExternalOrderDetailsStructColl.Add(TTOrderDetails)
+                    TTOrder.TExternalOrderDetailsStructColl = TTOrder.TExternalOrderDetailsStructColl.Append(TTOrderDetails).ToArray
 
                     Position_ = Position_ + 1
 
@@ -387,11 +387,11 @@ Partial Public Class PBLMainExt
                         TTOrderDetails.Quantity = TShoppingCartItem.Quantity
                         TTOrderDetails.TExternalOrderTPRPPRPVAStructColl = New TPRPPRPVAStructColl
                         TTOrderDetails.TExternalOrderTPRPPRPVAStructColl.TGLBReturn = New TGLBReturnStruct
-                        TTOrderDetails.TExternalOrderTPRPPRPVAStructColl.TPRPPRPVAStructColl_ = New List(Of TPRPPRPVAStruct)
+                        TTOrderDetails.TExternalOrderTPRPPRPVAStructColl.TPRPPRPVAStructColl = New TPRPPRPVAStruct() {}
 
                         Position = "3.8"
 
-                        TTOrder.TExternalOrderDetailsStructColl.Add(TTOrderDetails)
+                        TTOrder.TExternalOrderDetailsStructColl = TTOrder.TExternalOrderDetailsStructColl.Append(TTOrderDetails).ToArray
 
                         Position_ = Position_ + 1
 
@@ -417,8 +417,8 @@ Partial Public Class PBLMainExt
                     TTOrderReturn = Thrift03Client.ORD00_SendOrder_V4(
                         TRELCompa.fldRELUid & "|" & CStr(Convert.ToInt32(OverruleHidePrices)) & "|" & CStr(Convert.ToInt32(TShoppingCartActive.IsRenleTorOrder)), TTOrder) ' THere was some form of caching, so passing different unique string each time to indicate this is a different shopping cart after all and therefore not equal
 
-                    If TTOrderReturn IsNot Nothing AndAlso
-               TTOrderReturn.TGLBReturn IsNot Nothing Then
+                    If Not IsNothing(TTOrderReturn) AndAlso
+               Not IsNothing(TTOrderReturn.TGLBReturn) Then
 
                         Position = "3.14"
 
@@ -465,7 +465,7 @@ Partial Public Class PBLMainExt
                     TMessage.Message = My.Resources.Succesfully_placed_order_with_ & TTOrderReturn.TExternalOrderHeaderStruct.Tag & "."
                     TMessage.Title = My.Resources.Orderrequest_received
                     TMessage.SentDateTime = Date.Now
-                    TMessage.TMessageTypeEnum = TMessageTypeEnum.Other
+                    TMessage.TMessageType = TMessageTypeEnum.Other
 
                     Position = "4.2"
 

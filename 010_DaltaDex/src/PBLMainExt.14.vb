@@ -87,7 +87,7 @@ Partial Class PBLMainExt
                 ' Matches on the absolute value of Boiled_Total, with 104 when the header or field
                 ' is null. SingleOrDefault throws if more than one entry matches, which ends in
                 ' the -1 path.
-                lTARTTRANSType = TARTTransCollObsActiveInformex.SingleOrDefault(Function(x) x.ARTT_TRANS_ShortCode.Equals(Math.Abs(If(lTInformexJsonResponseType?.Header?.Boiled_Total, 104))))
+                lTARTTRANSType = TARTTransCollObsActiveInformex.SingleOrDefault(Function(x) x.ShortCode.Equals(CStr(Math.Abs(If(lTInformexJsonResponseType?.Header?.Boiled_Total, 104)))))
 
                 If lTARTTRANSType IsNot Nothing Then
 
@@ -188,6 +188,7 @@ Partial Class PBLMainExt
     Private Async Function BeginRequestSupplierStock() As Task(Of Short)
         Const cSubName As String = "BeginRequestSupplierStock"
         Dim lPosition As String = "?.?"
+        Dim lFriendlyCode As Short
 
         Dim lDoContinue As Boolean
 
@@ -254,11 +255,11 @@ Partial Class PBLMainExt
             TLog.MethodName = System.Reflection.MethodBase.GetCurrentMethod.Name
             TLog.Exception = ex
             TLog.UniqueLocation = New Guid("{97FF0ACF-EA74-4E64-ABF4-B48F8543AE6F}")
-            TLog.FriendlyCode = BeginRequestSupplierStock
+            TLog.FriendlyCode = lFriendlyCode
             TLog.Message = "Exception occurred"
             TLog.Position = lPosition
             TLogCollObs.Add(TLog)
-            BeginRequestSupplierStock = -1
+            lFriendlyCode = -1
 
         Finally
 
@@ -269,15 +270,13 @@ Partial Class PBLMainExt
 
         End Try
 
+        Return lFriendlyCode
+
     End Function
 
     Private Async Function EIF00_RequestStockByArticleName_V0(pArticleCollObs As ObservableCollection(Of String)) As Task(Of TGLBReturnStruct)
 
-        Dim lTGLBReturnStruct As New TGLBReturnStruct
-
-        Await Task.Run(Sub() EIF00_RequestStockByArticleName_V0_impl())
-
-        Return lTGLBReturnStruct
+        Return Await Task.Run(Function() EIF00_RequestStockByArticleName_V0_impl(pArticleCollObs))
 
     End Function
 

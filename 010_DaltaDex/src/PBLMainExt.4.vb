@@ -112,7 +112,7 @@ Partial Public Class PBLMainExt
                                     Dim _
                                         TINVArticlePriceInfoStruct = TINVArticlePriceInfoCollStruct.FlxTINVArticlePriceInfoStructColl.FirstOrDefault(Function(item) item.FlxArticleName = Article.Name)
 
-                                    If Not TINVArticlePriceInfoStruct Is Nothing Then
+                                    If Not IsNothing(TINVArticlePriceInfoStruct) Then
 
                                         Article.ArticleExistsForAPF = True
 
@@ -156,7 +156,7 @@ Partial Public Class PBLMainExt
                                                 ' from Alters.
                                                 Dim _
                                                     TINVArticlePriceInfoCollItemStruct = TINVArticlePriceInfoStruct.FlxTINVArticlePriceInfoAlternativesStructColl.FirstOrDefault(Function(item) item.FlxArticleName = CreatedArticle.Name)
-                                                If Not TINVArticlePriceInfoCollItemStruct Is Nothing Then
+                                                If Not IsNothing(TINVArticlePriceInfoCollItemStruct) Then
                                                     If TINVArticlePriceInfoCollItemStruct.FlxCalculatedPrice > 0.0 Then
                                                         CreatedArticle.SalesPrice = TINVArticlePriceInfoCollItemStruct.FlxGrossPrice
                                                         CreatedArticle.Discount = TINVArticlePriceInfoCollItemStruct.FlxDiscount
@@ -225,7 +225,7 @@ Partial Public Class PBLMainExt
                                         ' then use the base article's freshly returned minimum and
                                         ' multiple.
                                         If _TShoppingCartItemType.TArticle.IsAlter Then
-                                            If Not _TShoppingCartItemType.TArticle.Alters(0).Alters.Any(Function(item) item.IsActive) Then
+                                            If Not _TShoppingCartItemType.TArticle.Alters(0).Alters.Any(Function(item) Not item.IsUnavailable) Then
                                                 If _TShoppingCartItemType.TArticle.IsAlter Then
                                                     _TShoppingCartItemType.TArticle = Article
                                                 End If

@@ -689,7 +689,7 @@ Partial Public Class PBLMainExt
 
                             lCurMethod = "3.5"
                             lfldShortCode = lColumns(0)
-                            lTARTTransType = lTARTRANSColl.FirstOrDefault(Function(lARTTrans) lARTTrans.fldShortCode = lfldShortCode)
+                            lTARTTransType = lTARTRANSColl.FirstOrDefault(Function(lARTTrans) lARTTrans.ShortCode = lfldShortCode)
 
                             ' The short code must appear both in the conversion table and in the
                             ' brand list. Both comparisons ignore case.

@@ -128,7 +128,7 @@ Partial Public Class PBLMainExt
 
                     ' First throws InvalidOperationException when no conversion entry has this
                     ' key, which aborts the whole request with -1.
-                    LTransType = LTransTypeColl.First(Function(o) o.fldARTUid = LArticleTNumberText)
+                    LTransType = LTransTypeColl.First(Function(o) o.Code = LArticleTNumberText)
 
                     If LTransType IsNot Nothing Then
                         ' Keeps only ASCII letters and digits after uppercasing, e.g. "
@@ -285,7 +285,7 @@ Partial Public Class PBLMainExt
                     LQuantity = LSplitLine(2)
 
                     LArticleName = System.Text.RegularExpressions.Regex.Replace(LArticleName, "[^a-zA-Z0-9]", "").ToUpper
-                    LTransType = LTransTypeColl.First(Function(o) o.fldARTUid = LArticleTNumberText)
+                    LTransType = LTransTypeColl.First(Function(o) o.Code = LArticleTNumberText)
 
                     If LTransType IsNot Nothing Then
                         LArticleName = System.Text.RegularExpressions.Regex.Replace(LArticleName.Trim.ToUpper(), "[^a-zA-Z0-9]", "")

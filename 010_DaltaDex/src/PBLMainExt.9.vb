@@ -481,6 +481,7 @@ Partial Public Class PBLMainExt
 
                     wMemoryStream = New MemoryStream()
                     wPngBitmapEncoder.Save(wMemoryStream)
+                    pvPrintPageStream = wMemoryStream
 
                     wPrintDocument = New System.Drawing.Printing.PrintDocument
 

@@ -20,7 +20,6 @@ Imports DaltaDex.EXT
 Imports DaltaDex.YQService
 Imports LyREL00T
 Imports EvraRio
-Imports EvraRio.EXT
 Imports EvraRio.TYPES
 Imports Newtonsoft.Json
 Imports Thrift

@@ -485,7 +485,7 @@ Partial Public Class PBLMainExt
 
                         ' Fire-and-forget: the stock lookup runs on the thread pool, and the cart
                         ' is saved without waiting for it. Its exceptions are not seen here.
-                        Task.Run(Sub() ProcessRequestStock(vGetStockInformationDoWorkEventArgs))
+                        Task.Run(Sub() GetStockInformationDoWork(vGetStockInformationDoWorkEventArgs))
 
                     End If
 
@@ -568,7 +568,7 @@ Partial Public Class PBLMainExt
 
                 vError = vArticleNamePricesCollStruct.FlxTGLBReturn.ReturnCode
 
-                If vError = 0 AndAlso Not vArticleNamePricesCollStruct Is Nothing Then
+                If vError = 0 AndAlso Not IsNothing(vArticleNamePricesCollStruct) Then
 
                     For Each vTINVArticlePriceInfoStruct In vArticleNamePricesCollStruct.FlxTINVArticlePriceInfoStructColl
 
@@ -627,7 +627,7 @@ Partial Public Class PBLMainExt
 
                                     ' Nothing entries and alternatives with a calculated price of
                                     ' zero or less are dropped.
-                                    If Not vTINVArticlePriceInfoCollItemStruct Is Nothing AndAlso vTINVArticlePriceInfoCollItemStruct.FlxCalculatedPrice > 0 Then
+                                    If Not IsNothing(vTINVArticlePriceInfoCollItemStruct) AndAlso vTINVArticlePriceInfoCollItemStruct.FlxCalculatedPrice > 0 Then
 
                                         Dim vArticleAlternative = New TArticleType
                                         vArticleAlternative.Name = vTINVArticlePriceInfoCollItemStruct.FlxTARTARTICStruct_V1.FldName

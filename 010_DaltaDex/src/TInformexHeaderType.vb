@@ -7,4 +7,10 @@ Public Class TInformexHeaderType
   ''' </summary>
   <JsonProperty("status")> Public Property Status As TInformexStatusType()
 
+  ''' <summary>
+  ''' Code of the catalogue the references come from; matched with the short code of the active
+  ''' Informex brands.
+  ''' </summary>
+  Public Property Boiled_Total As Integer?
+
 End Class

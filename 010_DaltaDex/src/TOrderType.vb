@@ -6,7 +6,7 @@ Public Class TOrderType
 #Region "fields"
     Private pvOrderId As Int64
     Private pvReference As String
-    Private pvOrderStatus As ENUMS.TORDOrderStateEnum
+    Private pvOrderStatus As BrinoDex.ENUMS.TORDOrderStateEnum
     Private pvDeliveryAddress As TAddressType
     Private pvOrderLines As TOrderLineCollObsType
     Private pvComment As String
@@ -53,11 +53,11 @@ Public Class TOrderType
         End Set
     End Property
 
-    Public Property OrderStatus As ENUMS.TORDOrderStateEnum
+    Public Property OrderStatus As BrinoDex.ENUMS.TORDOrderStateEnum
         Get
             Return pvOrderStatus
         End Get
-        Set(value As ENUMS.TORDOrderStateEnum)
+        Set(value As BrinoDex.ENUMS.TORDOrderStateEnum)
             pvOrderStatus = value
             NotifyPropertyChanged("OrderStatus")
             ' OrderStatusText is the description of OrderStatus and changes with it.
@@ -209,7 +209,7 @@ Public Class TOrderType
     ''' </summary>
     Public Overrides Sub Clear()
         Me.Reference = String.Empty
-        Me.OrderStatus = ENUMS.TORDOrderStateEnum.OrderStateNew
+        Me.OrderStatus = BrinoDex.ENUMS.TORDOrderStateEnum.OrderStateNew
         Me.Comment = String.Empty
         Me.OrderLines = New TOrderLineCollObsType
     End Sub

@@ -12,5 +12,13 @@ Namespace ENUMS.AUTOMOTIVE
 		Informex = 2
 		<ma_Description("YQService")> _
 		YQService = 3
+		<ma_Description("Undefined")> _
+		[NOTHING] = Undefined
+		<ma_Description("Automotive")> _
+		AUTOMOTIVE = 4
+		<ma_Description("Mechanical")> _
+		MECHANICAL = 5
+		<ma_Description("Peugeot_Citroen")> _
+		Peugeot_Citroen = 6
 	End Enum
 End Namespace
