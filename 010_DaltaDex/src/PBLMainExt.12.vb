@@ -686,7 +686,7 @@ Partial Public Class PBLMainExt
                 TORD_LicenseRequestStruct = New TORD_LicenseRequestStruct
                 TORD_LicenseRequestStruct.TGLBReturn = New TGLBReturnStruct
 
-                THttpClient = New THttpClient(New Uri("http://www.orders.example/LyKassaSL/BTRF03ServiceSL"))
+                THttpClient = New THttpClient(New Uri(LicenseServerUri))
                 TBinaryProtocol = New TBinaryProtocol(THttpClient)
                 THttpClient.Open()
 

@@ -909,6 +909,14 @@ Partial Public Class PBLMainExt
 
 #End Region
 
+#Region "Servers"
+    ''' <summary>
+    ''' Address of the server that takes licence requests (RequestLicense); ReadSettings sets it
+    ''' from the config file.
+    ''' </summary>
+    Public Property LicenseServerUri As String = "http://www.orders.example/LyKassaSL/BTRF03ServiceSL"
+#End Region
+
 #Region "Jobs"
     Private pvPrintPageStream As MemoryStream
 

@@ -181,6 +181,12 @@ Partial Public Class PBLMainExt
             IsAdminModus = IsAdminModusOnStartUp
             SelectedLanguage = SelectedLanguageOnStartUp
             lCurMethod = "1.5"
+
+            ' The server addresses come from the program's config file; a missing one keeps its default.
+            lCurMethod = "1.6"
+            Thrift03HttpClientUri = If(System.Configuration.ConfigurationManager.AppSettings("Thrift03HttpClientUri"), Thrift03HttpClientUri)
+            Thrift03HttpClientUriDownloadServer = If(System.Configuration.ConfigurationManager.AppSettings("Thrift03HttpClientUriDownloadServer"), Thrift03HttpClientUriDownloadServer)
+            LicenseServerUri = If(System.Configuration.ConfigurationManager.AppSettings("LicenseServerUri"), LicenseServerUri)
         Catch ex As Exception
             TLog = New TLogType
             TLog.Executable = Assembly.GetExecutingAssembly.GetName.Name
