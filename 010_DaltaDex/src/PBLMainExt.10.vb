@@ -250,7 +250,7 @@ Partial Public Class PBLMainExt
 
                 lPosition = "2.1"
 
-                Dim lMemoryStream As Stream = New MemoryStream(TRELDOCAR.Document)
+                Dim lMemoryStream As Stream = New MemoryStream(pTRELDOCAR.Document)
                 ' The stream is handed to CustomCommands and is not disposed here.
                 Commands = New DaltaDex.Commands.CustomCommands(WINMain.pdfViewer, lMemoryStream)
 

@@ -595,6 +595,10 @@ Partial Public Class PBLMainExt
         End Set
     End Property
 
+    ''' <summary>
+    ''' The language the program runs in; the catalogues are asked in it too (Informex as
+    ''' "BEL-nl", YQService as "nl_NL").
+    ''' </summary>
     Public Property SelectedLanguage() As CultureInfo
         Get
             Return pvSelectedLanguage
@@ -602,6 +606,8 @@ Partial Public Class PBLMainExt
         Set(ByVal value As CultureInfo)
             pvSelectedLanguage = value
             NotifyPropertyChanged("SelectedLanguage")
+            InformexLanguage = "BEL-" & value.TwoLetterISOLanguageName
+            YQServiceLanguage = CultureInfo.CreateSpecificCulture(value.Name).Name.Replace("-", "_")
         End Set
     End Property
 
