@@ -77,13 +77,9 @@ Public Class ViewModelTests
         Dim lServer As New LyBAS01W.WebServer(Function(lRequest) "seen " & lRequest.Url.AbsolutePath, lPrefix)
         AddHandler lServer.DataReady, Sub() lDataReady.Set()
         lServer.Run()
-        Try
-            Dim lAnswer As String = New Net.WebClient().DownloadString(lPrefix & "result")
-            Assert.Equal("seen /result", lAnswer)
-            Assert.True(lDataReady.Wait(5000))
-        Finally
-            lServer.Stop()
-        End Try
+
+        Assert.Equal("seen /result", New Net.WebClient().DownloadString(lPrefix & "result"))
+        Assert.True(lDataReady.Wait(5000))
     End Sub
 
 End Class

@@ -22,17 +22,12 @@ Namespace Global.LyBAS01W
         End Sub
 
         ''' <summary>
-        ''' Serves the requests on a background thread until Stop.
+        ''' Serves the requests on a background thread while the program runs.
         ''' </summary>
         Public Sub Run()
             Dim lThread As New Thread(AddressOf Listen)
             lThread.IsBackground = True
             lThread.Start()
-        End Sub
-
-        Public Sub [Stop]()
-            mHttpListener.Stop()
-            mHttpListener.Close()
         End Sub
 
         Private Sub Listen()

@@ -44,15 +44,6 @@ Namespace WSRVIES
     <System.Runtime.Serialization.DataContractAttribute([Namespace]:="urn:ec.europa.eu:taxud:vies:services:checkVat:types")>
     Partial Public Class checkVatResponseBody
 
-        <System.Runtime.Serialization.DataMemberAttribute(Order:=0)>
-        Public countryCode As String
-
-        <System.Runtime.Serialization.DataMemberAttribute(Order:=1)>
-        Public vatNumber As String
-
-        <System.Runtime.Serialization.DataMemberAttribute(Order:=2)>
-        Public requestDate As Date
-
         <System.Runtime.Serialization.DataMemberAttribute(Order:=3)>
         Public valid As Boolean
     End Class

@@ -171,7 +171,6 @@ Namespace YQService
     ''' </summary>
     Public Class TAttributeType
         <XmlAttribute("key")> Public Property Key As String
-        <XmlAttribute("name")> Public Property Name As String
         <XmlAttribute("value")> Public Property Value As String
     End Class
 
@@ -179,7 +178,6 @@ Namespace YQService
     ''' A feature of a catalogue (element of features).
     ''' </summary>
     Public Class TFeatureType
-        <XmlAttribute("name")> Public Property Name As String
     End Class
 
 End Namespace
