@@ -657,7 +657,7 @@ Partial Public Class PBLMainExt
 
     End Function
 
-    Private Sub WINLicense_RequestLicense(sender As Object, e As TRequestLicenseEventArgs) Handles WINLicense.RequestLicense
+    Private Sub WINLicense_RequestLicense(sender As Object, e As TRequestLicenseEventArgs) Handles WINLicense.RequestLicense, WINSettings.RequestLicense
 
         Const THIS_METH As String = "WINLicenseTest_RequestLicense"
 

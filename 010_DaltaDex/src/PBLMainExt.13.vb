@@ -172,8 +172,8 @@ Partial Public Class PBLMainExt
     End Function
 
     ''' <summary>
-    ''' Builds the licence request code from the BIOS serial number and returns it through
-    ''' pRequestCode. pErr becomes -1 only when an exception is caught.
+    ''' Builds the licence request code from the baseboard serial number (the one ValidateLicense
+    ''' checks) and returns it through pRequestCode. pErr becomes -1 only when an exception is caught.
     ''' </summary>
     Private Function GenerateRequestCode(ByRef pRequestCode As String) As Int16
         Dim stp As String = "?.?"
@@ -183,9 +183,9 @@ Partial Public Class PBLMainExt
 
         Try
             stp = "1.0"
-            pConn = New ManagementObjectSearcher("Select * From Win32_BIOS")
+            pConn = New ManagementObjectSearcher("Select * From Win32_BaseBoard")
             stp = "1.2"
-            ' If several BIOS rows are returned, the serial number of the last one is used.
+            ' If several baseboard rows are returned, the serial number of the last one is used.
             For Each mos As ManagementObject In pConn.Get
                 stp = "1.3"
                 pDeviceUID = CStr(mos("SerialNumber"))
