@@ -5,7 +5,7 @@ Imports Xunit
 
 ''' <summary>
 ''' The parts of the view model's jobs that load without WPF: licence file and device id, the cart
-''' file and the Informex return address.
+''' file, the order state text and the Informex return address.
 ''' </summary>
 Public Class ViewModelTests
 
@@ -65,6 +65,14 @@ Public Class ViewModelTests
         Assert.Equal("Golf 7 front", lRead(0).Reference)
         Assert.Equal(ENUMS.TSearchMethodEnum.VIN, lRead(0).TSearchMethod)
         Assert.Equal(BriteVex.ENUMS.AUTOMOTIVE.TARTSearchPlatformEnum.YQService, lRead(0).TARTSearchPlatform)
+    End Sub
+
+    <Fact>
+    Public Sub OrderStatusTextIsTheStateDescription()
+        Dim lOrder As New TOrderType
+        lOrder.OrderStatus = BrinoDex.ENUMS.TORDOrderStateEnum.OrderStateCancelled
+
+        Assert.Equal("Canceled", lOrder.OrderStatusText)
     End Sub
 
     <Fact>
