@@ -967,8 +967,7 @@ Partial Public Class PBLMainExt
             lTHttpClient = New Thrift.Transport.THttpClient(New Uri(Thrift03HttpClientUri))
             lTHttpClient.Open()
             lClient = New BTRF03ServiceSL.Client(New Thrift.Protocol.TBinaryProtocol(lTHttpClient))
-            ' Late bound: BTRF03ServiceSL.Client does not hold this call yet.
-            Return CObj(lClient).EIF00_RequestStockByArticleName_V0(TRELCompa.fldRELUid, pArticleCollObs.ToList)
+            Return lClient.EIF00_RequestStockByArticleName_V0(TRELCompa.fldRELUid, pArticleCollObs.ToList)
         Finally
             If lClient IsNot Nothing Then lClient.Dispose()
             If lTHttpClient IsNot Nothing Then lTHttpClient.Dispose()

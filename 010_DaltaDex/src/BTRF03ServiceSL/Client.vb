@@ -116,6 +116,10 @@ Namespace Global.BTRF03ServiceSL
             Return CallService(Of TWMSStockInformationStruct_V2)("WMS01_GetStockInformationByArticleName_V3", pRELUid, pArticleName)
         End Function
 
+        Public Function EIF00_RequestStockByArticleName_V0(ByVal pRELUid As String, ByVal pArticleNames As List(Of String)) As WellaVan.STRUCT.TGLBReturnStruct
+            Return CallService(Of WellaVan.STRUCT.TGLBReturnStruct)("EIF00_RequestStockByArticleName_V0", pRELUid, pArticleNames)
+        End Function
+
         Public Function EIF00_GetStockResultByRequestUid_V0(ByVal pRELUid As String, ByVal pStockRequestUid As String, ByVal pIncludeStockInfo As Boolean) As TEIFStockResultStruct
             Return CallService(Of TEIFStockResultStruct)("EIF00_GetStockResultByRequestUid_V0", pRELUid, pStockRequestUid, pIncludeStockInfo)
         End Function
