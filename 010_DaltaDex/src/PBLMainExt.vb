@@ -20,7 +20,6 @@ Imports DaltaDex.EXT
 Imports DaltaDex.YQService
 Imports LyREL00T
 Imports EvraRio
-Imports EvraRio.EXT
 Imports EvraRio.TYPES
 Imports Newtonsoft.Json
 Imports Thrift
@@ -39,7 +38,7 @@ Partial Public Class PBLMainExt
     ''' throws. No change callback is attached, so a new value triggers no code from this
     ''' registration.
     ''' </summary>
-    Public Shared ReadOnly CommandsProperty As DependencyProperty = DependencyProperty.Register("Commands", GetType(CustomCommands), GetType(WINMain), New PropertyMetadata(CType(Nothing, PropertyChangedCallback)))
+    Public Shared ReadOnly CommandsProperty As DependencyProperty = DependencyProperty.Register("Commands", GetType(CustomCommands), GetType(k), New PropertyMetadata(CType(Nothing, PropertyChangedCallback)))
 
 #End Region 'Commands
 
