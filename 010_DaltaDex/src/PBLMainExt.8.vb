@@ -367,7 +367,7 @@ Partial Public Class PBLMainExt
             LMethodVersionNumber = "1.0"
 
             LMethodVersionNumber = "1.1"
-            TMessageCollObs = New TMessageCollObsType
+            GetNewMessagesFromServer()
 
             Select Case TMessageFilterSearchBy
                 Case ENUMS.TFilterSearchByEnum.ByMonth
