@@ -279,6 +279,10 @@ Public Class WINSettings
         RaiseEvent LoadLicense(sender, e)
     End Sub
 
+    Private Sub WINLicense_RequestLicense(sender As Object, e As TRequestLicenseEventArgs) Handles WINLicense.RequestLicense
+        RaiseEvent RequestLicense(sender, e)
+    End Sub
+
     ''' <summary>
     ''' Needs the Change license button to have been clicked first. Until then WINLicense is Nothing
     ''' and this call throws.
