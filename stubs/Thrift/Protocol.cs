@@ -8,16 +8,13 @@ namespace Thrift
 {
   public class TException : Exception
   {
-    public TException() { }
     public TException(string message) : base(message) { }
   }
 
   public class TApplicationException : TException
   {
-    public const int UNKNOWN = 0, UNKNOWN_METHOD = 1, INVALID_MESSAGE_TYPE = 2, WRONG_METHOD_NAME = 3,
-      BAD_SEQUENCE_ID = 4, MISSING_RESULT = 5, INTERNAL_ERROR = 6;
+    public const int UNKNOWN = 0, UNKNOWN_METHOD = 1, MISSING_RESULT = 5, INTERNAL_ERROR = 6;
     public int Type { get; private set; }
-    public TApplicationException() { }
     public TApplicationException(int type, string message) : base(message) { Type = type; }
 
     public static TApplicationException Read(Protocol.TProtocol iprot)
@@ -69,7 +66,7 @@ namespace Thrift.Protocol
     String = 11, Struct = 12, Map = 13, Set = 14, List = 15
   }
 
-  public enum TMessageType { Call = 1, Reply = 2, Exception = 3, Oneway = 4 }
+  public enum TMessageType { Call = 1, Reply = 2, Exception = 3 }
 
   public struct TField
   {
@@ -115,20 +112,15 @@ namespace Thrift.Protocol
     public int Count { get; set; }
   }
 
-  public interface TAbstractBase
-  {
-    void Write(TProtocol oprot);
-  }
-
-  public interface TBase : TAbstractBase
+  public interface TBase
   {
     void Read(TProtocol iprot);
+    void Write(TProtocol oprot);
   }
 
   public class TProtocolException : TException
   {
-    public const int UNKNOWN = 0, INVALID_DATA = 1, NEGATIVE_SIZE = 2, SIZE_LIMIT = 3, BAD_VERSION = 4,
-      NOT_IMPLEMENTED = 5, DEPTH_LIMIT = 6;
+    public const int INVALID_DATA = 1, NEGATIVE_SIZE = 2, BAD_VERSION = 4, DEPTH_LIMIT = 6;
     public int Type { get; private set; }
     public TProtocolException(int type) : this(type, "Protocol error " + type) { }
     public TProtocolException(int type, string message) : base(message) { Type = type; }
@@ -166,8 +158,6 @@ namespace Thrift.Protocol
     public abstract void WriteMapEnd();
     public abstract void WriteListBegin(TList list);
     public abstract void WriteListEnd();
-    public abstract void WriteSetBegin(TSet set);
-    public abstract void WriteSetEnd();
     public abstract void WriteBool(bool b);
     public abstract void WriteByte(sbyte b);
     public abstract void WriteI16(short i16);

@@ -9,7 +9,7 @@ namespace Thrift.Transport
 {
   public class TTransportException : TException
   {
-    public enum ExceptionType { Unknown, NotOpen, AlreadyOpen, TimedOut, EndOfFile, Interrupted }
+    public enum ExceptionType { Unknown, NotOpen, EndOfFile }
     public ExceptionType Type { get; private set; }
     public TTransportException(ExceptionType type, string message) : base(message) { Type = type; }
   }
@@ -49,10 +49,6 @@ namespace Thrift.Transport
 
     public THttpClient(Uri u) { uri = u; }
 
-    public int ConnectTimeout { get; set; }
-
-    public int ReadTimeout { get; set; }
-
     public override bool IsOpen { get { return isOpen; } }
 
     public override void Open() { isOpen = true; }
@@ -82,8 +78,6 @@ namespace Thrift.Transport
         request.Method = "POST";
         request.ContentType = "application/x-thrift";
         request.Accept = "application/x-thrift";
-        if (ConnectTimeout > 0) request.Timeout = ConnectTimeout;
-        if (ReadTimeout > 0) request.ReadWriteTimeout = ReadTimeout;
         request.ContentLength = data.Length;
         using (Stream body = request.GetRequestStream())
           body.Write(data, 0, data.Length);

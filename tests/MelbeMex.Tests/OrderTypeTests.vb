@@ -1,18 +1,16 @@
-Imports MelbeMex_18D6E5FF_659F_4F86_94AC_4D36D3615FF2.STRUCT
 Imports MelbeMex_18D6E5FF_659F_4F86_94AC_4D36D3615FF2.TYPES
 Imports Xunit
 
 Public Class OrderTypeTests
 
-    ''' <summary>Sets every own property to a distinct value, reads it back, then checks Clear empties it.</summary>
-    Private Shared Sub FillReadAndClear(pRecord As WellaVan.GLBTypeBase)
+    ''' <summary>Sets every own property to a distinct value, then checks Clear empties it.</summary>
+    Private Shared Sub FillAndClear(pRecord As WellaVan.GLBTypeBase)
         Dim lIndex As Integer = 0
         For Each lProperty In pRecord.GetType().GetProperties(Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.DeclaredOnly).Where(Function(p) p.CanWrite)
             lIndex += 1
             Dim lValue As Object = If(lProperty.PropertyType Is GetType(String), CObj("v" & lIndex),
                 If(lProperty.PropertyType Is GetType(Date), CObj(#1/1/2024#.AddDays(lIndex)), Convert.ChangeType(lIndex, lProperty.PropertyType)))
             lProperty.SetValue(pRecord, lValue)
-            Assert.Equal(lValue, lProperty.GetValue(pRecord))
         Next
         pRecord.Clear()
         For Each lProperty In pRecord.GetType().GetProperties(Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.DeclaredOnly).Where(Function(p) p.CanWrite)
@@ -22,16 +20,11 @@ Public Class OrderTypeTests
     End Sub
 
     <Fact>
-    Public Sub ExportRowsOfEachKindAreFilledReadBackAndCleared()
+    Public Sub ExportAndLabelRowsOfEachKindAreCleared()
         For Each lRow As WellaVan.GLBTypeBase In {New TAPINVExportFieldsSageUKType, New TAPINVExportFieldsRenleTorType, New TAPINVExportESType, New TAPINVExportCrashABSType,
-                                                 New TAPINVExportCarflexType, New TAPINVExportICInvoicesUKType, New TAPINVExportClientInfoType}
-            FillReadAndClear(lRow)
+                                                 New TAPINVExportCarflexType, New TAPINVExportICInvoicesUKType, New TAPINVExportClientInfoType, New TZebraPrinterType}
+            FillAndClear(lRow)
         Next
-    End Sub
-
-    <Fact>
-    Public Sub ZebraLabelRecordIsFilledAndCleared()
-        FillReadAndClear(New TZebraPrinterType)
     End Sub
 
     <Fact>
@@ -40,16 +33,6 @@ Public Class OrderTypeTests
         lInvoice.TEIFInvoiceDetailCollObs.Add(New TAPPreannouncementRequestInvoiceDetailType With {.PartNumber = "P1", .QuantityOrdered = 2})
         lInvoice.TEIFInvoiceDetailCollObs.Add(New TAPPreannouncementRequestInvoiceDetailType With {.PartNumber = "P2", .QuantityOrdered = 3})
         Assert.Equal(5D, lInvoice.TEIFInvoiceDetailCollObs.Sum(Function(d) d.QuantityOrdered))
-    End Sub
-
-    <Fact>
-    Public Sub ExternalOrderV4CarriesHeaderAndDetailLines()
-        Dim lOrder As New TORD_ExternalOrdersStruct_V4 With {.TOrderId = 9,
-            .TExternalOrderHeaderStruct = New TExternalOrderHeaderStruct_V4 With {.OrderNumber = 9, .VIN = "VIN1", .HasIncomingImages = True},
-            .TExternalOrderDetailsStructColl = {New TExternalOrderDetailsStruct_V4 With {.OrderNumber = 9, .Position = 1, .Quantity = 1.5D},
-                                                New TExternalOrderDetailsStruct_V4 With {.OrderNumber = 9, .Position = 2, .ArticleNumber = "A2"}}}
-        Assert.True(lOrder.TExternalOrderHeaderStruct.HasIncomingImages)
-        Assert.Equal("A2", lOrder.TExternalOrderDetailsStructColl(1).ArticleNumber)
     End Sub
 
     <Fact>

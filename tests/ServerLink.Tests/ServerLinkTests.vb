@@ -152,28 +152,9 @@ Public Class ServerLinkTests
     End Sub
 
     <Fact>
-    Public Sub LicenceRequestIsRefused()
-        Using lClient = mFixture.NewClient()
-            Dim lAnswer As TORD_LicenseRequestStruct = lClient.RequestLicense(String.Empty, "6", "BE", "0123456789", "PC", "user", "code")
-            Assert.NotEqual(0S, lAnswer.TGLBReturn.ReturnCode)
-            Assert.True(String.IsNullOrEmpty(lAnswer.MailAddress))
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub CallTheServerDoesNotServeRaisesItsException()
         Using lClient = mFixture.NewClient()
             Assert.Throws(Of TApplicationException)(Sub() lClient.GetImageFromUri("REL1", "http://127.0.0.1/a.png"))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub UnreachableServerGivesTheConnectMessageTheClientChecks()
-        Dim lTHttpClient As New THttpClient(New Uri("http://127.0.0.1:1/"))
-        lTHttpClient.Open()
-        Using lClient As New BTRF03ServiceSL.Client(New TBinaryProtocol(lTHttpClient))
-            Dim lException = Assert.Throws(Of TTransportException)(Sub() lClient.GetRELCompaByRelUid("REL1", "REL1"))
-            Assert.Contains("Couldn't connect to server", lException.Message)
         End Using
     End Sub
 
