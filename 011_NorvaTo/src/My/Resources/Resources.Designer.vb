@@ -474,6 +474,24 @@ Namespace My.Resources
                 Return ResourceManager.GetString("VOList", resourceCulture)
             End Get
         End Property
+        
+        Public ReadOnly Property EtaQty() As String
+            Get
+                Return ResourceManager.GetString("EtaQty", resourceCulture)
+            End Get
+        End Property
+        
+        Public ReadOnly Property wndChooseIco_Title() As String
+            Get
+                Return ResourceManager.GetString("wndChooseIco_Title", resourceCulture)
+            End Get
+        End Property
+        
+        Public ReadOnly Property Time() As String
+            Get
+                Return ResourceManager.GetString("Time", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace
 
