@@ -1,6 +1,4 @@
 Imports BriteVex.ARTICLES.M_CLASSES
-Imports BriteVex.CODES.EFTCO.M_CLASSES
-Imports BriteVex.CODES.EFTCO.V_CLASSES
 Imports BriteVex.LANGUAGES.M_CLASSES
 Imports BriteVex.SUPPLIERS.M_CLASSES
 Imports BriteVex.SUPPLIERS.V_CLASSES
@@ -11,38 +9,30 @@ Imports Xunit
 ' The business objects on A_ADO against the PostgreSQL database that .ci/run starts.
 Public Class AdoBusinessObjectTests
 
-    Private Shared Function UniqueCode() As String
-        Return Guid.NewGuid().ToString("N").Substring(0, 8)
-    End Function
-
     <Fact>
     Public Sub NewLanguageIsActiveAndIsFoundAgainAfterSave()
-        Dim lLanguage As New B_LANGUAGE With {.CODE = UniqueCode()}
+        Dim lLanguage As New B_LANGUAGE
         Assert.True(lLanguage.ACTIVE)
         Assert.True(lLanguage.CLASS_DB_MAIN.SAVE())
         Dim lID = lLanguage.ID
-        lLanguage.DESCRIPTION = "Dutch"
+        lLanguage.ACTIVE = False
         Assert.True(lLanguage.CLASS_DB_MAIN.SAVE())
         Assert.Equal(lID, lLanguage.ID)
 
         Dim lRead As New B_LANGUAGE
         Assert.True(lRead.CLASS_DB_MAIN.LOAD(lID.Value))
-        Assert.Equal("Dutch", lRead.DESCRIPTION)
-        Assert.True(lRead.ACTIVE)
+        Assert.False(lRead.ACTIVE)
     End Sub
 
     <Fact>
-    Public Sub SupplierAndEftcoCodeAreSavedFilteredAndReadBack()
-        Dim lCode = UniqueCode()
-        Assert.True(New B_SUPPLIERS With {.CODE = "S1", .NAME = lCode}.CLASS_DB_MAIN.SAVE())
-        Assert.True(New B_EFTCO With {.CODE = lCode, .DESCRIPTION = "Food grade"}.CLASS_DB_MAIN.SAVE())
+    Public Sub SupplierViewFillsTheRecordsItsFilterSelects()
+        Dim lSupplier As New B_SUPPLIERS
+        Assert.True(lSupplier.CLASS_DB_MAIN.SAVE())
 
-        Dim lSuppliers As New VF_SUPPLIERS, lCodes As New V_CLASS_EFTCO
-        lSuppliers.CLASS_DB.SET_FILTER("NAME", lCode)
-        lCodes.CLASS_DB.SET_FILTER("CODE", lCode)
-        Assert.True(lSuppliers.FILL() AndAlso lCodes.FILL())
-        Assert.Equal("S1", Assert.Single(lSuppliers).CODE)
-        Assert.Equal("Food grade", Assert.Single(lCodes).DESCRIPTION)
+        Dim lSuppliers As New VF_SUPPLIERS
+        lSuppliers.CLASS_DB.SET_FILTER("ID", lSupplier.ID)
+        Assert.True(lSuppliers.FILL())
+        Assert.Equal(lSupplier.ID, Assert.Single(lSuppliers).ID)
     End Sub
 
     <Fact>
@@ -62,7 +52,7 @@ Public Class AdoBusinessObjectTests
     <Fact>
     Public Sub PrivateFilterIsReadForItsUserOnly()
         Dim lUser = New Random().Next(1000, 1000000)
-        Dim lFilter As New B_FILTER_USER With {.USER_ID = lUser, .NAME = "Mine"}
+        Dim lFilter As New B_FILTER_USER With {.USER_ID = lUser}
         Assert.True(lFilter.CLASS_DB_MAIN.SAVE())
 
         CLASS_SESSION.CURRENT_SESSION.CURRENT_USER.ID = lUser

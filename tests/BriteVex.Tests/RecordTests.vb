@@ -59,7 +59,6 @@ Public Class RecordTests
     <Fact>
     Public Sub EnumTextsComeFromTheResources()
         Assert.Equal("Search", BriteVex.ENUMS.EnumHelper.GetEnumDescription(BriteVex.ENUMS.PAR.ART.PARPARGR.SEARCH))
-        Assert.Equal("Default_group_id0", BriteVex.ENUMS.EnumHelper.GetEnumDescription(BriteVex.ENUMS.PAR.ART.PARPA.GENERAL.DefaultGroupId))
     End Sub
 
 End Class

@@ -7,19 +7,15 @@ Namespace CODES.EFTCO.M_CLASSES
 
 Partial Public Class B_EFTCO
     Public Const TABLE_NAME As String = "EFTCO"
-    Private ReadOnly N As String() = {"ID", "CODE", "DESCRIPTION", "ACTIVE"}
+    Private ReadOnly N As String() = {"ID", "ACTIVE"}
     Public Property ID As Integer?
-    Public Property CODE As String
-    Public Property DESCRIPTION As String
     Public Property ACTIVE As Boolean
 End Class
 
 Partial Public Class B_EFTCO_INFO
     Public Const TABLE_NAME As String = "EFTCO_INFO"
-    Private ReadOnly N As String() = {"ID", "EFTCO_ID", "INFO", "ACTIVE"}
+    Private ReadOnly N As String() = {"ID", "ACTIVE"}
     Public Property ID As Integer?
-    Public Property EFTCO_ID As Integer?
-    Public Property INFO As String
     Public Property ACTIVE As Boolean
 End Class
 
@@ -29,10 +25,8 @@ Namespace CODES.EURAL.EURAL.M_CLASSES
 
 Partial Public Class B_EURAL
     Public Const TABLE_NAME As String = "EURAL"
-    Private ReadOnly N As String() = {"ID", "CODE", "DESCRIPTION", "ACTIVE"}
+    Private ReadOnly N As String() = {"ID", "ACTIVE"}
     Public Property ID As Integer?
-    Public Property CODE As String
-    Public Property DESCRIPTION As String
     Public Property ACTIVE As Boolean
 End Class
 
@@ -42,10 +36,8 @@ Namespace LANGUAGES.M_CLASSES
 
 Partial Public Class B_LANGUAGE
     Public Const TABLE_NAME As String = "LANGUAGES"
-    Private ReadOnly N As String() = {"ID", "CODE", "DESCRIPTION", "ACTIVE"}
+    Private ReadOnly N As String() = {"ID", "ACTIVE"}
     Public Property ID As Integer?
-    Public Property CODE As String
-    Public Property DESCRIPTION As String
     Public Property ACTIVE As Boolean
 
     Public Sub New()
@@ -60,10 +52,8 @@ Namespace SUPPLIERS.M_CLASSES
 
 Partial Public Class B_SUPPLIERS
     Public Const TABLE_NAME As String = "SUPPLIERS"
-    Private ReadOnly N As String() = {"ID", "CODE", "NAME", "ACTIVE"}
+    Private ReadOnly N As String() = {"ID", "ACTIVE"}
     Public Property ID As Integer?
-    Public Property CODE As String
-    Public Property NAME As String
     Public Property ACTIVE As Boolean
 
     Public Sub New()
@@ -78,11 +68,8 @@ Namespace MOQS.M_CLASSES
 
 Partial Public Class B_MINIMUM_ORDER_QUANTITY
     Public Const TABLE_NAME As String = "MINIMUM_ORDER_QUANTITY"
-    Private ReadOnly N As String() = {"ID", "ARTICLE_ID", "SUPPLIER_ID", "QUANTITY", "ACTIVE"}
+    Private ReadOnly N As String() = {"ID", "ACTIVE"}
     Public Property ID As Integer?
-    Public Property ARTICLE_ID As Integer?
-    Public Property SUPPLIER_ID As Integer?
-    Public Property QUANTITY As Decimal
     Public Property ACTIVE As Boolean
 
     Public Sub New()
@@ -97,10 +84,8 @@ Namespace PROP_GRPS.M_CLASSES
 
 Partial Public Class B_ARTICLE_PROP_GRP
     Public Const TABLE_NAME As String = "ARTICLE_PROP_GRP"
-    Private ReadOnly N As String() = {"ID", "ARTICLE_ID", "PROP_GRP", "ACTIVE"}
+    Private ReadOnly N As String() = {"ID", "ACTIVE"}
     Public Property ID As Integer?
-    Public Property ARTICLE_ID As Integer?
-    Public Property PROP_GRP As String
     Public Property ACTIVE As Boolean
 
     Public Sub New()
@@ -116,25 +101,13 @@ Namespace ARTICLES.M_CLASSES
 ''' <summary>The article business class (the records the module filters select).</summary>
 Public Class B_ARTICLE
     Inherits A_ADO
-    Public Const TABLE_NAME As String = "ARTICLES"
-    Private ReadOnly N As String() = {"ID", "CODE", "DESCRIPTION", "ACTIVE"}
-    Public Property ID As Integer?
-    Public Property CODE As String
-    Public Property DESCRIPTION As String
-    Public Property ACTIVE As Boolean
-
-    Public Sub New()
-        MyBase.New()
-        Me.CLASS_DB_MAIN.Init(ID, TABLE_NAME, N)
-    End Sub
 End Class
 
 Partial Public Class B_FILTER_USER
     Public Const TABLE_NAME As String = "FILTER_USER"
-    Private ReadOnly N As String() = {"ID", "USER_ID", "NAME", "ACTIVE"}
+    Private ReadOnly N As String() = {"ID", "USER_ID", "ACTIVE"}
     Public Property ID As Integer?
     Public Property USER_ID As Integer?
-    Public Property NAME As String
     Public Property ACTIVE As Boolean
 
     Public Sub New()
