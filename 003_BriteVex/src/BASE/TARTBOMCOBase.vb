@@ -247,7 +247,7 @@ Public Class TARTBOMCOBase
     ''' <summary>
     ''' FillStructThrift
     ''' </summary>
-    ''' Erzeugt einen structthrift mit inhalt
+    ''' Füllt den übergebenen structthrift mit inhalt
     Public Sub FillStructThrift(ByRef pTARTBOMCOStruct As Object)
         pTARTBOMCOStruct.fldBOMST_PointerTable = Me.fldBOMST_PointerTable
         pTARTBOMCOStruct.fldBOMST_PointerCd = Me.fldBOMST_PointerCd

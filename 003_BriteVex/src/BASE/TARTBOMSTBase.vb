@@ -179,7 +179,7 @@ Public Class TARTBOMSTBase
     ''' <summary>
     ''' FillStructThrift
     ''' </summary>
-    ''' Erzeugt einen structthrift mit inhalt
+    ''' Füllt den übergebenen structthrift mit inhalt
     Public Sub FillStructThrift(ByRef pTARTBOMSTStruct As Object)
         pTARTBOMSTStruct.fldPointerTable = Me.fldPointerTable
         pTARTBOMSTStruct.fldPointerCd = Me.fldPointerCd
