@@ -1,7 +1,8 @@
 Imports LyGLB00T.Utils
 
-' The generated halves (M.LG) of the business classes: table, key, columns (N, the key first) and,
-' where the class has none of its own, the constructor that binds it to its table.
+' The generated halves (M.LG) of the business classes: table, key, columns (N, the key first; only
+' those the code reads or writes, plus ACTIVE as in B_LANGUAGE) and, where the class has none of
+' its own, the constructor that binds it to its table.
 
 Namespace CODES.EFTCO.M_CLASSES
 
