@@ -17,17 +17,14 @@ Public Class RegistryTests
     End Sub
 
     <Fact>
-    Public Sub ErrorRegistryKeepsTheFirstEntryOfAKey()
+    Public Sub ErrorAndStatusRegistriesKeepTheFirstEntryOfAKey()
         Dim lErrors As New GLBErrorDescriptionType
         Assert.Equal(0S, lErrors.AddErrorInfo("{E1}", "Short", "Long help"))
         Assert.Equal(-1S, lErrors.AddErrorInfo("{E1}", "Other", "Other help"))
         Assert.Equal("Long help", lErrors.GetInfo("{E1}").Help)
         Assert.Equal("Short", lErrors.GetInfo("{E1}").ErrorDescription)
         Assert.Null(lErrors.GetInfo("{E2}"))
-    End Sub
 
-    <Fact>
-    Public Sub StatusRegistryFindsTextByNumber()
         Dim lStatus As New GLBStatusDescriptionType
         Assert.Equal(0S, lStatus.AddErrorInfo(7S, "Saved", "help"))
         Assert.Equal(-1S, lStatus.AddErrorInfo(7S, New GLBStatusInfoType With {.StatusDescription = "Other"}))

@@ -1803,8 +1803,8 @@ end_error:
                 End If
                 If mRetVal = 0 Then
                     mPosition = "1.3"
-                    ' The uid is used exactly as passed, with no upper-casing, against the
-                    ' first-uid-wins keys. If loading fails, pExists is left unchanged. The return
+                    ' The uid is upper-cased, as the first-uid-wins keys are. If loading fails,
+                    ' pExists is left unchanged. The return
                     ' code reports only the load, not whether the module exists.
                     pExists = GLBDomaiDict.ContainsKey(pDomainUid.ToUpper)
                     If pExists Then

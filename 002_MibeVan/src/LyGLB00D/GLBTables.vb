@@ -10,7 +10,6 @@ Namespace Global.LyGLB00D
         Public Enum KeyName
             Idx0_tblGLBDomai = 0
             Idx1_tblGLBDomai = 1
-            Idx0 = 0
             Idx1 = 1
         End Enum
 

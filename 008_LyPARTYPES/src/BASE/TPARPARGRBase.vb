@@ -1,5 +1,4 @@
 Imports WellaVan
-Imports LyPAR_TYPES.STRUCT
 Imports LyPAR_TYPES.EXT
 
 Namespace BASE
@@ -7,8 +6,7 @@ Namespace BASE
 #Region "LyAuditingParGroup Base Type"
 
 ''' <summary>
-''' A single parameter group record, built like TPARPARPABase. The struct carries fldStateCd as
-''' text, the record as Int16.
+''' A single parameter group record, built like TPARPARPABase.
 ''' </summary>
 <Serializable()> _
 Public Class TPARPARGRBase
@@ -114,12 +112,6 @@ Public Class TPARPARGRBase
 
     End Sub
 
-    Public Overridable Function ShallowClone() As TPARPARGRExt
-
-        Return MemberwiseClone()
-
-    End Function
-
     Public Overridable Function DeepClone() As TPARPARGRExt
 
         Dim aRes As New TPARPARGRExt
@@ -174,64 +166,6 @@ Public Class TPARPARGRBase
         Return aRes
 
     End Function
-
-    Public Function FillStruct() As TPARPARGRStruct
-
-        Dim aRes As New TPARPARGRStruct
-
-        aRes.fldDomainUid = Me.fldDomainUid
-        aRes.fldGroupId = Me.fldGroupId
-        aRes.fldName = Me.fldName
-        aRes.fldDescription = Me.fldDescription
-        aRes.fldStateCd = Me.fldStateCd.ToString
-        aRes.fldFlagset1 = Me.fldFlagset1
-        aRes.fldDummy_200 = Me.fldDummy_200
-
-        Return aRes
-
-    End Function
-
-    ''' <summary>
-    ''' The struct's state text is read as a number; empty text gives 0.
-    ''' </summary>
-    Public Sub FillType(ByVal pTPARPARGRStruct As TPARPARGRStruct)
-
-        Me.fldDomainUid = pTPARPARGRStruct.fldDomainUid
-        Me.fldGroupId = pTPARPARGRStruct.fldGroupId
-        Me.fldName = pTPARPARGRStruct.fldName
-        Me.fldDescription = pTPARPARGRStruct.fldDescription
-        Me.fldStateCd = Val(pTPARPARGRStruct.fldStateCd)
-        Me.fldFlagset1 = pTPARPARGRStruct.fldFlagset1
-        Me.fldDummy_200 = pTPARPARGRStruct.fldDummy_200
-
-    End Sub
-
-    ''' <summary>
-    ''' Fills the Thrift struct the caller hands in; members are resolved by name at run time.
-    ''' </summary>
-    Public Sub FillStructThrift(ByRef pTPARPARGRStruct As Object)
-
-        pTPARPARGRStruct.fldDomainUid = Me.fldDomainUid
-        pTPARPARGRStruct.fldGroupId = Me.fldGroupId
-        pTPARPARGRStruct.fldName = Me.fldName
-        pTPARPARGRStruct.fldDescription = Me.fldDescription
-        pTPARPARGRStruct.fldStateCd = Me.fldStateCd
-        pTPARPARGRStruct.fldFlagset1 = Me.fldFlagset1
-        pTPARPARGRStruct.fldDummy_200 = Me.fldDummy_200
-
-    End Sub
-
-    Public Sub FillTypeThrift(ByVal pTPARPARGRStruct As Object)
-
-        Me.fldDomainUid = pTPARPARGRStruct.fldDomainUid
-        Me.fldGroupId = pTPARPARGRStruct.fldGroupId
-        Me.fldName = pTPARPARGRStruct.fldName
-        Me.fldDescription = pTPARPARGRStruct.fldDescription
-        Me.fldStateCd = pTPARPARGRStruct.fldStateCd
-        Me.fldFlagset1 = pTPARPARGRStruct.fldFlagset1
-        Me.fldDummy_200 = pTPARPARGRStruct.fldDummy_200
-
-    End Sub
 
 End Class
 
