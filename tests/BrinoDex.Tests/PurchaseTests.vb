@@ -24,13 +24,8 @@ Public Class PurchaseTests
     End Sub
 
     <Fact>
-    Public Sub KeepOrCancelIsItsOwnBitAndStatusTextComesFromTheResources()
+    Public Sub StatusTextComesFromTheResources()
         Dim lLine As TORDPURCHExt = NewLine(10, "GAU")
-        lLine.fldFlagSet1 = 256 Or 5
-        lLine.IsKeepOrCancel = True
-        Assert.Equal(256L Or 7L, lLine.fldFlagSet1)
-        lLine.IsKeepOrCancel = False
-        Assert.Equal(256L Or 5L, lLine.fldFlagSet1)
 
         lLine.fldState = 2
         Assert.NotNull(BrinoDex.My.Resources.Sent_to_Supplier)

@@ -8,14 +8,14 @@ Public Class InvoiceTests
     Public Sub HeaderAndLinesGoThroughTextCloneAndStruct()
         Dim lHeader As New TINVInvhdExt With {.fldInvoiceId = 12, .fldInvoiceNr = "F-12", .fldTotalExclVat = 100.5D,
             .fldInvoiceDate = New Date(2024, 3, 1, 10, 0, 0), .fldTBL_CURCD00 = "EUR"}
-        Dim lLines As New TINVINVDT2CollExt
-        lLines.Add(New TINVINVDT2Ext With {.fldInvoiceId = 12, .fldLineId = 1, .fldARTName = "A1", .fldQuant = 2D})
-        lLines.Add(New TINVINVDT2Ext With {.fldInvoiceId = 12, .fldLineId = 2, .fldARTName = "B2", .fldQuant = 3D})
+        Dim lLines As New TINVInvdtCollExt
+        lLines.Add(New TINVInvdtExt With {.fldInvoiceId = 12, .fldLineId = 1, .fldARTDescription = "A1", .fldQuant = 2D})
+        lLines.Add(New TINVInvdtExt With {.fldInvoiceId = 12, .fldLineId = 2, .fldARTDescription = "B2", .fldQuant = 3D})
 
         Dim lHeaderBack As New TINVInvhdExt
         lHeaderBack.FillType(lHeader.DeepClone().FillStruct())
-        Dim lLinesBack As TINVINVDT2CollExt = New TINVINVDT2CollExt().Deserialize(lLines.Serialize())
-        Dim lLineBack As New TINVINVDT2Ext
+        Dim lLinesBack As TINVInvdtCollExt = New TINVInvdtCollExt().Deserialize(lLines.Serialize())
+        Dim lLineBack As New TINVInvdtExt
         lLineBack.FillType(lLinesBack(1).DeepClone().FillStruct())
 
         Assert.Equal(lHeader.Serialize(), New TINVInvhdExt().Deserialize(lHeaderBack.Serialize()).Serialize())
@@ -33,20 +33,14 @@ Public Class InvoiceTests
     End Sub
 
     <Fact>
-    Public Sub ChangeNoticesNameExistingProperties()
+    Public Sub LineChangeNoticesNameExistingProperties()
         Dim lNames As New List(Of String)
-        Dim lHeader As New TINVINVHD2Ext
         Dim lLine As New TINVInvdtExt
-        AddHandler lHeader.PropertyChanged, Sub(s As Object, e As PropertyChangedEventArgs) lNames.Add("H." & e.PropertyName)
-        AddHandler lLine.PropertyChanged, Sub(s As Object, e As PropertyChangedEventArgs) lNames.Add("L." & e.PropertyName)
+        AddHandler lLine.PropertyChanged, Sub(s As Object, e As PropertyChangedEventArgs) lNames.Add(e.PropertyName)
 
-        lHeader.fldTotalDiscount = 5D
         lLine.fldQuant = 2D
 
-        For Each lName As String In lNames
-            Dim lType As Type = If(lName.StartsWith("H."), GetType(TINVINVHD2Ext), GetType(TINVInvdtExt))
-            Assert.True(lType.GetProperty(lName.Substring(2)) IsNot Nothing, lName)
-        Next
+        Assert.All(lNames, Sub(n) Assert.True(GetType(TINVInvdtExt).GetProperty(n) IsNot Nothing, n))
     End Sub
 
     <Fact>

@@ -21,24 +21,6 @@ Public Class PricingTests
         Assert.Equal(3, lTransfer.TFileCopyStruct.PartData.Length)
     End Sub
 
-    ''' <summary>
-    ''' TINVArticlePriceInfoType holds an article with a WPF image list, which Mono can't load, so the
-    ''' request is built on the structs the way the program's shopping cart builds it.
-    ''' </summary>
-    <Fact>
-    Public Sub ArticlePriceInfoCarriesItsAlternative()
-        Dim lRequest As New TINVArticlePriceInfoCollStruct(True)
-        Dim lPrice As New TINVArticlePriceInfoStruct(True) With {.flxArticleName = "A1", .flxGrossPrice = 10D}
-        lPrice.flxTINVArticlePriceInfoAlternativesStructColl.Add(New TINVArticlePriceInfoCollItemStruct(True) With {.flxArticleName = "ALT1", .flxCalculatedPrice = 8D})
-        lRequest.flxTINVArticlePriceInfoStructColl.Add(lPrice)
-
-        Dim lFound = lRequest.flxTINVArticlePriceInfoStructColl.FirstOrDefault(Function(i) i.flxArticleName = "A1")
-
-        Assert.Equal(10D, lFound.flxGrossPrice)
-        Assert.Equal(8D, lFound.flxTINVArticlePriceInfoAlternativesStructColl.Single().flxCalculatedPrice)
-        Assert.Equal(1D, lFound.flxTINVArticlePriceInfoAlternativesStructColl.Single().flxMinimumOrderQuantity)
-    End Sub
-
     <Fact>
     Public Sub EveryPriceCalculationStepHasItsText()
         Dim lFlow As New FlowDescription

@@ -162,12 +162,6 @@ Public Class TINVINVHD2Ext
         End Set
     End Property
 
-    Public ReadOnly Property TotalAfterDiscount As Decimal
-        Get
-            Return (fldTotalExclVat - fldTotalDiscount)
-        End Get
-    End Property
-
 #Region "Generated Code: Methods"
 
     Overrides Property fldTotalExclVat As Decimal

@@ -277,43 +277,26 @@ Namespace STRUCT
     End Structure
 
     ''' <summary>
-    ''' Lookup rows (currency codes, document types): the shape of the other ...00 tables.
+    ''' Rows nothing in the part reads beyond their collection wrappers.
     ''' </summary>
     <Serializable()> _
     Public Structure TINVCURCD00Struct
         Dim TGLBReturn As TGLBReturnStruct
-        Property fldId As Long
-        Property fldDescription As String
-        Property fldReserved As Short
-        Property fldSelectable As Short
-        Property fldDummy20 As String
     End Structure
 
     <Serializable()> _
     Public Structure TINVDOCTP00Struct
         Dim TGLBReturn As TGLBReturnStruct
-        Property fldId As Long
-        Property fldDescription As String
-        Property fldReserved As Short
-        Property fldSelectable As Short
-        Property fldDummy20 As String
     End Structure
 
-    ''' <summary>
-    ''' Nothing in the part reads these rows beyond their collection wrappers.
-    ''' </summary>
     <Serializable()> _
     Public Structure TINVDOCUSStruct
         Dim TGLBReturn As TGLBReturnStruct
-        Property fldId As Long
-        Property fldDescription As String
     End Structure
 
     <Serializable()> _
     Public Structure TINVSIMDTStruct
         Dim TGLBReturn As TGLBReturnStruct
-        Property fldInvoiceId As Long
-        Property fldLineId As Long
     End Structure
 
 End Namespace

@@ -117,120 +117,15 @@ Namespace BASE
             fldSalesGroupSequence = 0
             fldDummy96 = String.Empty
         End Sub
-        '=========================
-        Public Overridable Function ShallowClone() As EXT.TORDPBIPRExt
-            Return DirectCast(MemberwiseClone(), EXT.TORDPBIPRExt)
-        End Function
-        '=========================
-        Public Overridable Function DeepClone() As EXT.TORDPBIPRExt
-            Dim tExt As New EXT.TORDPBIPRExt
-            tExt.fldCategoryId = fldCategoryId
-            tExt.fldOrderId = fldOrderId
-            tExt.fldCreatedDt = fldCreatedDt
-            tExt.fldCreationUser = fldCreationUser
-            tExt.fldRepresentative = fldRepresentative
-            tExt.fldPriceGroupId = fldPriceGroupId
-            tExt.fldFlagSet1 = fldFlagSet1
-            tExt.fldSalesGroupSequence = fldSalesGroupSequence
-            tExt.fldDummy96 = fldDummy96
-            Return tExt
-        End Function
-        '=========================
-        Public Overridable Function Serialize() As String
-            Dim OutputString As String = String.Empty
-            OutputString &= fldCategoryId.ToString() & "|@|"
-            OutputString &= fldOrderId.ToString() & "|@|"
-            OutputString &= fldCreatedDt.ToString() & "|@|"
-            OutputString &= fldCreationUser.ToString() & "|@|"
-            OutputString &= fldRepresentative.ToString() & "|@|"
-            OutputString &= fldPriceGroupId.ToString() & "|@|"
-            OutputString &= fldFlagSet1.ToString() & "|@|"
-            OutputString &= fldSalesGroupSequence.ToString() & "|@|"
-            OutputString &= fldDummy96.ToString() & "|@|"
-            OutputString = OutputString.Remove(OutputString.Length - 3)
-            Return OutputString
-        End Function
-        '=========================
-        Public Overridable Function Deserialize(pString As String) As EXT.TORDPBIPRExt
-            Dim MyStringArray As String() = Split(pString, "|@|")
-            fldCategoryId = MyStringArray(0)
-            fldOrderId = MyStringArray(1)
-            fldCreatedDt = MyStringArray(2)
-            fldCreationUser = MyStringArray(3)
-            fldRepresentative = MyStringArray(4)
-            fldPriceGroupId = MyStringArray(5)
-            fldFlagSet1 = MyStringArray(6)
-            fldSalesGroupSequence = MyStringArray(7)
-            fldDummy96 = MyStringArray(8)
-            Return DirectCast(Me, EXT.TORDPBIPRExt)
-        End Function
     End Class
     '=========================================
     <Serializable()>
     Public Class TORDPBIPRCollBase
         Inherits ObjectModel.Collection(Of EXT.TORDPBIPRExt)
-        Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EXT.TORDPBIPRExt)
-            Return DirectCast(MemberwiseClone(), ObjectModel.Collection(Of EXT.TORDPBIPRExt))
-        End Function
-        '=========================
-        Public Overridable Function DeepClone() As ObjectModel.Collection(Of EXT.TORDPBIPRExt)
-            Dim tCollExt As New EXT.TORDPBIPRCollExt
-            For Each tExtType As EXT.TORDPBIPRExt In Me
-                tCollExt.Add(tExtType.DeepClone())
-            Next
-            Return tCollExt
-        End Function
-        '=========================
-        Public Function Serialize() As String
-            Dim tTotalString As String = String.Empty
-            For Each tExtType As EXT.TORDPBIPRExt In Me
-                tTotalString &= tExtType.Serialize() & "|#|"
-            Next
-            If tTotalString.Length > 3 Then tTotalString = tTotalString.Remove(tTotalString.Length - 3)
-            Return tTotalString
-        End Function
-        '=========================
-        Public Function Deserialize(pString As String) As EXT.TORDPBIPRCollExt
-            For Each OneString As String In Split(pString, "|#|")
-                Dim tExt As New EXT.TORDPBIPRExt
-                tExt.Deserialize(OneString)
-                Me.Add(tExt)
-            Next
-            Return DirectCast(Me, EXT.TORDPBIPRCollExt)
-        End Function
     End Class
     '=========================================
     <Serializable()>
     Public Class TORDPBIPRCollObsBase
         Inherits ObjectModel.ObservableCollection(Of EXT.TORDPBIPRExt)
-        Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TORDPBIPRExt)
-            Return DirectCast(MemberwiseClone(), ObjectModel.ObservableCollection(Of EXT.TORDPBIPRExt))
-        End Function
-        '=========================
-        Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TORDPBIPRExt)
-            Dim tCollExt As New EXT.TORDPBIPRCollObsExt
-            For Each tExtType As EXT.TORDPBIPRExt In Me
-                tCollExt.Add(tExtType.DeepClone())
-            Next
-            Return tCollExt
-        End Function
-        '=========================
-        Public Function Serialize() As String
-            Dim tTotalString As String = String.Empty
-            For Each tExtType As EXT.TORDPBIPRExt In Me
-                tTotalString &= tExtType.Serialize() & "|#|"
-            Next
-            If tTotalString.Length > 3 Then tTotalString = tTotalString.Remove(tTotalString.Length - 3)
-            Return tTotalString
-        End Function
-        '=========================
-        Public Function Deserialize(pString As String) As EXT.TORDPBIPRCollObsExt
-            For Each OneString As String In Split(pString, "|#|")
-                Dim tExt As New EXT.TORDPBIPRExt
-                tExt.Deserialize(OneString)
-                Me.Add(tExt)
-            Next
-            Return DirectCast(Me, EXT.TORDPBIPRCollObsExt)
-        End Function
     End Class
 End Namespace

@@ -2,8 +2,8 @@ Imports WellaVan.STRUCT
 
 ' <summary>
 ' Record structures of the order tables, with the fields each Base's (or Ext's) FillStruct/FillType
-' writes and reads; the ones only held in a CollStruct carry their Base's fields. The ones of
-' tables no class of this part holds carry only TGLBReturn.
+' writes and reads. The ones no Fill method reads or writes (only held in a CollStruct) carry
+' only TGLBReturn.
 ' </summary>
 Namespace STRUCT
     <Serializable>
@@ -53,15 +53,6 @@ Namespace STRUCT
     <Serializable>
     Public Structure TORDCUSUPStruct
         Public TGLBReturn As TGLBReturnStruct
-        Public Property fldCustomerPointerTable As String
-        Public Property fldCustomerPointerCd As String
-        Public Property fldCustomerPointerId As Long
-        Public Property fldBrand As String
-        Public Property fldSupplierPointerTable As String
-        Public Property fldSupplierPointerCd As String
-        Public Property fldSupplierPointerId As Long
-        Public Property fldFlagset1 As Short
-        Public Property fldDummy18 As String
     End Structure
 
     <Serializable>
@@ -72,46 +63,11 @@ Namespace STRUCT
     <Serializable>
     Public Structure TORDESTMGStruct
         Public TGLBReturn As TGLBReturnStruct
-        Public Property fldInvoiceCat As Long
-        Public Property fldInvoiceId As Long
-        Public Property fldLineId As Long
-        Public Property fldSource As String
-        Public Property fldInvoiceDate As Date
-        Public Property fldBrand As String
-        Public Property fldOrderCategoryId As Long
-        Public Property fldOrderId As Long
-        Public Property fldOrderLine As Integer
-        Public Property fldCustRELPointerTable As String
-        Public Property fldCustRELPointerCd As String
-        Public Property fldCustRELPointerId As Long
-        Public Property fldSupplPointerTable As String
-        Public Property fldSupplPointerCd As String
-        Public Property fldSupplPointerId As Long
-        Public Property fldTBL_INVPRGRP00_ID As Long
-        Public Property fldPurchOrderCategoryId As Long
-        Public Property fldPurchOrderId As Long
-        Public Property fldPurchOrderLine As Integer
-        Public Property fldArticleNameOrder As String
-        Public Property fldQuantity As Decimal
-        Public Property fldPurchNetPrice As Decimal
-        Public Property fldPurchCostPrice As Decimal
-        Public Property fldOrderNetPrice As Decimal
-        Public Property fldOrderCalcPrice As Decimal
-        Public Property fldInvSalesPrice As Decimal
-        Public Property fldDUMMY_80 As String
     End Structure
 
     <Serializable>
     Public Structure TORDLINDTStruct
         Public TGLBReturn As TGLBReturnStruct
-        Public Property fldCategoryId As Long
-        Public Property fldOrderId As Long
-        Public Property fldOrderLine As Integer
-        Public Property fldDateTime As Date
-        Public Property fldTBL_ORDSTATE As Long
-        Public Property fldQuantity As Decimal
-        Public Property fldUserId As Long
-        Public Property fldDummy20 As String
     End Structure
 
     <Serializable>
@@ -310,24 +266,6 @@ Namespace STRUCT
     <Serializable>
     Public Structure TORDPREANStruct_V2
         Public TGLBReturn As TGLBReturnStruct
-        Public Property fldState As Short
-        Public Property fldBrand As String
-        Public Property fldPurchOrderCategoryId As Long
-        Public Property fldPurchOrderId As Long
-        Public Property fldPurchOrderLine As Integer
-        Public Property fldSupplPointerTable As String
-        Public Property fldSupplPointerCd As String
-        Public Property fldSupplPointerId As Long
-        Public Property fldQuantityConfirmed As Decimal
-        Public Property fldQuantityDelivered As Decimal
-        Public Property fldETADateTimeStart As Date
-        Public Property fldETADateTimeEnd As Date
-        Public Property fldPurchUniqueId As Integer
-        Public Property fldArticleNameOrder As String
-        Public Property fldArticleNameExpected As String
-        Public Property fldFlagSet1 As Short
-        Public Property fldNetPriceSupplier As Decimal
-        Public Property fldDUMMY_152 As String
     End Structure
 
     <Serializable>
@@ -375,53 +313,11 @@ Namespace STRUCT
     <Serializable>
     Public Structure TORDPUINVStruct
         Public TGLBReturn As TGLBReturnStruct
-        Public Property fldDocumentSupplier As String
-        Public Property fldDocumentId As Long
-        Public Property fldDateTimeDocument As Date
-        Public Property fldSupplPointerTable As String
-        Public Property fldSupplPointerCd As String
-        Public Property fldSupplPointerId As Long
-        Public Property fldPurchOrderCategoryId As Long
-        Public Property fldPurchOrderId As Long
-        Public Property fldPurchOrderLine As Integer
-        Public Property fldQuantityInvoiced As Decimal
-        Public Property fldNetPrice As Decimal
-        Public Property fldFlagSet1 As Integer
-        Public Property fldDUMMY_150 As String
     End Structure
 
     <Serializable>
     Public Structure TORDPURCHStruct
         Public TGLBReturn As TGLBReturnStruct
-        Public Property fldState As Short
-        Public Property fldBrand As String
-        Public Property fldPurchOrderCategoryId As Long
-        Public Property fldPurchOrderId As Long
-        Public Property fldPurchOrderLine As Integer
-        Public Property fldOrigPurchOrderId As Long
-        Public Property fldOrigPurchOrderLine As Integer
-        Public Property fldPurchUniqueId As Integer
-        Public Property fldPurchOrderDateTime As Date
-        Public Property fldArticleNameOrder As String
-        Public Property fldArticleNameSupplier As String
-        Public Property fldSupplPointerTable As String
-        Public Property fldSupplPointerCd As String
-        Public Property fldSupplPointerId As Long
-        Public Property fldQuantityOrdered As Decimal
-        Public Property fldQuantityDelivered As Decimal
-        Public Property fldNetPrice As Decimal
-        Public Property fldCostPrice As Decimal
-        Public Property fldCurrencyCd As String
-        Public Property fldETA As Date
-        Public Property fldQuantityToCancel As Decimal
-        Public Property fldQuantityCancelled As Decimal
-        Public Property fldFlagSet1 As Long
-        Public Property fldQuantityToKeep As Decimal
-        Public Property fldFirstArrivalDateTime As Date
-        Public Property fldQuantityInvoiced As Decimal
-        Public Property fldComment As String
-        Public Property fldDistributionCode As String
-        Public Property fldDUMMY_59 As String
     End Structure
 
     <Serializable>
@@ -476,39 +372,11 @@ Namespace STRUCT
     <Serializable>
     Public Structure TORDSUPDNStruct
         Public TGLBReturn As TGLBReturnStruct
-        Public Property fldBrand As String
-        Public Property fldPointerTable As String
-        Public Property fldPointerCd As String
-        Public Property fldPointerId As Long
-        Public Property fldType As String
-        Public Property fldInfo_1 As String
-        Public Property fldInfo_2 As String
-        Public Property fldInfo_3 As String
-        Public Property fldInfo_4 As String
-        Public Property fldInfo_5 As String
-        Public Property fldFormat As String
-        Public Property fldFormatType As Short
-        Public Property fldFlagset1 As Integer
-        Public Property fldDummy16 As String
     End Structure
 
     <Serializable>
     Public Structure TORDSUPDNStruct_V1
         Public TGLBReturn As TGLBReturnStruct
-        Public Property fldBrand As String
-        Public Property fldPointerTable As String
-        Public Property fldPointerCd As String
-        Public Property fldPointerId As Long
-        Public Property fldType As String
-        Public Property fldInfo_1 As String
-        Public Property fldInfo_2 As String
-        Public Property fldInfo_3 As String
-        Public Property fldInfo_4 As String
-        Public Property fldInfo_5 As String
-        Public Property fldFormat As String
-        Public Property fldFormatType As Short
-        Public Property fldFlagset1 As Integer
-        Public Property fldDummy16 As String
     End Structure
 
     <Serializable>
