@@ -10,8 +10,8 @@ Imports EvdeTec.STRUCT.TYPES
 Namespace STRUCT.TYPES
 
     ''' <summary>
-    ''' Value type: reading an element from an array gives a copy, so change entries through the
-    ''' array index. Renaming a member of this serializable structure changes its serialized name,
+    ''' Value type: reading an element from a list gives a copy, so change a copy and store it back
+    ''' at its index. Renaming a member of this serializable structure changes its serialized name,
     ''' and data serialized under the old name no longer maps to it.
     ''' </summary>
     <Serializable()>
