@@ -6,9 +6,7 @@ Imports SZ = ICSharpCode.SharpZipLib.Zip
 Namespace Telerik.Windows.Zip
 
     Public Enum ZipArchiveMode
-        Create
         [Read]
-        Update
     End Enum
 
     Public Class DefaultEncryptionSettings
@@ -22,7 +20,6 @@ Namespace Telerik.Windows.Zip
 
         Public Sub New(stream As Stream, mode As ZipArchiveMode, leaveStreamOpen As Boolean, entryNameEncoding As Text.Encoding,
                        compressionSettings As Object, encryptionSettings As DefaultEncryptionSettings)
-            If mode <> ZipArchiveMode.Read Then Throw New NotSupportedException("Telerik zip stand-in: reading only")
             fldZipFile = New SZ.ZipFile(stream, leaveStreamOpen)
             If encryptionSettings IsNot Nothing Then fldZipFile.Password = encryptionSettings.Password
         End Sub

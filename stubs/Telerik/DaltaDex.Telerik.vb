@@ -463,10 +463,7 @@ Namespace Telerik.Windows.Documents.Spreadsheet.Model
 
     Public Class CellValueFormat
         Public Sub New(formatString As String)
-            Me.FormatString = formatString
         End Sub
-
-        Public ReadOnly Property FormatString As String
     End Class
 
 End Namespace

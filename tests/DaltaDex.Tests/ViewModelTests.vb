@@ -17,7 +17,7 @@ Public Class ViewModelTests
 
     <Fact>
     Public Sub LicenseFileValuesAreReadBySectionAndKey()
-        Dim lPath As String = TempFile("[REL]" & vbCrLf & "RelationUID = R-17" & vbCrLf & "[WIUSE]" & vbCrLf & "MajorVersion=6" & vbCrLf & "DeviceUID=DaltaDex" & vbCrLf)
+        Dim lPath As String = TempFile("[REL]" & vbCrLf & "RelationUID = R-17" & vbCrLf & "[WIUSE]" & vbCrLf & "MajorVersion=6" & vbCrLf)
         Dim lValue As String = Nothing
 
         Assert.Equal(0S, LicenseFunctions.GetLicenseKeyValue(lPath, "AlroRex00L", "wiuse", "MajorVersion", lValue))
