@@ -279,10 +279,6 @@ Namespace Telerik.Windows.Controls
     Public Class StyleManager
         Public Shared ReadOnly ThemeProperty As DependencyProperty = DependencyProperty.RegisterAttached("Theme", GetType(String), GetType(StyleManager))
 
-        Public Shared Function GetTheme(element As DependencyObject) As String
-            Return CStr(element.GetValue(ThemeProperty))
-        End Function
-
         Public Shared Sub SetTheme(element As DependencyObject, value As String)
             element.SetValue(ThemeProperty, value)
         End Sub
