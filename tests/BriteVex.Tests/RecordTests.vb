@@ -57,6 +57,16 @@ Public Class RecordTests
     End Sub
 
     <Fact>
+    Public Sub StatisticTextRoundTripKeepsVar1To10()
+        Dim lStat As New TARTSTATCExt With {.fldBrandShortCode = "BR", .fldArticleName = "A1", .fldVar1 = 1.5F, .fldVar2 = 20,
+            .fldVar3 = 30, .fldVar4 = 40, .fldVar5 = 50, .fldVar6 = 60, .fldVar7 = 70, .fldVar8 = 80, .fldVar9 = 90, .fldVar10 = 100, .fldDummy20 = ""}
+
+        Dim lBack As TARTSTATCExt = New TARTSTATCExt().Deserialize(lStat.Serialize())
+
+        Assert.Equal(lStat.Serialize(), lBack.Serialize())
+    End Sub
+
+    <Fact>
     Public Sub EnumTextsComeFromTheResources()
         Assert.Equal("Search", BriteVex.ENUMS.EnumHelper.GetEnumDescription(BriteVex.ENUMS.PAR.ART.PARPARGR.SEARCH))
     End Sub

@@ -212,16 +212,16 @@ Namespace BASE
 
             Me.fldBrandShortCode = pRESULT(CurrentEntry) : CurrentEntry += 1
             Me.fldArticleName = pRESULT(CurrentEntry) : CurrentEntry += 1
-            Me.fldVar1 = 2 : CurrentEntry += 1
-            Me.fldVar2 = 3 : CurrentEntry += 1
-            Me.fldVar3 = 4 : CurrentEntry += 1
-            Me.fldVar4 = 5 : CurrentEntry += 1
-            Me.fldVar5 = 6 : CurrentEntry += 1
-            Me.fldVar6 = 7 : CurrentEntry += 1
-            Me.fldVar7 = 8 : CurrentEntry += 1
-            Me.fldVar8 = 9 : CurrentEntry += 1
-            Me.fldVar9 = 10 : CurrentEntry += 1
-            Me.fldVar10 = 11 : CurrentEntry += 1
+            Me.fldVar1 = pRESULT(CurrentEntry) : CurrentEntry += 1
+            Me.fldVar2 = pRESULT(CurrentEntry) : CurrentEntry += 1
+            Me.fldVar3 = pRESULT(CurrentEntry) : CurrentEntry += 1
+            Me.fldVar4 = pRESULT(CurrentEntry) : CurrentEntry += 1
+            Me.fldVar5 = pRESULT(CurrentEntry) : CurrentEntry += 1
+            Me.fldVar6 = pRESULT(CurrentEntry) : CurrentEntry += 1
+            Me.fldVar7 = pRESULT(CurrentEntry) : CurrentEntry += 1
+            Me.fldVar8 = pRESULT(CurrentEntry) : CurrentEntry += 1
+            Me.fldVar9 = pRESULT(CurrentEntry) : CurrentEntry += 1
+            Me.fldVar10 = pRESULT(CurrentEntry) : CurrentEntry += 1
             Me.fldDummy20 = pRESULT(CurrentEntry) : CurrentEntry += 1
 
 
