@@ -251,7 +251,8 @@ Partial Public Class PBLMainExt
                 lPosition = "2.1"
 
                 Dim lMemoryStream As Stream = New MemoryStream(pTRELDOCAR.Document)
-                ' The stream is handed to CustomCommands and is not disposed here.
+                ' The viewer reads its own stream of the bytes; this one is handed to CustomCommands and is not disposed here.
+                WINMain.pdfViewer.DocumentSource = New Telerik.Windows.Documents.Fixed.PdfDocumentSource(New MemoryStream(pTRELDOCAR.Document))
                 Commands = New DaltaDex.Commands.CustomCommands(WINMain.pdfViewer, lMemoryStream)
 
                 lPosition = "2.2"

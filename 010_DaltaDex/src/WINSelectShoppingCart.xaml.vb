@@ -175,7 +175,7 @@ Public Class WINSelectShoppingCart
     End Sub
 
     ''' <summary>
-    ''' New-cart mode is set first, matching RadioButtonNew's IsChecked="True" in XAML. An empty
+    ''' New-cart mode is set first, so RadioButtonNew (bound to it) starts checked. An empty
     ''' reference then leaves validity False. DataContext is assigned last so bindings read these
     ''' initial values.
     ''' </summary>
@@ -253,7 +253,7 @@ Public Class WINSelectShoppingCart
     End Sub
 
     ''' <summary>
-    ''' The radio buttons are not bound to the mode properties; checking one only moves focus to its
+    ''' The radio buttons are bound to the mode properties; checking one also moves focus to its
     ''' input.
     ''' </summary>
     Private Sub RadioButton_Checked(sender As Object, e As RoutedEventArgs)

@@ -166,14 +166,27 @@ Namespace Telerik.Windows.Controls
         End Sub
     End Class
 
-    ''' <summary>Tree view that also raises SelectionChanged when its selected item changes.</summary>
+    ''' <summary>Tree view that also raises SelectionChanged when its selected item changes, with Telerik's bindable
+    ''' SelectedItem (WPF's is read-only); it follows the clicked item, setting it from code selects no item.</summary>
     Public Class RadTreeView
         Inherits TreeView
 
+        Public Shared Shadows ReadOnly SelectedItemProperty As DependencyProperty = DependencyProperty.Register("SelectedItem", GetType(Object), GetType(RadTreeView))
+
         Public Event SelectionChanged As SelectionChangedEventHandler
+
+        Public Shadows Property SelectedItem As Object
+            Get
+                Return GetValue(SelectedItemProperty)
+            End Get
+            Set(value As Object)
+                SetValue(SelectedItemProperty, value)
+            End Set
+        End Property
 
         Protected Overrides Sub OnSelectedItemChanged(e As RoutedPropertyChangedEventArgs(Of Object))
             MyBase.OnSelectedItemChanged(e)
+            SetCurrentValue(SelectedItemProperty, e.NewValue)
             RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs(Selector.SelectionChangedEvent,
                 If(e.OldValue Is Nothing, New Object() {}, New Object() {e.OldValue}), If(e.NewValue Is Nothing, New Object() {}, New Object() {e.NewValue})))
         End Sub
@@ -250,9 +263,11 @@ Namespace Telerik.Windows.Controls
         End Sub
     End Class
 
-    ''' <summary>Viewer of PDF documents; the stand-in renders none.</summary>
+    ''' <summary>Viewer of PDF documents; the stand-in keeps the DocumentSource it is given and renders none.</summary>
     Public Class RadPdfViewer
         Inherits ContentControl
+
+        Public Property DocumentSource As Telerik.Windows.Documents.Fixed.PdfDocumentSource
     End Class
 
     ''' <summary>Bool to Visibility: True shows, False collapses.</summary>
@@ -459,6 +474,20 @@ Namespace Telerik.Windows.Documents.Spreadsheet.Model
 
     Public Class CellValueFormat
         Public Sub New(formatString As String)
+        End Sub
+    End Class
+
+End Namespace
+
+Namespace Telerik.Windows.Documents.Fixed
+
+    ''' <summary>A PDF document for RadPdfViewer.DocumentSource: keeps the stream it is made from.</summary>
+    Public Class PdfDocumentSource
+
+        Private ReadOnly fldStream As IO.Stream
+
+        Public Sub New(pStream As IO.Stream)
+            fldStream = pStream
         End Sub
     End Class
 
