@@ -1,6 +1,6 @@
 ' Stand-in: start of the central price/order server stand-in (see TStandInServer.vb). Its address,
 ' data folder and part size are the settings in PriceServer.exe.config; data.xml in the data folder
-' holds its companies and stock.
+' holds its companies (with their stock and documents), discounts, prices and price-list passwords.
 Imports System.Configuration
 Imports System.IO
 Imports System.Xml.Serialization

@@ -90,6 +90,7 @@ Public Class ServerLinkTests
         Dim lZip(2499) As Byte
         Call New Random(7).NextBytes(lZip)
         File.WriteAllBytes(Path.Combine(mFixture.DataFolder, "PriceLists", "BOSCH_20261201.zip"), lZip)
+        mFixture.Server.Handler.Data.PriceLists.Add(New TPriceListEntry With {.Brand = "BOSCH", .Version = "20261201", .Password = "k3y"})
         Dim lEndpoints As NorriNix.STRUCT.TYPES.TINVPricelistEndpointCollStruct
         Using lClient = mFixture.NewClient()
             lEndpoints = lClient.INV00_GetPricelistEnpointCollByRELUid_V0("REL1")
@@ -101,13 +102,14 @@ Public Class ServerLinkTests
 
         Assert.Equal(0S, New PriceListsSLA().GetLatestPricelistVersion_V1(lEndpoint, "REL1", lServerLists))
         Assert.Equal("20261201", lServerLists.Single.flxVersion)
+        Assert.Equal("k3y", lServerLists.Single.flxPassWord)
         Assert.Equal(0S, New PriceListsSLA().GetPriceListZip2(lServerLists(0).flxEndpoint, "REL1", lServerLists(0), lZipPath))
         Assert.Equal(lZip, File.ReadAllBytes(lZipPath))
     End Sub
 
     <Fact>
     Public Sub CompanyIsFetchedByRELUidIntoTheClientsCompany()
-        mFixture.Server.Handler.Data.Companies.Add(New TRELCOMPAStruct With {.FldId = 12, .FldRELUid = "REL-C", .FldName = "Garage Nord", .FldVatLastValidate = New Date(2026, 3, 1).ToOADate})
+        mFixture.Server.Handler.Data.Companies.Add(New TCompanyData With {.Company = New TRELCOMPAStruct With {.FldId = 12, .FldRELUid = "REL-C", .FldName = "Garage Nord", .FldVatLastValidate = New Date(2026, 3, 1).ToOADate}})
         Dim lTRELCompa As New DaltaDex.EXT.TRELCompaExt
 
         Using lClient = mFixture.NewClient()
@@ -141,10 +143,12 @@ Public Class ServerLinkTests
 
     <Fact>
     Public Sub StockIsAskedForAnArticle()
-        mFixture.Server.Handler.Data.Stock.Add(New TStockEntry With {.ArticleName = "ART-S", .Stock = New TWMSStockInformationStruct_V2 With {.LocalStock = 3, .CentralStock = 40, .EstimatedDeliveryTime = "24h"}})
+        Dim lTCompanyData As New TCompanyData With {.Company = New TRELCOMPAStruct With {.FldRELUid = "REL-S"}}
+        lTCompanyData.Stock.Add(New TStockEntry With {.ArticleName = "ART-S", .Stock = New TWMSStockInformationStruct_V2 With {.LocalStock = 3, .CentralStock = 40, .EstimatedDeliveryTime = "24h"}})
+        mFixture.Server.Handler.Data.Companies.Add(lTCompanyData)
 
         Using lClient = mFixture.NewClient()
-            Dim lStock As TWMSStockInformationStruct_V2 = lClient.WMS01_GetStockInformationByArticleName_V3("REL1", "ART-S")
+            Dim lStock As TWMSStockInformationStruct_V2 = lClient.WMS01_GetStockInformationByArticleName_V3("REL-S", "ART-S")
             Assert.Equal(0S, lStock.TGLBReturn.ReturnCode)
             Assert.Equal(40.0, lStock.CentralStock)
             Assert.Equal("24h", lStock.EstimatedDeliveryTime)
@@ -152,9 +156,85 @@ Public Class ServerLinkTests
     End Sub
 
     <Fact>
-    Public Sub CallTheServerDoesNotServeRaisesItsException()
+    Public Sub SupplierStockRequestIsAnsweredUnderItsUid()
+        Dim lTCompanyData As New TCompanyData With {.Company = New TRELCOMPAStruct With {.FldRELUid = "REL-E"}}
+        lTCompanyData.Stock.Add(New TStockEntry With {.ArticleName = "BO-7", .Stock = New TWMSStockInformationStruct_V2, .SupplierStock = 12})
+        mFixture.Server.Handler.Data.Companies.Add(lTCompanyData)
+
         Using lClient = mFixture.NewClient()
-            Assert.Throws(Of TApplicationException)(Sub() lClient.GetImageFromUri("REL1", "http://127.0.0.1/a.png"))
+            Dim lRequest As WellaVan.STRUCT.TGLBReturnStruct = lClient.EIF00_RequestStockByArticleName_V0("REL-E", New List(Of String) From {"BO-7", "BO-8"})
+            Dim lResult As TEIFStockResultStruct = lClient.EIF00_GetStockResultByRequestUid_V0("REL-E", Guid.Parse(lRequest.Message).ToString, True)
+            Assert.Equal(0S, lResult.TGLBReturnStruct.ReturnCode)
+            Assert.Equal(12.0, lResult.TEIFStockIdentifierStructColl(0).TEIFStockInfoStructColl.Single.QuantityInStock)
+            Assert.Equal(TEnumIFStockCallState.TenuIFStockCallStateError, lResult.TEIFStockIdentifierStructColl(1).TEIFStockCallState)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ArticlesArePricedWithTheCompanysCategoryDiscountAndAlternatives()
+        With mFixture.Server.Handler.Data
+            .Companies.Add(New TCompanyData With {.Company = New TRELCOMPAStruct With {.FldRELUid = "REL-P"}, .CategoryId = 3})
+            .Categories.Add(New TCategoryEntry With {.CategoryId = 3, .Discount = 25D})
+            .Prices.Add(New TPriceEntry With {.ArticleName = "BO-1", .GrossPrice = 80D, .Alternatives = New List(Of String) From {"BO-2"}})
+            .Prices.Add(New TPriceEntry With {.ArticleName = "BO-2", .GrossPrice = 60D})
+        End With
+        Dim lAsked As New NorriNix.STRUCT.TYPES.TINVArticlePriceInfoCollStruct(True)
+        lAsked.flxTINVArticlePriceInfoStructColl.Add(New NorriNix.STRUCT.TYPES.TINVArticlePriceInfoStruct(True) With {.flxArticleName = "BO-1"})
+        lAsked.flxTINVArticlePriceInfoStructColl.Add(New NorriNix.STRUCT.TYPES.TINVArticlePriceInfoStruct(True) With {.flxArticleName = "BO-9"})
+
+        Using lClient = mFixture.NewClient()
+            Dim lPrices = lClient.INV00_CalculatePricesFromListOfArticlesWithAlternatives_V2("REL-P", 0, 3, "EUR", True, False, String.Empty, String.Empty, lAsked).flxTINVArticlePriceInfoStructColl
+            Assert.Equal("BO-1", lPrices(0).flxTARTARTICStruct_V1.fldName)
+            Assert.Equal(80D, lPrices(0).flxGrossPrice)
+            Assert.Equal(25D, lPrices(0).flxDiscount)
+            Assert.Equal(60D, lPrices(0).flxCalculatedPrice)
+            Assert.Equal(45D, lPrices(0).flxTINVArticlePriceInfoAlternativesStructColl.Single.flxCalculatedPrice)
+            Assert.Equal(String.Empty, lPrices(1).flxTARTARTICStruct_V1.fldName)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DocumentsOfThePeriodAreListedAndOneIsFetched()
+        Dim lTCompanyData As New TCompanyData With {.Company = New TRELCOMPAStruct With {.FldId = 21, .FldRELUid = "REL-D"}}
+        lTCompanyData.Documents.Add(New TRELDOCARStruct With {.FldDocGUID = "G-MARCH", .FldFileType = "pdf", .FldDateTimeDocument = New Date(2026, 3, 10).ToOADate})
+        lTCompanyData.Documents.Add(New TRELDOCARStruct With {.FldDocGUID = "G-MAY", .FldFileType = "pdf", .FldDateTimeDocument = New Date(2026, 5, 10).ToOADate})
+        mFixture.Server.Handler.Data.Companies.Add(lTCompanyData)
+        Directory.CreateDirectory(Path.Combine(mFixture.DataFolder, "Documents"))
+        File.WriteAllBytes(Path.Combine(mFixture.DataFolder, "Documents", "G-MARCH.pdf"), {37, 80, 68, 70})
+        Dim lTRELDOCAR As New DaltaDex.EXT.TRELDOCARExt
+
+        Using lClient = mFixture.NewClient()
+            Dim lDocuments As TRELDOCARCollStruct = lClient.GetDocsByPointerAndPeriod("REL-D|0", "RELCOMPA", "CompaId", 21, New Date(2026, 3, 1).ToOADate, New Date(2026, 3, 31).ToOADate)
+            lTRELDOCAR.FillType(lDocuments.TRELDOCARStructColl.Single)
+            Assert.Equal(New Byte() {37, 80, 68, 70}, lClient.GetDocumentByDocGUID("REL-D|0", lTRELDOCAR.fldDocGUID).Document)
+        End Using
+
+        Assert.Equal(New Date(2026, 3, 10), lTRELDOCAR.fldDateTimeDocument)
+    End Sub
+
+    <Fact>
+    Public Sub BrandsOfTheCompanyFillTheProgramsBrandRecords()
+        Dim lTCompanyData As New TCompanyData With {.Company = New TRELCOMPAStruct With {.FldRELUid = "REL-B"}}
+        lTCompanyData.Brands.Add(New LyREL00T.TARTTRANSStruct With {.FldType = "BRAND", .FldStateCd = 1, .FldCode = "BOSCH", .FldShortCode = "BO", .FldIntCompCode = "B01", .FldIsAlter = "N", .FldDummy10 = "d"})
+        mFixture.Server.Handler.Data.Companies.Add(lTCompanyData)
+        Dim lTARTTransExt As New BriteVex.EXT.TARTTransExt
+
+        Using lClient = mFixture.NewClient()
+            Dim lBrands As LyREL00T.TARTTRANSStructColl = lClient.GetWiuseBrandCollByRELPointer("REL-B", "REL-B")
+            Assert.Equal(0S, lBrands.TGLBReturn.ReturnCode)
+            lTARTTransExt.FillTypeThrift(lBrands.TARTTRANSStructColl_.Single)
+        End Using
+
+        Assert.Equal("BOSCH", lTARTTransExt.fldCode)
+        Assert.Equal(1S, lTARTTransExt.fldStateCd)
+        Assert.Equal("B01", lTARTTransExt.fldIntCompCode)
+        Assert.Equal("d", lTARTTransExt.fldDummy8)
+    End Sub
+
+    <Fact>
+    Public Sub AnswerWithoutReturnCodeForAnUnknownCompanyRaisesTheServersException()
+        Using lClient = mFixture.NewClient()
+            Assert.Throws(Of TApplicationException)(Sub() lClient.INV00_GetCustomerCurrencyByRELUid_V0("REL-NONE"))
         End Using
     End Sub
 

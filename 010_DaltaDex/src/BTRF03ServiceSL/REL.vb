@@ -1,6 +1,7 @@
 ' The service's Thrift records of companies, their documents and article codes, as 010 reads
 ' them (see BTRF03ServiceSL/TYPES.vb): LyScdN_PELRILIO is where BASE/TRELCompaBase.vb and
-' BASE/TRELDOCARBase.vb take them from, LyREL00T where TARTTransType.vb does.
+' BASE/TRELDOCARBase.vb take them from, LyREL00T where TARTTransType.vb and 003's
+' TARTTransExt.FillTypeThrift do.
 Namespace Global.LyScdN_PELRILIO
 
     Public Class TRELCOMPAStruct
@@ -55,8 +56,13 @@ End Namespace
 Namespace Global.LyREL00T
 
     Public Class TARTTRANSStruct
+        Public Property FldType As String
+        Public Property FldStateCd As Int16
         Public Property FldCode As String
         Public Property FldShortCode As String
+        Public Property FldIntCompCode As String
+        Public Property FldIsAlter As String
+        Public Property FldDummy10 As String
     End Class
 
     Public Class TARTTRANSStructColl
