@@ -363,7 +363,7 @@ Partial Public Class PBLMainExt
             Return pvOrderOverviewFilterSelectedEndDate
         End Get
         Set(ByVal value As Date)
-            pvOrderOverviewFilterSelectedEndDate = value
+            pvOrderOverviewFilterSelectedEndDate = value.Date.Add(New TimeSpan(23, 59, 59))
             NotifyPropertyChanged("OrderOverviewFilterSelectedEndDate")
         End Set
     End Property
@@ -439,6 +439,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsEditingTShoppingCartActiveReference = value
             NotifyPropertyChanged("IsEditingTShoppingCartActiveReference")
+            If IsEditingTShoppingCartActiveReference = True Then IsNotEditingTShoppingCartActiveReference = False
         End Set
     End Property
 
@@ -449,6 +450,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsNotEditingTShoppingCartActiveReference = value
             NotifyPropertyChanged("IsNotEditingTShoppingCartActiveReference")
+            If IsNotEditingTShoppingCartActiveReference = True Then IsEditingTShoppingCartActiveReference = False
         End Set
     End Property
 
@@ -459,6 +461,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsEditingTShoppingCartActiveJALTETIAReference = value
             NotifyPropertyChanged("IsEditingTShoppingCartActiveWACSReference")
+            If IsEditingTShoppingCartActiveWACSReference = True Then IsNotEditingTShoppingCartActiveWACSReference = False
         End Set
     End Property
 
@@ -469,6 +472,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsNotEditingTShoppingCartActiveJALTETIAReference = value
             NotifyPropertyChanged("IsNotEditingTShoppingCartActiveWACSReference")
+            If IsNotEditingTShoppingCartActiveWACSReference = True Then IsEditingTShoppingCartActiveWACSReference = False
         End Set
     End Property
 
@@ -479,6 +483,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsValidTShoppingCartActiveReference = value
             NotifyPropertyChanged("IsValidTShoppingCartActiveNewReference")
+            If IsValidTShoppingCartActiveNewReference = True Then IsNotValidTShoppingCartActiveNewReference = False
         End Set
     End Property
 
@@ -489,6 +494,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsNotValidTShoppingCartActiveReference = value
             NotifyPropertyChanged("IsNotValidTShoppingCartActiveNewReference")
+            If IsNotValidTShoppingCartActiveNewReference = True Then IsValidTShoppingCartActiveNewReference = False
         End Set
     End Property
 
@@ -499,6 +505,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsValidTShoppingCartActiveJALTETIAReference = value
             NotifyPropertyChanged("IsValidTShoppingCartActiveNewWACSReference")
+            If IsValidTShoppingCartActiveNewWACSReference = True Then IsNotValidTShoppingCartActiveNewWACSReference = False
         End Set
     End Property
 
@@ -509,6 +516,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsNotValidTShoppingCartActiveJALTETIAReference = value
             NotifyPropertyChanged("IsNotValidTShoppingCartActiveNewWACSReference")
+            If IsNotValidTShoppingCartActiveNewWACSReference = True Then IsValidTShoppingCartActiveNewWACSReference = False
         End Set
     End Property
 
@@ -519,6 +527,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsValidTShoppingCartToAddReference = value
             NotifyPropertyChanged("IsValidTShoppingCartToAddReference")
+            If IsValidTShoppingCartToAddReference = True Then IsNotValidTShoppingCartToAddReference = False
         End Set
     End Property
 
@@ -529,6 +538,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsNotValidTShoppingCartToAddReference = value
             NotifyPropertyChanged("IsNotValidTShoppingCartToAddReference")
+            If IsNotValidTShoppingCartToAddReference = True Then IsValidTShoppingCartToAddReference = False
         End Set
     End Property
 
@@ -582,6 +592,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsAdminModusOnStartUp = value
             NotifyPropertyChanged("IsAdminModusOnStartUp")
+            If IsAdminModusOnStartUp = True Then IsNotAdminModusOnStartUp = False
         End Set
     End Property
 
@@ -592,6 +603,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsNotAdminModusOnStartUp = value
             NotifyPropertyChanged("IsNotAdminModusOnStartUp")
+            If IsNotAdminModusOnStartUp = True Then IsAdminModusOnStartUp = False
         End Set
     End Property
 
@@ -767,6 +779,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvHasImageToShow = value
             NotifyPropertyChanged("HasImageToShow")
+            If HasImageToShow = True Then HasNoImageToShow = False
         End Set
     End Property
 
@@ -777,6 +790,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvHasNoImageToShow = value
             NotifyPropertyChanged("HasNoImageToShow")
+            If HasNoImageToShow = True Then HasImageToShow = False
         End Set
     End Property
 
@@ -797,6 +811,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvHasByteArrayImage = value
             NotifyPropertyChanged("HasByteArrayImage")
+            If HasByteArrayImage = True Then HasNoByteArrayImage = False
         End Set
     End Property
 
@@ -807,6 +822,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvHasNoByteArrayImage = value
             NotifyPropertyChanged("HasNoByteArrayImage")
+            If HasNoByteArrayImage = True Then HasByteArrayImage = False
         End Set
     End Property
 
@@ -840,6 +856,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsArticlePriceInfoFound = value
             NotifyPropertyChanged("IsArticlePriceInfoFound")
+            If IsArticlePriceInfoFound = True Then IsNotArticlePriceInfoFound = False
         End Set
     End Property
 
@@ -850,6 +867,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsNotArticlePriceInfoFound = value
             NotifyPropertyChanged("IsNotArticlePriceInfoFound")
+            If IsNotArticlePriceInfoFound = True Then IsArticlePriceInfoFound = False
         End Set
     End Property
 
@@ -860,6 +878,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsSuggestedArticle = value
             NotifyPropertyChanged("IsSuggestedArticle")
+            If IsSuggestedArticle = True Then IsNotSuggestedArticle = False
         End Set
     End Property
 
@@ -870,6 +889,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsNotSuggestedArticle = value
             NotifyPropertyChanged("IsNotSuggestedArticle")
+            If IsNotSuggestedArticle = True Then IsSuggestedArticle = False
         End Set
     End Property
 
@@ -880,6 +900,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsOnDemandArticle = value
             NotifyPropertyChanged("IsOnDemandArticle")
+            If IsOnDemandArticle = True Then IsNotOnDemandArticle = False
         End Set
     End Property
 
@@ -890,6 +911,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsNotOnDemandArticle = value
             NotifyPropertyChanged("IsNotOnDemandArticle")
+            If IsNotOnDemandArticle = True Then IsOnDemandArticle = False
         End Set
     End Property
 
@@ -900,6 +922,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsSuccessfulSearchByArticleName = value
             NotifyPropertyChanged("IsSuccessfulSearchByArticleName")
+            If IsSuccessfulSearchByArticleName = True Then IsNotSuccessfulSearchByArticleName = False
         End Set
     End Property
 
@@ -910,6 +933,7 @@ Partial Public Class PBLMainExt
         Set(ByVal value As Boolean)
             pvIsNotSuccessfulSearchByArticleName = value
             NotifyPropertyChanged("IsNotSuccessfulSearchByArticleName")
+            If IsNotSuccessfulSearchByArticleName = True Then IsSuccessfulSearchByArticleName = False
         End Set
     End Property
 

@@ -584,9 +584,9 @@ Partial Public Class PBLMainExt
     Private pvLastCarSearched As String
     Private pvLastCarSearchedUri As String
     ''' <summary>
-    ''' Each Is/IsNot pair in this class is two separate fields. Nothing shown here keeps them
-    ''' opposite, unlike HasNoActiveLicense, which is computed. Code that sets one flag of a pair
-    ''' has to set its partner as well.
+    ''' Each Is/IsNot pair in this class is two separate fields. Their setters (PBLMainExt.17) keep
+    ''' them apart as WINSettings' IsValidPath pair does: setting one flag True sets its partner
+    ''' False; setting it False leaves the partner as it is.
     ''' </summary>
     Private pvIsSuccessfulSearchByArticleName As Boolean
     Private pvIsNotSuccessfulSearchByArticleName As Boolean

@@ -44,8 +44,8 @@ Namespace ENUMS
     Unknown = 0
     PriceUpdate = 1
     ProgramInfo = 2
-    ProgramUpdateDialog = 3
-    Other = 4
+    ProgramUpdateDialog = ProgramInfo
+    Other = Unknown
   End Enum
 
   ''' <summary>
