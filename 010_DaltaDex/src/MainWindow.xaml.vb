@@ -128,10 +128,9 @@ Partial Public Class k
                         myMethod = "1.2"
                         r = DirectCast(f.SelectedItem, EXT.TRELDOCARExt)
                         myMethod = "1.3"
-                        ' The document is fetched only once per entry and then kept on the entry.
-                        If r.Document Is Nothing Then
-                            result = PBLMain.GetRelDocarDocument(r)
-                        End If
+                        ' The document is fetched only once per entry and kept on it; the viewer
+                        ' shows it each time the entry is selected.
+                        result = PBLMain.GetRelDocarDocument(r)
                         ' Checked again because the fetch may leave Document empty; only an entry
                         ' with a document becomes the current one.
                         If Not IsNothing(r.Document) Then

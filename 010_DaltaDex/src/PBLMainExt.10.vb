@@ -242,11 +242,12 @@ Partial Public Class PBLMainExt
             If lFriendlyCode = 0 Then
                 lPosition = "2.0"
 
-                lTRELDOCARStructExt = Thrift03Client.GetDocumentByDocGUID(TRELCompa.fldRELUid & "|" & Convert.ToInt32(OverruleHidePrices), pTRELDOCAR.fldDocGUID)
-
-                ' The content is stored on the passed item, so a later save can reuse it without
-                ' fetching again.
-                pTRELDOCAR.Document = lTRELDOCARStructExt.Document
+                ' The content is fetched only when the item does not hold it yet and is stored on
+                ' the item, so a later visit or save reuses it without fetching again.
+                If pTRELDOCAR.Document Is Nothing Then
+                    lTRELDOCARStructExt = Thrift03Client.GetDocumentByDocGUID(TRELCompa.fldRELUid & "|" & Convert.ToInt32(OverruleHidePrices), pTRELDOCAR.fldDocGUID)
+                    pTRELDOCAR.Document = lTRELDOCARStructExt.Document
+                End If
 
                 lPosition = "2.1"
 

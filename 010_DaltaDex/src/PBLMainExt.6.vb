@@ -657,7 +657,7 @@ Partial Public Class PBLMainExt
         Try
             lPosition = "1.0"
 
-
+            Me.MessageFilterTypeColl.Clear()
             Me.IsMessageFilterTypeProgramInfo = True
             Me.IsMessageFilterTypePriceUpdates = True
             Me.IsMessageFilterTypeOther = True

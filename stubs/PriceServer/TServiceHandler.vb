@@ -125,6 +125,13 @@ Namespace Global.PriceServer
             Return pPointerTable = "RELCOMPA" AndAlso pPointerCd = "CompaId" AndAlso pPointerId = pTCompanyData.Company.FldId
         End Function
 
+        ''' <summary>
+        ''' The discount of the company's sales category.
+        ''' </summary>
+        Private Function DiscountOf(ByVal pTCompanyData As TCompanyData) As Decimal
+            Return Data.Categories.Where(Function(lItem) lItem.CategoryId = pTCompanyData.CategoryId).Select(Function(lItem) lItem.Discount).FirstOrDefault
+        End Function
+
         Public Function GetRELCompaByRelUid(ByVal pRELUid As String, ByVal pRELPointer As String) As TRELCOMPAStruct
             Dim lTCompanyData As TCompanyData = CompanyOf(pRELUid)
             If lTCompanyData Is Nothing Then Return New TRELCOMPAStruct With {.TGLBReturn = Answer(1, "Unknown RELUid " & pRELUid)}
@@ -233,7 +240,7 @@ Namespace Global.PriceServer
                 lResult.flxTGLBReturn = Answer(1, "Unknown RELUid " & pRELUid)
                 Return lResult
             End If
-            Dim lDiscount As Decimal = Data.Categories.Where(Function(lItem) lItem.CategoryId = lTCompanyData.CategoryId).Select(Function(lItem) lItem.Discount).FirstOrDefault
+            Dim lDiscount As Decimal = DiscountOf(lTCompanyData)
             For Each lAsked As TINVArticlePriceInfoStruct In If(pTINVArticlePriceInfoCollStruct.flxTINVArticlePriceInfoStructColl, New List(Of TINVArticlePriceInfoStruct))
                 Dim lAlternatives As New List(Of String)
                 If lAsked.flxTINVArticlePriceInfoAlternativesStructColl IsNot Nothing Then lAlternatives.AddRange(lAsked.flxTINVArticlePriceInfoAlternativesStructColl.Select(Function(lItem) lItem.flxArticleName))
@@ -263,6 +270,7 @@ Namespace Global.PriceServer
         End Function
 
         Public Function WIU00_SetCurrentWiuseVersionForRELCompa(ByVal pRELUid As String, ByVal pVersion As String) As TGLBReturnStruct
+            If CompanyOf(pRELUid) Is Nothing Then Return Answer(1, "Unknown RELUid " & pRELUid)
             Return Answer(0, String.Empty)
         End Function
 
@@ -311,6 +319,10 @@ Namespace Global.PriceServer
         End Function
 
         Public Function ORD00_SendOrder_V4(ByVal pKey As String, ByVal pTORD_ExternalOrdersStruct_V4 As TORD_ExternalOrdersStruct_V4) As TORD_ExternalOrdersStruct_V4
+            If CompanyOf(pKey) Is Nothing Then
+                pTORD_ExternalOrdersStruct_V4.TGLBReturn = Answer(1, "Unknown RELUid " & RELUidOf(pKey))
+                Return pTORD_ExternalOrdersStruct_V4
+            End If
             pTORD_ExternalOrdersStruct_V4.TOrderId = mOrders.Count + 1
             pTORD_ExternalOrdersStruct_V4.TGLBReturn = Answer(0, String.Empty)
             mOrders.Add(Tuple.Create(RELUidOf(pKey), Date.Now, pTORD_ExternalOrdersStruct_V4))
@@ -318,9 +330,15 @@ Namespace Global.PriceServer
         End Function
 
         Private Function OrderColl(ByVal pKey As String, ByVal pSelect As Func(Of Tuple(Of String, Date, TORD_ExternalOrdersStruct_V4), Boolean)) As TORDORDERCollStruct
+            Dim lTCompanyData As TCompanyData = CompanyOf(pKey)
             Dim lTORDORDERCollStruct As New TORDORDERCollStruct With {.TGLBReturn = Answer(0, String.Empty), .TORDORDERStructColl = New List(Of TORDORDERStruct)}
+            If lTCompanyData Is Nothing Then
+                lTORDORDERCollStruct.TGLBReturn = Answer(1, "Unknown RELUid " & RELUidOf(pKey))
+                Return lTORDORDERCollStruct
+            End If
             For Each lOrder In mOrders.Where(Function(lItem) lItem.Item1 = RELUidOf(pKey) AndAlso pSelect(lItem))
-                lTORDORDERCollStruct.TORDORDERStructColl.Add(New TORDORDERStruct With {.FldOrderId = lOrder.Item3.TOrderId, .FldTag = lOrder.Item3.TExternalOrderHeaderStruct.Tag, .FldCreatedDt = lOrder.Item2.ToOADate})
+                lTORDORDERCollStruct.TORDORDERStructColl.Add(New TORDORDERStruct With {.FldOrderId = lOrder.Item3.TOrderId, .FldTag = lOrder.Item3.TExternalOrderHeaderStruct.Tag, .FldCreatedDt = lOrder.Item2.ToOADate,
+                    .FldCategoryId = lTCompanyData.CategoryId, .FldCurrencyCd = lTCompanyData.Currency})
             Next
             Return lTORDORDERCollStruct
         End Function
@@ -349,10 +367,11 @@ Namespace Global.PriceServer
             Dim lOrder = mOrders.FirstOrDefault(Function(lItem) lItem.Item1 = RELUidOf(pKey) AndAlso lItem.Item3.TOrderId = pOrderId)
             If lOrder Is Nothing Then Return New TORDORDERInfoStructExt With {.TGLBReturn = Answer(1, "Unknown order " & pOrderId)}
             Dim lTORDORDERInfoStructExt As New TORDORDERInfoStructExt With {.TGLBReturn = Answer(0, String.Empty), .TORDORDEDCollStruct = New List(Of TORDORDEDStructExt)}
+            Dim lDiscount As Double = CDbl(DiscountOf(CompanyOf(pKey)))
             For Each lLine As TExternalOrderDetailsStruct_V4 In lOrder.Item3.TExternalOrderDetailsStructColl
                 lTORDORDERInfoStructExt.TORDORDEDCollStruct.Add(New TORDORDEDStructExt With {.TORDORDEDStruct = New TORDORDEDStruct With {
                     .FldOrderId = pOrderId, .FldOrderLine = lLine.Position, .FldArticleName = lLine.ArticleNumber,
-                    .FldQuantityOrdered = lLine.Quantity, .FldGrossPrice = lLine.EndCustomerGrossPrice, .FldCalcPrice = lLine.CustomerPurchasePrice}})
+                    .FldQuantityOrdered = lLine.Quantity, .FldGrossPrice = lLine.EndCustomerGrossPrice, .FldCalcPrice = lLine.CustomerPurchasePrice, .FldDiscount = lDiscount}})
             Next
             Return lTORDORDERInfoStructExt
         End Function
@@ -365,6 +384,7 @@ Namespace Global.PriceServer
         End Function
 
         Public Function INV00_GetPricelistEnpointCollByRELUid_V0(ByVal pRELUid As String) As TINVPricelistEndpointCollStruct
+            If CompanyOf(pRELUid) Is Nothing Then Return New TINVPricelistEndpointCollStruct With {.flxTGLBReturn = Answer(1, "Unknown RELUid " & pRELUid), .flxTINVPricelistEndpointStructColl = {}}
             Dim lTINVPricelistEndpointStruct As New TINVPricelistEndpointStruct With {.flxEndpointId = 1, .flxEndpoint = mPrefix, .flxTGLBReturn = Answer(0, String.Empty)}
             lTINVPricelistEndpointStruct.flxBrandCollObs = PriceListFiles().Select(Function(lFile) lFile.Item1).Distinct.ToArray
             Return New TINVPricelistEndpointCollStruct With {.flxTGLBReturn = Answer(0, String.Empty), .flxTINVPricelistEndpointStructColl = {lTINVPricelistEndpointStruct}}
@@ -387,8 +407,10 @@ Namespace Global.PriceServer
 
         Public Function INV00_GetLatestPricelistVersion_V1(ByVal pRELUid As String, ByVal pBrands As List(Of String)) As List(Of TINVPriceListStruct)
             Dim lResult As New List(Of TINVPriceListStruct)
+            ' An unknown company gets the call's exception.
+            KnownCompanyOf(pRELUid)
             For Each lBrand In PriceListFiles().Where(Function(lFile) pBrands Is Nothing OrElse pBrands.Count = 0 OrElse pBrands.Contains(lFile.Item1)).GroupBy(Function(lFile) lFile.Item1)
-                Dim lLatest = lBrand.OrderByDescending(Function(lFile) lFile.Item2).First
+                Dim lLatest = lBrand.OrderByDescending(Function(lFile) Val(lFile.Item2)).ThenByDescending(Function(lFile) lFile.Item2).First
                 Dim lPassword As String = Data.PriceLists.Where(Function(lItem) lItem.Brand = lLatest.Item1 AndAlso lItem.Version = lLatest.Item2).Select(Function(lItem) lItem.Password).FirstOrDefault
                 lResult.Add(New TINVPriceListStruct With {.flxBrand = lLatest.Item1, .flxVersion = lLatest.Item2, .flxPassword = If(lPassword, String.Empty), .flxTGLBReturn = Answer(0, String.Empty)})
             Next
@@ -396,6 +418,7 @@ Namespace Global.PriceServer
         End Function
 
         Public Function INV00_GetPriceListZipPart_V0(ByVal pRELUid As String, ByVal pBrand As String, ByVal pVersion As String, ByVal pPartIdx As Int64) As TINVPriceListStruct
+            If CompanyOf(pRELUid) Is Nothing Then Return New TINVPriceListStruct With {.flxTGLBReturn = Answer(1, "Unknown RELUid " & pRELUid)}
             Dim lFile = PriceListFiles().FirstOrDefault(Function(lItem) lItem.Item1 = pBrand AndAlso lItem.Item2 = pVersion)
             If lFile Is Nothing Then Return New TINVPriceListStruct With {.flxTGLBReturn = Answer(1, "Unknown price list " & pBrand & " " & pVersion)}
             Dim lTFileCopyStruct As TFileCopyStruct = FilePart(lFile.Item3, pPartIdx)

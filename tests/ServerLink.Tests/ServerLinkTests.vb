@@ -90,7 +90,9 @@ Public Class ServerLinkTests
         Dim lZip(2499) As Byte
         Call New Random(7).NextBytes(lZip)
         File.WriteAllBytes(Path.Combine(mFixture.DataFolder, "PriceLists", "BOSCH_20261201.zip"), lZip)
+        File.WriteAllBytes(Path.Combine(mFixture.DataFolder, "PriceLists", "BOSCH_9.zip"), {1})
         mFixture.Server.Handler.Data.PriceLists.Add(New TPriceListEntry With {.Brand = "BOSCH", .Version = "20261201", .Password = "k3y"})
+        mFixture.Server.Handler.Data.Companies.Add(New TCompanyData With {.Company = New TRELCOMPAStruct With {.FldRELUid = "REL1"}})
         Dim lEndpoints As NorriNix.STRUCT.TYPES.TINVPricelistEndpointCollStruct
         Using lClient = mFixture.NewClient()
             lEndpoints = lClient.INV00_GetPricelistEnpointCollByRELUid_V0("REL1")
@@ -125,6 +127,8 @@ Public Class ServerLinkTests
 
     <Fact>
     Public Sub SentOrderIsReadBackInTheOrderOverview()
+        mFixture.Server.Handler.Data.Companies.Add(New TCompanyData With {.Company = New TRELCOMPAStruct With {.FldRELUid = "REL-O"}, .CategoryId = 4, .Currency = "EUR"})
+        mFixture.Server.Handler.Data.Categories.Add(New TCategoryEntry With {.CategoryId = 4, .Discount = 10D})
         Dim lOrder As New TORD_ExternalOrdersStruct_V4 With {
             .TExternalOrderHeaderStruct = New TExternalOrderHeaderStruct_V4 With {.Tag = "CART-9", .OrderDate = Date.Now},
             .TExternalOrderDetailsStructColl = {New TExternalOrderDetailsStruct_V4 With {.Position = 1, .ArticleNumber = "0 986 494 104", .Quantity = 2.5D}}}
@@ -132,12 +136,16 @@ Public Class ServerLinkTests
         Using lClient = mFixture.NewClient()
             Dim lSent As TORD_ExternalOrdersStruct_V4 = lClient.ORD00_SendOrder_V4("REL-O|0|0", lOrder)
             Assert.Equal(0S, lSent.TGLBReturn.ReturnCode)
+            Assert.Equal(1S, lClient.ORD00_SendOrder_V4("REL-NONE|0|0", lOrder).TGLBReturn.ReturnCode)
             Dim lOrders As TORDORDERCollStruct = lClient.ORD00_GetOrdersByCustomerAndDateTimeRange_V2("REL-O|0", Date.Today.ToOADate, Date.Today.AddDays(1).ToOADate)
             Dim lListed As TORDORDERStruct = lOrders.TORDORDERStructColl.Single
             Assert.Equal("CART-9", lListed.FldTag)
+            Assert.Equal(4L, lListed.FldCategoryId)
+            Assert.Equal("EUR", lListed.FldCurrencyCd)
             Dim lInfo As TORDORDERInfoStructExt = lClient.ORD00_GetCompleteOrderAndDetailInformation("REL-O|0", 0, lListed.FldOrderId)
             Assert.Equal("0 986 494 104", lInfo.TORDORDEDCollStruct.Single.TORDORDEDStruct.FldArticleName)
             Assert.Equal(2.5, lInfo.TORDORDEDCollStruct.Single.TORDORDEDStruct.FldQuantityOrdered)
+            Assert.Equal(10.0, lInfo.TORDORDEDCollStruct.Single.TORDORDEDStruct.FldDiscount)
         End Using
     End Sub
 
