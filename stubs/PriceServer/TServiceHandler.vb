@@ -331,11 +331,8 @@ Namespace Global.PriceServer
 
         Private Function OrderColl(ByVal pKey As String, ByVal pSelect As Func(Of Tuple(Of String, Date, TORD_ExternalOrdersStruct_V4), Boolean)) As TORDORDERCollStruct
             Dim lTCompanyData As TCompanyData = CompanyOf(pKey)
+            If lTCompanyData Is Nothing Then Return New TORDORDERCollStruct With {.TGLBReturn = Answer(1, "Unknown RELUid " & RELUidOf(pKey)), .TORDORDERStructColl = New List(Of TORDORDERStruct)}
             Dim lTORDORDERCollStruct As New TORDORDERCollStruct With {.TGLBReturn = Answer(0, String.Empty), .TORDORDERStructColl = New List(Of TORDORDERStruct)}
-            If lTCompanyData Is Nothing Then
-                lTORDORDERCollStruct.TGLBReturn = Answer(1, "Unknown RELUid " & RELUidOf(pKey))
-                Return lTORDORDERCollStruct
-            End If
             For Each lOrder In mOrders.Where(Function(lItem) lItem.Item1 = RELUidOf(pKey) AndAlso pSelect(lItem))
                 lTORDORDERCollStruct.TORDORDERStructColl.Add(New TORDORDERStruct With {.FldOrderId = lOrder.Item3.TOrderId, .FldTag = lOrder.Item3.TExternalOrderHeaderStruct.Tag, .FldCreatedDt = lOrder.Item2.ToOADate,
                     .FldCategoryId = lTCompanyData.CategoryId, .FldCurrencyCd = lTCompanyData.Currency})
