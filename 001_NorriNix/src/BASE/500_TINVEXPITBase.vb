@@ -97,8 +97,8 @@ Public Class TINVEXPITBase
 
         lRet = lRet & fldState.ToString() & "|@|"
         lRet = lRet & fldTBL_INVPRGRP_ID.ToString() & "|@|"
-        lRet = lRet & fldRegionCode.ToString() & "|@|"
-        lRet = lRet & fldDummy20.ToString() & "|@|"
+        lRet = lRet & fldRegionCode & "|@|"
+        lRet = lRet & fldDummy20 & "|@|"
         lRet = lRet.Remove(lRet.Length - 3)
 
         Return lRet
@@ -169,7 +169,11 @@ Public Class TINVEXPITCollBase
 #Region " Public Methods "
 
     Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of NorriNix.EXT.TINVEXPITExt)
-        Return DirectCast(Me.MemberwiseClone(), Collections.ObjectModel.Collection(Of NorriNix.EXT.TINVEXPITExt))
+        Dim lRet As New NorriNix.EXT.TINVEXPITCollExt
+        For Each lFoo As NorriNix.EXT.TINVEXPITExt In Me
+            lRet.Add(lFoo)
+        Next
+        Return lRet
     End Function
     Public Overridable Function DeepClone() As Collections.ObjectModel.Collection(Of NorriNix.EXT.TINVEXPITExt)
         Dim lRet As New NorriNix.EXT.TINVEXPITCollExt
@@ -198,6 +202,7 @@ Public Class TINVEXPITCollBase
         Return lRet
     End Function
     Public Function Deserialize(ByVal pString As String) As NorriNix.EXT.TINVEXPITCollExt
+        If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, NorriNix.EXT.TINVEXPITCollExt)
         Dim lRows() As String = Split(pString, "|#|")
         Dim lElement As NorriNix.EXT.TINVEXPITExt
 
@@ -230,7 +235,11 @@ Public Class TINVEXPITCollObsBase
 #Region " Public Methods "
 
     Public Overridable Function ShallowClone() As Collections.ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVEXPITExt)
-        Return DirectCast(Me.MemberwiseClone(), Collections.ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVEXPITExt))
+        Dim lRet As New NorriNix.EXT.TINVEXPITCollObsExt
+        For Each lFoo As NorriNix.EXT.TINVEXPITExt In Me
+            lRet.Add(lFoo)
+        Next
+        Return lRet
     End Function
     Public Overridable Function DeepClone() As Collections.ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVEXPITExt)
         Dim lRet As New NorriNix.EXT.TINVEXPITCollObsExt
@@ -259,6 +268,7 @@ Public Class TINVEXPITCollObsBase
         Return lRet
     End Function
     Public Function Deserialize(ByVal pString As String) As NorriNix.EXT.TINVEXPITCollObsExt
+        If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, NorriNix.EXT.TINVEXPITCollObsExt)
         Dim lRows() As String = Split(pString, "|#|")
         Dim lElement As NorriNix.EXT.TINVEXPITExt
 
