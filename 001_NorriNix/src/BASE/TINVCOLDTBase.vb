@@ -69,7 +69,7 @@ Namespace BASE
 
 
     ''' <summary>
-    ''' Strings go to empty, not Nothing, so Serialize works after Clear; the Long id goes to 0.
+    ''' Strings go to empty, not Nothing; the Long id goes to 0.
     ''' </summary>
     Public Overrides Sub Clear()
 
@@ -108,12 +108,12 @@ Namespace BASE
     Public Overridable Function Serialize() As String
       Dim lcResult As String = String.Empty
 
-      ' Any string field left Nothing makes ToString throw NullReferenceException.
-      lcResult &= Me.fldRELCustPointerTable.ToString & "|@|"
-      lcResult &= Me.fldRELCustPointerCd.ToString & "|@|"
+      ' A string field left Nothing is written as empty text.
+      lcResult &= Me.fldRELCustPointerTable & "|@|"
+      lcResult &= Me.fldRELCustPointerCd & "|@|"
       lcResult &= Me.fldRELCustPointerId.ToString & "|@|"
-      lcResult &= Me.fldInvDate.ToString & "|@|"
-      lcResult &= Me.fldDummy_20.ToString & "|@|"
+      lcResult &= Me.fldInvDate & "|@|"
+      lcResult &= Me.fldDummy_20 & "|@|"
 
       lcResult = lcResult.Remove(lcResult.Length - 3)
 
@@ -192,10 +192,14 @@ Namespace BASE
     Inherits ObjectModel.Collection(Of NorriNix.EXT.TINVCOLDTExt)
 
     ''' <summary>
-    ''' Shares the underlying item list with this collection.
+    ''' A new list holding the same items.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObjectModel.Collection(Of NorriNix.EXT.TINVCOLDTExt)
-      Return DirectCast(Me.MemberwiseClone, ObjectModel.Collection(Of NorriNix.EXT.TINVCOLDTExt))
+      Dim lcTClone As New NorriNix.EXT.TINVCOLDTCollExt
+      For Each TObject As NorriNix.EXT.TINVCOLDTExt In Me
+        lcTClone.Add(TObject)
+      Next
+      Return lcTClone
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.Collection(Of NorriNix.EXT.TINVCOLDTExt)
@@ -228,8 +232,8 @@ Namespace BASE
     End Function
 
     Public Function Deserialize(pString As String) As NorriNix.EXT.TINVCOLDTCollExt
-      ' Empty input yields one empty element, which entry Deserialize rejects with
-      ' IndexOutOfRangeException.
+      ' Empty input adds no entries, matching what Serialize gives for an empty collection.
+      If String.IsNullOrEmpty(pString) Then Return CType(Me, NorriNix.EXT.TINVCOLDTCollExt)
       Dim lcResult() As String = Split(pString, "|#|")
 
       Dim lcTINVCOLDTStruct As NorriNix.EXT.TINVCOLDTExt
