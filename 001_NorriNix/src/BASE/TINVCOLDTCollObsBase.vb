@@ -8,8 +8,11 @@ Namespace BASE
 
 
         Public Overridable Function ShallowClone() As ObservableCollection(Of TINVCOLDTExt)
-            ' Shallow Clone -> dont use
-            Return CType(MemberwiseClone(), ObservableCollection(Of TINVCOLDTExt))
+            Dim _ReturnColl As New TINVCOLDTCollObsExt
+            For Each _Item As TINVCOLDTExt In Me
+                _ReturnColl.Add(_Item)
+            Next
+            Return _ReturnColl
         End Function
 
         Public Overridable Function DeepClone() As ObservableCollection(Of TINVCOLDTExt)
@@ -44,6 +47,9 @@ Namespace BASE
         Public Function Deserialize(pString As String) As TINVCOLDTCollObsExt
             Dim _ElementTable() As String
             Dim _ReturnElement As TINVCOLDTExt
+            If String.IsNullOrEmpty(pString) Then
+                Return CType(Me, TINVCOLDTCollObsExt)
+            End If
             _ElementTable = Split(pString, "|#|")
             For Each _Element As String In _ElementTable
                 _ReturnElement = New TINVCOLDTExt
