@@ -12,8 +12,11 @@ Namespace BASE
         Inherits Collection(Of TINVCUSUPExt)
 
         Public Overridable Function ShallowClone() As Collection(Of TINVCUSUPExt)
-            ' Shallow Clone -> dont use
-            Return CType(MemberwiseClone(), Collection(Of TINVCUSUPExt))
+            Dim _ReturnColl As New TINVCUSUPCollExt
+            For Each _Item As TINVCUSUPExt In Me
+                _ReturnColl.Add(_Item)
+            Next
+            Return _ReturnColl
         End Function
         Public Overridable Function DeepClone() As Collection(Of TINVCUSUPExt)
 
@@ -51,6 +54,7 @@ Namespace BASE
             Dim _ElementTable() As String
             Dim _ReturnElement As TINVCUSUPExt
 
+            If String.IsNullOrEmpty(pString) Then Return CType(Me, TINVCUSUPCollExt)
             _ElementTable = Split(pString, "|#|")
             For Each _Element As String In _ElementTable
                 _ReturnElement = New TINVCUSUPExt
