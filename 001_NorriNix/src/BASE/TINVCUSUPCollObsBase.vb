@@ -12,8 +12,11 @@ Namespace BASE
         Inherits ObservableCollection(Of TINVCUSUPExt)
 
         Public Overridable Function ShallowClone() As ObservableCollection(Of TINVCUSUPExt)
-            ' Shallow Clone -> dont use
-            Return CType(MemberwiseClone(), ObservableCollection(Of TINVCUSUPExt))
+            Dim _ReturnColl As New TINVCUSUPCollObsExt
+            For Each _Item As TINVCUSUPExt In Me
+                _ReturnColl.Add(_Item)
+            Next
+            Return _ReturnColl
         End Function
         Public Overridable Function DeepClone() As ObservableCollection(Of TINVCUSUPExt)
 
@@ -50,6 +53,10 @@ Namespace BASE
         Public Overridable Function Deserialize(pString As String) As TINVCUSUPCollObsExt
             Dim _ElementTable() As String
             Dim _ReturnElement As TINVCUSUPExt
+
+            If String.IsNullOrEmpty(pString) Then
+                Return CType(Me, TINVCUSUPCollObsExt)
+            End If
 
             _ElementTable = Split(pString, "|#|")
             For Each _Element As String In _ElementTable
