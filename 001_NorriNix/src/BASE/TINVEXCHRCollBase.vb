@@ -11,8 +11,11 @@ Namespace BASE
         Inherits Collection(Of TINVEXCHRExt)
 
         Public Overridable Function ShallowClone() As Collection(Of TINVEXCHRExt)
-            ' Shallow Clone -> dont use
-            Return CType(MemberwiseClone(), Collection(Of TINVEXCHRExt))
+            Dim _ReturnColl As New TINVEXCHRCollExt
+            For Each _Item As TINVEXCHRExt In Me
+                _ReturnColl.Add(_Item)
+            Next
+            Return _ReturnColl
         End Function
         Public Overridable Function DeepClone() As Collection(Of TINVEXCHRExt)
 
@@ -50,6 +53,7 @@ Namespace BASE
             Dim _ElementTable() As String
             Dim _ReturnElement As TINVEXCHRExt
 
+            If String.IsNullOrEmpty(pString) Then Return CType(Me, TINVEXCHRCollExt)
             _ElementTable = Split(pString, "|#|")
             For Each _Element As String In _ElementTable
                 _ReturnElement = New TINVEXCHRExt
