@@ -11,8 +11,11 @@ Namespace BASE
         Inherits ObservableCollection(Of TINVEXCHRExt)
 
         Public Overridable Function ShallowClone() As ObservableCollection(Of TINVEXCHRExt)
-            ' Shallow Clone -> dont use
-            Return CType(MemberwiseClone(), ObservableCollection(Of TINVEXCHRExt))
+            Dim _ReturnColl As New TINVEXCHRCollObsExt
+            For Each _Item As TINVEXCHRExt In Me
+                _ReturnColl.Add(_Item)
+            Next
+            Return _ReturnColl
         End Function
         Public Overridable Function DeepClone() As ObservableCollection(Of TINVEXCHRExt)
 
@@ -49,6 +52,7 @@ Namespace BASE
             Dim _ReturnElement As TINVEXCHRExt
 
             _ElementTable = Split(pString, "|#|")
+            If String.IsNullOrEmpty(pString) Then _ElementTable = New String() {}
             For Each _Element As String In _ElementTable
                 _ReturnElement = New TINVEXCHRExt
                 _ReturnElement.Deserialize(_Element)
