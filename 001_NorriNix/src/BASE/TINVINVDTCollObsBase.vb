@@ -13,7 +13,11 @@ Public Class TINVINVDTCollObsBase
 #End Region
 #Region "Framework required procedures"
     Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TINVInvdtExt)
-        Return CType(MemberwiseClone(), ObservableCollection(Of EXT.TINVInvdtExt))
+        Dim retColl As EXT.TINVInvdtCollObsExt = New EXT.TINVInvdtCollObsExt()
+        For Each item As EXT.TINVInvdtExt In Me
+            retColl.Add(item)
+        Next
+        Return retColl
     End Function
     Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TINVInvdtExt)
         Dim retColl As EXT.TINVInvdtCollObsExt = New EXT.TINVInvdtCollObsExt()
@@ -43,6 +47,7 @@ Public Class TINVINVDTCollObsBase
         Dim ctmp() As String = Split(pString, "|#|")
         Dim loItem As EXT.TINVInvdtExt
         For Each item As String In ctmp
+            If item.Length = 0 Then Continue For
             loItem = New EXT.TINVInvdtExt
             loItem.Deserialize(item)
             MyBase.Add(loItem)
