@@ -11,7 +11,11 @@ Public Class TINVINVHD2CollBase
 #End Region
 #Region "Framework required procedures"
     Public Overridable Function ShallowClone() As Collection(Of EXT.TINVINVHD2Ext)
-        Return CType(MemberwiseClone(), Collection(Of EXT.TINVINVHD2Ext))
+        Dim retColl As EXT.TINVINVHD2CollExt = New EXT.TINVINVHD2CollExt
+        For Each item As EXT.TINVINVHD2Ext In Me
+            retColl.Add(item)
+        Next
+        Return retColl
     End Function
     Public Overridable Function DeepClone() As Collection(Of EXT.TINVINVHD2Ext)
         Dim retColl As EXT.TINVINVHD2CollExt = New EXT.TINVINVHD2CollExt
@@ -36,6 +40,9 @@ Public Class TINVINVHD2CollBase
         Return retStr
     End Function
     Public Overridable Function Deserialize(pString As String) As EXT.TINVINVHD2CollExt
+        If pString = "" Then
+            Return CType(CObj(Me), EXT.TINVINVHD2CollExt)
+        End If
         Dim ctmp() As String = Split(pString, "|#|")
         Dim loItem As EXT.TINVINVHD2Ext
         For Each item As String In ctmp
