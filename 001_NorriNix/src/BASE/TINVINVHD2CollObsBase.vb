@@ -11,7 +11,11 @@ Public Class TINVINVHD2CollObsBase
 #End Region
 #Region "Framework required procedures"
     Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TINVINVHD2Ext)
-        Return CType(MemberwiseClone(), ObservableCollection(Of EXT.TINVINVHD2Ext))
+        Dim retColl As EXT.TINVINVHD2CollObsExt = New EXT.TINVINVHD2CollObsExt
+        For Each item As EXT.TINVINVHD2Ext In Me
+            retColl.Add(item)
+        Next
+        Return retColl
     End Function
     Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TINVINVHD2Ext)
         Dim retColl As EXT.TINVINVHD2CollObsExt = New EXT.TINVINVHD2CollObsExt
@@ -36,7 +40,7 @@ Public Class TINVINVHD2CollObsBase
         Return retStr
     End Function
     Public Overridable Function Deserialize(pString As String) As EXT.TINVINVHD2CollObsExt
-        Dim ctmp() As String = Split(pString, "|#|")
+        Dim ctmp() As String = If(String.IsNullOrEmpty(pString), New String() {}, Split(pString, "|#|"))
         Dim loItem As EXT.TINVINVHD2Ext
         For Each item As String In ctmp
             loItem = New EXT.TINVINVHD2Ext
