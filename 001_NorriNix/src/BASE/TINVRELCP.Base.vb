@@ -99,12 +99,12 @@ Namespace BASE
 
             Serialize = String.Empty
 
-            Serialize &= fldRELPointerTable.ToString & "|@|"
-            Serialize &= fldRELPointerCd.ToString & "|@|"
+            Serialize &= fldRELPointerTable & "|@|"
+            Serialize &= fldRELPointerCd & "|@|"
             Serialize &= fldRELPointerId.ToString & "|@|"
             Serialize &= fldTBL_CATEG_ID.ToString & "|@|"
             Serialize &= fldTBL_INVPRGRP00_ID.ToString & "|@|"
-            Serialize &= fldDummy_50.ToString & "|@|"
+            Serialize &= fldDummy_50 & "|@|"
             Serialize = Serialize.Remove(Serialize.Length - 3)
 
         End Function
@@ -174,7 +174,11 @@ Namespace BASE
 
 
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of EXT.TINVRELCPExt)
-            ShallowClone = DirectCast(Me.MemberwiseClone, System.Collections.ObjectModel.Collection(Of EXT.TINVRELCPExt))
+            Dim destination As New EXT.TINVRELCPCollExt
+            For Each i As EXT.TINVRELCPExt In Me
+                destination.Add(i)
+            Next
+            ShallowClone = destination
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of EXT.TINVRELCPExt)
@@ -208,6 +212,7 @@ Namespace BASE
 
         Public Function Deserialize(ByVal pString As String) As EXT.TINVRELCPCollExt
 
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim s() As String = Split(pString, "|#|")
             Dim iLyObj As EXT.TINVRELCPExt
 
@@ -230,7 +235,11 @@ Namespace BASE
 
 
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of EXT.TINVRELCPExt)
-            ShallowClone = DirectCast(Me.MemberwiseClone, System.Collections.ObjectModel.ObservableCollection(Of EXT.TINVRELCPExt))
+            Dim destination As New EXT.TINVRELCPCollObsExt
+            For Each i As EXT.TINVRELCPExt In Me
+                destination.Add(i)
+            Next
+            ShallowClone = destination
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of EXT.TINVRELCPExt)
@@ -264,6 +273,7 @@ Namespace BASE
 
         Public Function Deserialize(ByVal pString As String) As EXT.TINVRELCPCollObsExt
 
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim s() As String = Split(pString, "|#|")
             Dim iLyObj As EXT.TINVRELCPExt
 
