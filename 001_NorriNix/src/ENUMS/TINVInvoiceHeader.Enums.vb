@@ -43,7 +43,7 @@ Namespace ENUMS
     <ma_Description("Recreate_to_same_customer")> cRecreateToSameCustomer = 2
     <ma_Description("Recreate_to_other_customer")> cRecreateToOtherCustomer = 3
     <ma_Description("On_invoice_lines")> cOnInvoiceLines = 4
-    <ma_Description("On_invoice_lines")> cOnInvoiceLinesRecreateToSameCustomer = 5
+    <ma_Description("On_invoice_lines_recreate_to_same_customer")> cOnInvoiceLinesRecreateToSameCustomer = 5
   End Enum
 
   ''' <summary>
