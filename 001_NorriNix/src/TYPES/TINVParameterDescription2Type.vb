@@ -241,12 +241,12 @@ Namespace TYPES
             tmpPARParameterInfo.flxDescription = "Invoice number format"
             tmpPARParameterInfo.flxDataType = MibeVan.COMMON.GLBConvert.ConversionType.W_STRING
             tmpPARParameterInfo.flxDisplayDataType = TPARDisplayDataTypeEnum.STRING
-            tmpPARParameterInfo.flxExtraInformation = "IN22/00000"
+            tmpPARParameterInfo.flxExtraInformation = "INyy/00000"
             tmpPARParameterInfo.flxHasVariable = True
             tmpPARParameterInfo.flxVariableDescription = "Category"
             ' The default is the same text as the extra information above, so the hint shows the
             ' value used when nothing is set.
-            tmpPARParameterInfo.flxDefaultValueObject = "IN22/00000"
+            tmpPARParameterInfo.flxDefaultValueObject = "INyy/00000"
             tmpPARParameterInfo.flxGroupId = 2000
             tmpPARParameterInfo.flxSequence = 4
             tmpPARParameterInfo.flxState = 1
