@@ -119,8 +119,8 @@ Namespace TYPES
       oINVParameterInfo.IsReserved = False
       oINVParameterInfo.IsHidden = False
       oINVParameterInfo.DataType = GLBDataTypeEnum.T
-      oINVParameterInfo.Value = "0"
-      oINVParameterInfo.DefaultValue = "100"
+      oINVParameterInfo.Value = String.Empty
+      oINVParameterInfo.DefaultValue = String.Empty
 
       MyBase.AddParameterInfo(oINVParameterInfo.KeyUid, oINVParameterInfo)
 
@@ -626,7 +626,7 @@ Namespace TYPES
       oINVParameterInfo.Description = My.Resources.Resources.Invoice_number_format 'My Resources Used
       ' Syntax shows the same string that DefaultValue holds. Changing one without the other
       ' leaves the displayed example and the default out of step.
-      oINVParameterInfo.Syntax = "IN22/00000"
+      oINVParameterInfo.Syntax = "INyy/00000"
       oINVParameterInfo.GroupName = "INVOICING"
       oINVParameterInfo.KeyUid = "{74A2F8CA-6495-490D-92E2-4CD4F13CD282}"
       oINVParameterInfo.HasCustomValue = False
@@ -634,7 +634,7 @@ Namespace TYPES
       oINVParameterInfo.IsHidden = False
       oINVParameterInfo.DataType = GLBDataTypeEnum.T
       oINVParameterInfo.Value = String.Empty
-      oINVParameterInfo.DefaultValue = "IN22/00000"
+      oINVParameterInfo.DefaultValue = "INyy/00000"
       'Add Variables
       oINVParameterInfoVariable = New MNMParameterInfoVariableType
       ' This must match the token inside ParameterCd above character for character.
@@ -702,7 +702,7 @@ Namespace TYPES
       oINVParameterInfo.IsReserved = False
       oINVParameterInfo.IsHidden = False
       oINVParameterInfo.DataType = GLBDataTypeEnum.T
-      oINVParameterInfo.Value = False
+      oINVParameterInfo.Value = ""
       oINVParameterInfo.DefaultValue = ""
 
       MyBase.AddParameterInfo(oINVParameterInfo.KeyUid, oINVParameterInfo)
