@@ -189,18 +189,21 @@ Public Class BGLBDbPth
                 wDGLBDbPth.Keys.Idx0.sgm00_CustomerId = 0
                 ' Starting at id 0 with greater-or-equal on key 0 and then reading next yields the
                 ' records in customer id order.
-                GetGLBDomaiColl = wDGLBDbPth.btrGetGreaterThanOrEqual(CalsaZo00D.tblGLBDBPTH.KeyName.Idx0, WellaVan.GLBDomainInfo.GetClientId())
+                GetGLBDomaiColl = wDGLBDbPth.btrGetGreaterThanOrEqual(CalsaZo00D.tblGLBDBPTH.KeyName.Idx0, pClientId)
                 ' The walk ends on the first non-zero status, which then becomes the return value,
                 ' so a complete listing does not return 0.
                 Do While GetGLBDomaiColl = 0
                     wTGLBDbPth = FillTypeShared(wDGLBDbPth, pException)
                     pGLBDbPthColl.Add(wTGLBDbPth)
                     wTGLBDbPth = New WellaVan.EXT.TGLBDbpthExt
-                    GetGLBDomaiColl = wDGLBDbPth.btrGetNext(CalsaZo00D.tblGLBDBPTH.KeyName.Idx0, WellaVan.GLBDomainInfo.GetClientId())
+                    GetGLBDomaiColl = wDGLBDbPth.btrGetNext(CalsaZo00D.tblGLBDBPTH.KeyName.Idx0, pClientId)
                 Loop
                 If GetGLBDomaiColl = 9 Then GetGLBDomaiColl = 0
             End If
         Catch ex As Exception
+            Dim wGlbException As New WellaVan.GLBExceptionBase(ex, System.Reflection.MethodBase.GetCurrentMethod.Name.ToString, String.Empty)
+            Call BGLBLog.SetGLBLog(wGlbException, pException)
+            GetGLBDomaiColl = -1
         End Try
     End Function 'GetGLBDomaiColl
 
@@ -226,8 +229,10 @@ Public Class BGLBDbPth
         Try
             ' GLBDBPTH Read and Write
             wPosition = "GLBDbPth.lxd"
+            wGLBDBPthStatus = "1.0"
             SetGLBDomai = GetTable(WellaVan.DomainInfo.DomainUid, WellaVan.DomainInfo.DomainUid, String.Empty, wPosition, wDGLBDbPth, pClientId, pException)
-            If wDGLBDbPth IsNot Nothing Then
+            If SetGLBDomai = 0 AndAlso wDGLBDbPth IsNot Nothing Then
+                wGLBDBPthStatus = "1.1"
                 Select Case True
                     Case pCustomerId <> 0
                         wDGLBDbPth.Keys.Idx0.sgm00_CustomerId = pCustomerId
@@ -239,6 +244,7 @@ Public Class BGLBDbPth
                         wDGLBDbPth.Keys.Idx2.sgm00_CustomerReference = pCustomerReference
                         SetGLBDomai = wDGLBDbPth.btrGetEqual(CalsaZo00D.tblGLBDBPTH.KeyName.Idx2, pClientId)
                 End Select
+                wGLBDBPthStatus = "2.0"
                 Select Case SetGLBDomai
                     Case 0
                         ' All five fields, key fields included, come from pTGLBDbPth, so the
@@ -284,7 +290,7 @@ Public Class BGLBDbPth
             wTransactionStatus = GetTable(WellaVan.DomainInfo.DomainUid, WellaVan.DomainInfo.DomainUid, String.Empty, wGLBDBPthStatus, wDGLBDbPth, pClientId, pException)
             If wTransactionStatus = 0 AndAlso wDGLBDbPth IsNot Nothing Then
                 wDGLBDbPth.Keys.Idx1.sgm00_DomainUid = pDomainUid
-                wTransactionStatus = wDGLBDbPth.btrGetEqual(CalsaZo00D.tblGLBDomai.KeyName.Idx1, WellaVan.GLBDomainInfo.GetClientId())
+                wTransactionStatus = wDGLBDbPth.btrGetEqual(CalsaZo00D.tblGLBDomai.KeyName.Idx1, pClientId)
                 If wTransactionStatus = 0 Then
                     wDomainExist = True
                 Else
