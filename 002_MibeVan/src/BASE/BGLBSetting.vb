@@ -636,10 +636,10 @@ Public Class BGLBSetting : Inherits MibeVan.CORE.GLBCore
         response As String = String.Empty
 
     Dim tokenBase As WellaVan.GLBExceptionBase = Nothing
+    Dim sr As System.IO.StreamReader = Nothing
 
     Try
       Dim targetPath As String = pIniPath, _
-          sr As System.IO.StreamReader, _
           line As String, _
           values() As String
 
@@ -740,6 +740,8 @@ Public Class BGLBSetting : Inherits MibeVan.CORE.GLBCore
 
       tokenBase = New WellaVan.GLBExceptionBase(ex)
       err = -1
+    Finally
+      If sr IsNot Nothing Then sr.Close()
     End Try
 
     Return response
