@@ -9,45 +9,45 @@ Public Class CASNrValidator
     Inherits ValidationRule
 
     ''' <summary>
-    ''' The patterns are not anchored, so they match anywhere in the string, and each later match
-    ''' overwrites pFormatId. For example, 1234-56-7 also contains the match 34-56-7, yet it ends
-    ''' with format 3. pValidFormat is only ever set to True, so the caller must start it at False.
+    ''' The patterns are anchored, so the whole string must match, and at most one pattern can
+    ''' match. For example, 1234-56-7 matches only format 3.
+    ''' pValidFormat is only ever set to True, so the caller must start it at False.
     ''' </summary>
     Private Sub CheckFormat(pCheckString As String, ByRef pFormatId As Integer, ByRef pValidFormat As Boolean)
         Dim lPattern As String
 
-        lPattern = "[0-9]{2}-[0-9]{2}-[0-9]"
+        lPattern = "^[0-9]{2}-[0-9]{2}-[0-9]\z"
 
         If Regex.IsMatch(pCheckString, lPattern) Then
             pFormatId = 1
             pValidFormat = True
         End If
 
-        lPattern = "[0-9]{3}-[0-9]{2}-[0-9]"
+        lPattern = "^[0-9]{3}-[0-9]{2}-[0-9]\z"
         If Regex.IsMatch(pCheckString, lPattern) Then
             pFormatId = 2
             pValidFormat = True
         End If
 
-        lPattern = "[0-9]{4}-[0-9]{2}-[0-9]"
+        lPattern = "^[0-9]{4}-[0-9]{2}-[0-9]\z"
         If Regex.IsMatch(pCheckString, lPattern) Then
             pFormatId = 3
             pValidFormat = True
         End If
 
-        lPattern = "[0-9]{5}-[0-9]{2}-[0-9]"
+        lPattern = "^[0-9]{5}-[0-9]{2}-[0-9]\z"
         If Regex.IsMatch(pCheckString, lPattern) Then
             pFormatId = 4
             pValidFormat = True
         End If
 
-        lPattern = "[0-9]{6}-[0-9]{2}-[0-9]"
+        lPattern = "^[0-9]{6}-[0-9]{2}-[0-9]\z"
         If Regex.IsMatch(pCheckString, lPattern) Then
             pFormatId = 5
             pValidFormat = True
         End If
 
-        lPattern = "[0-9]{7}-[0-9]{2}-[0-9]"
+        lPattern = "^[0-9]{7}-[0-9]{2}-[0-9]\z"
         If Regex.IsMatch(pCheckString, lPattern) Then
             pFormatId = 6
             pValidFormat = True
@@ -84,8 +84,8 @@ Public Class CASNrValidator
 
             Debug.WriteLine(lSum Mod 10)
 
-            ' CInt needs the third part to be numeric; the format check only guarantees that it
-            ' starts with a digit.
+            ' CInt needs the third part to be numeric; the format check guarantees that it is
+            ' exactly one digit.
             If lSum Mod 10 = CInt(lCASNrArr(2)) Then
                 Return New ValidationResult(True, Nothing)
             Else
