@@ -34,7 +34,7 @@ Namespace CORE
 
             ' Return code from the registry lookup: 0 means found, 9 means not listed and the
             ' fallback folder is tried, any other value is logged as an error. It is set to -1 in
-            ' the catch before the process exits.
+            ' the catch.
             Dim lRetCod As Int16 = 0
             ' Holds the last step reached. It is written into every log entry so that an exception
             ' can be traced to its step.
@@ -71,11 +71,11 @@ Namespace CORE
 
                     ' 1.2 
                     If My.Application.Info.AssemblyName = lAssemblyName Then
-                        ' The application is asking for itself, so the already loaded executing
+                        ' The application is asking for itself, so the already loaded entry
                         ' assembly is returned without a registry lookup.
                         lPosition = "1.2"
 
-                        lAssembly = Reflection.Assembly.GetExecutingAssembly
+                        lAssembly = Reflection.Assembly.GetEntryAssembly
 
                         ' Every entry starts with Clear because the log record is shared. Without
                         ' it, fields from the previous entry, such as fldException, would carry
@@ -135,7 +135,7 @@ Namespace CORE
 
                                     ' LoadFrom throws rather than returning Nothing for an
                                     ' unreadable or invalid file. Such a throw reaches the catch
-                                    ' and ends the process.
+                                    ' and Nothing is returned.
                                     lAssembly = System.Reflection.Assembly.LoadFrom(lPath)
 
                                     If lAssembly Is Nothing Then
@@ -257,9 +257,9 @@ Namespace CORE
                 lException = New GLBExceptionBase(ex)
                 lRetCod = -1
 
-                ' Any exception during resolution ends the whole process with exit code -1. The
-                ' caller never receives a result and the Return below is not reached.
-                Environment.Exit(lRetCod)
+                ' Any exception during resolution is logged and Nothing is returned to the
+                ' caller.
+                lAssembly = Nothing
             End Try
 
             ' Returning Nothing lets the runtime report its normal load failure to the code that
