@@ -334,7 +334,7 @@ Public MustInherit Class GLBBlCore
     Protected Function FillTreeItem(ByVal pItemId As Integer, ByVal pDomain As String, ByVal pPointerCd As String, ByVal pPointerId As Long, ByVal pParameters As String, ByVal pItems As TreeItemColl, ByVal pItemIcon As System.Windows.Media.ImageSource, ByVal pInfoDisplay1 As String, ByVal pInfoDisplay2 As String, ByVal pInfoDisplay3 As String, ByVal pInfoDisplay4 As String, ByVal pIsExpanded As Boolean, ByVal pIsSelected As Boolean, ByVal pIsEnabled As Boolean, ByVal pIsLocked As Boolean, ByVal pIsSystem As Boolean) As TreeItemBase
         Dim lTreeItem As New TreeItemBase
 
-        lTreeItem = FillTreeItem(pItemId, pDomain, pPointerCd, pPointerId, pParameters, pItems, pItemIcon, pInfoDisplay1, pInfoDisplay2, pInfoDisplay3, pInfoDisplay4, pIsSelected, pIsEnabled, pIsExpanded, False, False, False, Nothing, GLBResource.ConvertUri("LyBAS01S", "treeitem-locked", 16), False, pIsSystem)
+        lTreeItem = FillTreeItem(pItemId, pDomain, pPointerCd, pPointerId, pParameters, pItems, pItemIcon, pInfoDisplay1, pInfoDisplay2, pInfoDisplay3, pInfoDisplay4, pIsSelected, pIsEnabled, pIsExpanded, False, False, False, Nothing, GLBResource.ConvertUri("LyBAS01S", "treeitem-locked", 16), pIsLocked, pIsSystem)
 
         Return lTreeItem
     End Function
