@@ -63,7 +63,7 @@ Public MustInherit Class GLBDomainManagerCore
             End If
 
         Catch ex As Exception
-
+            lReturnCode = -1
         End Try
 
         Return lReturnCode
@@ -137,7 +137,7 @@ Public MustInherit Class GLBDomainManagerCore
             End If
 
         Catch ex As Exception
-
+            lReturnCode = -1
         End Try
 
         Return lReturnCode
@@ -196,7 +196,7 @@ Public MustInherit Class GLBDomainManagerCore
             End If
 
         Catch ex As Exception
-
+            lReturnCode = -1
         End Try
 
         Return lReturnCode
