@@ -45,7 +45,7 @@ Namespace CORE
                 lClientId = WellaVan.GLBDomainInfo.GetClientId
 
                 lPosition = "1.0.1"
-                lAssemblyName = args.Name.Substring(0, args.Name.IndexOf(","))
+                lAssemblyName = If(args.Name.Contains(","), args.Name.Substring(0, args.Name.IndexOf(",")), args.Name)
                 lMessage = GLBTrace.MethodParameter("AssemblyName", lAssemblyName)
                 EventLog.WriteEntry(lEventLog, lMessage, EventLogEntryType.Information, 9999)
 
@@ -56,7 +56,7 @@ Namespace CORE
                     ' already running, without a domain lookup.
                     If My.Application.Info.AssemblyName = lAssemblyName Then
                         lPosition = "1.2"
-                        lAssembly = System.Reflection.Assembly.GetExecutingAssembly
+                        lAssembly = System.Reflection.Assembly.GetEntryAssembly
                         lMessage = GLBTrace.MethodMessage(String.Format("Assembly {0} not found in path {1}.", lAssemblyName, lPath), lPosition)
                         EventLog.WriteEntry(lEventLog, lMessage, EventLogEntryType.Information, 9999)
                     Else
@@ -142,7 +142,7 @@ Namespace CORE
                             If Not lReturncode = 9 Then
                                 lPosition = "1.8"
                                 Trace.WriteLineIf(GLBTrace.TraceLevel >= TraceLevel.Verbose, GLBTrace.MethodMessage(String.Format("Assembly {0} not found in the GLBDomai table", lAssemblyName), lPosition))
-                                MsgBox(String.Format("Unable to find {0} at " & lPath & ". The ReturnCode is {1}.", lAssemblyName, lReturncode), MsgBoxStyle.OkOnly, "ResolveAssembly")
+                                EventLog.WriteEntry(lEventLog, String.Format("Unable to find {0} at " & lPath & ". The ReturnCode is {1}.", lAssemblyName, lReturncode), EventLogEntryType.Error, 9999)
                                 ' The lookup return code becomes the process exit code. Nothing
                                 ' after this line runs.
                                 Environment.Exit(lReturncode)
