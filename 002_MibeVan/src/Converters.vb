@@ -200,11 +200,11 @@ Public Class NullValueToZeroConverter
 
     Public Function Convert(value As Object, targetType As Type, parameter As Object, culture As CultureInfo) As Object Implements IValueConverter.Convert
         ' The If operator widens the literal 0 to Long, so both branches return a boxed Long.
-        Return If(String.IsNullOrEmpty(value.ToString()), 0, CLng(value))
+        Return If(value Is Nothing OrElse String.IsNullOrEmpty(value.ToString()), 0, CLng(value))
     End Function
 
     Public Function ConvertBack(value As Object, targetType As Type, parameter As Object, culture As CultureInfo) As Object Implements IValueConverter.ConvertBack
-        Return If(String.IsNullOrEmpty(value.ToString()), 0, CLng(value))
+        Return If(value Is Nothing OrElse String.IsNullOrEmpty(value.ToString()), 0, CLng(value))
     End Function
 End Class
 
