@@ -18,8 +18,8 @@ Public Module GLBStringExtensions
     Public Function Chop(ByVal pString As String, ByVal pLength As Integer) As String
 
         ' pLength counts the three dots, so "Hello world" with 8 gives "Hello...". A pLength below
-        ' 3 makes Substring throw.
-        If pString.Length > (pLength - 3) Then
+        ' 3 makes Substring throw when the string is longer than pLength.
+        If pString.Length > pLength Then
             Chop = pString.Substring(0, pLength - 3) & "..."
         Else
             Chop = pString
