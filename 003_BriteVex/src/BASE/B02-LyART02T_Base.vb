@@ -129,8 +129,7 @@ Public Class TARTTRANSBase
 
     Public Overrides Sub Clear()
         ' Clear assigns through the properties, so each field raises a change notification. String
-        ' fields get String.Empty rather than Nothing, so Serialize can still call .ToString on
-        ' them.
+        ' fields get String.Empty rather than Nothing.
         fldType = String.Empty
         fldStateCd = 0
         fldCode = String.Empty
@@ -177,16 +176,15 @@ Public Class TARTTRANSBase
         Dim sRet As String = String.Empty
         ' Each field is written and then followed by "|@|", and the final separator is cut off
         ' below. A cleared record gives "|@|0|@||@||@||@||@|0|@|", which is eight fields with
-        ' seven separators. A string field holding Nothing throws NullReferenceException at
-        ' .ToString, so string fields must be non-Nothing; Clear sets them to String.Empty.
-        sRet += Me.fldType.ToString + "|@|"
+        ' seven separators. A string field holding Nothing is written as empty text.
+        sRet += Me.fldType + "|@|"
         sRet += Me.fldStateCd.ToString + "|@|"
-        sRet += Me.fldCode.ToString + "|@|"
-        sRet += Me.fldShortCode.ToString + "|@|"
-        sRet += Me.fldIntCompCode.ToString + "|@|"
-        sRet += Me.fldIsAlter.ToString + "|@|"
+        sRet += Me.fldCode + "|@|"
+        sRet += Me.fldShortCode + "|@|"
+        sRet += Me.fldIntCompCode + "|@|"
+        sRet += Me.fldIsAlter + "|@|"
         sRet += Me.fldFlagSet1.ToString + "|@|"
-        sRet += Me.fldDummy8.ToString + "|@|"
+        sRet += Me.fldDummy8 + "|@|"
         ' The string always ends with "|@|" at this point, so Length - 3 is never negative.
         sRet = sRet.Remove(sRet.Length - 3)
         Return sRet
@@ -274,9 +272,11 @@ Public Class TARTTRANSCollBase
     ''' Method shallow clone 
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of BriteVex.EXT.TARTTransExt)
-        ' MemberwiseClone copies the reference to the internal item list, so the clone shares it
-        ' with the original. Adding or removing through either one is seen by both.
-        Return CType(MemberwiseClone(), Collection(Of BriteVex.EXT.TARTTransExt))
+        Dim locClone As New BriteVex.EXT.TARTTransCollExt
+        For Each obj As BriteVex.EXT.TARTTransExt In Me
+            locClone.Add(obj)
+        Next
+        Return locClone
     End Function
 
     ''' <summary>
@@ -318,8 +318,8 @@ Public Class TARTTRANSCollBase
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTTransCollExt
         ' Records are appended to this collection and Me is returned, so existing items stay.
-        ' Split returns one element even for an empty string, so an empty pString still reaches
-        ' TARTTransExt.Deserialize once.
+        ' An empty pString, as written by Serialize for an empty collection, adds no record.
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim arrTmp() As String = Split(pString, "|#|")
         Dim objTmp As BriteVex.EXT.TARTTransExt
         For Each strMem As String In arrTmp
@@ -341,9 +341,11 @@ Public Class TARTTRANSCollObsBase
     ''' Method shallow clone 
     ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of BriteVex.EXT.TARTTransExt)
-        ' The clone shares the original's internal item list and the handlers already attached to
-        ' CollectionChanged. A change through either one affects both.
-        Return CType(MemberwiseClone(), ObservableCollection(Of BriteVex.EXT.TARTTransExt))
+        Dim locClone As New BriteVex.EXT.TARTTransCollobsExt
+        For Each obj As BriteVex.EXT.TARTTransExt In Me
+            locClone.Add(obj)
+        Next
+        Return locClone
     End Function
 
     ''' <summary>
@@ -380,7 +382,8 @@ Public Class TARTTRANSCollObsBase
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTTransCollobsExt
         ' Same rule as TARTTRANSCollBase.Deserialize: items are appended to Me, and an empty
-        ' pString still yields one element.
+        ' pString adds no record.
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim arrTmp() As String = Split(pString, "|#|")
         Dim objTmp As BriteVex.EXT.TARTTransExt
         For Each strMem As String In arrTmp
@@ -512,10 +515,10 @@ Public Class TARTVALDHBase
         ' The Guid is written in its default hyphenated form. A record with version 3, action 42
         ' and empty strings gives "<guid>|@||@|3|@|42|@|".
         sRet += Me.fldSectionGuid.ToString + "|@|"
-        sRet += Me.fldBrandShortCode.ToString + "|@|"
+        sRet += Me.fldBrandShortCode + "|@|"
         sRet += Me.fldVersionNr.ToString + "|@|"
         sRet += Me.fldLastActionId.ToString + "|@|"
-        sRet += Me.fldDummy_20.ToString + "|@|"
+        sRet += Me.fldDummy_20 + "|@|"
         sRet = sRet.Remove(sRet.Length - 3)
         Return sRet
     End Function
@@ -589,9 +592,11 @@ Public Class TARTVALDHCollBase
     ''' Method shallow clone 
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of BriteVex.EXT.TARTVALDHExt)
-        ' The clone shares the original's internal item list, so changes through either one are
-        ' seen by both.
-        Return CType(MemberwiseClone(), Collection(Of BriteVex.EXT.TARTVALDHExt))
+        Dim locClone As New BriteVex.EXT.TARTVALDHCollExt
+        For Each obj As BriteVex.EXT.TARTVALDHExt In Me
+            locClone.Add(obj)
+        Next
+        Return locClone
     End Function
 
     ''' <summary>
@@ -628,7 +633,8 @@ Public Class TARTVALDHCollBase
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTVALDHCollExt
         ' Same rule as TARTTRANSCollBase.Deserialize: items are appended to Me, and an empty
-        ' pString still yields one element.
+        ' pString adds no record.
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim arrTmp() As String = Split(pString, "|#|")
         Dim objTmp As BriteVex.EXT.TARTVALDHExt
         For Each strMem As String In arrTmp
@@ -650,9 +656,11 @@ Public Class TARTVALDHCollObsBase
     ''' Method shallow clone 
     ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of BriteVex.EXT.TARTVALDHExt)
-        ' The clone shares the original's internal item list and attached CollectionChanged
-        ' handlers.
-        Return CType(MemberwiseClone(), ObservableCollection(Of BriteVex.EXT.TARTVALDHExt))
+        Dim locClone As New BriteVex.EXT.TARTVALDHCollObsExt
+        For Each obj As BriteVex.EXT.TARTVALDHExt In Me
+            locClone.Add(obj)
+        Next
+        Return locClone
     End Function
 
     ''' <summary>
@@ -689,7 +697,8 @@ Public Class TARTVALDHCollObsBase
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTVALDHCollObsExt
         ' Same rule as TARTTRANSCollBase.Deserialize: items are appended to Me, and an empty
-        ' pString still yields one element.
+        ' pString adds no record.
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim arrTmp() As String = Split(pString, "|#|")
         Dim objTmp As BriteVex.EXT.TARTVALDHExt
         For Each strMem As String In arrTmp
