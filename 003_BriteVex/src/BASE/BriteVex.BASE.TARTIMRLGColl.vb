@@ -10,7 +10,11 @@ Namespace BASE
 		Inherits Collection(Of TARTIMRLGExt)
 
 		Public Overridable Function ShallowClone() As Collection(Of TARTIMRLGExt)
-			Return MemberwiseClone()
+			Dim pColl As New TARTIMRLGCollExt
+			For Each pObj As TARTIMRLGExt In Me
+				pColl.Add(pObj)
+			Next
+			Return pColl
 		End Function
 
 		Public Overridable Function DeepClone() As Collection(Of TARTIMRLGExt)
@@ -48,6 +52,7 @@ Namespace BASE
 		Public Function Deserialize(ByVal pString As String) As TARTIMRLGCollExt
 			Dim pStrArray() As String
 			Dim pObj As TARTIMRLGExt
+			If pString = "" Then Return Me
 			pStrArray = Split(pString, "|#|")
 			For Each str As String In pStrArray
 				pObj = New TARTIMRLGExt
