@@ -10,7 +10,11 @@ Namespace BASE
 		Inherits ObservableCollection(Of TARTIMRLGExt)
 
 		Public Overridable Function ShallowClone() As ObservableCollection(Of TARTIMRLGExt)
-			Return MemberwiseClone()
+			Dim pColl As New TARTIMRLGCollObsExt
+			For Each pObj As TARTIMRLGExt In Me
+				pColl.Add(pObj)
+			Next
+			Return pColl
 		End Function
 
 		Public Overridable Function DeepClone() As ObservableCollection(Of TARTIMRLGExt)
@@ -48,6 +52,7 @@ Namespace BASE
 		Public Function Deserialize(ByVal pString As String) As TARTIMRLGCollObsExt
 			Dim pStrArray() As String
 			Dim pObj As TARTIMRLGExt
+			If String.IsNullOrEmpty(pString) Then Return Me
 			pStrArray = Split(pString, "|#|")
 			For Each str As String In pStrArray
 				pObj = New TARTIMRLGExt
