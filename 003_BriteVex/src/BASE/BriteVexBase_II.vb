@@ -16,9 +16,11 @@ Namespace BASE
         Inherits ObservableCollection(Of EXT.TARTBomsTExt)
 
         Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TARTBomsTExt)
-            ' MemberwiseClone copies field references only, so the clone shares whatever this
-            ' collection refers to. Use DeepClone for independent items.
-            Return MemberwiseClone()
+            Dim lrTARTBomsCollObs As New EXT.TARTBomsTCollObsExt
+            For Each lrTARTBomsType As EXT.TARTBomsTExt In Me
+                lrTARTBomsCollObs.Add(lrTARTBomsType)
+            Next
+            Return lrTARTBomsCollObs
         End Function
 
         Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TARTBomsTExt)
@@ -66,8 +68,8 @@ Namespace BASE
         Public Function Deserialize(ByVal pString As String) As EXT.TARTBomsTCollObsExt
 
             Dim lvSplitArr As String()
-            ' Items are appended to the current contents. An empty pString still yields one
-            ' element, so at least one item is always added.
+            ' Items are appended to the current contents. An empty pString adds no item.
+            If String.IsNullOrEmpty(pString) Then Return Me
             lvSplitArr = Split(pString, "|#|")
 
             Dim lrTARTBomsType As EXT.TARTBomsTExt
@@ -147,7 +149,7 @@ Namespace BASE
         Public Overrides Sub Clear()
 
             ' Clear goes through the setters, so each field raises its change notification.
-            ' Afterwards every string is empty rather than Nothing, which Serialize needs.
+            ' Afterwards every string is empty rather than Nothing.
             fldBrand = String.Empty
             fldSeqNr = 0
             fldLanguage = String.Empty
@@ -179,12 +181,12 @@ Namespace BASE
         ''' Used by GUI to Serialise the Business object
         Public Overridable Function Serialize() As String
             Dim strResult As String = String.Empty
-            ' ToString is called on every string field, so none may be Nothing here. Field text
-            ' must not contain "|@|" or "|#|", or reading it back splits the value apart.
-            strResult = strResult & fldBrand.ToString & "|@|"
+            ' A string field that is Nothing is written as empty text. Field text must not contain
+            ' "|@|" or "|#|", or reading it back splits the value apart.
+            strResult = strResult & fldBrand & "|@|"
             strResult = strResult & fldSeqNr.ToString & "|@|"
-            strResult = strResult & fldLanguage.ToString & "|@|"
-            strResult = strResult & fldDummy20.ToString & "|@|"
+            strResult = strResult & fldLanguage & "|@|"
+            strResult = strResult & fldDummy20 & "|@|"
             ' Every field appends its delimiter, so the string always has at least 3 characters
             ' and only the final "|@|" is removed. A cleared record gives "|@|0|@||@|".
             strResult = strResult.Remove(strResult.Length - 3)
@@ -266,10 +268,14 @@ Namespace BASE
         Inherits Collection(Of EXT.TARTBrlanExt)
 
         ''' <summary>
-        ''' Copies field references only; the clone shares what this collection refers to.
+        ''' The clone holds the same items in an item list of its own.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of EXT.TARTBrlanExt)
-            Return MemberwiseClone()
+            Dim lrTARTBRLANColl As New EXT.TARTBrlanCollExt
+            For Each lrTARTBRLAN As EXT.TARTBrlanExt In Me
+                lrTARTBRLANColl.Add(lrTARTBRLAN)
+            Next
+            Return lrTARTBRLANColl
         End Function
 
         Public Overridable Function DeepClone() As Collection(Of EXT.TARTBrlanExt)
@@ -315,8 +321,8 @@ Namespace BASE
             '-- Split String into String Array --
             Dim lvStrArrAllRows() As String
             ' Items are appended to whatever the collection already holds; nothing is cleared
-            ' first. Split returns one empty element for an empty string, and a record cannot be
-            ' read from an empty element, so pString must hold at least one item.
+            ' first. An empty pString adds no item.
+            If String.IsNullOrEmpty(pString) Then Return Me
             lvStrArrAllRows = Split(pString, "|#|")
             Dim lrTARTBRLAN As EXT.TARTBrlanExt
             '-- For Each Object in Collection..
@@ -341,10 +347,14 @@ Namespace BASE
         Inherits ObservableCollection(Of EXT.TARTBrlanExt)
 
         ''' <summary>
-        ''' Copies field references only; the clone shares what this collection refers to.
+        ''' The clone holds the same items in an item list of its own.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TARTBrlanExt)
-            Return MemberwiseClone()
+            Dim lrTARTBRLANCollObs As New EXT.TARTBrlanCollObsExt
+            For Each lrTARTBrlan As EXT.TARTBrlanExt In Me
+                lrTARTBRLANCollObs.Add(lrTARTBrlan)
+            Next
+            Return lrTARTBRLANCollObs
         End Function
 
         Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TARTBrlanExt)
@@ -384,9 +394,8 @@ Namespace BASE
         Public Function Deserialize(ByVal pString As String) As EXT.TARTBrlanCollObsExt
             '-- Split String into String Array --
             Dim lvStrArrAllRows() As String
-            ' Items are appended to the current contents. An empty pString still gives one empty
-            ' element, which the record Deserialize cannot read, so pString must hold at least one
-            ' item.
+            ' Items are appended to the current contents. An empty pString adds no item.
+            If String.IsNullOrEmpty(pString) Then Return Me
             lvStrArrAllRows = Split(pString, "|#|")
             Dim lrTARTBRLANCollObs As EXT.TARTBrlanExt
             '-- For Each Object in Collection..
@@ -564,17 +573,17 @@ Namespace BASE
         Public Overridable Function Serialize() As String
             Dim strResult As String = String.Empty
             strResult = strResult & fldType.ToString & "|@|"
-            ' ToString is called on each string field, so none may be Nothing. No field may
-            ' contain "|@|" or "|#|".
-            strResult = strResult & fldShortcodeBrand.ToString & "|@|"
-            strResult = strResult & fldSupplierPointerTable.ToString & "|@|"
-            strResult = strResult & fldSupplierPointerCd.ToString & "|@|"
+            ' A string field that is Nothing is written as empty text. No field may contain "|@|"
+            ' or "|#|".
+            strResult = strResult & fldShortcodeBrand & "|@|"
+            strResult = strResult & fldSupplierPointerTable & "|@|"
+            strResult = strResult & fldSupplierPointerCd & "|@|"
             strResult = strResult & fldSupplierPointerId.ToString & "|@|"
-            strResult = strResult & fldRegionCode.ToString & "|@|"
+            strResult = strResult & fldRegionCode & "|@|"
             strResult = strResult & fldNumberOfSeqId.ToString & "|@|"
             strResult = strResult & fldStatus.ToString & "|@|"
             strResult = strResult & fldBlackBoxId.ToString & "|@|"
-            strResult = strResult & fldDummy2.ToString & "|@|"
+            strResult = strResult & fldDummy2 & "|@|"
             ' Only the final "|@|" is removed. A cleared record gives
             ' "0|@||@||@||@|0|@||@|0|@|0|@|0|@|".
             strResult = strResult.Remove(strResult.Length - 3)
@@ -681,10 +690,14 @@ Namespace BASE
         Inherits Collection(Of EXT.TARTBRSUPExt)
 
         ''' <summary>
-        ''' Copies field references only; the clone shares what this collection refers to.
+        ''' The clone holds the same items in an item list of its own.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of EXT.TARTBRSUPExt)
-            Return MemberwiseClone()
+            Dim lrTARTBRSUPColl As New EXT.TARTBRSUPCollExt
+            For Each lrTARTBRSUP As EXT.TARTBRSUPExt In Me
+                lrTARTBRSUPColl.Add(lrTARTBRSUP)
+            Next
+            Return lrTARTBRSUPColl
         End Function
 
 
@@ -725,9 +738,8 @@ Namespace BASE
         Public Function Deserialize(ByVal pString As String) As EXT.TARTBRSUPCollExt
             '-- Split String into String Array --
             Dim lvStrArrAllRows() As String
-            ' Items are appended to the current contents. An empty pString still gives one empty
-            ' element, which the record Deserialize cannot read, so pString must hold at least one
-            ' item.
+            ' Items are appended to the current contents. An empty pString adds no item.
+            If String.IsNullOrEmpty(pString) Then Return Me
             lvStrArrAllRows = Split(pString, "|#|")
             Dim lrTARTBrsup As EXT.TARTBRSUPExt
             '-- For Each Object in Collection..
@@ -748,10 +760,14 @@ Namespace BASE
         Inherits ObservableCollection(Of EXT.TARTBRSUPExt)
 
         ''' <summary>
-        ''' Copies field references only; the clone shares what this collection refers to.
+        ''' The clone holds the same items in an item list of its own.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TARTBRSUPExt)
-            Return MemberwiseClone()
+            Dim lrTARTBRSUPCollObs As New EXT.TARTBRSUPCollObsExt
+            For Each lrTARTBRSUP As EXT.TARTBRSUPExt In Me
+                lrTARTBRSUPCollObs.Add(lrTARTBRSUP)
+            Next
+            Return lrTARTBRSUPCollObs
         End Function
 
 
@@ -792,9 +808,8 @@ Namespace BASE
         Public Function Deserialize(ByVal pString As String) As EXT.TARTBRSUPCollObsExt
             '-- Split String into String Array --
             Dim lvStrArrAllRows() As String
-            ' Items are appended to the current contents. An empty pString still gives one empty
-            ' element, which the record Deserialize cannot read, so pString must hold at least one
-            ' item.
+            ' Items are appended to the current contents. An empty pString adds no item.
+            If String.IsNullOrEmpty(pString) Then Return Me
             lvStrArrAllRows = Split(pString, "|#|")
             Dim lrTARTBrsup As EXT.TARTBRSUPExt
             '-- For Each Object in Collection..
