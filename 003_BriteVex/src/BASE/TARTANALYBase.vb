@@ -204,10 +204,9 @@ Public Class TARTANALYBase
         Public Overridable Function Serialize() As String
             Dim vRetVal As String = String.Empty
 
-            ' Both string fields must be non-Nothing, since ToString is called on them. Clear sets
-            ' them to String.Empty. No field value may contain "|@|" or "|#|", or splitting shifts
-            ' every later field.
-            vRetVal = vRetVal & fldLastArticleName.ToString & "|@|"
+            ' A string field that is Nothing is written as empty text. No field value may contain
+            ' "|@|" or "|#|", or splitting shifts every later field.
+            vRetVal = vRetVal & fldLastArticleName & "|@|"
             ' Date and Decimal ToString use the current culture, and CDate and CDec in Deserialize
             ' parse with the current culture, so a text round-trip holds only when both ends run
             ' under the same culture settings.
@@ -217,7 +216,7 @@ Public Class TARTANALYBase
             vRetVal = vRetVal & fldMinimum.ToString & "|@|"
             vRetVal = vRetVal & fldUserId.ToString & "|@|"
             vRetVal = vRetVal & fldOrderCount.ToString & "|@|"
-            vRetVal = vRetVal & fldDummy16.ToString & "|@|"
+            vRetVal = vRetVal & fldDummy16 & "|@|"
 
             ' Drops the trailing "|@|". Eight fields always give at least 24 characters, so Length
             ' - 3 is never negative. For example, "A|@|...|@|x|@|" ends as "A|@|...|@|x".
@@ -328,9 +327,11 @@ Public Class TARTANALYBase
 
         Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of EXT.TARTANALYExt)
 
-            ' MemberwiseClone copies the reference to the wrapped item list, so the clone and the
-            ' original share one list, and adding or removing through either affects both.
-            Return CType(Me.MemberwiseClone(), Collections.ObjectModel.Collection(Of EXT.TARTANALYExt))
+            Dim vTARTANALYCollExt As New EXT.TARTANALYCollExt
+            For Each vTARTANALYExtItem As EXT.TARTANALYExt In Me
+                vTARTANALYCollExt.Add(vTARTANALYExtItem)
+            Next
+            Return vTARTANALYCollExt
 
         End Function
 
@@ -375,8 +376,9 @@ Public Class TARTANALYBase
 
         Public Function Deserialize(ByVal pString As String) As EXT.TARTANALYCollExt
 
-            ' pString must hold at least one record. Split on "" gives one empty element, and the
-            ' item Deserialize cannot parse that.
+            ' An empty pString stands for an empty collection and adds nothing. Split on "" would
+            ' give one empty element, and the item Deserialize cannot parse that.
+            If pString = "" Then Return CType(Me, EXT.TARTANALYCollExt)
             Dim vArray As String() = Split(pString, "|#|")
             Dim vItem As EXT.TARTANALYExt
 
@@ -403,9 +405,11 @@ Public Class TARTANALYBase
 
         Public Overridable Function ShallowClone() As Collections.ObjectModel.ObservableCollection(Of EXT.TARTANALYExt)
 
-            ' The clone shares the wrapped item list with the original, so changes through either
-            ' are visible in both.
-            Return CType(Me.MemberwiseClone(), Collections.ObjectModel.ObservableCollection(Of EXT.TARTANALYExt))
+            Dim vTARTANALYCollObsExt As New EXT.TARTANALYCollObsExt
+            For Each vTARTANALYExtItem As EXT.TARTANALYExt In Me
+                vTARTANALYCollObsExt.Add(vTARTANALYExtItem)
+            Next
+            Return vTARTANALYCollObsExt
 
         End Function
 
@@ -448,6 +452,7 @@ Public Class TARTANALYBase
 
         Public Function Deserialize(ByVal pString As String) As EXT.TARTANALYCollObsExt
 
+            If pString = "" Then Return CType(Me, EXT.TARTANALYCollObsExt)
             Dim vArray As String() = Split(pString, "|#|")
             Dim vItem As EXT.TARTANALYExt
 
