@@ -13,10 +13,10 @@ Public Class TARTBOMCOCollBase
     ''' </summary>
     ''' Erzeugt einen ShallowClone
     Public Overridable Function ShallowClone() As Collection(Of BriteVex.EXT.TARTBomcoExt)
-        Dim lvData As Collection(Of BriteVex.EXT.TARTBomcoExt)
-        ' The clone wraps the same inner item list, so adding or removing through either
-        ' collection affects both.
-        lvData = MyBase.MemberwiseClone
+        Dim lvData As New BriteVex.EXT.TARTBomcoCollExt
+        For Each lvData1 As BriteVex.EXT.TARTBomcoExt In Me
+            lvData.Add(lvData1)
+        Next
         Return lvData
     End Function
     ''' <summary>
@@ -58,8 +58,9 @@ Public Class TARTBOMCOCollBase
     ''' </summary>
     ''' Liest einen Serialize String ein
     Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTBomcoCollExt
-        ' Lines are appended to the existing ones. An empty string still splits into one element,
-        ' so at least one serialized line is required.
+        ' Lines are appended to the existing ones. An empty string stands for an empty collection
+        ' and adds no line.
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvAllStrings() As String = Split(pString, "|#|")
         Dim lvTypData As BriteVex.EXT.TARTBomcoExt
         For Each lvAktString As String In lvAllStrings
