@@ -13,10 +13,10 @@ Public Class TARTBOMSTCollBase
     ''' </summary>
     ''' Erzeugt einen ShallowClone
     Public Overridable Function ShallowClone() As Collection(Of BriteVex.EXT.TARTBomsTExt)
-        Dim lvData As Collection(Of BriteVex.EXT.TARTBomsTExt)
-        ' The clone wraps the same inner item list, so adding or removing through either
-        ' collection affects both.
-        lvData = MyBase.MemberwiseClone
+        Dim lvData As New BriteVex.EXT.TARTBomsTCollExt
+        For Each lvData1 As BriteVex.EXT.TARTBomsTExt In Me
+            lvData.Add(lvData1)
+        Next
         Return lvData
     End Function
     ''' <summary>
@@ -58,8 +58,11 @@ Public Class TARTBOMSTCollBase
     ''' </summary>
     ''' Liest einen Serialize String ein
     Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTBomsTCollExt
-        ' Headers are appended to the existing ones. An empty string still splits into one
-        ' element, so at least one serialized header is required.
+        ' Headers are appended to the existing ones. An empty string, as written for an
+        ' empty collection, adds no headers.
+        If String.IsNullOrEmpty(pString) Then
+            Return Me
+        End If
         Dim lvAllStrings() As String = Split(pString, "|#|")
         Dim lvTypData As BriteVex.EXT.TARTBomsTExt
         For Each lvAktString As String In lvAllStrings
