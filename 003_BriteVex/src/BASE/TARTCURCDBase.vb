@@ -91,9 +91,9 @@ Namespace BASE
         Public Overridable Function Serialize() As String
             Dim Result As String = String.Empty
 
-            Result &= fldCurrencyCode.ToString & "|@|"
-            Result &= fldDescription.ToString & "|@|"
-            Result &= fldDummy10.ToString & "|@|"
+            Result &= fldCurrencyCode & "|@|"
+            Result &= fldDescription & "|@|"
+            Result &= fldDummy10 & "|@|"
 
             Result = Result.Remove(Result.Length - 3)
 
@@ -164,7 +164,11 @@ Namespace BASE
 #Region "Methods"
 
         Public Overridable Function ShallowClone() As Collection(Of TARTCURCDExt)
-            Return CType(MemberwiseClone(), Collection(Of TARTCURCDExt))
+            Dim RetVal As New TARTCURCDCollExt
+            For Each lvCurrent As TARTCURCDExt In Me
+                RetVal.Add(lvCurrent)
+            Next
+            Return RetVal
         End Function
 
         Public Overridable Function DeepClone() As Collection(Of TARTCURCDExt)
@@ -218,6 +222,9 @@ Namespace BASE
         Public Function Deserialize(pString As String) As TARTCURCDCollExt
             Dim lvArray As String
             Dim lvMemberPart As String()
+            If String.IsNullOrEmpty(pString) Then
+                Return Me
+            End If
             lvMemberPart = Split(pString, "|#|")
 
             Dim lvObject As TARTCURCDExt
