@@ -118,7 +118,7 @@ Namespace BASE
 
     ''' <summary>
     ''' This goes through the setters, so each reset raises its own notification. Strings become
-    ''' empty rather than Nothing, which Serialize relies on.
+    ''' empty rather than Nothing.
     ''' </summary>
     Public Overrides Sub Clear()
       fldSupplierPointerTable = String.Empty
@@ -156,21 +156,21 @@ Namespace BASE
     End Function
 
     ''' <summary>
-    ''' String fields must not be Nothing, since ToString is called on each. The field order here
-    ''' fixes the part indices that Deserialize reads.
+    ''' A string field that is Nothing is written as empty text. The field order here fixes the
+    ''' part indices that Deserialize reads.
     ''' </summary>
     Public Overridable Function Serialize() As String
       Serialize = String.Empty
-      Serialize += fldSupplierPointerTable.ToString & "|@|"
-      Serialize += fldSupplierPointerCd.ToString & "|@|"
+      Serialize += fldSupplierPointerTable & "|@|"
+      Serialize += fldSupplierPointerCd & "|@|"
       Serialize += fldSupplierPointerId.ToString & "|@|"
-      Serialize += fldDiscountGroup.ToString & "|@|"
+      Serialize += fldDiscountGroup & "|@|"
       ' Numbers are written in the current culture, so 12.5 becomes "12,5" under a comma culture.
       ' Both ends must share the culture for CType to read the value back.
       Serialize += fldDiscountValue.ToString & "|@|"
       Serialize += fldStateCd.ToString & "|@|"
       Serialize += fldFlagset.ToString & "|@|"
-      Serialize += fldDummy200.ToString & "|@|"
+      Serialize += fldDummy200 & "|@|"
       ' Eight separators are always appended, so removing the last three drops only the trailing
       ' "|@|". For example, "T|@|C|@|5|@|G|@|1.5|@|0|@|0|@|X" holds eight fields.
       Serialize = Serialize.Remove(Serialize.Length - 3)
@@ -248,7 +248,11 @@ Namespace BASE
     Inherits Collection(Of BriteVex.EXT.TARTDCGRPExt)
 
     Public Overridable Function ShallowClone() As Collection(Of BriteVex.EXT.TARTDCGRPExt)
-      Return DirectCast(Me.MemberwiseClone(), Collection(Of BriteVex.EXT.TARTDCGRPExt))
+      Dim lvTARTDCGRPCollExt As New BriteVex.EXT.TARTDCGRPCollExt
+      For Each lvTARTDCGRPExtEnum As BriteVex.EXT.TARTDCGRPExt In Me
+        lvTARTDCGRPCollExt.Add(lvTARTDCGRPExtEnum)
+      Next
+      Return lvTARTDCGRPCollExt
     End Function
 
     Public Overridable Function DeepClone() As Collection(Of BriteVex.EXT.TARTDCGRPExt)
@@ -279,6 +283,7 @@ Namespace BASE
     ''' Records are appended to this collection rather than replacing its items.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTDCGRPCollExt
+      If pString = String.Empty Then Return Me
       Dim lvStringSplitCln As String() = Split(pString, "|#|")
       Dim lvTARTDCGRPExt As BriteVex.EXT.TARTDCGRPExt
       Dim lvclnTARTDCGRPString As String
@@ -296,7 +301,11 @@ Namespace BASE
     Inherits ObservableCollection(Of BriteVex.EXT.TARTDCGRPExt)
 
     Public Overridable Function ShallowClone() As ObservableCollection(Of BriteVex.EXT.TARTDCGRPExt)
-      Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of BriteVex.EXT.TARTDCGRPExt))
+      Dim lvTARTDCGRPCollObsExt As New BriteVex.EXT.TARTDCGRPCollObsExt
+      For Each lvTARTDCGRPExtEnum As BriteVex.EXT.TARTDCGRPExt In Me
+        lvTARTDCGRPCollObsExt.Add(lvTARTDCGRPExtEnum)
+      Next
+      Return lvTARTDCGRPCollObsExt
     End Function
 
     Public Overridable Function DeepClone() As ObservableCollection(Of BriteVex.EXT.TARTDCGRPExt)
@@ -323,6 +332,7 @@ Namespace BASE
     End Function
 
     Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTDCGRPCollObsExt
+      If pString = String.Empty Then Return Me
       Dim lvStringSplitCln As String() = Split(pString, "|#|")
       Dim lvTARTDCGRPExt As BriteVex.EXT.TARTDCGRPExt
       Dim lvclnTARTDCGRPString As String
