@@ -8,9 +8,11 @@ Namespace BASE
         Inherits ObjectModel.Collection(Of EXT.TARTIMLLGExt)
 
         Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EXT.TARTIMLLGExt)
-            ' Field references are copied, so the items themselves stay shared with this
-            ' collection.
-            Return MemberwiseClone()
+            Dim oClone As New EXT.TARTIMLLGCollExt
+            For Each oItem As EXT.TARTIMLLGExt In Me
+                oClone.Add(oItem)
+            Next
+            Return oClone
         End Function
 
         Public Overridable Function DeepClone() As ObjectModel.Collection(Of EXT.TARTIMLLGExt)
@@ -43,8 +45,10 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As EXT.TARTIMLLGCollExt
-            ' Split on an empty string yields one empty part, so an empty input still adds one
-            ' item. New items are appended and existing ones are kept.
+            ' An empty input adds no items. New items are appended and existing ones are kept.
+            If String.IsNullOrEmpty(pString) Then
+                Return Me
+            End If
             Dim strArray() As String = Split(pString, "|#|")
             Dim oItem As EXT.TARTIMLLGExt
 
@@ -68,7 +72,11 @@ Namespace BASE
         Inherits ObjectModel.ObservableCollection(Of EXT.TARTIMLLGExt)
 
         Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TARTIMLLGExt)
-            Return MemberwiseClone()
+            Dim oClone As New EXT.TARTIMLLGCollObsExt
+            For Each oItem As EXT.TARTIMLLGExt In Me
+                oClone.Add(oItem)
+            Next
+            Return oClone
         End Function
 
         Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TARTIMLLGExt)
@@ -99,6 +107,9 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As EXT.TARTIMLLGCollObsExt
+            If String.IsNullOrEmpty(pString) Then
+                Return Me
+            End If
             Dim strArray() As String = Split(pString, "|#|")
             Dim oItem As EXT.TARTIMLLGExt
 
