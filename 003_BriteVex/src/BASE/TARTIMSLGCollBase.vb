@@ -10,12 +10,18 @@ Public Class TARTIMSLGCollBase
     Inherits Collection(Of EXT.TARTIMSLGExt)
 
     ''' <summary>
-    ''' Copies only this object's own fields, so the clone and the original share the same element
+    ''' Copies the list but not its elements, so the clone and the original share the same element
     ''' objects.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of TARTIMSLGExt)
 
-        Return MyBase.MemberwiseClone
+        Dim pCollection As New EXT.TARTIMSLGCollExt
+
+        For Each TARTIMSLGExt As TARTIMSLGExt In Me
+            pCollection.Add(TARTIMSLGExt)
+        Next TARTIMSLGExt
+
+        Return pCollection
 
     End Function
 
@@ -72,6 +78,8 @@ Public Class TARTIMSLGCollBase
     ''' duplicates.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As EXT.TARTIMSLGCollExt
+
+        If pString = String.Empty Then Return Me
 
         Dim lvArray As String() = Split(pString, "|#|")
         Dim lvTARTIMSLGExt As EXT.TARTIMSLGExt
