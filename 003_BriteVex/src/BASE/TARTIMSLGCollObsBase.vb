@@ -11,12 +11,18 @@ Public Class TARTIMSLGCollObsBase
     Inherits ObservableCollection(Of EXT.TARTIMSLGExt)
 
     ''' <summary>
-    ''' Copies only this object's own fields, so the clone and the original share the same element
+    ''' Copies the items into a new list, so the clone and the original share the same element
     ''' objects.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of TARTIMSLGExt)
 
-        Return MyBase.MemberwiseClone
+        Dim pCollection As New EXT.TARTIMSLGCollObsExt
+
+        For Each pItem As TARTIMSLGExt In Me
+            pCollection.Add(pItem)
+        Next pItem
+
+        Return pCollection
 
     End Function
 
@@ -73,6 +79,8 @@ Public Class TARTIMSLGCollObsBase
     ''' change. Clear the list first to avoid duplicates.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As EXT.TARTIMSLGCollObsExt
+
+        If String.IsNullOrEmpty(pString) Then Return Me
 
         Dim lvArray As String() = Split(pString, "|#|")
         Dim lvTARTIMSLGExt As EXT.TARTIMSLGExt
