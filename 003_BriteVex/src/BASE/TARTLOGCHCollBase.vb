@@ -8,7 +8,15 @@ Public Class TARTLOGCHCollBase
 
     Public Overridable Function ShallowClone() As Collection(Of TARTLOGCHExt)
 
-        Return MyBase.MemberwiseClone
+        Dim pCollection As New EXT.TARTLOGCHCollExt
+
+        For Each TARTLOGCHExt As TARTLOGCHExt In Me
+
+            pCollection.Add(TARTLOGCHExt)
+
+        Next TARTLOGCHExt
+
+        Return pCollection
 
     End Function
 
@@ -56,6 +64,7 @@ Public Class TARTLOGCHCollBase
 
     Public Function Deserialize(ByVal pString As String) As EXT.TARTLOGCHCollExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvArray As String() = Split(pString, "|#|")
         Dim lvTARTLOGCHExt As EXT.TARTLOGCHExt
 
