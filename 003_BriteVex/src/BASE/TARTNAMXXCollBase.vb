@@ -10,12 +10,16 @@ Public Class TARTNAMXXCollBase
     Inherits Collection(Of EXT.TARTNAMXXExt)
 
     ''' <summary>
-    ''' Copies only this object's own fields, so the clone and the original share the same element
+    ''' Copies the list but not its elements, so the clone and the original share the same element
     ''' objects.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of TARTNAMXXExt)
 
-        Return MyBase.MemberwiseClone
+        Dim pCollection As New EXT.TARTNAMXXCollExt
+        For Each TARTNAMXXExt As TARTNAMXXExt In Me
+            pCollection.Add(TARTNAMXXExt)
+        Next TARTNAMXXExt
+        Return pCollection
 
     End Function
 
@@ -73,7 +77,7 @@ Public Class TARTNAMXXCollBase
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As EXT.TARTNAMXXCollExt
 
-        Dim lvArray As String() = Split(pString, "|#|")
+        Dim lvArray As String() = If(String.IsNullOrEmpty(pString), New String() {}, Split(pString, "|#|"))
         Dim lvTARTNAMXXExt As EXT.TARTNAMXXExt
 
         For Each item As String In lvArray
