@@ -32,7 +32,7 @@ Namespace BASE
                 xValue = xItem.Serialize()
                 xRetstr = xRetstr & xValue & "|#|"
             Next
-            If xRetstr.Length > 3 Then
+            If xRetstr.Length >= 3 Then
                 xRetstr = xRetstr.Remove(xRetstr.Length - 3)
             End If
             Return xRetstr
