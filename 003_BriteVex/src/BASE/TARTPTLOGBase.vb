@@ -128,8 +128,8 @@ Namespace BASE
         End Property
 
         ''' <summary>
-        ''' Strings are reset to String.Empty rather than Nothing because Serialize calls ToString
-        ''' on each field. The time resets to zero and the executed time to Date.MinValue.
+        ''' Strings are reset to String.Empty rather than Nothing. The time resets to zero and the
+        ''' executed time to Date.MinValue.
         ''' </summary>
         Public Overrides Sub Clear()
             fldBrand = String.Empty
@@ -172,15 +172,15 @@ Namespace BASE
 
         ''' <summary>
         ''' Fields are joined in declaration order with "|@|", and Deserialize reads them back by
-        ''' position. A value containing "|@|" would shift every later field. Any string field left
-        ''' as Nothing makes ToString throw.
+        ''' position. A value containing "|@|" would shift every later field. A string field that is
+        ''' Nothing is written as empty text.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim vNewString As String = String.Empty
-            vNewString = vNewString & Me.fldBrand.ToString & "|@|"
+            vNewString = vNewString & Me.fldBrand & "|@|"
             vNewString = vNewString & Me.fldARTCatId.ToString & "|@|"
-            vNewString = vNewString & Me.fldSupplPointerTable.ToString & "|@|"
-            vNewString = vNewString & Me.fldSupplPointerCd.ToString & "|@|"
+            vNewString = vNewString & Me.fldSupplPointerTable & "|@|"
+            vNewString = vNewString & Me.fldSupplPointerCd & "|@|"
             vNewString = vNewString & Me.fldSupplPointerId.ToString & "|@|"
             vNewString = vNewString & Me.fldWeekDay.ToString & "|@|"
             vNewString = vNewString & Me.fldTime.ToString & "|@|"
@@ -188,7 +188,7 @@ Namespace BASE
             ' 10:30:15.250 comes back as 10:30:15.
             vNewString = vNewString & Me.fldExecutedTime.ToString & "|@|"
             vNewString = vNewString & Me.fldStatus.ToString & "|@|"
-            vNewString = vNewString & Me.fldDummy_100.ToString & "|@|"
+            vNewString = vNewString & Me.fldDummy_100 & "|@|"
             ' Drops the trailing "|@|" left by the last field.
             vNewString = vNewString.Remove(vNewString.Length - 3)
             Return vNewString
@@ -289,9 +289,11 @@ Namespace BASE
         Inherits Collection(Of TARTPTLOGExt)
 
         Public Overridable Function ShallowClone() As Collection(Of TARTPTLOGExt)
-            ' MemberwiseClone copies the reference to the inner item list, so adds and removes on
-            ' the clone also show in this collection.
-            Return DirectCast(MyBase.MemberwiseClone, Collection(Of TARTPTLOGExt))
+            Dim vNewObj As New TARTPTLOGCollExt
+            For Each vItem As TARTPTLOGExt In Me
+                vNewObj.Add(vItem)
+            Next
+            Return vNewObj
         End Function
 
         ''' <summary>
@@ -330,7 +332,7 @@ Namespace BASE
             Dim arItems() As String
             Dim vItem As TARTPTLOGExt
 
-            arItems = Split(pString, "|#|")
+            arItems = If(pString = "", New String() {}, Split(pString, "|#|"))
             For Each vItemString As String In arItems
                 vItem = New TARTPTLOGExt
                 vItem.Deserialize(vItemString)
@@ -351,9 +353,11 @@ Namespace BASE
         Inherits ObservableCollection(Of TARTPTLOGExt)
 
         Public Overridable Function ShallowClone() As ObservableCollection(Of TARTPTLOGExt)
-            ' The clone shares the inner item list with this collection, just as in
-            ' TARTPTLOGCollBase.
-            Return DirectCast(MyBase.MemberwiseClone, ObservableCollection(Of TARTPTLOGExt))
+            Dim vNewObj As New TARTPTLOGCollObsExt
+            For Each vItem As TARTPTLOGExt In Me
+                vNewObj.Add(vItem)
+            Next
+            Return vNewObj
         End Function
 
         Public Overridable Function DeepClone() As ObservableCollection(Of TARTPTLOGExt)
@@ -386,7 +390,7 @@ Namespace BASE
             Dim arItems() As String
             Dim vItem As TARTPTLOGExt
 
-            arItems = Split(pString, "|#|")
+            arItems = If(pString = "", New String() {}, Split(pString, "|#|"))
             For Each vItemString As String In arItems
                 vItem = New TARTPTLOGExt
                 vItem.Deserialize(vItemString)
