@@ -13,11 +13,15 @@ Namespace BASE
 
 #Region " Clone Methods "
         ''' <summary>
-        ''' The copy shares the same underlying item list, so adding or removing through either one
-        ''' is seen by both.
+        ''' The copy has its own underlying item list holding the same items, so adding or removing
+        ''' through either one is not seen by the other.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of EXT.TARTPUDECExt)
-            Return MemberwiseClone()
+            Dim resCollTARTPUDECExt As New EXT.TARTPUDECCollExt
+            For Each itemTARTPUDECExt As EXT.TARTPUDECExt In Me
+                resCollTARTPUDECExt.Add(itemTARTPUDECExt)
+            Next
+            Return resCollTARTPUDECExt
         End Function
 
         ''' <summary>
@@ -67,6 +71,7 @@ Namespace BASE
         ''' instance.
         ''' </summary>
         Public Function Deserialize(pString As String) As EXT.TARTPUDECCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim arr1() As String = Split(pString, "|#|")
             Dim resTARTPUDECExt As EXT.TARTPUDECExt
 
@@ -96,7 +101,11 @@ Namespace BASE
 
 #Region " Clone Methods "
         Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TARTPUDECExt)
-            Return MemberwiseClone()
+            Dim resCollTARTPUDECExt As New EXT.TARTPUDECCollObsExt
+            For Each itemTARTPUDECExt As EXT.TARTPUDECExt In Me
+                resCollTARTPUDECExt.Add(itemTARTPUDECExt)
+            Next
+            Return resCollTARTPUDECExt
         End Function
 
         Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TARTPUDECExt)
@@ -134,6 +143,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(pString As String) As EXT.TARTPUDECCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim arr1() As String = Split(pString, "|#|")
             Dim resTARTPUDECExt As EXT.TARTPUDECExt
 
