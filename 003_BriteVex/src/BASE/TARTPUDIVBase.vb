@@ -126,9 +126,8 @@ Namespace BASE
 
 #Region " Clear Method "
         ''' <summary>
-        ''' Resets strings to String.Empty rather than Nothing, which Serialize needs because it
-        ''' calls ToString on each field. It goes through the properties, so every field raises a
-        ''' change notification.
+        ''' Resets strings to String.Empty rather than Nothing. It goes through the properties, so
+        ''' every field raises a change notification.
         ''' </summary>
         Public Overrides Sub Clear()
 
@@ -191,22 +190,22 @@ Namespace BASE
         Public Overridable Function Serialize() As String
             Dim resTARTPUDIVExt As String = String.Empty
 
-            ' Every string field must be set, not Nothing, before this runs. Field text must not
-            ' contain "|@|" or "|#|", since nothing is escaped and the text would split wrongly
-            ' when read back.
-            resTARTPUDIVExt = resTARTPUDIVExt & fldBrand.ToString & "|@|"
+            ' A string field that is Nothing is written as empty text. Field text must not contain
+            ' "|@|" or "|#|", since nothing is escaped and the text would split wrongly when read
+            ' back.
+            resTARTPUDIVExt = resTARTPUDIVExt & fldBrand & "|@|"
             resTARTPUDIVExt = resTARTPUDIVExt & fldARTCatId.ToString & "|@|"
-            resTARTPUDIVExt = resTARTPUDIVExt & fldSupplPointerTable.ToString & "|@|"
-            resTARTPUDIVExt = resTARTPUDIVExt & fldSupplPointerCd.ToString & "|@|"
+            resTARTPUDIVExt = resTARTPUDIVExt & fldSupplPointerTable & "|@|"
+            resTARTPUDIVExt = resTARTPUDIVExt & fldSupplPointerCd & "|@|"
             resTARTPUDIVExt = resTARTPUDIVExt & fldSupplPointerId.ToString & "|@|"
             ' Decimal.ToString uses the current culture, so 12.5 may be written as "12,5"; the
             ' text must be read back under the same culture.
             resTARTPUDIVExt = resTARTPUDIVExt & fldPurchaseCost.ToString & "|@|"
             resTARTPUDIVExt = resTARTPUDIVExt & fldMaxToOrder.ToString & "|@|"
-            resTARTPUDIVExt = resTARTPUDIVExt & fldDeliveryCycle.ToString & "|@|"
+            resTARTPUDIVExt = resTARTPUDIVExt & fldDeliveryCycle & "|@|"
             ' Only the separator after this last field is cut below. With an empty fldDummy_50 the
             ' result ends "...|@|100|@|W|@|", and Split still yields nine parts.
-            resTARTPUDIVExt = resTARTPUDIVExt & fldDummy_50.ToString & "|@|"
+            resTARTPUDIVExt = resTARTPUDIVExt & fldDummy_50 & "|@|"
 
             'remove last '|@|'
             resTARTPUDIVExt = resTARTPUDIVExt.Remove(resTARTPUDIVExt.Length - 3)
@@ -326,10 +325,14 @@ Namespace BASE
 
 #Region " Clone Methods "
         ''' <summary>
-        ''' The copy shares the same underlying item list with this one.
+        ''' The copy has its own underlying item list holding the same items.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of EXT.TARTPUDIVExt)
-            Return MemberwiseClone()
+            Dim resCollTARTPUDIVExt As New EXT.TARTPUDIVCollExt
+            For Each itemTARTPUDIVExt As EXT.TARTPUDIVExt In Me
+                resCollTARTPUDIVExt.Add(itemTARTPUDIVExt)
+            Next
+            Return resCollTARTPUDIVExt
         End Function
 
         ''' <summary>
@@ -375,6 +378,7 @@ Namespace BASE
         ''' TARTPUDIVExt.Deserialize, so each must hold nine "|@|"-separated fields.
         ''' </summary>
         Public Function Deserialize(pString As String) As EXT.TARTPUDIVCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim arr1() As String = Split(pString, "|#|")
             Dim resTARTPUDIVExt As EXT.TARTPUDIVExt
 
@@ -404,7 +408,11 @@ Namespace BASE
 
 #Region " Clone Methods "
         Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TARTPUDIVExt)
-            Return MemberwiseClone()
+            Dim resCollTARTPUDIVExt As New EXT.TARTPUDIVCollObsExt
+            For Each itemTARTPUDIVExt As EXT.TARTPUDIVExt In Me
+                resCollTARTPUDIVExt.Add(itemTARTPUDIVExt)
+            Next
+            Return resCollTARTPUDIVExt
         End Function
 
         Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TARTPUDIVExt)
@@ -442,6 +450,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(pString As String) As EXT.TARTPUDIVCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim arr1() As String = Split(pString, "|#|")
             Dim resTARTPUDIVExt As EXT.TARTPUDIVExt
 
