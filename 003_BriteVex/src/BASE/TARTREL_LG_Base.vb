@@ -15,10 +15,13 @@ Namespace BASE
 
         ''' <summary> Get a ShallowClone </summary>
         Public Overridable Function ShallowClone() As Collection(Of TARTRELLGExt)
-            ' MemberwiseClone copies the reference to the collection's inner item list, so the
-            ' clone and this collection share storage. Adding or removing through either one shows
-            ' in the other.
-            Return DirectCast(Me.MemberwiseClone(), Collection(Of TARTRELLGExt))
+            ' The clone is a new TARTRELLGCollExt holding the same item instances in the same
+            ' order, so adding or removing through either one does not show in the other.
+            Dim TARTRELLGCollShallow As New TARTRELLGCollExt
+            For Each ARTREL As TARTRELLGExt In Me
+                TARTRELLGCollShallow.Add(ARTREL)
+            Next
+            Return TARTRELLGCollShallow
         End Function
 
         ''' <summary> Get a DeepClone </summary>
@@ -61,9 +64,8 @@ Namespace BASE
         Public Function Deserialize(ByVal pString As String) As TARTRELLGCollExt
             Dim TARTREL As TARTRELLGExt
             ' Items are appended to whatever this collection already holds, because nothing is
-            ' cleared first. Split on an empty string yields one empty element, so "" still makes
-            ' one Deserialize call on a new item.
-            Dim TARTRELLGStrings As String() = Split(pString, "|#|")
+            ' cleared first. An empty string is the form of an empty collection and adds no item.
+            Dim TARTRELLGStrings As String() = If(String.IsNullOrEmpty(pString), New String() {}, Split(pString, "|#|"))
 
             For Each TARTREL2 As String In TARTRELLGStrings
                 TARTREL = New TARTRELLGExt
@@ -91,9 +93,13 @@ Namespace BASE
 
         ''' <summary> Get a ShallowClone </summary>
         Public Overridable Function ShallowClone() As ObservableCollection(Of TARTRELLGExt)
-            ' The clone shares the inner item list with this collection, so changes through one
-            ' show in the other.
-            Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of TARTRELLGExt))
+            ' The clone is a new TARTRELLGCollObsExt holding the same item instances, with its own
+            ' item list and no subscribers, so changes through one do not show in the other.
+            Dim TARTRELLGCollObsShallow As New TARTRELLGCollObsExt
+            For Each ARTREL As TARTRELLGExt In Me
+                TARTRELLGCollObsShallow.Add(ARTREL)
+            Next
+            Return TARTRELLGCollObsShallow
         End Function
 
         ''' <summary> Get a DeepClone </summary>
@@ -136,9 +142,8 @@ Namespace BASE
         Public Function Deserialize(ByVal pString As String) As TARTRELLGCollObsExt
             Dim TARTRELCollObsExt As TARTRELLGExt
             ' Items are appended to existing contents, and each Add raises CollectionChanged for
-            ' bound views. An empty string still produces one element and one item Deserialize
-            ' call.
-            Dim TARTRELCollCollStrings As String() = Split(pString, "|#|")
+            ' bound views. An empty string is the form of an empty collection and adds no item.
+            Dim TARTRELCollCollStrings As String() = If(String.IsNullOrEmpty(pString), New String() {}, Split(pString, "|#|"))
 
             For Each TARTREL As String In TARTRELCollCollStrings
                 TARTRELCollObsExt = New TARTRELLGExt
