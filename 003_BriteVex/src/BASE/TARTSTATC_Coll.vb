@@ -6,7 +6,11 @@ Namespace BASE
         Inherits System.Collections.ObjectModel.Collection(Of TARTSTATCExt)
 
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of TARTSTATCExt)
-            Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.Collection(Of TARTSTATCExt))
+            Dim pARTSTATC As New TARTSTATCCollExt
+            For Each pARTSTATCExt As TARTSTATCExt In Me
+                pARTSTATC.Add(pARTSTATCExt)
+            Next
+            Return pARTSTATC
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of TARTSTATCExt)
@@ -35,6 +39,7 @@ Namespace BASE
 
         Public Function Deserialize(ByVal pString As String) As TARTSTATCCollExt
 
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim pCollStrings() As String = Split(pString, "|#|", , CompareMethod.Binary)
             Dim pTARTSTATC As TARTSTATCExt
 
@@ -56,7 +61,11 @@ Namespace BASE
         Inherits System.Collections.ObjectModel.ObservableCollection(Of TARTSTATCExt)
 
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of TARTSTATCExt)
-            Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of TARTSTATCExt))
+            Dim pARTSTATC As New TARTSTATCCollObsExt
+            For Each pARTSTATCExt As TARTSTATCExt In Me
+                pARTSTATC.Add(pARTSTATCExt)
+            Next
+            Return pARTSTATC
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of TARTSTATCExt)
@@ -85,6 +94,7 @@ Namespace BASE
 
         Public Function Deserialize(ByVal pString As String) As TARTSTATCCollObsExt
 
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim pCollStrings() As String = Split(pString, "|#|", , CompareMethod.Binary)
             Dim pARTSTATC As TARTSTATCExt
 
