@@ -9,11 +9,15 @@ Namespace BASE
         Inherits Collection(Of BriteVex.EXT.TARTSTATSExt)
 
         ''' <summary>
-        ''' MemberwiseClone copies only the wrapper, so the clone shares the inner item list; adding
-        ''' or removing through either shows in both.
+        ''' The clone has its own inner item list holding the same records; adding or removing
+        ''' through either does not show in the other.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of BriteVex.EXT.TARTSTATSExt)
-            Return DirectCast(Me.MemberwiseClone(), Collection(Of BriteVex.EXT.TARTSTATSExt))
+            Dim newCollection As New EXT.TARTSTATSCollExt
+            For Each obj As BriteVex.EXT.TARTSTATSExt In Me
+                newCollection.Add(obj)
+            Next obj
+            Return newCollection
         End Function
 
         ''' <summary>
@@ -50,6 +54,7 @@ Namespace BASE
         ''' collection.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TARTSTATSCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvCommaList() As String = Split(pString, "|#|")
             Dim lvObject As EXT.TARTSTATSExt
             For Each record As String In lvCommaList
@@ -65,11 +70,14 @@ Namespace BASE
         Inherits ObservableCollection(Of BriteVex.EXT.TARTSTATSExt)
 
         ''' <summary>
-        ''' The copied wrapper also keeps the same CollectionChanged handlers as well as the same
-        ''' item list.
+        ''' The copy has its own item list and none of the CollectionChanged handlers.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObservableCollection(Of BriteVex.EXT.TARTSTATSExt)
-            Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of BriteVex.EXT.TARTSTATSExt))
+            Dim newCollection As New EXT.TARTSTATSCollObsExt
+            For Each obj As BriteVex.EXT.TARTSTATSExt In Me
+                newCollection.Add(obj)
+            Next obj
+            Return newCollection
         End Function
 
         Public Overridable Function DeepClone() As ObservableCollection(Of BriteVex.EXT.TARTSTATSExt)
@@ -95,6 +103,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As EXT.TARTSTATSCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvCommaList() As String = Split(pString, "|#|")
             Dim lvObject As EXT.TARTSTATSExt
             For Each record As String In lvCommaList
