@@ -6,7 +6,11 @@ Namespace BASE
         Inherits System.Collections.ObjectModel.Collection(Of TARTSTATSExt)
 
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of TARTSTATSExt)
-            Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.Collection(Of TARTSTATSExt))
+            Dim pARTSTATS As New TARTSTATSCollExt
+            For Each pARTSTATSExt As TARTSTATSExt In Me
+                pARTSTATS.Add(pARTSTATSExt)
+            Next
+            Return pARTSTATS
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of TARTSTATSExt)
@@ -35,6 +39,8 @@ Namespace BASE
 
         Public Function Deserialize(ByVal pString As String) As TARTSTATSCollExt
 
+            If String.IsNullOrEmpty(pString) Then Return Me
+
             Dim pCollStrings() As String = Split(pString, "|#|", , CompareMethod.Binary)
             Dim pTARTSTATS As TARTSTATSExt
 
@@ -56,7 +62,11 @@ Namespace BASE
         Inherits System.Collections.ObjectModel.ObservableCollection(Of TARTSTATSExt)
 
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of TARTSTATSExt)
-            Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of TARTSTATSExt))
+            Dim pARTSTATS As New TARTSTATSCollObsExt
+            For Each pARTSTATSExt As TARTSTATSExt In Me
+                pARTSTATS.Add(pARTSTATSExt)
+            Next
+            Return pARTSTATS
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of TARTSTATSExt)
@@ -85,6 +95,7 @@ Namespace BASE
 
         Public Function Deserialize(ByVal pString As String) As TARTSTATSCollObsExt
 
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim pCollStrings() As String = Split(pString, "|#|", , CompareMethod.Binary)
             Dim pTARTSTATS As TARTSTATSExt
 
