@@ -156,7 +156,7 @@ Namespace BASE
 
         ''' <summary>
         ''' Every setter raises its own change notification, so Clear raises thirteen. Text fields
-        ''' become empty strings rather than Nothing, which keeps Serialize from failing on them.
+        ''' become empty strings rather than Nothing.
         ''' </summary>
         Public Overrides Sub Clear()
             fldSupplierPointerTable = String.Empty
@@ -207,13 +207,12 @@ Namespace BASE
 
         Public Overridable Function Serialize() As String
             Dim vRecordString As String = String.Empty
-            ' ToString on a string field that is Nothing throws NullReferenceException, so every
-            ' text field must be set before encoding.
-            vRecordString += Me.fldSupplierPointerTable.ToString() + "|@|"
-            vRecordString += Me.fldSupplierPointerCd.ToString() + "|@|"
+            ' A text field that is Nothing is written as empty text.
+            vRecordString += Me.fldSupplierPointerTable + "|@|"
+            vRecordString += Me.fldSupplierPointerCd + "|@|"
             vRecordString += Me.fldSupplierPointerId.ToString() + "|@|"
-            vRecordString += Me.fldArticleName.ToString() + "|@|"
-            vRecordString += Me.fldSupplierArticleName.ToString() + "|@|"
+            vRecordString += Me.fldArticleName + "|@|"
+            vRecordString += Me.fldSupplierArticleName + "|@|"
             ' Decimal and Date values are written with the current culture, and Deserialize
             ' converts them back with the current culture. Both ends must share culture settings:
             ' 12.5 is written "12,5" under a culture with a comma decimal separator.
@@ -225,8 +224,8 @@ Namespace BASE
             ' round trip.
             vRecordString += Me.fldStartDate.ToString() + "|@|"
             vRecordString += Me.fldExpireDate.ToString() + "|@|"
-            vRecordString += Me.fldDeliveryTime.ToString() + "|@|"
-            vRecordString += Me.fldDummy50.ToString() + "|@|"
+            vRecordString += Me.fldDeliveryTime + "|@|"
+            vRecordString += Me.fldDummy50 + "|@|"
 
             ' Thirteen separators were appended, so the text is always at least 39 characters
             ' long. Removing the last three leaves 12 separators between 13 fields.
@@ -345,10 +344,14 @@ Namespace BASE
         Inherits Collection(Of BriteVex.EXT.TARTSTPURExt)
 
         ''' <summary>
-        ''' Shares the inner item list with the original, as in the statistics collection.
+        ''' Has its own inner item list holding the same records, as in the statistics collection.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of BriteVex.EXT.TARTSTPURExt)
-            Return DirectCast(Me.MemberwiseClone(), Collection(Of BriteVex.EXT.TARTSTPURExt))
+            Dim newCollection As New EXT.TARTSTPURCollExt
+            For Each obj As BriteVex.EXT.TARTSTPURExt In Me
+                newCollection.Add(obj)
+            Next obj
+            Return newCollection
         End Function
 
         ''' <summary>
@@ -385,6 +388,7 @@ Namespace BASE
         ''' "|#|" would be split into two records.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TARTSTPURCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvCommaList() As String = Split(pString, "|#|")
             Dim lvObject As EXT.TARTSTPURExt
             For Each record As String In lvCommaList
@@ -400,10 +404,14 @@ Namespace BASE
         Inherits ObservableCollection(Of BriteVex.EXT.TARTSTPURExt)
 
         ''' <summary>
-        ''' Besides the item list, the copy keeps the same CollectionChanged handlers.
+        ''' The copy has its own item list and none of the CollectionChanged handlers.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObservableCollection(Of BriteVex.EXT.TARTSTPURExt)
-            Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of BriteVex.EXT.TARTSTPURExt))
+            Dim newCollection As New EXT.TARTSTPURCollObsExt
+            For Each obj As BriteVex.EXT.TARTSTPURExt In Me
+                newCollection.Add(obj)
+            Next obj
+            Return newCollection
         End Function
 
         Public Overridable Function DeepClone() As ObservableCollection(Of BriteVex.EXT.TARTSTPURExt)
@@ -431,6 +439,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As EXT.TARTSTPURCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvCommaList() As String = Split(pString, "|#|")
             Dim lvObject As EXT.TARTSTPURExt
             For Each record As String In lvCommaList
