@@ -76,8 +76,7 @@ Namespace BASE
         End Property
 
         ''' <summary>
-        ''' The date resets to DateTime.MinValue. The strings reset to empty rather than Nothing, so
-        ''' Serialize does not throw after a Clear.
+        ''' The date resets to DateTime.MinValue. The strings reset to empty rather than Nothing.
         ''' </summary>
         Overrides Sub Clear()
             fldStatus = 0
@@ -111,18 +110,18 @@ Namespace BASE
         ''' <summary>
         ''' Six fields in fixed order, joined by "|@|", and read back by position in Deserialize.
         ''' fldFlagSet1 travels here even though the structs do not carry it. A name containing
-        ''' "|@|" shifts the later fields. A name that is Nothing throws.
+        ''' "|@|" shifts the later fields. A name that is Nothing is written as empty text.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim lStr As String = String.Empty
 
             lStr &= fldStatus.ToString & "|@|"
             lStr &= fldSetId.ToString & "|@|"
-            lStr &= fldSetName.ToString & "|@|"
+            lStr &= fldSetName & "|@|"
             ' Written in the current culture's date format.
             lStr &= fldImportDateTime.ToString & "|@|"
             lStr &= fldFlagSet1.ToString & "|@|"
-            lStr &= fldDummy_48.ToString & "|@|"
+            lStr &= fldDummy_48 & "|@|"
             lStr = lStr.Remove(lStr.Length - 3)
             Return (lStr)
         End Function
@@ -200,10 +199,14 @@ Namespace BASE
         Inherits Collections.ObjectModel.Collection(Of EXT.TARTSETHDExt)
 
         ''' <summary>
-        ''' The clone shares the inner item list with this collection.
+        ''' The clone has its own inner item list holding the same items.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EXT.TARTSETHDExt)
-            Return CType(MemberwiseClone(), ObjectModel.Collection(Of EXT.TARTSETHDExt))
+            Dim lColl As New EXT.TARTSETHDCollExt
+            For Each lT As EXT.TARTSETHDExt In Me
+                lColl.Add(lT)
+            Next
+            Return lColl
         End Function
 
         Public Overridable Function DeepClone() As ObjectModel.Collection(Of EXT.TARTSETHDExt)
@@ -237,10 +240,11 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Appends to existing items. An empty string splits into one empty element that fails to
-        ''' parse. Returning Me requires this instance to be a TARTSETHDCollExt.
+        ''' Appends to existing items. An empty string adds no items. Returning Me requires this
+        ''' instance to be a TARTSETHDCollExt.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TARTSETHDCollExt
+            If String.IsNullOrEmpty(pString) Then Return (Me)
             Dim lStr() As String = Split(pString, "|#|")
             Dim lTDt As EXT.TARTSETHDExt
 
@@ -258,10 +262,14 @@ Namespace BASE
         Inherits Collections.ObjectModel.ObservableCollection(Of EXT.TARTSETHDExt)
 
         ''' <summary>
-        ''' The clone shares the inner item list with this collection.
+        ''' The clone has its own inner item list holding the same items.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TARTSETHDExt)
-            Return CType(MemberwiseClone(), ObjectModel.ObservableCollection(Of EXT.TARTSETHDExt))
+            Dim lColl As New EXT.TARTSETHDCollObsExt
+            For Each lT As EXT.TARTSETHDExt In Me
+                lColl.Add(lT)
+            Next
+            Return lColl
         End Function
 
         Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TARTSETHDExt)
@@ -293,10 +301,11 @@ Namespace BASE
 
 
         ''' <summary>
-        ''' Appends to existing items, raising CollectionChanged per header. An empty string does
-        ''' not yield an empty list.
+        ''' Appends to existing items, raising CollectionChanged per header. An empty string adds
+        ''' no items.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TARTSETHDCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return (Me)
             Dim lStr() As String = Split(pString, "|#|")
             Dim lTDt As EXT.TARTSETHDExt
 
