@@ -24,12 +24,12 @@ Public Class EnumHelper
     End Function
 
     ''' <summary>
-    ''' Same fallback rule, but the field is looked up on the runtime type of pEnumType.
+    ''' Same fallback rule; the field is looked up on the runtime type of pEnumConstant.
     ''' </summary>
     Public Shared Function GetEnumDescription(
         pEnumType As IEnumerable, ByVal pEnumConstant As [Enum]) As String
 
-        Dim fi As FieldInfo = pEnumType.GetType().[GetField](pEnumConstant.ToString())
+        Dim fi As FieldInfo = pEnumConstant.GetType().[GetField](pEnumConstant.ToString())
 
         Dim attr() As DescriptionAttribute =
          DirectCast(fi.GetCustomAttributes(GetType(DescriptionAttribute), False),
