@@ -64,6 +64,7 @@ Public Class TARTBomcoExt
         Set(ByVal value As Boolean)
             Me.pvCanEdit = Not value
             MyBase.NotifyPropertyChanged("CanNotEdit")
+            MyBase.NotifyPropertyChanged("CanEdit")
         End Set
     End Property
     Private pvPartDimension As String
