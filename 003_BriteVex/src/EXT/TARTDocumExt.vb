@@ -31,14 +31,15 @@ Namespace EXT
             Else
                 lvFileName = Me.fldFileName
 
-                ' i ends at the last underscore. With no underscore it stays 0, and no prefix is
-                ' kept.
+                ' i ends at the last underscore. With no underscore it stays at the end of the
+                ' name before the extension, and that whole name is kept.
+                i = lvFileName.Length - IO.Path.GetExtension(lvFileName).Length
                 For j As Integer = 0 To lvFileName.Length - 1
                     If lvFileName(j) = "_" Then
                         i = j
                     End If
                 Next j
-                lvFileName = lvFileName.Substring(0, i) & lvExt
+                lvFileName = lvFileName.Substring(0, i) & IO.Path.GetExtension(Me.fldFileName)
 
             End If
             Return lvFileName
@@ -108,6 +109,8 @@ Namespace EXT
     Public Overrides Sub Clear()
         MyBase.Clear()
         SourcePath = String.Empty
+        DocumType = String.Empty
+        DocumLanguage = String.Empty
         ' Clears only bit 2 of fldFlagSet1, after the base Clear.
         KeepLink = False
     End Sub
