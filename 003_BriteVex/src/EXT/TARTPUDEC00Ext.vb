@@ -134,6 +134,8 @@ Public Class TARTPUDECExt
         MyBase.Clear()
         Me.SupplierName = String.Empty
         Me.DeliveryDays = 0
+        Me.Revenue = 0D
+        Me.RevenuePercentage = 0D
         Me.IsMemberOfGroup = False
     End Sub
     ''' <summary>
