@@ -54,6 +54,7 @@ Namespace EXT
       ' TARTArtic is never Nothing after Clear.
       MyBase.Clear()
       TARTArtic = New TARTArticExt
+      ArticleName = String.Empty
       ReplacementArticleName = String.Empty
     End Sub
 
