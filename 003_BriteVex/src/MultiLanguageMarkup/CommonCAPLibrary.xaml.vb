@@ -19,17 +19,28 @@ Namespace Global.MultiLanguageMarkup
         Private _Targets As List(Of target)
         Private _DesignCulture As CultureInfo
         Private _TargetDepOb As DependencyObject
+        Private _Subscribed As Boolean
 
         ''' <summary>
-        ''' LanguageChanged is shared, so every instance stays reachable from it, together with the
-        ''' elements held in _Targets.
+        ''' LanguageChanged is shared, so an instance is subscribed to it only while one of the
+        ''' elements held in _Targets is loaded.
         ''' </summary>
         Public Sub New(resourceKey As String)
             _ResourceKey = resourceKey
             _Targets = New List(Of target)()
             _DesignCulture = Nothing
             _TargetDepOb = Nothing
-            AddHandler LanguageChanged, AddressOf ml_UpdateControls
+        End Sub
+
+        Private Sub UpdateSubscription()
+            Dim anyLoaded As Boolean = _Targets.Any(Function(x) x.loaded)
+            If anyLoaded AndAlso Not _Subscribed Then
+                AddHandler LanguageChanged, AddressOf ml_UpdateControls
+                _Subscribed = True
+            ElseIf Not anyLoaded AndAlso _Subscribed Then
+                RemoveHandler LanguageChanged, AddressOf ml_UpdateControls
+                _Subscribed = False
+            End If
         End Sub
 
         ''' <summary>
@@ -95,6 +106,7 @@ Namespace Global.MultiLanguageMarkup
                     Return (Me)
                 End If
             End If
+            UpdateSubscription()
             ' GetString returns Nothing for a missing key.
             Return ResMgr.GetString(_ResourceKey, _DesignCulture)
         End Function
@@ -123,6 +135,7 @@ Namespace Global.MultiLanguageMarkup
                 ' instance was applied to.
                 Dim query As List(Of target) = _Targets.Where(Function(x) x.elem Is fe).ToList()
                 query.ForEach(Sub(x) x.loaded = False)
+                UpdateSubscription()
             End If
         End Sub
 
@@ -142,6 +155,7 @@ Namespace Global.MultiLanguageMarkup
                         End If
                     End If
                 Next
+                UpdateSubscription()
             End If
         End Sub
 
