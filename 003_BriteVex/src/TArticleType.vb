@@ -286,12 +286,13 @@ Public Class TArticleType
     End Sub
 
     ''' <summary>
-    ''' Brand, Description1, Discount, ArticleExistsForAPF and HasAlters are not reset. After
+    ''' Brand, Discount, ArticleExistsForAPF and HasAlters are not reset. After
     ''' New, IsNotAlter is True, both Has price flags are False and both Not price flags are
     ''' True.
     ''' </summary>
     Public Overrides Sub Clear()
         Name = String.Empty
+        Description1 = String.Empty
         Description2 = String.Empty
         Description3 = String.Empty
         PurchasePrice = 0
