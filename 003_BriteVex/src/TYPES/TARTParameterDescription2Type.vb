@@ -289,7 +289,7 @@ Namespace TYPES
       newTPARParameterInfoType.flxVariableDescription = String.Empty
       newTPARParameterInfoType.flxDefaultValueObject = String.Empty
       newTPARParameterInfoType.flxGroupId = CType(ENUMS.PAR.ART.PARPARGR.PURCHASE, Long)
-      newTPARParameterInfoType.flxSequence = 0
+      newTPARParameterInfoType.flxSequence = 1
       newTPARParameterInfoType.flxState = 1
       newTPARParameterInfoType.flxFlagset1 = 0
       newTPARParameterInfoType.flxTPARParameterOptionCollObs = New ADMINISTRATION.TPARParameterOptionCollObsType()
