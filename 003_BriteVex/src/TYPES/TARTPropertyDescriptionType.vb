@@ -1424,7 +1424,7 @@ Namespace TYPES
                 .GroupId = 31000
                 .Id = 31032
                 .Name = ENUMS.PRP.ART.PRPPR.DIBO_I.S32Step09Product.ToString
-                .DataType = TPRPPropertyDataTypeEnum.Image
+                .DataType = TPRPPropertyDataTypeEnum.wideString
                 .Description = ""
                 .DefaultInd = "F"c
                 .DefaultValue = {}
