@@ -83,7 +83,7 @@ Namespace TYPES
             oSecurityInfo.KeyDescription = "The currently logged on user can edit groups"
             oSecurityInfo.KeyTitle = "Edit groups"
             oSecurityInfo.KeyUid = "{1354180C-3C65-4F2E-BF9D-2F67ECA53FFF}"
-            oSecurityInfo.RightId = MNMGroups.RightId.CanOpen
+            oSecurityInfo.RightId = MNMGroups.RightId.CanEdit
             MyBase.AddSecurityInfo(oSecurityInfo.KeyUid, oSecurityInfo)
 
             oSecurityInfo = New MNMSecurityInfoType()
