@@ -5,10 +5,14 @@ Public Class TArticlePickByLightInformationCollTypes
     Inherits Collection(Of TArticlePickByLightInformationTypes)
 
     ''' <summary>
-    ''' Fields are copied by reference, so the clone shares the original's item list.
+    ''' A new list holding the same rows, so adding or removing on either does not show in the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of TArticlePickByLightInformationTypes)
-        Return DirectCast(MemberwiseClone(), Collection(Of TArticlePickByLightInformationTypes))
+        Dim pvColl As New TArticlePickByLightInformationCollTypes
+        For Each row As TArticlePickByLightInformationTypes In Me
+            pvColl.Add(row)
+        Next
+        Return pvColl
     End Function
     ''' <summary>
     ''' Each row is copied with the row's own DeepClone, which copies only PickNr and Quantity.
@@ -37,10 +41,11 @@ Public Class TArticlePickByLightInformationCollTypes
         Return pvResult
     End Function
     ''' <summary>
-    ''' Appends to the existing items and returns this same collection. An empty input still reaches
-    ''' row.Deserialize once.
+    ''' Appends to the existing items and returns this same collection. An empty input adds
+    ''' no rows.
     ''' </summary>
     Public Function Deserialize(pString As String) As TArticlePickByLightInformationCollTypes
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim temp As String() = Split(pString, "|#|")
 
         For Each item As String In temp
