@@ -134,9 +134,9 @@ Public Class TImportInfoType
     Public ReadOnly Property FileDescription As String
         Get
             If SelectedFile <> String.Empty Then
-                ' Text after the second underscore, without the extension, goes through CLng and
-                ' must be numeric: "ABC_123_456.csv" gives "456".
-                Return CLng(Path.GetFileNameWithoutExtension(SelectedFileName).Substring(FileIndexes(1) + 1, Path.GetFileNameWithoutExtension(SelectedFileName).Length - 1 - FileIndexes(1)))
+                ' Text after the second underscore, without the extension, is returned as it
+                ' stands: "ABC_123_456.csv" gives "456".
+                Return Path.GetFileNameWithoutExtension(SelectedFileName).Substring(FileIndexes(1) + 1, Path.GetFileNameWithoutExtension(SelectedFileName).Length - 1 - FileIndexes(1))
             End If
             ' Returned as the String "0", since the property is String.
             Return 0
