@@ -132,7 +132,7 @@ Namespace TYPES
             End Get
             Set(value As String)
                 pvRelUid = value
-                Me.NotifyPropertyChanged("GUID")
+                Me.NotifyPropertyChanged("RelUid")
             End Set
         End Property
 
