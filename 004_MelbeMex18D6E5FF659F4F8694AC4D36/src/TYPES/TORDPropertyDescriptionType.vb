@@ -254,7 +254,7 @@ Namespace TYPES
                 DirectCast(pPrpInfo, WellaVan.GLBTypeBase).IsChecked = False
                 pPrpInfo.IsMandatory = LyGLB.PRPDTM.NON_MANDATORY
                 pPrpInfo.IsObsolete = False
-                pPrpInfo.Sequence = 8
+                pPrpInfo.Sequence = 9
                 pPrpInfo.Value = ""
                 .AddPPropertyInfo(pPrpInfo.KeyUid, pPrpInfo)
 
@@ -276,7 +276,7 @@ Namespace TYPES
                 DirectCast(pPrpInfo, WellaVan.GLBTypeBase).IsChecked = False
                 pPrpInfo.IsMandatory = LyGLB.PRPDTM.NON_MANDATORY
                 pPrpInfo.IsObsolete = False
-                pPrpInfo.Sequence = 8
+                pPrpInfo.Sequence = 10
                 pPrpInfo.Value = ""
                 .AddPPropertyInfo(pPrpInfo.KeyUid, pPrpInfo)
 
@@ -298,7 +298,7 @@ Namespace TYPES
                 DirectCast(pPrpInfo, WellaVan.GLBTypeBase).IsChecked = False
                 pPrpInfo.IsMandatory = LyGLB.PRPDTM.NON_MANDATORY
                 pPrpInfo.IsObsolete = False
-                pPrpInfo.Sequence = 8
+                pPrpInfo.Sequence = 11
                 pPrpInfo.Value = ""
                 .AddPPropertyInfo(pPrpInfo.KeyUid, pPrpInfo)
 
