@@ -38,6 +38,7 @@ Namespace DEVICES
                 ErrorStep = "1.2"
 
                 PrintString = PrintCommandFile.ReadToEnd()
+                PrintCommandFile.Close()
 
                 If PrintString <> String.Empty Then
 
@@ -63,6 +64,7 @@ Namespace DEVICES
 
             Dim PrintCommandFile As New System.IO.StreamReader(pLabelsPath + "/SOD_PalletLabel.txt")
             Dim PrintString = PrintCommandFile.ReadToEnd()
+            PrintCommandFile.Close()
             Dim PrintCommand As String = String.Empty
 
             PrintCommand = String.Format(PrintString, pPrintValues)
@@ -78,6 +80,7 @@ Namespace DEVICES
 
             Dim PrintCommandFile As New System.IO.StreamReader(pLabelsPath + "/SOD_PalletLabelLocation.txt")
             Dim PrintString = PrintCommandFile.ReadToEnd()
+            PrintCommandFile.Close()
             Dim PrintCommand As String = String.Empty
 
             PrintCommand = String.Format(PrintString, pPrintValues)
@@ -89,6 +92,7 @@ Namespace DEVICES
 
             Dim PrintCommandFile As New System.IO.StreamReader(pLabelsPath + "/SodLocations.txt")
             Dim PrintString = PrintCommandFile.ReadToEnd()
+            PrintCommandFile.Close()
             Dim PrintCommand As String = String.Empty
 
             PrintCommand = String.Format(PrintString, pPrintValues)
