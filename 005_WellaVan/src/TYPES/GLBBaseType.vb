@@ -458,6 +458,7 @@ Namespace TYPES
 
 			Dim myNewColl As New GLBThriftEndpointCollType
 			Dim myThriftEndpointType As GLBThriftEndpointType
+			myNewColl.ConnectionMode = Me.ConnectionMode
 
 
 			' Each element is copied through its own DeepClone, so an entry that is Nothing raises
