@@ -93,16 +93,16 @@ Public Class TRELCATEG00Base
 
     ''' <summary>
     ''' The five fields are written in declaration order, which Deserialize relies on. A description
-    ''' containing "|@|" shifts the later fields on read. A string holding Nothing throws at its
-    ''' ToString.
+    ''' containing "|@|" shifts the later fields on read. A string holding Nothing is written as
+    ''' empty.
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim lvType As String = String.Empty
         lvType += Me.fldId.ToString + "|@|"
-        lvType += Me.fldDescription.ToString + "|@|"
+        lvType += Me.fldDescription + "|@|"
         lvType += Me.fldReserved.ToString + "|@|"
         lvType += Me.fldSelectable.ToString + "|@|"
-        lvType += Me.fldDummy20.ToString + "|@|"
+        lvType += Me.fldDummy20 + "|@|"
 
         ' This cuts the trailing separator. With an empty fldDummy20, "3|@|Retail|@|0|@|1|@||@|"
         ' becomes "3|@|Retail|@|0|@|1|@|", and that last separator marks the empty field.
@@ -173,10 +173,15 @@ Public Class TRELCATEG00CollBase
     Inherits Collection(Of TRELCateg00Ext)
 
     ''' <summary>
-    ''' The clone wraps the same inner list, so changes to either one show in both.
+    ''' The clone is a new list holding the same items, so adding to or removing from either one
+    ''' does not change the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of TRELCateg00Ext)
-        Return CType(Me.MemberwiseClone, Collection(Of TRELCateg00Ext))
+        Dim lvCollExt As New TRELCateg00CollExt
+        For Each lvExt As TRELCateg00Ext In Me
+            lvCollExt.Add(lvExt)
+        Next
+        Return lvCollExt
     End Function
 
     Public Overridable Function DeepClone() As Collection(Of TRELCateg00Ext)
@@ -218,10 +223,10 @@ Public Class TRELCATEG00CollBase
     End Function
 
     ''' <summary>
-    ''' Items are appended to existing ones. An empty string splits into one empty element, whose
-    ''' parse throws.
+    ''' Items are appended to existing ones. An empty string adds no items.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As TRELCateg00CollExt
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvArray() As String = Split(pString, "|#|")
         Dim lvItem As TRELCateg00Ext
         For Each lvElem As String In lvArray
