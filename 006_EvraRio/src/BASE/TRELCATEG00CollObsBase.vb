@@ -9,11 +9,15 @@ Namespace BASE
     Inherits ObservableCollection(Of EXT.TRELCateg00Ext)
 
     ''' <summary>
-    ''' The copy shares the underlying item list with this collection, so adding to either changes
-    ''' both.
+    ''' The copy is a new list holding the same items, so adding to either does not change the
+    ''' other.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TRELCateg00Ext)
-        Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of EXT.TRELCateg00Ext))
+        Dim cColl As New EXT.TRELCateg00CollObsExt
+        For Each cItem As EXT.TRELCateg00Ext In Me
+            cColl.Add(cItem)
+        Next
+        Return cColl
     End Function
 
     Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TRELCateg00Ext)
@@ -43,8 +47,9 @@ Namespace BASE
     Public Function Deserialize(pString As String) As EXT.TRELCateg00CollObsExt
         Dim cRecords() As String
         Dim cEntity As EXT.TRELCateg00Ext
-        ' An empty input still yields one empty record. Parsed items are appended to the existing
+        ' An empty input adds no records. Parsed items are appended to the existing
         ' contents, and each one raises CollectionChanged.
+        If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TRELCateg00CollObsExt)
         cRecords = Split(pString, "|#|")
         For Each cItem As String In cRecords
             cEntity = New EXT.TRELCateg00Ext
