@@ -9,11 +9,15 @@ Namespace BASE
     Inherits ObservableCollection(Of EXT.TRELCcode00Ext)
 
     ''' <summary>
-    ''' The copy shares the underlying item list with this collection, so adding to either changes
-    ''' both.
+    ''' The copy is a new list holding the same items, so adding to either does not change the
+    ''' other.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TRELCcode00Ext)
-        Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of EXT.TRELCcode00Ext))
+        Dim cColl As New EXT.TRELCcode00CollObsExt
+        For Each cItem As EXT.TRELCcode00Ext In Me
+            cColl.Add(cItem)
+        Next
+        Return cColl
     End Function
 
     Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TRELCcode00Ext)
@@ -35,7 +39,7 @@ Namespace BASE
             cRet &= cRecord & "|#|"
         Next
         ' Drops only the trailing "|#|"; an empty collection returns an empty string.
-        If cRet.Length > 3 Then cRet = cRet.Remove(cRet.Length - 3)
+        If cRet.Length >= 3 Then cRet = cRet.Remove(cRet.Length - 3)
         Return cRet
     End Function
 
@@ -43,8 +47,9 @@ Namespace BASE
     Public Function Deserialize(pString As String) As EXT.TRELCcode00CollObsExt
         Dim cRecords() As String
         Dim cEntity As EXT.TRELCcode00Ext
-        ' An empty input still yields one empty record. Parsed items are appended to the existing
-        ' contents, and each one raises CollectionChanged.
+        ' An empty input adds no records. Parsed items are appended to the existing contents, and
+        ' each one raises CollectionChanged.
+        If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TRELCcode00CollObsExt)
         cRecords = Split(pString, "|#|")
         For Each cItem As String In cRecords
             cEntity = New EXT.TRELCcode00Ext
