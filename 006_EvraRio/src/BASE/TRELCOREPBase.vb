@@ -182,17 +182,17 @@ Inherits WellaVan.GLBTypeBase
 
     Public Overridable Function Serialize() As String
         Dim ser As String = String.Empty
-        ser += Me.fldPointerTable.ToString & "|@|"
-        ser += Me.fldPointerCd.ToString & "|@|"
+        ser += Me.fldPointerTable & "|@|"
+        ser += Me.fldPointerCd & "|@|"
         ser += Me.fldPointerId.ToString & "|@|"
-        ser += Me.fldRepresentative.ToString & "|@|"
+        ser += Me.fldRepresentative & "|@|"
         ' Dates are written with Date.ToString in the current culture, and Deserialize reads them
         ' back with CDate in the current culture. A round trip therefore needs the same culture on
         ' both sides.
         ser += Me.fldStartDate.ToString & "|@|"
         ser += Me.fldEndDate.ToString & "|@|"
         ser += Me.fldLastUpdatedDt.ToString & "|@|"
-        ser += Me.fldDummy100.ToString & "|@|"
+        ser += Me.fldDummy100 & "|@|"
         ' Drops the trailing "|@|" left by the last field. Eight fields always give eight
         ' separators, so the string is never shorter than 3. For example,
         ' "T|@|C|@|7|@|R|@|d1|@|d2|@|d3|@|X|@|" ends as "...|@|X".
@@ -288,11 +288,15 @@ Public Class TRELCOREPCollBase
 Inherits ObjectModel.Collection(Of EvraRio.EXT.TRELCOREPExt)
 
     ''' <summary>
-    ''' MemberwiseClone copies the reference to the collection's internal item list, so adding or
-    ''' removing items through either object affects both.
+    ''' The clone is a new collection holding the same items, so adding or removing items through
+    ''' either object does not affect the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EvraRio.EXT.TRELCOREPExt)
-        Return CType(Me.MemberwiseClone(), ObjectModel.Collection(Of EvraRio.EXT.TRELCOREPExt))
+        Dim clone As New EvraRio.EXT.TRELCOREPCollExt
+        For Each item As EvraRio.EXT.TRELCOREPExt In Me
+            clone.Add(item)
+        Next
+        Return clone
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.Collection(Of EvraRio.EXT.TRELCOREPExt)
@@ -324,6 +328,7 @@ Inherits ObjectModel.Collection(Of EvraRio.EXT.TRELCOREPExt)
     Public Function Deserialize(pString As String) As EvraRio.EXT.TRELCOREPCollExt
         ' Items are appended to whatever the collection already holds, not replacing it. Each part
         ' must be a full record in the Serialize format.
+        If pString = "" Then Return CType(CObj(Me), EvraRio.EXT.TRELCOREPCollExt)
         Dim res() As String = Split(pString, "|#|")
         Dim TRELCOREPList As EvraRio.EXT.TRELCOREPExt
         For Each rdr In res
@@ -346,7 +351,11 @@ Public Class TRELCOREPCollObsBase
 Inherits ObjectModel.ObservableCollection(Of EvraRio.EXT.TRELCOREPExt)
 
     Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EvraRio.EXT.TRELCOREPExt)
-        Return CType(Me.MemberwiseClone(), ObjectModel.ObservableCollection(Of EvraRio.EXT.TRELCOREPExt))
+        Dim clone As New EvraRio.EXT.TRELCOREPCollObsExt
+        For Each item As EvraRio.EXT.TRELCOREPExt In Me
+            clone.Add(item)
+        Next
+        Return clone
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EvraRio.EXT.TRELCOREPExt)
@@ -374,6 +383,7 @@ Inherits ObjectModel.ObservableCollection(Of EvraRio.EXT.TRELCOREPExt)
     End Function
 
     Public Function Deserialize(pString As String) As EvraRio.EXT.TRELCOREPCollObsExt
+        If pString = "" Then Return CType(CObj(Me), EvraRio.EXT.TRELCOREPCollObsExt)
         Dim res() As String = Split(pString, "|#|")
         Dim TRELCOREPList As EvraRio.EXT.TRELCOREPExt
         For Each rdr In res
