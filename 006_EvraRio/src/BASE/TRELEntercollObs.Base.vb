@@ -12,9 +12,13 @@ Namespace BASE
 
    ' Shallow copy.
    Public Overridable Function ShallowClone() As ObservableCollection(Of TRELEnterExt)
-      ' The clone shares this instance's underlying item list, so adding or removing through
-      ' either one changes both.
-      Return DirectCast (Me.MemberwiseClone (), ObservableCollection (Of TRELEnterExt))
+      ' The clone is a new list holding the same items, so adding or removing through either one
+      ' does not change the other.
+      Dim pTargetTRELEnterCollObsExt As New TRELEnterCollObsExt() ' Create Object.
+      For Each pSourceTRELEnterExt As TRELEnterExt In Me
+         pTargetTRELEnterCollObsExt.Add (pSourceTRELEnterExt)
+      Next pSourceTRELEnterExt
+      Return pTargetTRELEnterCollObsExt
    End Function 'ShallowClone
 
    ' Deep copy.
@@ -43,10 +47,11 @@ Namespace BASE
    End Function
 
    ''' <summary>
-   ''' Appends to any existing items without clearing them. An empty string still splits into one
-   ''' element, which is passed to TRELEnterExt.Deserialize.
+   ''' Appends to any existing items without clearing them. An empty string adds no items, matching
+   ''' what Serialize gives for an empty collection.
    ''' </summary>
    Public Function Deserialize (pString As String) As TRELEnterCollObsExt
+      If String.IsNullOrEmpty (pString) Then Return Me
       Dim ArrayString() As String = Split (pString, "|#|")
       Dim pTRELEnterExt As TRELEnterExt
 
