@@ -23,11 +23,11 @@ Namespace ENUMS
         End Function
 
         ''' <summary>
-        ''' The field is looked up on the runtime type of pEnumType, so that type must declare a
+        ''' The field is looked up on the runtime type of pEnumConstant, so that type must declare a
         ''' field named like the constant.
         ''' </summary>
         Public Shared Function GetEnumDescription(pEnumType As System.Collections.IEnumerable, ByVal pEnumConstant As System.Enum) As String
-            Dim lFieldInfo As System.Reflection.FieldInfo = pEnumType.[GetType]().GetField(pEnumConstant.ToString())
+            Dim lFieldInfo As System.Reflection.FieldInfo = pEnumConstant.[GetType]().GetField(pEnumConstant.ToString())
             Dim lAttributes As DescriptionAttribute() = DirectCast(lFieldInfo.GetCustomAttributes(GetType(DescriptionAttribute), False), DescriptionAttribute())
 
             Return If(lAttributes.Length > 0, lAttributes(0).Description, pEnumConstant.ToString())
