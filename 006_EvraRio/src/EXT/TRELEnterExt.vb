@@ -16,8 +16,7 @@ Public Class TRELEnterExt : Inherits BASE.TRELENTERBase
             ' The first two characters go to the country and the rest to the account. A shorter
             ' value, or Nothing, goes wholly to the country and leaves the account unchanged.
             If Len(value) >= 2 Then
-                ' Backing fields are written directly, because the part setters write fldIban back
-                ' and would call this setter again.
+                ' Backing fields are written directly, so the part setters are not run from here.
                 pvIbanCountry = value.Substring(0, 2)
                 MyBase.NotifyPropertyChanged("IbanCountry")
                 pvIbanAccount = value.Substring(2)
@@ -39,9 +38,8 @@ Public Class TRELEnterExt : Inherits BASE.TRELENTERBase
         Set(value As String)
             pvIbanCountry = value
             MyBase.NotifyPropertyChanged("IbanCountry")
-            ' The joined value is split again by the fldIban setter, so a country not two
-            ' characters long moves characters: "B" plus "E12" becomes "BE" and "12".
-            Me.fldIban = IbanCountry + IbanAccount
+            ' The joined value is read from both parts, so only the change is announced here.
+            MyBase.NotifyPropertyChanged("fldIban")
         End Set
     End Property
 
@@ -53,7 +51,7 @@ Public Class TRELEnterExt : Inherits BASE.TRELENTERBase
         Set(value As String)
             pvIbanAccount = value
             MyBase.NotifyPropertyChanged("IbanAccount")
-            Me.fldIban = IbanCountry + IbanAccount
+            MyBase.NotifyPropertyChanged("fldIban")
         End Set
     End Property
 
