@@ -25,8 +25,7 @@ Public Class TRELPrivaExt : Inherits BASE.TRELPRIVABase
             ' The first two characters go to the country and the rest to the account. A shorter
             ' value, or Nothing, goes wholly to the country and leaves the account unchanged.
             If Len(value) >= 2 Then
-                ' Backing fields are set directly, because the part setters call back into this
-                ' setter.
+                ' Backing fields are set directly, so each part is notified once.
                 pvIbanCountry = value.Substring(0, 2)
                 MyBase.NotifyPropertyChanged("IbanCountry")
                 pvIbanAccount = value.Substring(2)
@@ -48,9 +47,8 @@ Public Class TRELPrivaExt : Inherits BASE.TRELPRIVABase
         Set(value As String)
             pvIbanCountry = value
             MyBase.NotifyPropertyChanged("IbanCountry")
-            ' The joined value is split again at two characters, so a one-character country takes
-            ' the first character of the account.
-            Me.fldIban = IbanCountry + IbanAccount
+            ' The joined value is read from both parts, so only its change is announced here.
+            MyBase.NotifyPropertyChanged("fldIban")
         End Set
     End Property
 
@@ -62,7 +60,7 @@ Public Class TRELPrivaExt : Inherits BASE.TRELPRIVABase
         Set(value As String)
             pvIbanAccount = value
             MyBase.NotifyPropertyChanged("IbanAccount")
-            Me.fldIban = IbanCountry + IbanAccount
+            MyBase.NotifyPropertyChanged("fldIban")
         End Set
     End Property
 
