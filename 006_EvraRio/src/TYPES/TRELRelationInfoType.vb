@@ -225,6 +225,8 @@ Namespace TYPES
                 ' VatCodeSanitized is computed from VatCode, so its bindings are told to refresh
                 ' as well.
                 NotifyPropertyChanged(NameOf(VatCodeSanitized))
+                NotifyPropertyChanged(NameOf(VatContryCodeSanitized))
+                NotifyPropertyChanged(NameOf(VatValueSanitized))
             End Set
         End Property
 
