@@ -42,11 +42,11 @@ Public Class AutoCompleteEntry
     End Property
 
     ''' <summary>
-    ''' Returns the name of the file or folder this entry belongs to.
+    ''' Returns the path of the folder containing this file or folder.
     ''' </summary>
     Public ReadOnly Property ParentFolder() As String
         Get
-            Return information.Name
+            Return information.DirectoryName
         End Get
     End Property
 
