@@ -14,8 +14,7 @@ Namespace BASE
       Inherits WellaVan.GLBTypeBase
 
       ''' <summary>
-      ''' Fields start as Nothing, and Serialize calls ToString on each one, so set every field or
-      ''' call Clear before serializing.
+      ''' Fields start as Nothing, which Serialize writes as empty text.
       ''' </summary>
       Private pvParentPointerTable As String
       Private pvParentPointerCd As String
@@ -74,8 +73,8 @@ Namespace BASE
 
 
       ''' <summary>
-      ''' Sets empty strings rather than Nothing, so a cleared row can be serialized; each
-      ''' assignment raises its own change notification.
+      ''' Sets empty strings rather than Nothing; each assignment raises its own change
+      ''' notification.
       ''' </summary>
       Public Overrides Sub Clear()
          Me.fldParentPointerTable = String.Empty
@@ -117,11 +116,11 @@ Namespace BASE
       Public Overridable Function Serialize() As String
          Dim lvSerialisation As String = String.Empty
 
-         lvSerialisation += Me.fldParentPointerTable.ToString + "|@|"
-         lvSerialisation += Me.fldParentPointerCd.ToString + "|@|"
-         lvSerialisation += Me.fldPointerTable.ToString + "|@|"
-         lvSerialisation += Me.fldPointerCd.ToString + "|@|"
-         lvSerialisation += Me.fldDummy20.ToString + "|@|"
+         lvSerialisation += Me.fldParentPointerTable + "|@|"
+         lvSerialisation += Me.fldParentPointerCd + "|@|"
+         lvSerialisation += Me.fldPointerTable + "|@|"
+         lvSerialisation += Me.fldPointerCd + "|@|"
+         lvSerialisation += Me.fldDummy20 + "|@|"
 
          ' Drops the trailing "|@|" after the last field. For example, "A","B","C","D","E" gives
          ' "A|@|B|@|C|@|D|@|E", and five empty fields give "|@||@||@||@|".
@@ -195,9 +194,11 @@ Namespace BASE
 #Region "Clone"
       'Shallow Cloning Method - Reference Types will be the same
       Public Overridable Function ShallowClone() As Collection(Of TBASTreeh01Ext)
-         ' Collection(Of T) wraps an inner list and MemberwiseClone copies that reference, so
-         ' adding or removing items on the clone also changes the original.
-         Return CType(Me.MemberwiseClone(), Collection(Of TBASTreeh01Ext))
+         Dim lvCloned As New TBASTreeh01CollExt
+         For Each itm As TBASTreeh01Ext In Me
+            lvCloned.Add(itm)
+         Next
+         Return lvCloned
       End Function
 
       'Deep Cloning Method
@@ -240,6 +241,7 @@ Namespace BASE
       ''' so each part must hold a full five-field record.
       ''' </summary>
       Public Function Deserialize(ByVal pString As String) As TBASTreeh01CollExt
+         If String.IsNullOrEmpty(pString) Then Return CType(Me, TBASTreeh01CollExt)
          Dim larMasterDetails() As String = Split(pString, "|#|")
          Dim lvTBASTREEH01 As TBASTreeh01Ext
          For Each lvstrLINEmath As String In larMasterDetails
@@ -271,8 +273,11 @@ Namespace BASE
 #Region "Clone"
       'Shallow Cloning Method - Reference Types will be the same
       Public Overridable Function ShallowClone() As ObservableCollection(Of TBASTreeh01Ext)
-         ' The clone wraps the same inner item list as the original.
-         Return CType(Me.MemberwiseClone(), ObservableCollection(Of TBASTreeh01Ext))
+         Dim lvCloned As New TBASTreeh01CollObsExt
+         For Each itm As TBASTreeh01Ext In Me
+            lvCloned.Add(itm)
+         Next
+         Return lvCloned
       End Function
 
       'Deep Cloning Method
@@ -305,6 +310,7 @@ Namespace BASE
       ''' Each Add raises a collection change event, once per row. Existing items are kept.
       ''' </summary>
       Public Function Deserialize(ByVal pString As String) As TBASTreeh01CollObsExt
+         If String.IsNullOrEmpty(pString) Then Return CType(Me, TBASTreeh01CollObsExt)
          Dim larMasterDetails() As String = Split(pString, "|#|")
          Dim lvTBASTREEH01 As TBASTreeh01Ext
          For Each lvstrLINEmath As String In larMasterDetails
@@ -414,8 +420,11 @@ Namespace BASE
 
       'Shallow Cloning Method - Reference Types will be the same
       Public Overridable Function ShallowClone() As Collection(Of TBASTreehExt)
-         ' The clone wraps the same inner item list as the original.
-         Return CType(Me.MemberwiseClone(), Collection(Of TBASTreehExt))
+         Dim lvCloned As New TBASTreehCollExt
+         For Each itm As TBASTreehExt In Me
+            lvCloned.Add(itm)
+         Next
+         Return lvCloned
       End Function
 
    End Class
@@ -425,7 +434,11 @@ Namespace BASE
 
       'Shallow Cloning Method - Reference Types will be the same
       Public Overridable Function ShallowClone() As ObservableCollection(Of TBASTreehExt)
-         Return CType(Me.MemberwiseClone(), ObservableCollection(Of TBASTreehExt))
+         Dim lvCloned As New TBASTreehCollObsExt
+         For Each itm As TBASTreehExt In Me
+            lvCloned.Add(itm)
+         Next
+         Return lvCloned
       End Function
 
    End Class
@@ -437,8 +450,8 @@ Namespace BASE
 
 
    ''' <summary>
-   ''' Tree node row. The Long fields start at 0 and the string fields start as Nothing; Serialize
-   ''' calls ToString on each, so set them or call Clear first.
+   ''' Tree node row. The Long fields start at 0 and the string fields start as Nothing, which
+   ''' Serialize writes as empty text.
    ''' </summary>
    <Serializable()> _
    Public Class TBASTREET00Base
@@ -578,8 +591,7 @@ Namespace BASE
 
 
       ''' <summary>
-      ''' Numbers reset to 0 and strings to empty strings, so a cleared row serializes without a
-      ''' Nothing field.
+      ''' Numbers reset to 0 and strings to empty strings.
       ''' </summary>
       Public Overrides Sub Clear()
          Me.fldId = 0
@@ -636,17 +648,17 @@ Namespace BASE
 
          lvSerialisation += Me.fldId.ToString + "|@|"
          lvSerialisation += Me.fldParentId.ToString + "|@|"
-         lvSerialisation += Me.fldPointerTable.ToString + "|@|"
-         lvSerialisation += Me.fldPointerCd.ToString + "|@|"
+         lvSerialisation += Me.fldPointerTable + "|@|"
+         lvSerialisation += Me.fldPointerCd + "|@|"
          lvSerialisation += Me.fldPointerId.ToString + "|@|"
          lvSerialisation += Me.fldSortNr.ToString + "|@|"
-         lvSerialisation += Me.fldDisplay1.ToString + "|@|"
-         lvSerialisation += Me.fldDisplay2.ToString + "|@|"
-         lvSerialisation += Me.fldDisplay3.ToString + "|@|"
-         lvSerialisation += Me.fldDisplay4.ToString + "|@|"
-         lvSerialisation += Me.fldDisplay5.ToString + "|@|"
-         lvSerialisation += Me.fldSystemIndicator.ToString + "|@|"
-         lvSerialisation += Me.fldDummy20.ToString + "|@|"
+         lvSerialisation += Me.fldDisplay1 + "|@|"
+         lvSerialisation += Me.fldDisplay2 + "|@|"
+         lvSerialisation += Me.fldDisplay3 + "|@|"
+         lvSerialisation += Me.fldDisplay4 + "|@|"
+         lvSerialisation += Me.fldDisplay5 + "|@|"
+         lvSerialisation += Me.fldSystemIndicator + "|@|"
+         lvSerialisation += Me.fldDummy20 + "|@|"
 
          ' For example, Id 7, ParentId 3, PointerId 0, SortNr 10 and all strings empty give
          ' "7|@|3|@||@||@|0|@|10|@||@||@||@||@||@||@|".
@@ -736,8 +748,11 @@ Namespace BASE
 
       'Shallow Cloning Method - Reference Types will be the same
       Public Overridable Function ShallowClone() As Collection(Of TBASTreet00Ext)
-         ' The clone wraps the same inner item list as the original.
-         Return CType(Me.MemberwiseClone(), Collection(Of TBASTreet00Ext))
+         Dim lvCloned As New TBASTreet00CollExt
+         For Each itm As TBASTreet00Ext In Me
+            lvCloned.Add(itm)
+         Next
+         Return lvCloned
       End Function
       'Deep Cloning Method
       Public Overridable Function DeepClone() As Collection(Of TBASTreet00Ext)
@@ -774,6 +789,7 @@ Namespace BASE
       ''' Appends to the existing items without clearing them; every part becomes a new row.
       ''' </summary>
       Public Function Deserialize(ByVal pString As String) As TBASTreet00CollExt
+         If String.IsNullOrEmpty(pString) Then Return CType(Me, TBASTreet00CollExt)
          Dim larMasterDetails() As String = Split(pString, "|#|")
          Dim lvTBASTREET00 As TBASTreet00Ext
          For Each lvstrLINEmath As String In larMasterDetails
@@ -799,7 +815,11 @@ Namespace BASE
 
       'Shallow Cloning Method - Reference Types will be the same
       Public Overridable Function ShallowClone() As ObservableCollection(Of TBASTreet00Ext)
-         Return CType(Me.MemberwiseClone(), ObservableCollection(Of TBASTreet00Ext))
+         Dim lvCloned As New TBASTreet00CollObsExt
+         For Each itm As TBASTreet00Ext In Me
+            lvCloned.Add(itm)
+         Next
+         Return lvCloned
       End Function
 
 
@@ -829,6 +849,7 @@ Namespace BASE
       End Function
 
       Public Function Deserialize(ByVal pString As String) As TBASTreet00CollObsExt
+         If String.IsNullOrEmpty(pString) Then Return CType(Me, TBASTreet00CollObsExt)
          Dim larMasterDetails() As String = Split(pString, "|#|")
          Dim lvTBASTREET00 As TBASTreet00Ext
          For Each lvstrLINEmath As String In larMasterDetails
