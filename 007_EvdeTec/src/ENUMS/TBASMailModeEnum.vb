@@ -14,6 +14,6 @@ Public Enum TBASMailModeEnum As Short
     Html = 2
 
     <Description("Mail is send as rich text")>
-    RichText = 2
+    RichText = 3
 End Enum
 End Namespace
