@@ -263,7 +263,7 @@ Namespace TYPES
       End With
     End Sub
     Public Function FillStructThrift() As Object
-      Dim l_TFileCopyStruct = New Object
+      Dim l_TFileCopyStruct As Object = New Global.TFileCopyStruct
       With l_TFileCopyStruct
         .FilePath = FilePath
         .PartData = PartData
