@@ -56,9 +56,13 @@ Namespace TYPES
       ' existing content. The message names the folder, not the file.
       If IO.File.Exists(IO.Path.Combine(l_DestinationParsed, l_FileNameParsed)) = True Then
         If DeleteBeforeOverwrite = False Then
-          l_GLBReturnCode.ReturnCode = -100
-          l_GLBReturnCode.ReturnInfo = String.Format("Destination file already exists ({0})", l_DestinationParsed)
-          OnNotify(l_GLBReturnCode.ReturnInfo)
+          If IgnoreErrors = False Then
+            l_GLBReturnCode.ReturnCode = -100
+            l_GLBReturnCode.ReturnInfo = String.Format("Destination file already exists ({0})", l_DestinationParsed)
+            OnNotify(l_GLBReturnCode.ReturnInfo)
+          Else
+            l_FileExists = True
+          End If
         End If
       End If
       ' CreateDirectory builds every missing level; without it WriteAllText throws
@@ -67,12 +71,15 @@ Namespace TYPES
         IO.Directory.CreateDirectory(l_DestinationParsed)
       End If
       If l_FileExists = False Then
-        ' The file is written only while ReturnCode is still 0, which is how the existing-file
-        ' check above stops the write.
+        ' The file is written only while ReturnCode is still 0 and l_FileExists is False, which is
+        ' how the existing-file check above stops the write.
         If l_GLBReturnCode.ReturnCode = 0 Then
-          IO.File.WriteAllText(IO.Path.Combine(l_DestinationParsed, l_FileNameParsed), l_DataParsed)
-          ' This check only chooses the message and leaves the return code unchanged. An exception
-          ' from WriteAllText leaves Execute before OnCommandExecuteFinished.
+          Try
+            IO.File.WriteAllText(IO.Path.Combine(l_DestinationParsed, l_FileNameParsed), l_DataParsed)
+          Catch ex As Exception When IgnoreErrors
+          End Try
+          ' This check only chooses the message and leaves the return code unchanged. Without
+          ' IgnoreErrors, an exception from WriteAllText leaves Execute before OnCommandExecuteFinished.
           If IO.File.Exists(IO.Path.Combine(l_DestinationParsed, l_FileNameParsed)) = True Then
             OnNotify(String.Format("File <{0}> created at <{1}>", l_FileNameParsed, IO.Path.GetFullPath(l_DestinationParsed)))
           Else
@@ -178,8 +185,12 @@ Namespace TYPES
       If l_PathExists = False Then
         If l_GLBReturnCode.ReturnCode = 0 Then
           ' With Recursive False, Directory.Delete throws IOException on a non-empty folder, and
-          ' that exception is not turned into a return code.
-          IO.Directory.Delete(l_PathParsed, Recursive)
+          ' that exception is not turned into a return code. With IgnoreErrors set it is caught, and
+          ' the folder is reported as not deleted.
+          Try
+            IO.Directory.Delete(l_PathParsed, Recursive)
+          Catch ex As Exception When IgnoreErrors
+          End Try
           If IO.Directory.Exists(l_PathParsed) = False Then
             OnNotify($"Folder <{l_PathParsed}> deleted")
           Else
