@@ -120,9 +120,9 @@ Namespace TYPES
 
                         sNewFile = System.IO.Path.Combine(sDestination, System.IO.Path.GetFileName(MyCopy))
 
-                        ' The delete runs before the Exclude test, so an existing destination file
-                        ' with an excluded name is still removed.
-                        If DeleteBeforeCopy Then
+                        ' The delete runs only for files that pass the Exclude test, so an existing
+                        ' destination file with an excluded name is kept.
+                        If DeleteBeforeCopy AndAlso Not Exclude.Contains(System.IO.Path.GetFileName(MyCopy)) Then
                             If File.Exists(sNewFile) Then
                                 File.Delete(sNewFile)
                             End If
@@ -132,8 +132,13 @@ Namespace TYPES
                         ' "a.txt;b.txt" both files are skipped, and so is a file named just "b".
                         If Not Exclude.Contains(System.IO.Path.GetFileName(MyCopy)) Then
                             ' With CanOverWrite False, an existing target makes File.Copy throw;
-                            ' nothing in this method catches it, whatever IgnoreErrors is set to.
-                            File.Copy(MyCopy, sNewFile, CanOverWrite)
+                            ' the error is caught and reported only when IgnoreErrors is set.
+                            Try
+                                File.Copy(MyCopy, sNewFile, CanOverWrite)
+                            Catch ex As Exception When IgnoreErrors
+                                OnNotify($"File <{System.IO.Path.GetFileName(MyCopy)}> NOT copied to <{sDestination}> ({ex.Message})")
+                                Continue For
+                            End Try
 
                             If File.Exists(sNewFile) Then
                                 OnNotify($"File <{System.IO.Path.GetFileName(MyCopy)}> copied to <{sDestination}>")
