@@ -8,9 +8,9 @@ Namespace TYPES
         Public Function Parse(ByRef pParts As String()) As GLBReturnCode
             Dim RC As GLBReturnCode = New GLBReturnCode
 
-            ' pParts needs at least two elements, and a part without "=" splits into one.
+            ' A part without "=" splits into one element and gets an empty value.
             Me.Name = pParts(0)
-            Me.Value = pParts(1)
+            Me.Value = If(pParts.Length > 1, pParts(1), String.Empty)
 
             Return RC
         End Function
