@@ -32,7 +32,12 @@ Namespace TYPES
         Public Function Clear() As WellaVan.GLBReturnCode
             Dim Response As New WellaVan.GLBReturnCode
 
-            If IsRunning Then Return Response
+            If IsRunning Then
+                Response.ReturnCode = -101
+                Response.ReturnInfo = "Script running"
+
+                Return Response
+            End If
 
             Variables.Clear()
             Commands.Clear()
@@ -83,9 +88,13 @@ Namespace TYPES
 
             ' FileMode.Open throws if the file does not exist, and nothing here catches it.
             Stream = New IO.FileStream(FullPath, IO.FileMode.Open)
-            Stream.Position = 0
+            Try
+                Stream.Position = 0
 
-            Response = Load(Stream)
+                Response = Load(Stream)
+            Finally
+                Stream.Close()
+            End Try
 
             Return Response
         End Function
@@ -229,13 +238,15 @@ Namespace TYPES
                     AddHandler Command.CommandParseFinished, AddressOf OnCommandParseFinished
                     AddHandler Command.Notify, AddressOf OnNotify
 
-                    ReturnCode = Command.Execute
-
-                    RemoveHandler Command.CommandExecuteStart, AddressOf OnCommandExecuteStart
-                    RemoveHandler Command.CommandExecuteFinished, AddressOf OnCommandExecuteFinished
-                    RemoveHandler Command.CommandParseStart, AddressOf OnCommandParseStart
-                    RemoveHandler Command.CommandParseFinished, AddressOf OnCommandParseFinished
-                    RemoveHandler Command.Notify, AddressOf OnNotify
+                    Try
+                        ReturnCode = Command.Execute
+                    Finally
+                        RemoveHandler Command.CommandExecuteStart, AddressOf OnCommandExecuteStart
+                        RemoveHandler Command.CommandExecuteFinished, AddressOf OnCommandExecuteFinished
+                        RemoveHandler Command.CommandParseStart, AddressOf OnCommandParseStart
+                        RemoveHandler Command.CommandParseFinished, AddressOf OnCommandParseFinished
+                        RemoveHandler Command.Notify, AddressOf OnNotify
+                    End Try
                 Next
 
                 RaiseEvent ScriptExecuteFinished(ReturnCode)
@@ -333,6 +344,7 @@ Namespace TYPES
                 ' Only the text between the first and second "=" is kept, so "VALUE=a=b" sets
                 ' Value to "a".
                 VariablePart = Split(Part, "=")
+                If UBound(VariablePart) < 1 Then Continue For
 
                 Select Case VariablePart(0)
                     Case "NAME"
