@@ -66,6 +66,7 @@ Public Class TPARPARGRCollBase
         Dim aRes As TPARPARGRCollExt
         Dim aResItem As TPARPARGRExt
         Dim aCol As String()
+        If String.IsNullOrEmpty(pString) Then Return Me
         aCol = Split(pString, "|#|")
 
         For Each aStr As String In aCol
@@ -134,6 +135,7 @@ Public Class TPARPARGRCollObsBase
         Dim aRes As TPARPARGRCollObsExt
         Dim aResItem As TPARPARGRExt
         Dim aCol As String()
+        If String.IsNullOrEmpty(pString) Then Return Me
         aCol = Split(pString, "|#|")
 
         For Each aStr As String In aCol
