@@ -102,8 +102,7 @@ Public Class TPARPARVABase
 
     ''' <summary>
     ''' fldValue gets an empty array rather than Nothing, because Serialize passes it to
-    ''' Encoding.GetString, which throws on Nothing. The strings are set to String.Empty for the
-    ''' ToString calls in the same way.
+    ''' Encoding.GetString, which throws on Nothing. The strings are set to String.Empty.
     ''' </summary>
     Public Overrides Sub Clear()
 
@@ -128,7 +127,7 @@ Public Class TPARPARVABase
         aRes.fldDomainUid = fldDomainUid
         aRes.fldParameterId = fldParameterId
         aRes.fldVariableValue = fldVariableValue
-        aRes.fldValue = fldValue
+        aRes.fldValue = If(fldValue Is Nothing, Nothing, CType(fldValue.Clone(), Byte()))
         aRes.fldDummy200 = fldDummy200
 
         Return aRes
@@ -145,12 +144,12 @@ Public Class TPARPARVABase
 
         aRes = aRes & Me.fldDomainUid.ToString & "|@|"
         aRes = aRes & Me.fldParameterId.ToString & "|@|"
-        aRes = aRes & Me.fldVariableValue.ToString & "|@|"
+        aRes = aRes & Me.fldVariableValue & "|@|"
         ' Encoding.Unicode turns each pair of bytes into one UTF-16 character, so 4 bytes become 2
         ' characters. The round trip reproduces the bytes only when the array has an even length
         ' and forms valid UTF-16.
         aRes = aRes & Text.Encoding.Unicode.GetString(Me.fldValue) & "|@|"
-        aRes = aRes & Me.fldDummy200.ToString & "|@|"
+        aRes = aRes & Me.fldDummy200 & "|@|"
         aRes = aRes.Remove(aRes.Length - 3)
 
         Return aRes
