@@ -16,7 +16,7 @@ Public Class TPARPARPAExt
         End Get
         Set(value As TPARPARVACollObsExt)
             pvflxTPARPARVACollObs = value
-            NotifyPropertyChanged("flxTPARPARVACollObs")
+            NotifyPropertyChanged("flxTPARPARVACollobs")
         End Set
     End Property
     Private pvflxTPARPARVACollObs As TPARPARVACollObsExt
