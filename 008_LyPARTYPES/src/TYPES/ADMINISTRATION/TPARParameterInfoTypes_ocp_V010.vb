@@ -316,9 +316,8 @@ Public Class TPARParameterInfoType
     End Sub
 
     ''' <summary>
-    ''' Byte arrays and strings are shared with the original. Changing an element of flxValue in the
-    ''' clone also changes the source, while assigning a new array does not. The option collection
-    ''' must not be Nothing.
+    ''' Byte arrays are copied, so changing an element of flxValue in the clone leaves the source
+    ''' as it is. The option collection must not be Nothing.
     ''' </summary>
     Public Function DeepClone() As TPARParameterInfoType
         Dim clone As TPARParameterInfoType = New TPARParameterInfoType
@@ -331,8 +330,8 @@ Public Class TPARParameterInfoType
         clone.flxDisplayDataType = Me.flxDisplayDataType
         clone.flxHasVariable = Me.flxHasVariable
         clone.flxVariableDescription = Me.flxVariableDescription
-        clone.flxDefaultValue = Me.flxDefaultValue
-        clone.flxValue = Me.flxValue
+        clone.flxDefaultValue = If(Me.flxDefaultValue Is Nothing, Nothing, CType(Me.flxDefaultValue.Clone(), Byte()))
+        clone.flxValue = If(Me.flxValue Is Nothing, Nothing, CType(Me.flxValue.Clone(), Byte()))
         clone.flxGroupId = Me.flxGroupId
         clone.flxSequence = Me.flxSequence
         clone.flxState = Me.flxState
@@ -355,8 +354,7 @@ Public Class TPARParameterOptionCollObsType
     Inherits ObjectModel.ObservableCollection(Of TPARParameterOptionType)
 
     ''' <summary>
-    ''' Copies each option in the original order. The options themselves still share their byte
-    ''' arrays.
+    ''' Copies each option in the original order.
     ''' </summary>
     Public Function DeepClone() As TPARParameterOptionCollObsType
         Dim clone As TPARParameterOptionCollObsType = New TPARParameterOptionCollObsType
@@ -420,7 +418,7 @@ Public Class TPARParameterOptionType
         Set(value As MibeVan.COMMON.GLBConvert.ConversionType)
             pvflxDataType = value
             NotifyPropertyChanged("flxDataType")
-            NotifyPropertyChanged("flxValue")
+            NotifyPropertyChanged("flxValueObject")
         End Set
     End Property
 
@@ -493,14 +491,14 @@ Public Class TPARParameterOptionType
     End Sub
 
     ''' <summary>
-    ''' Shares the flxValue array with the source option.
+    ''' Copies the flxValue array of the source option.
     ''' </summary>
     Public Function DeepClone() As TPARParameterOptionType
         Dim clone As TPARParameterOptionType = New TPARParameterOptionType
 
         clone.flxDescription = Me.flxDescription
         clone.flxTitle = Me.flxTitle
-        clone.flxValue = Me.flxValue
+        clone.flxValue = If(Me.flxValue Is Nothing, Nothing, CType(Me.flxValue.Clone(), Byte()))
         clone.flxDataType = Me.flxDataType
         clone.flxDisplayDataType = Me.flxDisplayDataType
         Return clone
