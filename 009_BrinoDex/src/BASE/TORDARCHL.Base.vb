@@ -113,10 +113,9 @@ Public Class TORDARCHLBase
         tmpString = tmpString & Me.fldMinOrderId.ToString & "|@|"
         tmpString = tmpString & Me.fldMaxOrderId.ToString & "|@|"
         tmpString = tmpString & Me.fldYear.ToString & "|@|"
-        tmpString = tmpString & Me.fldDummy10.ToString & "|@|"
+        tmpString = tmpString & Me.fldDummy10 & "|@|"
         ' The trailing "|@|" is cut here, so six values give five separators, e.g. 1, 2, 100, 199,
-        ' 0 and "x" become "1|@|2|@|100|@|199|@|0|@|x". fldDummy10 must not be Nothing when this
-        ' runs, because its ToString is called; Clear leaves it as String.Empty.
+        ' 0 and "x" become "1|@|2|@|100|@|199|@|0|@|x".
         tmpString = tmpString.Remove(tmpString.Length - 3)
 
         Return tmpString
@@ -179,9 +178,10 @@ End Class
 Public Class TORDARCHLCollBase
     Inherits ObjectModel.Collection(Of EXT.TORDARCHLExt)
     Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EXT.TORDARCHLExt)
-        ' MemberwiseClone copies the reference to the inner item list, so the clone and the
-        ' original share storage, and an add or remove on one shows in both.
-        Dim tmpData As ObjectModel.Collection(Of EXT.TORDARCHLExt) = Me.MemberwiseClone()
+        Dim tmpData As New EXT.TORDARCHLCollExt()
+        For Each tmpSourceItem As EXT.TORDARCHLExt In Me
+            tmpData.Add(tmpSourceItem)
+        Next
 
         Return tmpData
     End Function
@@ -214,6 +214,7 @@ Public Class TORDARCHLCollBase
     ''' Items are appended to whatever the collection already holds; nothing is cleared first.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As EXT.TORDARCHLCollExt
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim tmpItemArray() As String = Split(pString, "|#|", , CompareMethod.Binary)
         Dim tmpItem As EXT.TORDARCHLExt
         For Each tmpString As String In tmpItemArray
@@ -229,9 +230,10 @@ End Class
 Public Class TORDARCHLCollObsBase
     Inherits ObjectModel.ObservableCollection(Of EXT.TORDARCHLExt)
     Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TORDARCHLExt)
-        ' Besides sharing the item storage, the clone keeps the original's CollectionChanged
-        ' subscribers.
-        Dim tmpData As ObjectModel.ObservableCollection(Of EXT.TORDARCHLExt) = Me.MemberwiseClone()
+        Dim tmpData As New EXT.TORDARCHLCollObsExt()
+        For Each tmpSourceItem As EXT.TORDARCHLExt In Me
+            tmpData.Add(tmpSourceItem)
+        Next
 
         Return tmpData
     End Function
@@ -260,6 +262,7 @@ Public Class TORDARCHLCollObsBase
     ''' Items are appended to existing ones, and each Add raises CollectionChanged.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As EXT.TORDARCHLCollObsExt
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim tmpItemArray() As String = Split(pString, "|#|", , CompareMethod.Binary)
         Dim tmpItem As EXT.TORDARCHLExt
         For Each tmpString As String In tmpItemArray
