@@ -148,9 +148,9 @@ Namespace BASE
             OutputString &= fldOldQuantityOrdered.ToString() & "|@|"
             OutputString &= fldNewQuantityOrdered.ToString() & "|@|"
             OutputString &= fldDateTimeReg.ToString() & "|@|"
-            OutputString &= fldReason.ToString() & "|@|"
+            OutputString &= fldReason & "|@|"
             OutputString &= fldUserId.ToString() & "|@|"
-            OutputString &= fldDummy92.ToString() & "|@|"
+            OutputString &= fldDummy92 & "|@|"
             '-------------------------
             OutputString = OutputString.Remove(OutputString.Length - 3)
             Return OutputString
@@ -230,7 +230,11 @@ Namespace BASE
         ' TYPE : TORDCHANG
         '-------------------------------------------------------------------------------------
         Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EXT.TORDCHANGExt)
-            Return DirectCast(MemberwiseClone(), ObjectModel.Collection(Of EXT.TORDCHANGExt))
+            Dim tCollExt As New EXT.TORDCHANGCollExt
+            For Each tExtType As EXT.TORDCHANGExt In Me
+                tCollExt.Add(tExtType)
+            Next
+            Return tCollExt
         End Function
         '=========================
         Public Overridable Function DeepClone() As ObjectModel.Collection(Of EXT.TORDCHANGExt)
@@ -262,6 +266,7 @@ Namespace BASE
         End Function
         '=========================
         Public Function Deserialize(pString As String) As EXT.TORDCHANGCollExt
+            If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TORDCHANGCollExt)
             Dim MyStringArray As String() = Split(pString, "|#|")
             Dim tTORDCHANGExt As EXT.TORDCHANGExt
             '-------------------------
@@ -283,7 +288,11 @@ Namespace BASE
         ' TYPE : TORDCHANG
         '-------------------------------------------------------------------------------------
         Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TORDCHANGExt)
-            Return DirectCast(MemberwiseClone(), ObjectModel.ObservableCollection(Of EXT.TORDCHANGExt))
+            Dim tCollExt As New EXT.TORDCHANGCollObsExt
+            For Each tExtType As EXT.TORDCHANGExt In Me
+                tCollExt.Add(tExtType)
+            Next
+            Return tCollExt
         End Function
         '=========================
         Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TORDCHANGExt)
@@ -315,6 +324,7 @@ Namespace BASE
         End Function
         '=========================
         Public Function Deserialize(pString As String) As EXT.TORDCHANGCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TORDCHANGCollObsExt)
             Dim MyStringArray As String() = Split(pString, "|#|")
             Dim tTORDCHANGExt As EXT.TORDCHANGExt
             '-------------------------
