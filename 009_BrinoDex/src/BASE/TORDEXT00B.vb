@@ -6,13 +6,12 @@ Namespace BASE
     <Serializable> Public Class TORDSUPGRCollObsBase
         Inherits System.Collections.ObjectModel.ObservableCollection(Of EXT.TORDSUPGRExt)
 
-        ''' <summary>
-        ''' MemberwiseClone copies the reference to the inner item list, so the clone and the
-        ''' original share their items. Adding or removing through either one shows in both. The
-        ''' CollectionChanged and PropertyChanged subscribers are copied too.
-        ''' </summary>
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of EXT.TORDSUPGRExt)
-            Return CType(Me.MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of EXT.TORDSUPGRExt))
+            Dim value As New EXT.TORDSUPGRCollObsExt
+            For Each entry As EXT.TORDSUPGRExt In Me
+                value.Add(entry)
+            Next
+            Return value
         End Function
 
         ''' <summary>
@@ -57,9 +56,8 @@ Namespace BASE
         ''' TORDSUPGRCollObsExt.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TORDSUPGRCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return CType(Me, EXT.TORDSUPGRCollObsExt)
             Dim lParts() As String
-            ' Split on an empty string still returns one empty part, so empty input reaches the
-            ' entry parser as one record.
             lParts = Split(pString, "|#|")
             Dim lEntry As EXT.TORDSUPGRExt
             For Each str As String In lParts
@@ -247,11 +245,10 @@ Namespace BASE
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim value As String = String.Empty
-            ' ToString on a String field that is still Nothing throws. A new instance holds
-            ' Nothing until Clear or the setter assigns a value.
-            value &= Me.fldBrand.ToString & "|@|"
-            value &= Me.fldPointerTable.ToString & "|@|"
-            value &= Me.fldPointerCd.ToString & "|@|"
+            ' A String field that is still Nothing is written as empty text.
+            value &= Me.fldBrand & "|@|"
+            value &= Me.fldPointerTable & "|@|"
+            value &= Me.fldPointerCd & "|@|"
             value &= Me.fldPointerId.ToString & "|@|"
             ' Date and Decimal text uses the current culture. Reading it back needs the same
             ' culture; for example, 1.5 may be written as "1,5".
@@ -260,7 +257,7 @@ Namespace BASE
             value &= Me.fldPurchasedTotal.ToString & "|@|"
             value &= Me.fldDecisionFactor.ToString & "|@|"
             value &= Me.fldCost.ToString & "|@|"
-            value &= Me.fldDummy100.ToString & "|@|"
+            value &= Me.fldDummy100 & "|@|"
             ' Removes the final "|@|" so the text ends with fldDummy100.
             value = value.Remove(value.Length - 3)
             Return value
@@ -362,12 +359,12 @@ Namespace BASE
     <Serializable> Public Class TORDTGEVOCollBase
         Inherits System.Collections.ObjectModel.Collection(Of EXT.TORDTGEVOExt)
 
-        ''' <summary>
-        ''' The clone shares the inner item list with the original, so changes to membership show in
-        ''' both.
-        ''' </summary>
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of EXT.TORDTGEVOExt)
-            Return CType(Me.MemberwiseClone(), System.Collections.ObjectModel.Collection(Of EXT.TORDTGEVOExt))
+            Dim value As New EXT.TORDTGEVOCollExt
+            For Each entry As EXT.TORDTGEVOExt In Me
+                value.Add(entry)
+            Next
+            Return value
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of EXT.TORDTGEVOExt)
@@ -402,11 +399,11 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Adds to the existing items without clearing them. An empty string gives one empty part,
-        ''' which TORDTGEVOExt.Deserialize receives as a record. The cast requires this instance to
-        ''' be a TORDTGEVOCollExt.
+        ''' Adds to the existing items without clearing them. An empty string adds nothing. The cast
+        ''' requires this instance to be a TORDTGEVOCollExt.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TORDTGEVOCollExt
+            If String.IsNullOrEmpty(pString) Then Return CType(Me, EXT.TORDTGEVOCollExt)
             Dim lParts() As String
             lParts = Split(pString, "|#|")
             Dim lEntry As EXT.TORDTGEVOExt
@@ -420,14 +417,17 @@ Namespace BASE
 
     End Class
     ''' <summary>
-    ''' Observable list of TORDTGEVOExt records. Its clone and text rules match TORDTGEVOCollBase,
-    ''' and ShallowClone also shares the change subscribers.
+    ''' Observable list of TORDTGEVOExt records. Its clone and text rules match TORDTGEVOCollBase.
     ''' </summary>
     <Serializable> Public Class TORDTGEVOCollObsBase
         Inherits System.Collections.ObjectModel.ObservableCollection(Of EXT.TORDTGEVOExt)
 
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of EXT.TORDTGEVOExt)
-            Return CType(Me.MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of EXT.TORDTGEVOExt))
+            Dim value As New EXT.TORDTGEVOCollObsExt
+            For Each entry As EXT.TORDTGEVOExt In Me
+                value.Add(entry)
+            Next
+            Return value
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of EXT.TORDTGEVOExt)
@@ -458,6 +458,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As EXT.TORDTGEVOCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return CType(Me, EXT.TORDTGEVOCollObsExt)
             Dim lParts() As String
             lParts = Split(pString, "|#|")
             Dim lEntry As EXT.TORDTGEVOExt
@@ -570,10 +571,10 @@ Namespace BASE
         Public Overridable Function Serialize() As String
             Dim value As String = String.Empty
             value &= Me.fldId.ToString & "|@|"
-            value &= Me.fldPointerTable.ToString & "|@|"
-            value &= Me.fldPointerCd.ToString & "|@|"
+            value &= Me.fldPointerTable & "|@|"
+            value &= Me.fldPointerCd & "|@|"
             value &= Me.fldPointerId.ToString & "|@|"
-            value &= Me.fldDummy50.ToString & "|@|"
+            value &= Me.fldDummy50 & "|@|"
             value = value.Remove(value.Length - 3)
             Return value
         End Function
@@ -634,13 +635,17 @@ Namespace BASE
 
     ''' <summary>
     ''' Plain list of TORDTGSGRExt records. DeepClone gives each entry its own copy, while
-    ''' ShallowClone shares the inner item list.
+    ''' ShallowClone shares the entries in a new list.
     ''' </summary>
     <Serializable> Public Class TORDTGSGRCollBase
         Inherits System.Collections.ObjectModel.Collection(Of EXT.TORDTGSGRExt)
 
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of EXT.TORDTGSGRExt)
-            Return CType(Me.MemberwiseClone(), System.Collections.ObjectModel.Collection(Of EXT.TORDTGSGRExt))
+            Dim value As New EXT.TORDTGSGRCollExt
+            For Each entry As EXT.TORDTGSGRExt In Me
+                value.Add(entry)
+            Next
+            Return value
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of EXT.TORDTGSGRExt)
@@ -675,6 +680,7 @@ Namespace BASE
         ''' instance.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TORDTGSGRCollExt
+            If String.IsNullOrEmpty(pString) Then Return CType(Me, EXT.TORDTGSGRCollExt)
             Dim lParts() As String
             lParts = Split(pString, "|#|")
             Dim lEntry As EXT.TORDTGSGRExt
