@@ -188,11 +188,11 @@ Public Class TORDLINHDBase
         pString = pString & fldCategoryId.ToString & "|@|"
         pString = pString & fldOrderId.ToString & "|@|"
         pString = pString & fldOrderLine.ToString & "|@|"
-        pString = pString & fldBrand.ToString & "|@|"
-        pString = pString & fldName.ToString & "|@|"
+        pString = pString & fldBrand & "|@|"
+        pString = pString & fldName & "|@|"
         pString = pString & fldTBL_ORDSTATE.ToString & "|@|"
         pString = pString & fldQuantity.ToString & "|@|"
-        pString = pString & fldDummy20.ToString & "|@|"
+        pString = pString & fldDummy20 & "|@|"
 
         pString = pString.Remove(pString.Length - 3)
         Return pString
@@ -278,7 +278,11 @@ Public Class TORDLINHDCollBase
     'Default .NET Collection
     'Added, Inserted, Removed, Cleared ... NOT Observable
     Public Overridable Function ShallowClone() As Collection(Of TORDLINHDExt)
-        Return DirectCast(MyBase.MemberwiseClone(), Collection(Of TORDLINHDExt))
+        Dim vCollNew As New TORDLINHDCollExt
+        For Each vObjOld As TORDLINHDExt In Me
+            vCollNew.Add(vObjOld)
+        Next
+        Return vCollNew
     End Function
 
     Public Overridable Function DeepClone() As Collection(Of TORDLINHDExt)
@@ -307,6 +311,7 @@ Public Class TORDLINHDCollBase
 
     Public Function Deserialize(pString As String) As TORDLINHDCollExt
         Dim Temp() As String
+        If pString = String.Empty Then Return Me
         Temp = Strings.Split(pString, "|#|")
         For Each pSubString As String In Temp
             Dim vObj As New TORDLINHDExt
@@ -332,7 +337,11 @@ Public Class TORDLINHDCollObsBase
     'INotifyPropertyChanged
 
     Public Overridable Function ShallowClone() As ObservableCollection(Of TORDLINHDExt)
-        Return DirectCast(MyBase.MemberwiseClone(), ObservableCollection(Of TORDLINHDExt))
+        Dim vCollNew As New TORDLINHDCollObsExt
+        For Each vObjOld As TORDLINHDExt In Me
+            vCollNew.Add(vObjOld)
+        Next
+        Return vCollNew
     End Function
 
     Public Overridable Function DeepClone() As ObservableCollection(Of TORDLINHDExt)
@@ -361,6 +370,7 @@ Public Class TORDLINHDCollObsBase
 
     Public Function Deserialize(pString As String) As TORDLINHDCollObsExt
         Dim Temp() As String
+        If pString = String.Empty Then Return Me
         Temp = Strings.Split(pString, "|#|")
         For Each pSubString As String In Temp
             Dim vObj As New TORDLINHDExt
