@@ -124,13 +124,13 @@ Public Class TORDPREASBase
     Public Overridable Function Serialize() As String
         Dim pString As String = String.Empty
 
-        pString &= fldBrand.ToString &  "|@|"
-        pString &= fldSupplPointerTable.ToString &  "|@|"
-        pString &= fldSupplPointerCd.ToString &  "|@|"
+        pString &= fldBrand &  "|@|"
+        pString &= fldSupplPointerTable &  "|@|"
+        pString &= fldSupplPointerCd &  "|@|"
         pString &= fldSupplPointerId.ToString &  "|@|"
         pString &= fldETADateTimeStart.ToString &  "|@|"
         pString &= fldETADateTimeEnd.ToString &  "|@|"
-        pString &= fldDUMMY_20.ToString &  "|@|"
+        pString &= fldDUMMY_20 &  "|@|"
 
         ' Truncate by last '|@|' delimiter
         pString = pString.Remove(pString.Length-3)
