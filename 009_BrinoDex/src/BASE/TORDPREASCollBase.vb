@@ -5,7 +5,11 @@ Public Class TORDPREASCollBase
 
 #Region "Methods"
     Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EXT.TORDPREASExt)
-        Return CType(MemberwiseClone(), ObjectModel.Collection(Of EXT.TORDPREASExt))
+        Dim coll = New EXT.TORDPREASCollExt()
+        For Each rule In Me
+            coll.Add(rule)
+        Next
+        Return coll
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.Collection(Of EXT.TORDPREASExt)
@@ -39,6 +43,9 @@ Public Class TORDPREASCollBase
     End Function
 
     Public Function Deserialize(pString As String) As EXT.TORDPREASCollExt
+        If String.IsNullOrEmpty(pString) Then
+            Return Me
+        End If
         Dim Stringer() As String = Split(pString, "|#|")
         Dim pWord As String
         Dim word As EXT.TORDPREASExt
