@@ -7,7 +7,11 @@ Public Class TORDPREASCollObsBase
 
 #Region "Methods"
     Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TORDPREASExt)
-        Return CType(MemberwiseClone(), ObservableCollection(Of EXT.TORDPREASExt))
+        Dim coll = New EXT.TORDPREASCollObsExt()
+        For Each rule In Me
+            coll.Add(rule)
+        Next
+        Return coll
     End Function
 
     Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TORDPREASExt)
@@ -41,6 +45,9 @@ Public Class TORDPREASCollObsBase
     End Function
 
     Public Function Deserialize(pString As String) As EXT.TORDPREASCollObsExt
+        If String.IsNullOrEmpty(pString) Then
+            Return Me
+        End If
         Dim Stringer() As String = Split(pString, "|#|")
         Dim pWord As String
         Dim word As EXT.TORDPREASExt
