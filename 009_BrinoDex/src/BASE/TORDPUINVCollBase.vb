@@ -8,7 +8,11 @@ Public Class TORDPUINVCollBase
 
 #Region "Methods"
     Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EXT.TORDPUINVExt)
-        Return CType(MemberwiseClone(), ObjectModel.Collection(Of EXT.TORDPUINVExt))
+        Dim coll = New EXT.TORDPUINVCollExt()
+        For Each rule In Me
+            coll.Add(rule)
+        Next
+        Return coll
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.Collection(Of EXT.TORDPUINVExt)
@@ -42,6 +46,9 @@ Public Class TORDPUINVCollBase
     End Function
 
     Public Overridable Function Deserialize(pString As String) As EXT.TORDPUINVCollExt
+        If String.IsNullOrEmpty(pString) Then
+            Return Me
+        End If
         Dim Stringer() As String = Split(pString, "|#|")
         Dim pWord As String
         Dim word As EXT.TORDPUINVExt
