@@ -9,7 +9,11 @@ Public Class TORDPUINVCollObsBase
 
 #Region "Methods"
     Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TORDPUINVExt)
-        Return CType(MemberwiseClone(), ObservableCollection(Of EXT.TORDPUINVExt))
+        Dim coll = New EXT.TORDPUINVCollObsExt()
+        For Each rule In Me
+            coll.Add(rule)
+        Next
+        Return coll
     End Function
 
     Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TORDPUINVExt)
@@ -43,6 +47,9 @@ Public Class TORDPUINVCollObsBase
     End Function
 
     Public Overridable Function Deserialize(pString As String) As EXT.TORDPUINVCollObsExt
+        If String.IsNullOrEmpty(pString) Then
+            Return Me
+        End If
         Dim Stringer() As String = Split(pString, "|#|")
         Dim pWord As String
         Dim word As EXT.TORDPUINVExt
