@@ -10,7 +10,11 @@ Public Class TORDPURHDCollBase
 
  End Sub
  Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of TORDPURHDExt)
-  Return CType(Me.MemberwiseClone(), System.Collections.ObjectModel.Collection(Of TORDPURHDExt))
+  Dim TORDPURHDCollTmp As New TORDPURHDCollExt
+  For Each TORDPURHD In Me
+   TORDPURHDCollTmp.Add(TORDPURHD)
+  Next
+  Return TORDPURHDCollTmp
  End Function
  Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of TORDPURHDExt)
   Dim TORDPURHDCollTmp As TORDPURHDCollExt
@@ -38,6 +42,7 @@ Public Class TORDPURHDCollBase
   Return StringPadre
  End Function
  Public Overridable Function Deserialize(pString As String) As TORDPURHDCollExt
+  If String.IsNullOrEmpty(pString) Then Return Me
   Dim StringPadre() As String = Split(pString, "|#|")
   Dim TORDPURHD As TORDPURHDExt
   For Each StringData In StringPadre
