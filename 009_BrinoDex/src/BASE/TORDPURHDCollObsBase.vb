@@ -10,7 +10,11 @@ Public Class TORDPURHDCollObsBase
 
  End Sub
  Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of TORDPURHDExt)
-  Return CType(Me.MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of TORDPURHDExt))
+  Dim TORDPURHDCollTmp As New TORDPURHDCollObsExt
+  For Each TORDPURHD In Me
+   TORDPURHDCollTmp.Add(TORDPURHD)
+  Next
+  Return TORDPURHDCollTmp
  End Function
  Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of TORDPURHDExt)
   Dim TORDPURHDCollTmp As TORDPURHDCollObsExt
@@ -38,6 +42,7 @@ Public Class TORDPURHDCollObsBase
   Return StringPadre
  End Function
  Public Overridable Function Deserialize(pString As String) As TORDPURHDCollObsExt
+  If String.IsNullOrEmpty(pString) Then Return Me
   Dim StringPadre() As String = Split(pString, "|#|")
   Dim TORDPURHD As TORDPURHDExt
   For Each StringData In StringPadre
