@@ -8,7 +8,11 @@ Public Class TORDPURLGCollBase
 
  End Sub
  Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of TORDPURLGExt)
-  Return CType(Me.MemberwiseClone(), System.Collections.ObjectModel.Collection(Of TORDPURLGExt))
+  Dim TORDPURLGCollTmp As New TORDPURLGCollExt
+  For Each TORDPURLG In Me
+   TORDPURLGCollTmp.Add(TORDPURLG)
+  Next
+  Return TORDPURLGCollTmp
  End Function
  Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of TORDPURLGExt)
   Dim TORDPURLGCollTmp As TORDPURLGCollExt
@@ -37,6 +41,7 @@ Public Class TORDPURLGCollBase
   Return StringPadre
  End Function
  Public Function Deserialize(pString As String) As TORDPURLGCollExt
+  If String.IsNullOrEmpty(pString) Then Return Me
   Dim StringPadre() As String = Split(pString, "|#|")
   Dim TORDPURLG As TORDPURLGExt
   For Each StringData In StringPadre
