@@ -8,7 +8,11 @@ Public Class TORDPURLGCollObsBase
 
  End Sub
  Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of TORDPURLGExt)
-  Return CType(Me.MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of TORDPURLGExt))
+  Dim TORDPURLGCollTmp As New TORDPURLGCollObsExt
+  For Each TORDPURLG In Me
+   TORDPURLGCollTmp.Add(TORDPURLG)
+  Next
+  Return TORDPURLGCollTmp
  End Function
  Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of TORDPURLGExt)
   Dim TORDPURLGCollTmp As TORDPURLGCollObsExt
@@ -37,6 +41,7 @@ Public Class TORDPURLGCollObsBase
   Return StringPadre
  End Function
  Public Function Deserialize(pString As String) As TORDPURLGCollObsExt
+  If String.IsNullOrEmpty(pString) Then Return Me
   Dim StringPadre() As String = Split(pString, "|#|")
   Dim TORDPURLG As TORDPURLGExt
   For Each StringData In StringPadre
