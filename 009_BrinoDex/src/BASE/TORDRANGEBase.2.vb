@@ -20,7 +20,11 @@ Namespace BASE
 		''' </summary>
 		Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of BrinoDex.EXT.TORDRANGEExt)
 
-			Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.Collection(Of BrinoDex.EXT.TORDRANGEExt))
+			Dim lCollection As New BrinoDex.EXT.TORDRANGECollExt()
+			For Each lLocalItem As BrinoDex.EXT.TORDRANGEExt In Me
+				lCollection.Add(lLocalItem)
+			Next
+			Return lCollection
 
 		End Function
 		
@@ -72,8 +76,9 @@ Namespace BASE
 
 			Dim lArray As String()
 			' Deserialize adds to the items already held and never clears them first, so call it
-			' on an empty collection to avoid duplicates. Split returns one empty piece for an
-			' empty string, so one item is always built even from empty text.
+			' on an empty collection to avoid duplicates. An empty string holds no items and adds
+			' nothing.
+			If String.IsNullOrEmpty(pString) Then Return Me
 			lArray = Split(pString, "|#|")
 			Dim lItem As BrinoDex.EXT.TORDRANGEExt
 			For Each lItemString As String In lArray
@@ -104,7 +109,11 @@ Namespace BASE
 		''' </summary>
 		Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of BrinoDex.EXT.TORDRANGEExt)
 
-			Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of BrinoDex.EXT.TORDRANGEExt))
+			Dim lCollection As New BrinoDex.EXT.TORDRANGECollObsExt()
+			For Each lLocalItem As BrinoDex.EXT.TORDRANGEExt In Me
+				lCollection.Add(lLocalItem)
+			Next
+			Return lCollection
 
 		End Function
 		
@@ -153,6 +162,7 @@ Namespace BASE
 			Dim lArray As String()
 			' A limit of -1 returns every piece, the same result as the plain Split in the other
 			' collection.
+			If String.IsNullOrEmpty(pString) Then Return Me
 			lArray = Split(pString, "|#|",-1)
 			Dim lItem As BrinoDex.EXT.TORDRANGEExt
 			For Each lItemString As String In lArray
