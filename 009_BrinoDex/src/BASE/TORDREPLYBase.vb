@@ -163,10 +163,9 @@ Namespace BASE
 			' through an implicit conversion under the current culture. Writer and reader must
 			' share the same culture settings.
 			lString += fldCreatedDt.ToString() + "|@|"
-			' fldSource and fldDummy50 must not be Nothing here or ToString throws. Clear sets
-			' both to String.Empty.
-			lString += fldSource.ToString() + "|@|"
-			lString += fldDummy50.ToString() + "|@|"
+			' fldSource and fldDummy50 are written as empty text when they are Nothing.
+			lString += fldSource + "|@|"
+			lString += fldDummy50 + "|@|"
 			' Removes the last "|@|". Category 1, order 42, state 0, a date, source "WEB" and an
 			' empty dummy give "1|@|42|@|0|@|<date>|@|WEB|@|". That text still splits into six
 			' pieces.
@@ -275,7 +274,11 @@ Namespace BASE
 		''' </summary>
 		Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of BrinoDex.EXT.TORDREPLYExt)
 
-			Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.Collection(Of BrinoDex.EXT.TORDREPLYExt))
+			Dim lCollection As New BrinoDex.EXT.TORDREPLYCollExt()
+			For Each lLocalItem As BrinoDex.EXT.TORDREPLYExt In Me
+				lCollection.Add(lLocalItem)
+			Next
+			Return lCollection
 
 		End Function
 		
@@ -323,9 +326,9 @@ Namespace BASE
 		Public Function Deserialize(ByVal pString As String) As BrinoDex.EXT.TORDREPLYCollExt
 
 			Dim lArray As String()
-			' Adds to the existing items without clearing. pString must hold at least one item:
-			' Split returns one empty piece for an empty string, and the item's Deserialize needs
-			' six pieces.
+			' Adds to the existing items without clearing. An empty string holds no items and adds
+			' nothing; otherwise each piece must give the item's Deserialize six pieces.
+			If String.IsNullOrEmpty(pString) Then Return Me
 			lArray = Split(pString, "|#|")
 			Dim lItem As BrinoDex.EXT.TORDREPLYExt
 			For Each lItemString As String In lArray
@@ -356,7 +359,11 @@ Namespace BASE
 		''' </summary>
 		Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of BrinoDex.EXT.TORDREPLYExt)
 
-			Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of BrinoDex.EXT.TORDREPLYExt))
+			Dim lCollection As New BrinoDex.EXT.TORDREPLYCollObsExt()
+			For Each lLocalItem As BrinoDex.EXT.TORDREPLYExt In Me
+				lCollection.Add(lLocalItem)
+			Next
+			Return lCollection
 
 		End Function
 		
@@ -404,7 +411,8 @@ Namespace BASE
 
 			Dim lArray As String()
 			' A limit of -1 returns every piece. Existing items are kept, and an empty string
-			' still yields one piece.
+			' adds nothing.
+			If String.IsNullOrEmpty(pString) Then Return Me
 			lArray = Split(pString, "|#|",-1)
 			Dim lItem As BrinoDex.EXT.TORDREPLYExt
 			For Each lItemString As String In lArray
