@@ -13,13 +13,12 @@ Namespace BASE
         Public Sub New()
         End Sub
 
-        ''' <summary>
-        ''' MemberwiseClone copies the field that holds the items, so this copy and the original
-        ''' share one item store. Adding or removing through either one changes both. Use DeepClone
-        ''' for an independent list.
-        ''' </summary>
         Public Overridable Function ShallowClone() As Collections.ObjectModel.ObservableCollection(Of EXT.TORDORDEDExt)
-            Return CType(MemberwiseClone(), ObjectModel.ObservableCollection(Of EXT.TORDORDEDExt))
+            Dim tmp As New EXT.TORDORDEDCollObsExt
+            For Each thisItem As EXT.TORDORDEDExt In Me
+                tmp.Add(thisItem)
+            Next
+            Return tmp
         End Function
 
         ''' <summary>
@@ -56,8 +55,8 @@ Namespace BASE
         ''' <summary>String to Class Collection</summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TORDORDEDCollObsExt
             ' Parsed records are appended, and items already in this list stay. An empty string
-            ' still splits into one empty part, so the item parser is called once with empty text.
-            Dim arrStrg() As String = Split(pString, "|#|")
+            ' yields no parts, so an empty list's text reads back as no records.
+            Dim arrStrg() As String = If(String.IsNullOrEmpty(pString), New String() {}, Split(pString, "|#|"))
             Dim tmp As EXT.TORDORDEDExt
 
             For Each thisitem As String In arrStrg
@@ -422,34 +421,34 @@ Namespace BASE
         ''' </summary>
         Public Overridable Function Serialize() As String
             ' Field order and count here must match the indexes in Deserialize. A String field
-            ' holding Nothing makes ToString throw. Text containing "|@|" shifts later fields, and
-            ' text containing "|#|" splits the record inside a collection.
+            ' holding Nothing is written as empty text. Text containing "|@|" shifts later fields,
+            ' and text containing "|#|" splits the record inside a collection.
             Dim strTMP As String = String.Empty
             strTMP &= fldCategoryId.ToString() & "|@|"
             strTMP &= fldOrderId.ToString() & "|@|"
             strTMP &= fldOriginalOrderId.ToString() & "|@|"
             strTMP &= fldUniqueId.ToString() & "|@|"
-            strTMP &= fldTag.ToString() & "|@|"
+            strTMP &= fldTag & "|@|"
             strTMP &= fldTBL_ORDSTATE.ToString() & "|@|"
             ' DateTime.ToString uses the current culture's general format without fractional
             ' seconds. Sub-second parts are lost, and the text parses back correctly only under a
             ' matching culture.
             strTMP &= fldCreatedDt.ToString() & "|@|"
-            strTMP &= fldCustRELPointerTable.ToString() & "|@|"
-            strTMP &= fldCustRELPointerCd.ToString() & "|@|"
+            strTMP &= fldCustRELPointerTable & "|@|"
+            strTMP &= fldCustRELPointerCd & "|@|"
             strTMP &= fldCustRELPointerId.ToString() & "|@|"
-            strTMP &= fldDelvRELPointerTable.ToString() & "|@|"
-            strTMP &= fldDelvRELPointerCd.ToString() & "|@|"
+            strTMP &= fldDelvRELPointerTable & "|@|"
+            strTMP &= fldDelvRELPointerCd & "|@|"
             strTMP &= fldDelvRELPointerId.ToString() & "|@|"
-            strTMP &= fldSupplRELPointerTable.ToString() & "|@|"
-            strTMP &= fldSupplRELPointerCd.ToString() & "|@|"
+            strTMP &= fldSupplRELPointerTable & "|@|"
+            strTMP &= fldSupplRELPointerCd & "|@|"
             strTMP &= fldSupplRELPointerId.ToString() & "|@|"
-            strTMP &= fldCurrencyCd.ToString() & "|@|"
-            strTMP &= fldRemark.ToString() & "|@|"
+            strTMP &= fldCurrencyCd & "|@|"
+            strTMP &= fldRemark & "|@|"
             strTMP &= fldExternalOrderId.ToString() & "|@|"
             strTMP &= fldFlagSet1.ToString() & "|@|"
-            strTMP &= fldTag2.ToString() & "|@|"
-            strTMP &= fldDummy57.ToString() & "|@|"
+            strTMP &= fldTag2 & "|@|"
+            strTMP &= fldDummy57 & "|@|"
             ' Drops just the trailing "|@|". Example: fldTag2 "A" and an empty fldDummy57 give
             ' "...|@|A|@||@|", trimmed to "...|@|A|@|". That still splits into 22 parts, the last
             ' one empty.
@@ -511,9 +510,11 @@ Namespace BASE
         End Sub
 
         Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of EXT.TORDORDERExt)
-            ' The copy shares the item store with this list, so changes through either one show in
-            ' both.
-            Return CType(MemberwiseClone(), ObjectModel.Collection(Of EXT.TORDORDERExt))
+            Dim tmp As New EXT.TORDORDERCollExt
+            For Each thisItem As EXT.TORDORDERExt In Me
+                tmp.Add(thisItem)
+            Next
+            Return tmp
         End Function
 
         Public Overridable Function DeepClone() As Collections.ObjectModel.Collection(Of EXT.TORDORDERExt)
@@ -545,10 +546,9 @@ Namespace BASE
 
         ''' <summary>String to Class Collection</summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TORDORDERCollExt
-            ' Records are appended to existing items. An empty string yields one empty part, and
-            ' CLng on empty text throws InvalidCastException, so an empty list's text does not
-            ' read back.
-            Dim arrStrg() As String = Split(pString, "|#|")
+            ' Records are appended to existing items. An empty string yields no parts, so an empty
+            ' list's text reads back as no records.
+            Dim arrStrg() As String = If(String.IsNullOrEmpty(pString), New String() {}, Split(pString, "|#|"))
             Dim tmp As EXT.TORDORDERExt
 
             For Each thisitem As String In arrStrg
@@ -573,9 +573,11 @@ Namespace BASE
         End Sub
 
         Public Overridable Function ShallowClone() As Collections.ObjectModel.ObservableCollection(Of EXT.TORDORDERExt)
-            ' The copy shares the item store with this list. Handlers on the original do not fire
-            ' for changes made through the copy.
-            Return CType(MemberwiseClone(), ObjectModel.ObservableCollection(Of EXT.TORDORDERExt))
+            Dim tmp As New EXT.TORDORDERCollObsExt
+            For Each thisItem As EXT.TORDORDERExt In Me
+                tmp.Add(thisItem)
+            Next
+            Return tmp
         End Function
 
         Public Overridable Function DeepClone() As Collections.ObjectModel.ObservableCollection(Of EXT.TORDORDERExt)
@@ -605,9 +607,9 @@ Namespace BASE
 
         ''' <summary>String to Class Collection</summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TORDORDERCollObsExt
-            ' Records are appended to existing items. An empty string yields one empty part whose
-            ' parse throws, so an empty list's text does not read back.
-            Dim arrStrg() As String = Split(pString, "|#|")
+            ' Records are appended to existing items. An empty string yields no parts, so an empty
+            ' list's text reads back as no records.
+            Dim arrStrg() As String = If(String.IsNullOrEmpty(pString), New String() {}, Split(pString, "|#|"))
             Dim tmp As EXT.TORDORDERExt
 
             For Each thisitem As String In arrStrg
