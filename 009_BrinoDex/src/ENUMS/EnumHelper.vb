@@ -38,7 +38,7 @@ Public Class EnumHelper
     ''' <param name="pEnumConstant">The constant</param>
     ''' <returns>The description or the name of the constant</returns>
     Public Shared Function GetEnumDescription(pEnumType As IEnumerable, pEnumConstant As [Enum]) As String
-        Dim fi As System.Reflection.FieldInfo = pEnumType.[GetType]().GetField(pEnumConstant.ToString())
+        Dim fi As System.Reflection.FieldInfo = pEnumConstant.[GetType]().GetField(pEnumConstant.ToString())
 
         Dim aattr As DescriptionAttribute() = DirectCast(fi.GetCustomAttributes(GetType(DescriptionAttribute), False), DescriptionAttribute())
 
