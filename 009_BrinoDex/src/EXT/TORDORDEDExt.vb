@@ -151,6 +151,7 @@ Public Class TORDORDEDExt
         End Get
         Set(value As Decimal)
             MyBase.fldCalcPrice = value
+            NotifyPropertyChanged("CalcPriceInclVAT")
             NotifyPropertyChanged("TotalOrderLine")
             NotifyPropertyChanged("TotalOrderLineInclVAT")
         End Set
@@ -591,6 +592,7 @@ Public Class TORDORDEDExt
         Set(ByVal value As Decimal)
             pvVATPerc = value
             NotifyPropertyChanged("VATPerc")
+            NotifyPropertyChanged("CalcPriceInclVAT")
             NotifyPropertyChanged("TotalOrderLine")
             NotifyPropertyChanged("TotalOrderLineInclVAT")
         End Set
