@@ -399,6 +399,7 @@ Namespace EXT
             Set(value As Integer)
                 pvOrderLineState = value
                 NotifyPropertyChanged("OrderLineState")
+                NotifyPropertyChanged("OrderLineStatus")
             End Set
         End Property
 
