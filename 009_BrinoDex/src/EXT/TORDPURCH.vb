@@ -272,7 +272,7 @@ Namespace EXT
                 TotalWeight = 0
                 FromSupplierName = String.Empty
                 ToSupplierName = String.Empty
-                ' TransferToSupplierName is not among the values reset here and keeps its value.
+                TransferToSupplierName = String.Empty
                 ToOrderId = 0
                 ToOrderLine = 0
             End Sub
