@@ -25,10 +25,10 @@ Namespace EXT
 
         End Sub
         ''' <summary>
-        ''' Only RelationName is reset. Base fields keep their values because MyBase.Clear is not
-        ''' called here.
+        ''' Resets the base fields through MyBase.Clear and then resets RelationName.
         ''' </summary>
         Public Overrides Sub Clear()
+            MyBase.Clear()
             Me.RelationName = String.Empty
         End Sub
 
