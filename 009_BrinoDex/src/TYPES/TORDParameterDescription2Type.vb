@@ -60,7 +60,7 @@ Public Class TORDParameterDescription2Type
     paramInfo.flxExtraInformation = String.Empty
     paramInfo.flxHasVariable = False
     paramInfo.flxVariableDescription = String.Empty
-    paramInfo.flxDefaultValueObject = False
+    paramInfo.flxDefaultValueObject = String.Empty
     paramInfo.flxGroupId = 1000
     paramInfo.flxSequence = 0
     ' State 1 and Flagset1 0 are the same in every block of this class.
