@@ -48,8 +48,8 @@ Namespace TYPES
             AddSecurityInfo(lvKeyRightInfoType.KeyUid, lvKeyRightInfoType)
 
             lvKeyRightInfoType = New MNMSecurityInfoType
-            lvKeyRightInfoType.KeyDescription = "User can create credit notes"
-            lvKeyRightInfoType.KeyTitle = "Create credit notes"
+            lvKeyRightInfoType.KeyDescription = "User can create proforma/prepayment invoices"
+            lvKeyRightInfoType.KeyTitle = "Create proforma/prepayment"
             ' This is the CreateProformaRight GUID, registered with 30003
             ' (HasCreatePrePaymentRight).
             lvKeyRightInfoType.KeyUid = "{07794301-D690-4B55-AFC5-25EFECC3D781}"
