@@ -134,9 +134,9 @@ Partial Public Class Application
         commandLineSplitsFirst = commandLineSplits(0).ToUpper
         Select Case commandLineSplitsFirst
           Case "/HARDWAREACCELERATION", "/HA"
-            ' A switch given as /HA with no ":" part has no index 1, and this line throws. Only
+            ' A switch given as /HA with no ":" part has no value and keeps the default. Only
             ' "OFF" selects software rendering; any other value keeps the default.
-            commandLineSplitsLast = commandLineSplits(1).ToUpper
+            commandLineSplitsLast = If(commandLineSplits.Length > 1, commandLineSplits(1).ToUpper, "")
             If commandLineSplitsLast = "OFF" Then
               System.Windows.Media.RenderOptions.ProcessRenderMode = Interop.RenderMode.SoftwareOnly
             End If
