@@ -74,9 +74,9 @@ Public Class TRELCompaExt
       pvIbanCountry = value
       NotifyPropertyChanged(NameOf(IbanCountry))
 
-      ' Keeps fldIban in step. Its setter writes the private fields directly, so this does not
-      ' call back into these setters.
-      fldIban = IbanCountry & IbanAccount
+      ' Keeps fldIban in step. Its getter rebuilds the value from the two parts, so only the
+      ' change has to be announced.
+      NotifyPropertyChanged(NameOf(fldIban))
     End Set
   End Property
 
@@ -88,7 +88,7 @@ Public Class TRELCompaExt
       pvIbanAccount = value
       NotifyPropertyChanged(NameOf(IbanAccount))
 
-      fldIban = IbanCountry & IbanAccount
+      NotifyPropertyChanged(NameOf(fldIban))
     End Set
   End Property
 
