@@ -701,11 +701,21 @@ Partial Public Class k
                 myMethod = "1.3"
 
                 'printerSettings
-                Dim printSettings As Microsoft.Web.WebView2.Core.CoreWebView2PrintSettings = Me.WebView2Informex.CoreWebView2.Environment.CreatePrintSettings
+                Dim printSettings As Microsoft.Web.WebView2.Core.CoreWebView2PrintSettings = w2.CoreWebView2.Environment.CreatePrintSettings
                 printSettings.ShouldPrintHeaderAndFooter = False
                 printSettings.Orientation = Microsoft.Web.WebView2.Core.CoreWebView2PrintOrientation.Landscape 'seems Portrait per default
             End If
         Catch ex As Exception
+            PBLMain.TLog = New TLogType
+            PBLMain.TLog.Executable = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
+            PBLMain.TLog.ClassName = Me.GetType().FullName
+            PBLMain.TLog.MethodName = System.Reflection.MethodBase.GetCurrentMethod().Name
+            PBLMain.TLog.Exception = ex
+            PBLMain.TLog.FriendlyCode = 0
+            PBLMain.TLog.Message = "Exception occurred"
+            PBLMain.TLog.Position = myMethod
+
+            PBLMain.TLogCollObs.Add(PBLMain.TLog)
         End Try
     End Sub
 End Class
