@@ -161,6 +161,8 @@ Partial Public Class PBLMainExt
 
         Dim ImagesColl As ObservableCollection(Of Byte()) = Nothing
 
+        Dim IsAddedToInProcess As Boolean = False
+
         Try
 
             Mouse.OverrideCursor = Cursors.Wait
@@ -212,6 +214,7 @@ Partial Public Class PBLMainExt
                     Position = "2.1"
 
                     TShoppingCartsInProcessDictionary.Add(TShoppingCartActive.Id, TShoppingCartActive)
+                    IsAddedToInProcess = True
 
                 Else
 
@@ -441,6 +444,7 @@ Partial Public Class PBLMainExt
                 Position = "3.15"
 
                 TShoppingCartsInProcessDictionary.Remove(TShoppingCartActive.Id)
+                IsAddedToInProcess = False
 
                 If FriendlyCode = 0 Then
 
@@ -618,6 +622,11 @@ Partial Public Class PBLMainExt
             End If
 
         Catch ex As Exception
+
+            If IsAddedToInProcess AndAlso TShoppingCartActive IsNot Nothing Then
+                TShoppingCartsInProcessDictionary.Remove(TShoppingCartActive.Id)
+                IsAddedToInProcess = False
+            End If
 
             MessageBox.Show(My.Resources.Something_went_wrong_please_co)
 
