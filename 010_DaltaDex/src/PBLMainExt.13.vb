@@ -582,9 +582,15 @@ Partial Public Class PBLMainExt
                 Dim printSettings As CoreWebView2PrintSettings = WINMain.WebView2Informex.CoreWebView2.Environment.CreatePrintSettings()
                 printSettings.PrinterName = pWINPrinterSettings.PrinterName
                 printSettings.Orientation = CoreWebView2PrintOrientation.Landscape
-                ' The returned task is not awaited, so this returns before printing ends and a
-                ' failed print does not reach the catch.
-                WINMain.WebView2Informex.CoreWebView2.PrintAsync(printSettings)
+                ' A nested dispatcher frame keeps the UI pumping until the returned task ends. A
+                ' failed print status sets -1, and a faulted task reaches the catch.
+                Dim pPrintTask As System.Threading.Tasks.Task(Of CoreWebView2PrintStatus) = WINMain.WebView2Informex.CoreWebView2.PrintAsync(printSettings)
+                Dim pFrame As New System.Windows.Threading.DispatcherFrame()
+                pPrintTask.ContinueWith(Sub(t) pFrame.Continue = False)
+                System.Windows.Threading.Dispatcher.PushFrame(pFrame)
+                If pPrintTask.Result <> CoreWebView2PrintStatus.Succeeded Then
+                    pErr = -1
+                End If
 
             End If
 
