@@ -71,7 +71,7 @@ Partial Public Class PBLMainExt
                 lPosition = "2.0"
                 lPosition = "2.1"
                 ' A request is picked only if its uid is not yet in lActiveStockRequestUids. A
-                ' uid is added only after a call that returns code 0, and the loop ends once
+                ' uid is added after each call, whatever its return code, and the loop ends once
                 ' every key left in ActiveStockRequestDict is in that list.
                 Dim lKVP = ActiveStockRequestDict.FirstOrDefault(Function(lItem) Not lActiveStockRequestUids.Contains(lItem.Key))
                 ' When no key is left, FirstOrDefault returns the default pair, whose Key is
@@ -87,9 +87,9 @@ Partial Public Class PBLMainExt
                     lStartTime = Date.Now
                     lResponse = Await EIF00_GetStockResultByRequestUid_V0(lActiveStockRequestUid)
                     lReturnValue = lResponse.TGLBReturnStruct.ReturnCode
+                    lActiveStockRequestUids.Add(lActiveStockRequestUid)
                     If lReturnValue = 0 Then
 
-                        lActiveStockRequestUids.Add(lActiveStockRequestUid)
                         lPosition = "2.2"
 
                         ' The request counts as complete only when every identifier is in call
@@ -287,6 +287,7 @@ Partial Public Class PBLMainExt
                            Dim lTProtocol As Thrift.Protocol.TProtocol = Nothing
                            Dim lClient As BTRF03ServiceSL.Client = Nothing
 
+                           Try
                            lTHttpClient = New Thrift.Transport.THttpClient(New Uri(Thrift03HttpClientUri))
                            lTProtocol = New Thrift.Protocol.TBinaryProtocol(lTHttpClient)
                            lTHttpClient.Open()
@@ -297,6 +298,7 @@ Partial Public Class PBLMainExt
                                ' The returned structure replaces the defaults set above.
                                lResult = lClient.EIF00_GetStockResultByRequestUid_V0(TRELCompa.fldRELUid, pStockRequestUid, True)
                            End SyncLock
+                           Finally
                            If lClient IsNot Nothing Then
                                lClient.Dispose()
                            End If
@@ -306,6 +308,7 @@ Partial Public Class PBLMainExt
                            If lTProtocol IsNot Nothing Then
                                lTProtocol.Dispose()
                            End If
+                           End Try
                        End Sub)
         Return lResult
 
