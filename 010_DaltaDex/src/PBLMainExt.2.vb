@@ -441,12 +441,13 @@ Partial Public Class PBLMainExt
             End If
             If lFriendlyCode <> 0 Then
                 CloseApplication()
+            Else
+                ' These three results overwrite each other, so only GetNews decides whether the
+                ' two stock timers below are started.
+                lFriendlyCode = CheckForNewVersion()
+                lFriendlyCode = SetCurrentWiuseVersionForRELCompa()
+                lFriendlyCode = GetNews()
             End If
-            ' These three results overwrite each other, so only GetNews decides whether the
-            ' two stock timers below are started.
-            lFriendlyCode = CheckForNewVersion()
-            lFriendlyCode = SetCurrentWiuseVersionForRELCompa()
-            lFriendlyCode = GetNews()
             If lFriendlyCode = 0 Then
                 lPosition = "1.2"
                 RequestSupplierStockProcess = New DispatcherTimer
@@ -535,18 +536,17 @@ Partial Public Class PBLMainExt
         Try
             lPosition = "1.0"
 
-            ' Name must contain a dash, and only the part after the first dash is used:
-            ' "ABC-1234-X" gives "1234". A name without a dash throws here, before any view
-            ' property changes, and the method returns -1.
+            ' Only the part after the first dash is used: "ABC-1234-X" gives "1234". A name
+            ' without a dash is used whole.
             lArray = pTArticle.Name.Split("-"c)
-            lArticleName = lArray(1)
+            lArticleName = If(lArray.Length > 1, lArray(1), pTArticle.Name)
 
             Me.ImageForText = My.Resources.Image_for_article & pTArticle.Name
 
             ' With an ImageUrl, the page shows that URL and the image bytes are fetched
             ' through the pricing service. A non-zero return code switches to an image search
             ' built from Brand and the name part. For example, Brand "BRAND" and name
-            ' "ABC-1234" give "...search?q=BRAND 1234&tbm=isch".
+            ' "ABC-1234" give "...search?q=BRAND%201234&tbm=isch".
             If Not String.IsNullOrWhiteSpace(pTArticle.ImageUrl) Then
                 lPosition = "1.1"
                 Me.ImageWebPageSource = pTArticle.ImageUrl
@@ -559,12 +559,12 @@ Partial Public Class PBLMainExt
                     Me.HasByteArrayImage = True
                 Else
                     Me.HasNoByteArrayImage = True
-                    Me.ImageWebPageSource = "https://www.google.com/search?q=" & pTArticle.Brand & " " & lArray(1) & "&tbm=isch"
+                    Me.ImageWebPageSource = "https://www.google.com/search?q=" & Uri.EscapeDataString(pTArticle.Brand & " " & lArticleName) & "&tbm=isch"
                 End If
                 lPosition = "1.2"
             Else
                 lPosition = "2.1"
-                Me.ImageWebPageSource = "https://www.google.com/search?q=" & pTArticle.Brand & " " & lArray(1) & "&tbm=isch"
+                Me.ImageWebPageSource = "https://www.google.com/search?q=" & Uri.EscapeDataString(pTArticle.Brand & " " & lArticleName) & "&tbm=isch"
                 Me.HasImageToShow = True
                 Me.HasNoByteArrayImage = True
                 lPosition = "2.3"
@@ -728,6 +728,7 @@ Partial Public Class PBLMainExt
                             For Each lTShoppingCartItem In pTShoppingCartItemCollObs
                                 Me.TShoppingCartActive.TShoppingCartItemCollObs.Remove(lTShoppingCartItem)
                             Next
+                            Me.TShoppingCartActive.CalculateTotalPrices()
                         End If
 
                     End If
