@@ -248,7 +248,11 @@ Partial Public Class PBLMainExt
                 MD5.Dispose()
             End If
             If pYQServiceClient IsNot Nothing Then
-                pYQServiceClient.Close()
+                Try
+                    pYQServiceClient.Close()
+                Catch
+                    pYQServiceClient.Abort()
+                End Try
             End If
         End Try
         Return pReturn
@@ -353,6 +357,8 @@ Partial Public Class PBLMainExt
                         $"https://api-prod.cardna.be/parts-v1/{ApiKeyInformex}/session/{SessionIdInformex}/webpad/full/{UsedLanguage}?returnUrl={LocalHost}"
                     pWebRequest = WebRequest.Create(pUri)
                     PositionString = "3.1"
+                    pSReader.Dispose()
+                    pWebResponse.Dispose()
                     Try
                         pWebResponse = pWebRequest.GetResponse()
                         PositionString = "3.2"
@@ -370,9 +376,11 @@ Partial Public Class PBLMainExt
                             PositionString = "3.4"
                             pWebResponse = pWebRequest.GetResponse()
                             PositionString = "3.5"
+                        Else
+                            Throw
                         End If
                     Catch ex As Exception
-
+                        Throw
                     End Try
 
                     pDataStream = pWebResponse.GetResponseStream()
@@ -541,9 +549,10 @@ Partial Public Class PBLMainExt
                     $"https://api-prod.cardna.be/parts-v1/{ApiKeyInformex}/session/{SessionIdInformex}/webpad/full/{UsedLanguage}?returnUrl={LocalHost}"
                 pWebRequest = WebRequest.Create(pUri)
                 PositionString = "4.1"
+                pSReader.Dispose()
+                pWebResponse.Dispose()
                 ' Same retry rule as the VIN path. A WebException when the language does not end
-                ' in "en", or any other exception, is swallowed here and the code below carries on
-                ' with whatever pWebResponse holds.
+                ' in "en", or any other exception, is passed on to the outer handler.
                 Try
                     pWebResponse = pWebRequest.GetResponse()
                     PositionString = "4.2"
@@ -557,9 +566,11 @@ Partial Public Class PBLMainExt
                         PositionString = "4.4"
                         pWebResponse = pWebRequest.GetResponse()
                         PositionString = "4.5"
+                    Else
+                        Throw
                     End If
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
                 pDataStream = pWebResponse.GetResponseStream()
