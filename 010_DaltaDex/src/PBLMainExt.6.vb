@@ -263,9 +263,10 @@ Partial Public Class PBLMainExt
                     Me.StatusBarMessage = My.Resources.Ready
 
                     lPosition = "7.3"
-                Else
-                    ' On failure the previously shown mode is reopened. Its result is ignored and
-                    ' the price-list code, -1 or -100, is returned.
+                ElseIf lStoredTContentModus <> ENUMS.TContentModusEnum.PriceLists Then
+                    ' On failure the previously shown mode is reopened, unless it was the price
+                    ' lists themselves. Its result is ignored and the price-list code, -1 or -100,
+                    ' is returned.
                     Me.OpenModus(lStoredTContentModus)
                 End If
 
