@@ -48,6 +48,7 @@ Partial Public Class PBLMainExt
             If lSettingsDoc.SelectSingleNode("Settings") Is Nothing Then
                 lCurMethod = "3.0"
                 lStatus = CreateSettingsFile()
+                If lStatus = 0 Then lSettingsDoc.Load(FilePathShopSettings)
             End If
 
             lSettingsNode = lSettingsDoc.SelectSingleNode("Settings")
@@ -690,6 +691,7 @@ Partial Public Class PBLMainExt
                             ' lines.
                             If lAmountOfColumns <> 3 Then
                                 UpdateStatusBarMessage(My.Resources.Invalid_amount_of_columns_on_l & lLineCounter + 1 & ", " + lAmountOfColumns.ToString + My.Resources._columns_found_3_expected, TStatusBarMessageTypeEnum.Validation)
+                                lStatus = 1
                                 Exit For
                             End If
 
@@ -705,6 +707,7 @@ Partial Public Class PBLMainExt
                                 ' "2.5" each stop validation.
                                 If Int32.TryParse(lColumns(2), lAmount) = False OrElse lAmount <= 0 Then
                                     UpdateStatusBarMessage(My.Resources.Invalid_character_found_on_lin & lLineCounter + 1 & My.Resources.for_amount_positive_integer_ex, TStatusBarMessageTypeEnum.Validation)
+                                    lStatus = 1
                                     Exit For
                                 End If
 
@@ -716,21 +719,26 @@ Partial Public Class PBLMainExt
                                 lPartNumber = Regex.Replace(lPartNumber, "[^a-zA-Z0-9]", "")
                                 If lPartNumber.Length = 0 Then
                                     UpdateStatusBarMessage(My.Resources.Invalid_part_number_on_line & lLineCounter + 1 & My.Resources._at_least_1_alphanumeric_chara, TStatusBarMessageTypeEnum.Validation)
+                                    lStatus = 1
                                     Exit For
                                 End If
 
                                 If lPartNumber.Length > 70 Then
                                     UpdateStatusBarMessage(My.Resources.Invalid_part_number_on_line & lLineCounter + 1 & My.Resources._Part_number_can_t_be_more_tha, TStatusBarMessageTypeEnum.Validation)
+                                    lStatus = 1
                                     Exit For
                                 End If
                             Else
                                 UpdateStatusBarMessage(My.Resources.Unknown_brand_on_line & lLineCounter + 1, TStatusBarMessageTypeEnum.Validation)
+                                lStatus = 1
                                 Exit For
                             End If
 
                         Next
 
-                        PriceRequestFileLocation = lOpenfileDialog.FileName
+                        If lStatus = 0 Then
+                            PriceRequestFileLocation = lOpenfileDialog.FileName
+                        End If
 
                     Else
                         UpdateStatusBarMessage(My.Resources.Price_request_must_be_a_tab_de, TStatusBarMessageTypeEnum.Validation)
