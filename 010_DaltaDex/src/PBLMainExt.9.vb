@@ -102,7 +102,13 @@ Partial Public Class PBLMainExt
 
         Finally
             If wServiceWsClient IsNot Nothing Then
-                wServiceWsClient.Close()
+                Try
+                    wServiceWsClient.Close()
+                Catch exClose As System.ServiceModel.CommunicationException
+                    wServiceWsClient.Abort()
+                Catch exClose As TimeoutException
+                    wServiceWsClient.Abort()
+                End Try
             End If
 
 
@@ -217,7 +223,13 @@ Partial Public Class PBLMainExt
 
         Finally
             If wServiceWsClient IsNot Nothing Then
-                wServiceWsClient.Close()
+                Try
+                    wServiceWsClient.Close()
+                Catch exClose As System.ServiceModel.CommunicationException
+                    wServiceWsClient.Abort()
+                Catch exClose As TimeoutException
+                    wServiceWsClient.Abort()
+                End Try
             End If
 
 
@@ -299,20 +311,19 @@ Partial Public Class PBLMainExt
                         ' NOTE, PARTSPEC and COMMENT1 each overwrite Note, so when several are
                         ' present the last one checked wins: COMMENT1, then PARTSPEC, then NOTE.
                         ' The part name is cut out before semicolons are trimmed, but spaces stay,
-                        ' so Name "Bolt" with note "Bolt; M8x20;" gives " M8x20". String.Replace
-                        ' throws on an empty or Nothing Name, which sends the whole unit load to
-                        ' the Catch block.
-                        wRow.Note = wMal.Value.Replace(wRow.Name, "").Trim(";"c)
+                        ' so Name "Bolt" with note "Bolt; M8x20;" gives " M8x20". An empty or
+                        ' Nothing Name leaves the note text whole before the trim.
+                        wRow.Note = If(String.IsNullOrEmpty(wRow.Name), wMal.Value, wMal.Value.Replace(wRow.Name, "")).Trim(";"c)
                     End If
 
                     wMal = wRow.TAttributeCollObs.FirstOrDefault(Function(lItem) lItem.Key.ToUpper = "PARTSPEC")
                     If wMal IsNot Nothing Then
-                        wRow.Note = wMal.Value.Replace(wRow.Name, "").Trim(";"c)
+                        wRow.Note = If(String.IsNullOrEmpty(wRow.Name), wMal.Value, wMal.Value.Replace(wRow.Name, "")).Trim(";"c)
                     End If
 
                     wMal = wRow.TAttributeCollObs.FirstOrDefault(Function(lItem) lItem.Key.ToUpper = "COMMENT1")
                     If wMal IsNot Nothing Then
-                        wRow.Note = wMal.Value.Replace(wRow.Name, "").Trim(";"c)
+                        wRow.Note = If(String.IsNullOrEmpty(wRow.Name), wMal.Value, wMal.Value.Replace(wRow.Name, "")).Trim(";"c)
                     End If
 
 
@@ -413,7 +424,13 @@ Partial Public Class PBLMainExt
 
         Finally
             If wServiceWsClient IsNot Nothing Then
-                wServiceWsClient.Close()
+                Try
+                    wServiceWsClient.Close()
+                Catch exClose As System.ServiceModel.CommunicationException
+                    wServiceWsClient.Abort()
+                Catch exClose As TimeoutException
+                    wServiceWsClient.Abort()
+                End Try
             End If
 
 
