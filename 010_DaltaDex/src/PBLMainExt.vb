@@ -387,7 +387,7 @@ Partial Public Class PBLMainExt
         End Get
         Set(ByVal value As ObservableCollection(Of TMessageTypeEnum))
             pvMessageFilterTypecoll = value
-            NotifyPropertyChanged("MessageFilterTypecoll")
+            NotifyPropertyChanged("MessageFilterTypeColl")
         End Set
     End Property
     Private pvMessageFilterTypecoll As ObservableCollection(Of TMessageTypeEnum)
@@ -454,7 +454,7 @@ Partial Public Class PBLMainExt
         End Get
         Set(ByVal value As TFilterSearchByEnum)
             pvMessageFilterSearchBy = value
-            NotifyPropertyChanged("MessageFilterSearchBy")
+            NotifyPropertyChanged("TMessageFilterSearchBy")
         End Set
     End Property
     Private pvMessageFilterSearchBy As TFilterSearchByEnum
