@@ -96,9 +96,10 @@ Public Class TAddressType : Inherits TBaseType
 
     ''' <summary>
     ''' Each assignment goes through its setter, so one Clear raises a PropertyChanged per reset
-    ''' field. Name is not reset here.
+    ''' field. Name is reset here as well.
     ''' </summary>
     Public Overrides Sub Clear()
+        Name = ""
         Country = ""
         Town = ""
         PostalCode = ""
