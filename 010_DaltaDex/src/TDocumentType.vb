@@ -17,7 +17,7 @@ Public Class TDocumentType
     End Get
     Set(value As String)
       pvDocumentUri = value
-      NotifyPropertyChanged("DocumentSource")
+      NotifyPropertyChanged("DocumentFileName")
     End Set
   End Property
 
