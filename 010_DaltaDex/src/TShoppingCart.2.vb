@@ -181,7 +181,7 @@ Public Class TShoppingCartType
     End Get
     Set(value As ENUMS.TSearchMethodEnum)
       pvTSearchMethod = value
-      NotifyPropertyChanged("ArticleSearchMethod")
+      NotifyPropertyChanged("TSearchMethod")
       ' CanEditReference depends on the search method, so it is re-announced.
       NotifyPropertyChanged("CanEditReference")
     End Set
