@@ -349,17 +349,17 @@ Partial Public Class UCRadGridViewShoppingCartItems
         Dim oProductName As String = String.Empty
         Dim oTImageStruct As New TImageStruct
         blockName = "1.0"
-        ' pTArticle.Name must contain at least one hyphen, or oSplit(1) throws, even when ImageUrl
-        ' is set. For "AB-123-X" the search term is "123".
+        ' The search term is the part after the first hyphen, or the whole name when it has none.
+        ' For "AB-123-X" the search term is "123".
         oSplit = pTArticle.Name.Split("-"c)
-        oProductName = oSplit(1)
+        oProductName = If(oSplit.Length > 1, oSplit(1), pTArticle.Name)
         If Not String.IsNullOrWhiteSpace(pTArticle.ImageUrl) Then
             blockName = "1.1"
             Me.ImageUrl = pTArticle.ImageUrl
             blockName = "1.2"
         Else
             blockName = "2.1"
-            ImageWebPageSource = "https://www.google.com/search?q=" + pTArticle.Brand + " " + oSplit(1) + "&tbm=isch"
+            ImageWebPageSource = "https://www.google.com/search?q=" + Uri.EscapeDataString(pTArticle.Brand + " " + oProductName) + "&tbm=isch"
             ' The fixed size enlarges GridImage, which raises SizeChanged and positions the popup.
             WebView2Browser.Height = 500
             WebView2Browser.Width = 1000
@@ -417,9 +417,12 @@ Partial Public Class UCRadGridViewShoppingCartItems
                     ' do not appear in the sheet.
                     GridViewDataColumnImage.IsVisible = False
                     GridViewDataColumnDelete.IsVisible = False
-                    Telerik.Windows.Controls.GridViewDataControlExportExtensions.ExportToXlsx(RadGridViewShoppingCartItems, stream, options)
-                    GridViewDataColumnImage.IsVisible = True
-                    GridViewDataColumnDelete.IsVisible = True
+                    Try
+                        Telerik.Windows.Controls.GridViewDataControlExportExtensions.ExportToXlsx(RadGridViewShoppingCartItems, stream, options)
+                    Finally
+                        GridViewDataColumnImage.IsVisible = True
+                        GridViewDataColumnDelete.IsVisible = True
+                    End Try
                 End Using
             End If
 
