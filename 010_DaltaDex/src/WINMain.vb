@@ -127,6 +127,9 @@ Partial Public Class k
             Select Case RadToggleButton.Name
                Case "RadToggleButtonImageButton"
                   TRowType = CType(RadToggleButton.DataContext, YQService.TRowType)
+                  If TRowType.IsSelected = False Then
+                     RadToggleButton.ClearValue(UIElement.OpacityProperty)
+                  End If
                   For Each TRowTypeLoop In PBLMain.TRowUnitSelected.TRowCollObs
                      If TRowTypeLoop.CodeOnImage = TRowType.Code Then
                         TRowTypeLoop.IsHovered = False
@@ -183,6 +186,7 @@ Partial Public Class k
                   ' This clears the hotspot's own row and every list row with the same code,
                   ' mirroring the check handler.
                   TRowType.IsSelected = False
+                  RadToggleButton.ClearValue(UIElement.OpacityProperty)
                   For Each TRowTypeLoop In PBLMain.TRowUnitSelected.TRowCollObs
                      If TRowTypeLoop.CodeOnImage = TRowType.Code Then
                         TRowTypeLoop.IsSelected = False
