@@ -18,10 +18,11 @@ Namespace BASE
         ' Flache Kopie der Collection erstellen und zurückgeben.
         '*********************************************************************
         Public Overridable Function ShallowClone() As Collection(Of NorvaTo.EXT.TPRPPrpgrExt)
-            ' MemberwiseClone copies only the reference to the inner item list. The clone
-            ' therefore shares its items with this collection, and an Add or Remove through either
-            ' one shows in both.
-            Return CType(Me.MemberwiseClone(), Collection(Of NorvaTo.EXT.TPRPPrpgrExt))
+            Dim wResultCollection As New NorvaTo.EXT.TPRPPrpgrCollExt
+            For Each wItem As NorvaTo.EXT.TPRPPrpgrExt In Me
+                wResultCollection.Add(wItem)
+            Next
+            Return wResultCollection
         End Function
 
 
@@ -74,8 +75,9 @@ Namespace BASE
             Dim wItem As NorvaTo.EXT.TPRPPrpgrExt
             Dim wItemString As String
             ' Split gives one part per record, so N "|#|" separators yield N+1 items, each handed
-            ' to the item's Deserialize. An empty pString still yields one empty part.
+            ' to the item's Deserialize. An empty part, as an empty pString gives, is skipped.
             For Each wItemString In wItemStringArray
+                If wItemString = String.Empty Then Continue For
                 wItem = New NorvaTo.EXT.TPRPPrpgrExt
                 wItem.Deserialize(wItemString)
                 ' Items are appended to this collection, which is not cleared first, so any
@@ -104,9 +106,11 @@ Namespace BASE
         ' Flache Kopie der Collection erstellen und zurückgeben.
         '*********************************************************************
         Public Overridable Function ShallowClone() As ObservableCollection(Of NorvaTo.EXT.TPRPPrpgrExt)
-            ' MemberwiseClone shares the inner item list with this collection. The clone also
-            ' starts with the same CollectionChanged and PropertyChanged subscribers.
-            Return CType(Me.MemberwiseClone(), ObservableCollection(Of NorvaTo.EXT.TPRPPrpgrExt))
+            Dim wResultCollection As New NorvaTo.EXT.TPRPPrpgrCollObsExt
+            For Each wItem As NorvaTo.EXT.TPRPPrpgrExt In Me
+                wResultCollection.Add(wItem)
+            Next
+            Return wResultCollection
         End Function
 
 
@@ -158,8 +162,9 @@ Namespace BASE
             Dim wItem As NorvaTo.EXT.TPRPPrpgrExt
             Dim wItemString As String
             ' Split gives one part per record, so N "|#|" separators yield N+1 items. An empty
-            ' pString still yields one empty part.
+            ' part, as an empty pString gives, is skipped.
             For Each wItemString In wItemStringArray
+                If wItemString = String.Empty Then Continue For
                 wItem = New NorvaTo.EXT.TPRPPrpgrExt
                 wItem.Deserialize(wItemString)
                 ' Items are appended without clearing first, and each Add raises
@@ -327,29 +332,28 @@ Namespace BASE
 
             'Item1
             wTmp = String.Empty
-            ' Calling ToString on a Nothing string throws NullReferenceException, so every string
-            ' field must be set first. Clear sets them all to String.Empty.
-            wTmp = fldParentPointerTable.ToString()
+            ' A string field that is Nothing is written as empty text.
+            wTmp = fldParentPointerTable
             wResult &= wTmp & "|@|"
 
             'Item2
             wTmp = String.Empty
-            wTmp = fldParentPointerCd.ToString()
+            wTmp = fldParentPointerCd
             wResult &= wTmp & "|@|"
 
             'Item3
             wTmp = String.Empty
-            wTmp = fldPointerTable.ToString()
+            wTmp = fldPointerTable
             wResult &= wTmp & "|@|"
 
             'Item4
             wTmp = String.Empty
-            wTmp = fldPointerCd.ToString()
+            wTmp = fldPointerCd
             wResult &= wTmp & "|@|"
 
             'Item5
             wTmp = String.Empty
-            wTmp = fldDummy20.ToString()
+            wTmp = fldDummy20
             wResult &= wTmp & "|@|"
 
             ' All five fields always append "|@|", so the last separator can be cut without a
@@ -424,9 +428,11 @@ Namespace BASE
         ' Flache Kopie der Collection erstellen und zurückgeben.
         '*********************************************************************
         Public Overridable Function ShallowClone() As Collection(Of NorvaTo.EXT.TPRPPrpihExt)
-            ' The clone shares the inner item list with this collection, so changes through either
-            ' one show in both.
-            Return CType(Me.MemberwiseClone(), Collection(Of NorvaTo.EXT.TPRPPrpihExt))
+            Dim wResultCollection As New NorvaTo.EXT.TPRPPrpihCollExt
+            For Each wItem As NorvaTo.EXT.TPRPPrpihExt In Me
+                wResultCollection.Add(wItem)
+            Next
+            Return wResultCollection
         End Function
 
 
@@ -478,6 +484,7 @@ Namespace BASE
             Dim wItem As NorvaTo.EXT.TPRPPrpihExt
             Dim wItemString As String
             For Each wItemString In wItemStringArray
+                If wItemString = String.Empty Then Continue For
                 wItem = New NorvaTo.EXT.TPRPPrpihExt
                 wItem.Deserialize(wItemString)
                 ' Items are appended without clearing first, so earlier items stay. The return
@@ -505,9 +512,11 @@ Namespace BASE
         ' Flache Kopie der Collection erstellen und zurückgeben.
         '*********************************************************************
         Public Overridable Function ShallowClone() As ObservableCollection(Of NorvaTo.EXT.TPRPPrpihExt)
-            ' The clone shares the inner item list and starts with the same event subscribers as
-            ' this collection.
-            Return CType(Me.MemberwiseClone(), ObservableCollection(Of NorvaTo.EXT.TPRPPrpihExt))
+            Dim wResultCollection As New NorvaTo.EXT.TPRPPrpihCollObsExt
+            For Each wItem As NorvaTo.EXT.TPRPPrpihExt In Me
+                wResultCollection.Add(wItem)
+            Next
+            Return wResultCollection
         End Function
 
 
@@ -559,6 +568,7 @@ Namespace BASE
             Dim wItem As NorvaTo.EXT.TPRPPrpihExt
             Dim wItemString As String
             For Each wItemString In wItemStringArray
+                If wItemString = String.Empty Then Continue For
                 wItem = New NorvaTo.EXT.TPRPPrpihExt
                 wItem.Deserialize(wItemString)
                 ' Items are appended without clearing first, and each Add raises
@@ -766,8 +776,8 @@ Namespace BASE
             wResultObj.fldSourcePointerId = fldSourcePointerId
             wResultObj.fldPRPGR_ID = fldPRPGR_ID
             wResultObj.fldPRPPR_ID = fldPRPPR_ID
-            wResultObj.fldValue = fldValue
-            wResultObj.fldLongValue = fldLongValue
+            wResultObj.fldValue = If(fldValue Is Nothing, Nothing, DirectCast(fldValue.Clone(), Byte()))
+            wResultObj.fldLongValue = If(fldLongValue Is Nothing, Nothing, DirectCast(fldLongValue.Clone(), Byte()))
             wResultObj.fldDummy_200 = fldDummy_200
 
             Return wResultObj
@@ -780,8 +790,8 @@ Namespace BASE
         ' [Item1]|@|[Item2]|@|[Item3]
         '*********************************************************************
         Public Overridable Function Serialize() As String
-            ' No string field may contain "|@|" or "|#|", and string fields must not be Nothing,
-            ' because ToString is called on each of them.
+            ' No string field may contain "|@|" or "|#|". A string field that is Nothing is
+            ' written as empty text.
             Dim wResult As String = String.Empty
             Dim wTmp As String
 
@@ -804,12 +814,12 @@ Namespace BASE
 
             'Item4
             wTmp = String.Empty
-            wTmp = fldSourcePointerTable.ToString()
+            wTmp = fldSourcePointerTable
             wResult &= wTmp & "|@|"
 
             'Item5
             wTmp = String.Empty
-            wTmp = fldSourcePointerCd.ToString()
+            wTmp = fldSourcePointerCd
             wResult &= wTmp & "|@|"
 
             'Item6
@@ -843,7 +853,7 @@ Namespace BASE
 
             'Item11
             wTmp = String.Empty
-            wTmp = fldDummy_200.ToString()
+            wTmp = fldDummy_200
             wResult &= wTmp & "|@|"
 
             ' All eleven fields always append "|@|", so the last separator can be cut without a
@@ -931,8 +941,6 @@ Namespace BASE
         ' Thrift-Struct-Objekt erzeugen und mit den Objektewerten füllen
         '*********************************************************************
         Public Sub FillStructThrift(ByRef pTPRPPRPLNStruct As Object)
-            pTPRPPRPLNStruct = New Object()
-
             pTPRPPRPLNStruct.fldSource1 = Me.fldSource1
             pTPRPPRPLNStruct.fldSource2 = Me.fldSource2
             pTPRPPRPLNStruct.fldSourceDomainUid = Me.fldSourceDomainUid
