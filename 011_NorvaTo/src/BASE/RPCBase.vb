@@ -7,8 +7,7 @@ Namespace BASE
 
   ''' <summary>
   ''' Assigns one property group (fldPRPGR_ID) to a row identified by pointer table, code and id.
-  ''' String fields must not be Nothing when Serialize runs, because ToString on Nothing throws.
-  ''' Clear sets them to String.Empty.
+  ''' Serialize writes a string field that is Nothing as empty text.
   ''' </summary>
   <Serializable()> _
   Public Class TPRPPRPASBase
@@ -113,11 +112,11 @@ Namespace BASE
     ''' </summary>
     Public Overridable Function Serialize() As String
       Dim vSerialized As String = String.Empty
-      vSerialized = String.Concat(vSerialized, Me.fldPointerTable.ToString, "|@|")
-      vSerialized = String.Concat(vSerialized, Me.fldPointerCd.ToString, "|@|")
+      vSerialized = String.Concat(vSerialized, Me.fldPointerTable, "|@|")
+      vSerialized = String.Concat(vSerialized, Me.fldPointerCd, "|@|")
       vSerialized = String.Concat(vSerialized, Me.fldPointerId.ToString, "|@|")
       vSerialized = String.Concat(vSerialized, Me.fldPRPGR_ID.ToString, "|@|")
-      vSerialized = String.Concat(vSerialized, Me.fldDummy200.ToString, "|@|")
+      vSerialized = String.Concat(vSerialized, Me.fldDummy200, "|@|")
       ' Three is the separator width. Five separators are always appended, so the string is at
       ' least 15 characters long and Remove cannot go below zero.
       vSerialized = vSerialized.Remove(vSerialized.Length - 3)
@@ -164,7 +163,6 @@ Namespace BASE
 
     'This will fill Thrift Structure with Type data
     Public Sub FillStructThrift(ByRef pTPRPPRPASStruct As Object)
-      pTPRPPRPASStruct = New Object
       pTPRPPRPASStruct.fldPointerTable = Me.fldPointerTable
       pTPRPPRPASStruct.fldPointerCd = Me.fldPointerCd
       pTPRPPRPASStruct.fldPointerId = Me.fldPointerId
@@ -195,12 +193,12 @@ Namespace BASE
 
     End Sub
 
-    ''' <summary>
-    ''' MemberwiseClone copies the reference to the inner item list, so the clone shares items with
-    ''' this collection. An Add or Remove on either shows in both.
-    ''' </summary>
     Public Overridable Overloads Function ShallowClone() As Collection(Of EXT.TPRPPrpasExt)
-      Return CType(MyBase.MemberwiseClone(), Collection(Of EXT.TPRPPrpasExt))
+      Dim vClone As New EXT.TPRPPrpasCollExt
+      For Each vItem As EXT.TPRPPrpasExt In Me
+        vClone.Add(vItem)
+      Next
+      Return vClone
     End Function
     ''' <summary>
     ''' Each item is copied through its own DeepClone, so the clone shares no item objects with this
@@ -258,11 +256,12 @@ Namespace BASE
 
     End Sub
 
-    ''' <summary>
-    ''' Shares the inner item list with the original, as in the plain collection.
-    ''' </summary>
     Public Overridable Overloads Function ShallowClone() As ObservableCollection(Of EXT.TPRPPrpasExt)
-      Return CType(MyBase.MemberwiseClone(), ObservableCollection(Of EXT.TPRPPrpasExt))
+      Dim vClone As New EXT.TPRPPrpasCollObsExt
+      For Each vItem As EXT.TPRPPrpasExt In Me
+        vClone.Add(vItem)
+      Next
+      Return vClone
     End Function
 
     Public Overridable Overloads Function DeepClone() As ObservableCollection(Of EXT.TPRPPrpasExt)
@@ -307,8 +306,7 @@ Namespace BASE
   End Class
 
   ''' <summary>
-  ''' Property-group record. The same string-field rule applies: none may be Nothing when Serialize
-  ''' runs.
+  ''' Property-group record. Serialize writes a Nothing string field as empty text here too.
   ''' </summary>
   <Serializable()> _
   Public Class TPRPPRPGRBase
@@ -413,11 +411,11 @@ Namespace BASE
     Public Overridable Function Serialize() As String
       Dim vSerialized As String = String.Empty
       vSerialized = String.Concat(vSerialized, Me.fldId.ToString, "|@|")
-      vSerialized = String.Concat(vSerialized, Me.fldName.ToString, "|@|")
-      vSerialized = String.Concat(vSerialized, Me.fldDescription.ToString, "|@|")
-      vSerialized = String.Concat(vSerialized, Me.fldStateCd.ToString, "|@|")
+      vSerialized = String.Concat(vSerialized, Me.fldName, "|@|")
+      vSerialized = String.Concat(vSerialized, Me.fldDescription, "|@|")
+      vSerialized = String.Concat(vSerialized, Me.fldStateCd, "|@|")
       vSerialized = String.Concat(vSerialized, Me.fldFlagset1.ToString, "|@|")
-      vSerialized = String.Concat(vSerialized, Me.fldDummy_198.ToString, "|@|")
+      vSerialized = String.Concat(vSerialized, Me.fldDummy_198, "|@|")
       vSerialized = vSerialized.Remove(vSerialized.Length - 3)
       Return vSerialized
 
@@ -465,7 +463,6 @@ Namespace BASE
 
     'This will fill Thrift Structure with Type data
     Public Sub FillStructThrift(ByRef pTPRPPRPGRStruct As Object)
-      pTPRPPRPGRStruct = New Object
       pTPRPPRPGRStruct.fldId = Me.fldId
       pTPRPPRPGRStruct.fldName = Me.fldName
       pTPRPPRPGRStruct.fldDescription = Me.fldDescription
