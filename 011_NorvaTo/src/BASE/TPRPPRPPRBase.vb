@@ -293,7 +293,7 @@ Namespace BASE
                 lObjDeepCloned.fldDescription = .fldDescription
                 lObjDeepCloned.fldDataType = .fldDataType
                 lObjDeepCloned.fldDefaultInd = .fldDefaultInd
-                lObjDeepCloned.fldDefaultValue = .fldDefaultValue
+                lObjDeepCloned.fldDefaultValue = If(.fldDefaultValue Is Nothing, Nothing, DirectCast(.fldDefaultValue.Clone(), Byte()))
                 lObjDeepCloned.fldIsMandatory = .fldIsMandatory
                 lObjDeepCloned.fldImageUrl = .fldImageUrl
                 lObjDeepCloned.fldFlagset1 = .fldFlagset1
@@ -306,28 +306,28 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' String fields and fldDefaultValue must not be Nothing, because ToString on a Nothing
-        ''' string and GetString on a Nothing array both throw. No value may contain "|@|" or "|#|",
-        ''' or the text splits into the wrong parts when it is read back.
+        ''' fldDefaultValue must not be Nothing, because GetString on a Nothing array throws; a
+        ''' string field that is Nothing is written as empty text. No value may contain "|@|" or
+        ''' "|#|", or the text splits into the wrong parts when it is read back.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim lReturn As String = String.Empty
             lReturn &= Me.fldId.ToString & "|@|"
-            lReturn &= Me.fldName.ToString & "|@|"
-            lReturn &= Me.fldDescription.ToString & "|@|"
-            lReturn &= Me.fldDataType.ToString & "|@|"
-            lReturn &= Me.fldDefaultInd.ToString & "|@|"
+            lReturn &= Me.fldName & "|@|"
+            lReturn &= Me.fldDescription & "|@|"
+            lReturn &= Me.fldDataType & "|@|"
+            lReturn &= Me.fldDefaultInd & "|@|"
             ' The bytes are read as UTF-16 little-endian text. They come back unchanged only when
             ' they form valid UTF-16: for example, {65, 0} becomes "A" and returns as {65, 0},
             ' while an odd-length array does not round-trip.
             lReturn &= System.Text.Encoding.Unicode.GetString(Me.fldDefaultValue) & "|@|"
-            lReturn &= Me.fldIsMandatory.ToString & "|@|"
-            lReturn &= Me.fldImageUrl.ToString & "|@|"
+            lReturn &= Me.fldIsMandatory & "|@|"
+            lReturn &= Me.fldImageUrl & "|@|"
             lReturn &= Me.fldFlagset1.ToString & "|@|"
             lReturn &= Me.fldGroupId.ToString & "|@|"
             lReturn &= Me.fldSequence.ToString & "|@|"
             lReturn &= Me.fldCategoryId.ToString & "|@|"
-            lReturn &= Me.fldDummy174.ToString & "|@|"
+            lReturn &= Me.fldDummy174 & "|@|"
             ' Removes the final "|@|", leaving thirteen parts with twelve separators between them.
             lReturn = lReturn.Remove(lReturn.Length - 3)
             Return lReturn
@@ -370,12 +370,12 @@ Namespace BASE
     <Serializable>
     Public Class TPRPPRPPRCollBase
         Inherits Collection(Of EXT.TPRPPrpprExt)
-        ''' <summary>
-        ''' MemberwiseClone copies field references only, so the clone refers to the same stored
-        ''' items.
-        ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of EXT.TPRPPrpprExt)
-            Return DirectCast(Me.MemberwiseClone, Collection(Of EXT.TPRPPrpprExt))
+            Dim lCollShallowCloned As New EXT.TPRPPrpprCollExt
+            For Each lObj In Me
+                lCollShallowCloned.Add(lObj)
+            Next
+            Return lCollShallowCloned
         End Function
         Public Overridable Function DeepClone() As Collection(Of EXT.TPRPPrpprExt)
             Dim lCollDeepCloned As New EXT.TPRPPrpprCollExt
@@ -401,11 +401,11 @@ Namespace BASE
             Return lReturnTemp
         End Function
         ''' <summary>
-        ''' Appends to existing items and returns Me as EXT.TPRPPrpprCollExt. An empty string still
-        ''' yields one part, and reading that part throws in the item's Deserialize, so the output
-        ''' of an empty list must not be passed here.
+        ''' Appends to existing items and returns Me as EXT.TPRPPrpprCollExt. An empty string adds
+        ''' no items.
         ''' </summary>
         Function Deserialize(ByVal pString As String) As EXT.TPRPPrpprCollExt
+            If pString = String.Empty Then Return Me
             Dim lLines() As String = Split(pString, "|#|")
             Dim lObjTemp As EXT.TPRPPrpprExt
             For Each item As String In lLines
@@ -426,7 +426,11 @@ Namespace BASE
     Public Class TPRPPRPPRCollObsBase
         Inherits ObservableCollection(Of EXT.TPRPPrpprExt)
         Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TPRPPrpprExt)
-            Return DirectCast(Me.MemberwiseClone, ObservableCollection(Of EXT.TPRPPrpprExt))
+            Dim lCollShallowCloned As New EXT.TPRPPrpprCollObsExt
+            For Each lObj In Me
+                lCollShallowCloned.Add(lObj)
+            Next
+            Return lCollShallowCloned
         End Function
         Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TPRPPrpprExt)
             Dim lCollDeepCloned As New EXT.TPRPPrpprCollObsExt
@@ -454,6 +458,7 @@ Namespace BASE
         ''' CollectionChanged is raised once for each item read.
         ''' </summary>
         Function Deserialize(ByVal pString As String) As EXT.TPRPPrpprCollObsExt
+            If pString = String.Empty Then Return Me
             Dim lLines() As String = Split(pString, "|#|")
             Dim lObjTemp As EXT.TPRPPrpprExt
             For Each item As String In lLines
