@@ -178,28 +178,29 @@ Namespace BASE
                 lObjDeepCloned.fldPointerTable = .fldPointerTable
                 lObjDeepCloned.fldPointerCd = .fldPointerCd
                 lObjDeepCloned.fldPointerId = .fldPointerId
-                lObjDeepCloned.fldValue = .fldValue
-                lObjDeepCloned.fldLongValue = .fldLongValue
+                lObjDeepCloned.fldValue = If(.fldValue Is Nothing, Nothing, DirectCast(.fldValue.Clone(), Byte()))
+                lObjDeepCloned.fldLongValue = If(.fldLongValue Is Nothing, Nothing, DirectCast(.fldLongValue.Clone(), Byte()))
                 lObjDeepCloned.fldDummy200 = .fldDummy200
             End With
             Return lObjDeepCloned
         End Function
 
         ''' <summary>
-        ''' String fields and both byte arrays must not be Nothing, or ToString and GetString throw.
-        ''' No value may contain "|@|" or "|#|", because Deserialize splits on them.
+        ''' Both byte arrays must not be Nothing, or GetString throws; a string field that is Nothing
+        ''' is written as empty text. No value may contain "|@|" or "|#|", because Deserialize splits
+        ''' on them.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim lReturn As String = String.Empty
             lReturn &= Me.fldPRPPR_ID.ToString & "|@|"
-            lReturn &= Me.fldPointerTable.ToString & "|@|"
-            lReturn &= Me.fldPointerCd.ToString & "|@|"
+            lReturn &= Me.fldPointerTable & "|@|"
+            lReturn &= Me.fldPointerCd & "|@|"
             lReturn &= Me.fldPointerId.ToString & "|@|"
             ' Both arrays are read as UTF-16 little-endian text. For example, {65, 0} gives "A",
             ' and only valid even-length UTF-16 byte sequences come back unchanged.
             lReturn &= System.Text.Encoding.Unicode.GetString(Me.fldValue) & "|@|"
             lReturn &= System.Text.Encoding.Unicode.GetString(Me.fldLongValue) & "|@|"
-            lReturn &= Me.fldDummy200.ToString & "|@|"
+            lReturn &= Me.fldDummy200 & "|@|"
             ' Removes the final "|@|", leaving seven parts with six separators between them.
             lReturn = lReturn.Remove(lReturn.Length - 3)
             Return lReturn
@@ -269,7 +270,7 @@ Namespace BASE
         ''' <summary>
         ''' Reads the members late-bound. The ids convert to Long implicitly, and a source value
         ''' that cannot convert throws InvalidCastException. A Nothing string or array is kept as
-        ''' Nothing, and Serialize then throws until that field is set.
+        ''' Nothing; a Nothing array makes Serialize throw until that field is set.
         ''' </summary>
         Sub FillTypeThrift(ByVal pTPRPPRPVAStruct As Object)
             Me.fldPRPPR_ID = pTPRPPRPVAStruct.fldPRPPR_ID
@@ -293,7 +294,11 @@ Namespace BASE
     Public Class TPRPPRPVACollBase
         Inherits Collection(Of EXT.TPRPPrpvaExt)
         Public Overridable Function ShallowClone() As Collection(Of EXT.TPRPPrpvaExt)
-            Return DirectCast(Me.MemberwiseClone, Collection(Of EXT.TPRPPrpvaExt))
+            Dim lCollShallowCloned As New EXT.TPRPPrpvaCollExt
+            For Each lObj In Me
+                lCollShallowCloned.Add(lObj)
+            Next
+            Return lCollShallowCloned
         End Function
         Public Overridable Function DeepClone() As Collection(Of EXT.TPRPPrpvaExt)
             Dim lCollDeepCloned As New EXT.TPRPPrpvaCollExt
@@ -318,10 +323,11 @@ Namespace BASE
             Return lReturnTemp
         End Function
         ''' <summary>
-        ''' Appends to existing items and returns Me as EXT.TPRPPrpvaCollExt. An empty string still
-        ''' yields one part, and that part fails in the item's Deserialize.
+        ''' Appends to existing items and returns Me as EXT.TPRPPrpvaCollExt. An empty string adds
+        ''' no items.
         ''' </summary>
         Function Deserialize(ByVal pString As String) As EXT.TPRPPrpvaCollExt
+            If pString = String.Empty Then Return Me
             Dim lLines() As String = Split(pString, "|#|")
             Dim lObjTemp As EXT.TPRPPrpvaExt
             For Each item As String In lLines
@@ -341,7 +347,11 @@ Namespace BASE
     Public Class TPRPPRPVACollObsBase
         Inherits ObservableCollection(Of EXT.TPRPPrpvaExt)
         Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TPRPPrpvaExt)
-            Return DirectCast(Me.MemberwiseClone, ObservableCollection(Of EXT.TPRPPrpvaExt))
+            Dim lCollShallowCloned As New EXT.TPRPPrpvaCollObsExt
+            For Each lObj In Me
+                lCollShallowCloned.Add(lObj)
+            Next
+            Return lCollShallowCloned
         End Function
         Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TPRPPrpvaExt)
             Dim lCollDeepCloned As New EXT.TPRPPrpvaCollObsExt
@@ -366,6 +376,7 @@ Namespace BASE
             Return lReturnTemp
         End Function
         Function Deserialize(ByVal pString As String) As EXT.TPRPPrpvaCollObsExt
+            If pString = String.Empty Then Return Me
             Dim lLines() As String = Split(pString, "|#|")
             Dim lObjTemp As EXT.TPRPPrpvaExt
             For Each item As String In lLines
