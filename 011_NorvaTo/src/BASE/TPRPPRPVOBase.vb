@@ -136,13 +136,12 @@ Public Class TPRPPRPVOBase
     Dim lString As String = String.Empty
     lString = lString & fldPRPPR_ID.ToString & "|@|"
     lString = lString & fldSequence.ToString & "|@|"
-    ' Calling ToString on a string field that is Nothing throws, so the string fields must be set
-    ' first; Clear sets them to empty strings.
-    lString = lString & fldLanguage.ToString & "|@|"
-    lString = lString & fldDescription.ToString & "|@|"
+    ' A string field that is Nothing is written as empty text.
+    lString = lString & fldLanguage & "|@|"
+    lString = lString & fldDescription & "|@|"
     lString = lString & fldStatus.ToString & "|@|"
     lString = lString & fldSortOrder.ToString & "|@|"
-    lString = lString & fldDummy20.ToString & "|@|"
+    lString = lString & fldDummy20 & "|@|"
     ' This cuts off the trailing separator. For example, the values 5, 1, "EN", "x", 0, 2 and ""
     ' give "5|@|1|@|EN|@|x|@|0|@|2|@|".
     lString = lString.Remove(lString.Length - 3)
@@ -200,7 +199,6 @@ Public Class TPRPPRPVOBase
 
   ' helper method for converting a Class to a Thrift Structure
   Public Sub FillStructThrift(ByRef pTPRPPRPVOStruct As Object)
-    pTPRPPRPVOStruct = New Object
     pTPRPPRPVOStruct.fldPRPPR_ID = fldPRPPR_ID
     pTPRPPRPVOStruct.fldSequence = fldSequence
     pTPRPPRPVOStruct.fldLanguage = fldLanguage
