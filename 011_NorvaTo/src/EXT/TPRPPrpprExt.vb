@@ -295,7 +295,7 @@ Public Class TPRPPrpprExt
         pTPRPPrpprClone.fldDescription = Me.fldDescription
         pTPRPPrpprClone.fldDataType = Me.fldDataType
         pTPRPPrpprClone.fldDefaultInd = Me.fldDefaultInd
-        pTPRPPrpprClone.fldDefaultValue = Me.fldDefaultValue
+        pTPRPPrpprClone.fldDefaultValue = If(Me.fldDefaultValue Is Nothing, Nothing, DirectCast(Me.fldDefaultValue.Clone(), Byte()))
         pTPRPPrpprClone.fldIsMandatory = Me.fldIsMandatory
         pTPRPPrpprClone.fldImageUrl = Me.fldImageUrl
         pTPRPPrpprClone.fldGroupId = Me.fldGroupId
@@ -411,8 +411,6 @@ Public Class TPRPPrpprExt
 
 #Region "Thrift"
     Public Sub FillStructThrift(ByRef pTPRPPRPPRStruct As Object)
-        Dim pTPRPPRPPRStructTemp As New Object
-        pTPRPPRPPRStruct = pTPRPPRPPRStructTemp
         pTPRPPRPPRStruct.fldId = Me.fldId
         pTPRPPRPPRStruct.fldName = Me.fldName
         pTPRPPRPPRStruct.fldDescription = Me.fldDescription
