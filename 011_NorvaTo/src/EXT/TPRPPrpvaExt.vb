@@ -164,7 +164,7 @@ Namespace EXT
                         vConvType = MibeVan.COMMON.GLBConvert.ConversionType.NString
                     Case "PointerART", "PointerREL", "R_Pointer", "PointerUSR", "R_PointerUSR"
                         vConvType = MibeVan.COMMON.GLBConvert.ConversionType.Pointer
-                    Case "Short", "R_Short"
+                    Case "Short", "R_Short", "R_ShortData"
                         vConvType = MibeVan.COMMON.GLBConvert.ConversionType.Short
                     Case "String", "R_String"
                         vConvType = MibeVan.COMMON.GLBConvert.ConversionType.String
@@ -172,9 +172,9 @@ Namespace EXT
                         vConvType = MibeVan.COMMON.GLBConvert.ConversionType.Long
                     Case "DynamicColumn", "ColumnTemplateField"
                         vConvType = MibeVan.COMMON.GLBConvert.ConversionType.String
-                    Case "DataPath"
+                    Case "DataPath", "R_DataPath"
                         vConvType = MibeVan.COMMON.GLBConvert.ConversionType.String
-                    Case "Decimal"
+                    Case "Decimal", "R_Decimal"
                         vConvType = MibeVan.COMMON.GLBConvert.ConversionType.Decimal
                     Case "VOList", "R_VOList", "PointerARTList", "PointerRELList", "R_PointerARTList", "R_PointerRELList"
                         vConvType = MibeVan.COMMON.GLBConvert.ConversionType.VOList
@@ -220,8 +220,8 @@ Namespace EXT
         ''' <summary>
         ''' The order matters here. The key fields and DataType are copied before ValueObject,
         ''' because the ValueObject setter uses DataType to pick the conversion and the key fields
-        ''' to build the password header. That assignment then re-encodes the value and overwrites
-        ''' the fldValue and fldLongValue copied just above.
+        ''' to build the password header. That assignment then re-encodes the value read from the
+        ''' copied bytes and overwrites the fldValue and fldLongValue copied just above.
         ''' </summary>
         Public Overrides Function DeepClone() As TPRPPrpvaExt
             Dim uClone As New TPRPPrpvaExt()
@@ -229,11 +229,11 @@ Namespace EXT
             uClone.fldPointerTable = Me.fldPointerTable
             uClone.fldPointerCd = Me.fldPointerCd
             uClone.fldPointerId = Me.fldPointerId
-            uClone.fldValue = Me.fldValue
-            uClone.fldLongValue = Me.fldLongValue
+            uClone.fldValue = If(Me.fldValue Is Nothing, Nothing, DirectCast(Me.fldValue.Clone(), Byte()))
+            uClone.fldLongValue = If(Me.fldLongValue Is Nothing, Nothing, DirectCast(Me.fldLongValue.Clone(), Byte()))
             uClone.fldDummy200 = Me.fldDummy200
             uClone.DataType = Me.DataType
-            uClone.ValueObject = Me.ValueObject
+            uClone.ValueObject = uClone.ValueObject
             Return uClone
         End Function
         ''' <summary>
