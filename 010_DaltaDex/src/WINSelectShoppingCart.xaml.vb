@@ -133,7 +133,7 @@ Public Class WINSelectShoppingCart
         Set(ByVal value As Boolean)
 
             pvIsEmptyTShoppingCartCollObs = value
-            NotifyPropertyChanged("IsEmptyTshoppingCartCollObs")
+            NotifyPropertyChanged("IsEmptyTShoppingCartCollObs")
 
             ' Only True clears the opposite flag, so setting False leaves both flags as they were.
             If IsEmptyTShoppingCartCollObs = True Then
@@ -151,7 +151,7 @@ Public Class WINSelectShoppingCart
         Set(ByVal value As Boolean)
 
             pvIsNotEmptyTShoppingCartCollObs = value
-            NotifyPropertyChanged("IsEmptyTshoppingCartCollObs")
+            NotifyPropertyChanged("IsNotEmptyTShoppingCartCollObs")
 
             If IsNotEmptyTShoppingCartCollObs = True Then
                 Me.IsEmptyTShoppingCartCollObs = False
