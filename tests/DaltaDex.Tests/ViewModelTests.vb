@@ -68,6 +68,20 @@ Public Class ViewModelTests
     End Sub
 
     <Fact>
+    Public Sub IbanPartsKeepWhatIsTypedInEach()
+        Dim lTRELCompa As New DaltaDex.EXT.TRELCompaExt
+
+        lTRELCompa.IbanAccount = "68539007547034"
+        Assert.Equal("68539007547034", lTRELCompa.IbanAccount)
+        lTRELCompa.IbanCountry = "B"
+        lTRELCompa.IbanCountry = "BE"
+
+        Assert.Equal("BE", lTRELCompa.IbanCountry)
+        Assert.Equal("68539007547034", lTRELCompa.IbanAccount)
+        Assert.Equal("BE68539007547034", lTRELCompa.fldIban)
+    End Sub
+
+    <Fact>
     Public Sub OrderStatusTextIsTheStateDescription()
         Dim lOrder As New TOrderType
         lOrder.OrderStatus = BrinoDex.ENUMS.TORDOrderStateEnum.OrderStateCancelled
