@@ -200,7 +200,7 @@ Public Class ArticleForImport
     End Property
 
     ''' <summary>
-    ''' Resets every field to empty, 0 or MinValue. fldPicture is not reset and keeps its value.
+    ''' Resets every field to empty, 0 or MinValue.
     ''' </summary>
     Public Overrides Sub Clear()
 
@@ -220,6 +220,7 @@ Public Class ArticleForImport
         fldGroupName = String.Empty
         fldGroupDescription = String.Empty
         fldDocum = String.Empty
+        fldPicture = String.Empty
         fldAlter = String.Empty
         fldReplacement = String.Empty
 
