@@ -139,13 +139,13 @@ Namespace TYPES
         End Property
 
         ''' <summary>
-        ''' CheckBoxStatus is not assigned here and keeps its previous value. Every other property
-        ''' raises one change notification.
+        ''' Every property raises one change notification.
         ''' </summary>
         Public Overrides Sub Clear()
             Me.ArticleName = String.Empty
             Me.Brand = String.Empty
             Me.BrandShortCode = String.Empty
+            Me.CheckBoxStatus = 0
             Me.Currency = String.Empty
             Me.Message = String.Empty
             Me.OrderQuantity = 0D
