@@ -51,11 +51,13 @@ Public Class TCutOffDeliveryTimeType
         End Set
     End Property
     ''' <summary>
-    ''' Clear empties only Day and DeliveryTime; CutOffTime and DayOfWeek keep their values.
+    ''' Clear empties Day and DeliveryTime and zeroes CutOffTime and DayOfWeek.
     ''' </summary>
     Public Overrides Sub Clear()
         Day = String.Empty
         DeliveryTime = String.Empty
+        CutOffTime = TimeSpan.Zero
+        DayOfWeek = 0
     End Sub
 End Class
 End Namespace
