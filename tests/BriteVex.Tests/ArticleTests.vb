@@ -68,4 +68,28 @@ Public Class ArticleTests
         Assert.Equal(CShort(BriteVex.ENUMS.C_FLAGREQUEST.DELETED), lTime.fldFlagset1)
     End Sub
 
+    <Fact>
+    Public Sub DocumentNameIsSimplifiedWithoutItsLanguageButWithItsExtension()
+        Assert.Equal("Manual.pdf", New TARTDocumExt With {.fldFileName = "Manual_EN.pdf"}.FileNameSimplified)
+        Assert.Equal("Manual.pdf", New TARTDocumExt With {.fldFileName = "Manual.pdf"}.FileNameSimplified)
+        Assert.Equal("Guide", New TARTDocumExt With {.fldFileName = "Guide.url"}.FileNameSimplified)
+    End Sub
+
+    <Fact>
+    Public Sub ClearResetsTheExtraFiguresOfASupplierRow()
+        Dim lSupplier As New TARTPUDECExt With {.Revenue = 1200D, .RevenuePercentage = 12.5D}
+
+        lSupplier.Clear()
+
+        Assert.Equal(0D, lSupplier.Revenue)
+        Assert.Equal(0D, lSupplier.RevenuePercentage)
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyPickByLightListSurvivesARoundTrip()
+        Dim lEmpty As New BriteVex.TYPES.TArticlePickByLightInformationCollTypes
+
+        Assert.Empty(New BriteVex.TYPES.TArticlePickByLightInformationCollTypes().Deserialize(lEmpty.Serialize()))
+    End Sub
+
 End Class

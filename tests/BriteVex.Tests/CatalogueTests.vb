@@ -18,6 +18,14 @@ Public Class CatalogueTests
         Assert.Equal(123L, lInfo.FileSupplierId)
         Assert.Equal("456", lInfo.FileDescription)
         Assert.Equal(ControlChars.Tab, lInfo.Delimiter)
+
+        lInfo.SelectedFile = "C:\import\GAU_123_Spring 007.csv"
+        Assert.Equal("Spring 007", lInfo.FileDescription)
+    End Sub
+
+    <Fact>
+    Public Sub EnumDescriptionIsFoundWhenAListIsGivenToo()
+        Assert.Equal("Search", BriteVex.ENUMS.EnumHelper.GetEnumDescription(New List(Of String), BriteVex.ENUMS.PAR.ART.PARPARGR.SEARCH))
     End Sub
 
     <Fact>
@@ -43,6 +51,8 @@ Public Class CatalogueTests
 
         Assert.Equal("ARTArticOpen", lInfo.RightCd)
         Assert.Equal(1000L, lInfo.RightId)
+        Assert.Equal(CLng(BriteVex.TYPES.TCDARTSecurity.PL.MNMGroups.RightId.CanEdit),
+                     New BriteVex.TYPES.TARTSecurityDescriptionType().GetInfo(BriteVex.TYPES.TCDARTSecurity.PL.MNMGroups.CanEdit).RightId)
     End Sub
 
     <Fact>
