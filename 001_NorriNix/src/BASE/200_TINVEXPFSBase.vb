@@ -237,7 +237,11 @@ Namespace BASE
 #Region " Public Methods "
 
 		Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of NorriNix.EXT.TINVEXPFSExt)
-			Return DirectCast(Me.MemberwiseClone(), Collections.ObjectModel.Collection(Of NorriNix.EXT.TINVEXPFSExt))
+			Dim lRet As New NorriNix.EXT.TINVEXPFSCollExt
+			For Each lFoo As NorriNix.EXT.TINVEXPFSExt In Me
+				lRet.Add(lFoo)
+			Next
+			Return lRet
 		End Function
 		Public Overridable Function DeepClone() As Collections.ObjectModel.Collection(Of NorriNix.EXT.TINVEXPFSExt)
 			Dim lRet As New NorriNix.EXT.TINVEXPFSCollExt
@@ -266,6 +270,7 @@ Namespace BASE
 			Return lRet
 		End Function
 		Public Overridable Function Deserialize(ByVal pString As String) As NorriNix.EXT.TINVEXPFSCollExt
+			If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, NorriNix.EXT.TINVEXPFSCollExt)
 			Dim lRows() As String = Split(pString, "|#|")
 			Dim lElement As NorriNix.EXT.TINVEXPFSExt
 
@@ -316,7 +321,11 @@ Namespace BASE
 #Region " Public Methods "
 
 		Public Overridable Function ShallowClone() As Collections.ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVEXPFSExt)
-			Return DirectCast(Me.MemberwiseClone(), Collections.ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVEXPFSExt))
+			Dim lRet As New NorriNix.EXT.TINVEXPFSCollObsExt
+			For Each lFoo As NorriNix.EXT.TINVEXPFSExt In Me
+				lRet.Add(lFoo)
+			Next
+			Return lRet
 		End Function
 		Public Overridable Function DeepClone() As Collections.ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVEXPFSExt)
 			Dim lRet As New NorriNix.EXT.TINVEXPFSCollObsExt
@@ -345,6 +354,7 @@ Namespace BASE
 			Return lRet
 		End Function
 		Public Overridable Function Deserialize(ByVal pString As String) As NorriNix.EXT.TINVEXPFSCollObsExt
+			If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, NorriNix.EXT.TINVEXPFSCollObsExt)
 			Dim lRows() As String = Split(pString, "|#|")
 			Dim lElement As NorriNix.EXT.TINVEXPFSExt
 

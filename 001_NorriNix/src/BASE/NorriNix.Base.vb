@@ -14,11 +14,15 @@ Namespace BASE
 #Region "Clone"
 
     ''' <summary>
-    ''' The copy shares this collection's inner item list, so adding or removing on either one shows
-    ''' in both.
+    ''' The copy is a new list holding the same items, so adding or removing on one does not show in
+    ''' the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of NorriNix.EXT.TINVInvhdExt)
-      Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of EXT.TINVInvhdExt))
+      Dim objTINVInvhdCollObsExt As New NorriNix.EXT.TINVInvhdCollObsExt
+      For Each objTINVInvhdExt As NorriNix.EXT.TINVInvhdExt In Me
+        objTINVInvhdCollObsExt.Add(objTINVInvhdExt)
+      Next
+      Return objTINVInvhdCollObsExt
     End Function
 
     ''' <summary>
@@ -62,6 +66,7 @@ Namespace BASE
     ''' is split on "|#|" into items, and each item is split on "|@|" into fields.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As NorriNix.EXT.TINVInvhdCollObsExt
+      If String.IsNullOrEmpty(pString) Then Return Me
       Dim strArray As String()
       strArray = Split(pString, "|#|")
       Dim objTINVInvhdExt As NorriNix.EXT.TINVInvhdExt
@@ -408,11 +413,15 @@ Namespace BASE
 #Region "Clone"
 
     ''' <summary>
-    ''' The copy shares this collection's inner item list, so adding or removing on either one shows
-    ''' in both. Use DeepClone for an independent list.
+    ''' The copy is a new list holding the same items, so adding or removing on one does not show in
+    ''' the other. Use DeepClone for independent items.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of EXT.TINVLOGACExt)
-      Return DirectCast(Me.MemberwiseClone(), Collection(Of EXT.TINVLOGACExt))
+      Dim objTINVLOGACCollExt As New EXT.TINVLOGACCollExt
+      For Each objTINVLOGACExt As EXT.TINVLOGACExt In Me
+        objTINVLOGACCollExt.Add(objTINVLOGACExt)
+      Next
+      Return objTINVLOGACCollExt
     End Function
 
     ''' <summary>
@@ -454,6 +463,7 @@ Namespace BASE
     ''' contents.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As NorriNix.EXT.TINVLOGACCollExt
+      If String.IsNullOrEmpty(pString) Then Return Me
       Dim strArray As String()
       strArray = Split(pString, "|#|")
       Dim objTINVLOGACExt As EXT.TINVLOGACExt
@@ -479,11 +489,15 @@ Namespace BASE
 #Region "Clone"
 
     ''' <summary>
-    ''' The copy shares this collection's inner item list, so adding or removing on either one shows
-    ''' in both.
+    ''' The copy is a new list holding the same items, so adding or removing on one does not show in
+    ''' the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of NorriNix.EXT.TINVLOGACExt)
-      Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of EXT.TINVLOGACExt))
+      Dim objTINVLOGACCollExt As New EXT.TINVLOGACCollObsExt
+      For Each objTINVLOGACExt As EXT.TINVLOGACExt In Me
+        objTINVLOGACCollExt.Add(objTINVLOGACExt)
+      Next
+      Return objTINVLOGACCollExt
     End Function
 
     ''' <summary>
@@ -525,6 +539,7 @@ Namespace BASE
     ''' contents.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As NorriNix.EXT.TINVLOGACCollObsExt
+      If String.IsNullOrEmpty(pString) Then Return Me
       Dim strArray As String()
       strArray = Split(pString, "|#|")
       Dim objTINVLOGACExt As EXT.TINVLOGACExt
@@ -789,11 +804,15 @@ Namespace BASE
 #Region "Clone"
 
     ''' <summary>
-    ''' The copy shares this collection's inner item list, so adding or removing on either one shows
-    ''' in both.
+    ''' The copy is a new list holding the same items, so adding or removing on one does not show in
+    ''' the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of EXT.TINVPRCALExt)
-      Return DirectCast(Me.MemberwiseClone(), Collection(Of EXT.TINVPRCALExt))
+      Dim objTINVPRCALCollExt As New EXT.TINVPRCALCollExt
+      For Each objTINVPRCALExt As EXT.TINVPRCALExt In Me
+        objTINVPRCALCollExt.Add(objTINVPRCALExt)
+      Next
+      Return objTINVPRCALCollExt
     End Function
 
     ''' <summary>
@@ -835,6 +854,7 @@ Namespace BASE
     ''' contents.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As NorriNix.EXT.TINVPRCALCollExt
+      If String.IsNullOrEmpty(pString) Then Return Me
       Dim strArray As String()
       strArray = Split(pString, "|#|")
       Dim objTINVPRCALExt As EXT.TINVPRCALExt

@@ -563,10 +563,13 @@ Namespace BASE
 #Region "Methods"
         'Methods
         Public Overridable Function ShallowClone() As Collection(Of EXT.TINVInvdtExt)
-            ' MemberwiseClone copies the reference to the inner items list, so the clone
-            ' shares that list with this collection. Adding or removing through either one
-            ' changes both.
-            Return CType(MemberwiseClone(), Collection(Of EXT.TINVInvdtExt))
+            ' The clone is a new list holding the same lines, so adding or removing through
+            ' one does not change the other.
+            Dim lvRet As New EXT.TINVInvdtCollExt
+            For Each loopItem As EXT.TINVInvdtExt In Me
+                lvRet.Add(loopItem)
+            Next
+            Return lvRet
         End Function
 
         Public Overridable Function DeepClone() As Collection(Of EXT.TINVInvdtExt)
@@ -605,7 +608,8 @@ Namespace BASE
         Public Function Deserialize(pString As String) As EXT.TINVInvdtCollExt
             ' New lines are appended to those already present, since the collection is not
             ' cleared first. Deserializing into a filled collection keeps the old lines ahead
-            ' of the new ones.
+            ' of the new ones. An empty string, as Serialize gives for no lines, adds none.
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvString() As String = Split(pString, "|#|")
             Dim lvItem As EXT.TINVInvdtExt
             For Each loopItem As String In lvString

@@ -248,12 +248,16 @@ Namespace BASE
         Inherits Collection(Of TINVARTGRExt)
 
         ''' <summary>
-        ''' MemberwiseClone copies the reference to the inner item list, so the copy and this
-        ''' collection share their items. Later adds or removes show in both.
+        ''' The copy is a new list holding the same items. Later adds or removes on one do not
+        ''' show in the other.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of TINVARTGRExt)
 
-            Return DirectCast(Me.MemberwiseClone, Collection(Of TINVARTGRExt))
+            Dim lTINVARTGRCollExt As New TINVARTGRCollExt
+            For Each itmTINVARTGR As TINVARTGRExt In Me
+                lTINVARTGRCollExt.Add(itmTINVARTGR)
+            Next
+            Return lTINVARTGRCollExt
 
         End Function
 
@@ -301,11 +305,11 @@ Namespace BASE
 
         ''' <summary>
         ''' Parsed records are appended to the items already present, so call Clear first to replace
-        ''' them. Split on "" still returns one empty part, and that part fails on its missing
-        ''' second field. The text of an empty collection therefore cannot be read back.
+        ''' them. The empty text of an empty collection adds no records.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As TINVARTGRCollExt
 
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lRetStr() As String = Split(pString, "|#|")
             Dim lTINVARTGR As TINVARTGRExt
 
@@ -324,12 +328,16 @@ Namespace BASE
         Inherits ObservableCollection(Of TINVARTGRExt)
 
         ''' <summary>
-        ''' Shares the inner list like the list version does, and handlers attached to
-        ''' CollectionChanged are copied into the clone too.
+        ''' A new list with the same items, like the list version; handlers attached to
+        ''' CollectionChanged are not copied.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObservableCollection(Of TINVARTGRExt)
 
-            Return DirectCast(Me.MemberwiseClone, ObservableCollection(Of TINVARTGRExt))
+            Dim lTINVARTGRCollObsExt As New TINVARTGRCollObsExt
+            For Each itmTINVARTGR As TINVARTGRExt In Me
+                lTINVARTGRCollObsExt.Add(itmTINVARTGR)
+            Next
+            Return lTINVARTGRCollObsExt
 
         End Function
 
@@ -375,10 +383,11 @@ Namespace BASE
 
         ''' <summary>
         ''' Appends like the list version and raises CollectionChanged once per added record. Empty
-        ''' input fails the same way.
+        ''' input adds nothing, the same way.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As TINVARTGRCollObsExt
 
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lRetStr() As String = Split(pString, "|#|")
             Dim lTINVARTGR As TINVARTGRExt
 
@@ -642,11 +651,15 @@ Namespace BASE
         Inherits Collection(Of TINVARTPGExt)
 
         ''' <summary>
-        ''' The copy shares the inner item list with this collection.
+        ''' The copy is a new list holding the same items.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of TINVARTPGExt)
 
-            Return DirectCast(Me.MemberwiseClone, Collection(Of TINVARTPGExt))
+            Dim lTINVARTPGCollExt As New TINVARTPGCollExt
+            For Each itmTINVARTPG As TINVARTPGExt In Me
+                lTINVARTPGCollExt.Add(itmTINVARTPG)
+            Next
+            Return lTINVARTPGCollExt
 
         End Function
 
@@ -669,7 +682,7 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' An empty collection gives "", which Deserialize cannot read back.
+        ''' An empty collection gives "", which Deserialize reads back as no items.
         ''' </summary>
         Public Function Serialize() As String
 
@@ -694,6 +707,7 @@ Namespace BASE
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As TINVARTPGCollExt
 
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lRetStr() As String = Split(pString, "|#|")
             Dim lTINVARTPG As TINVARTPGExt
 
@@ -712,11 +726,15 @@ Namespace BASE
         Inherits ObservableCollection(Of TINVARTPGExt)
 
         ''' <summary>
-        ''' Shares the inner list and the CollectionChanged handlers with this collection.
+        ''' A new list with the same items; the CollectionChanged handlers are not copied.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObservableCollection(Of TINVARTPGExt)
 
-            Return DirectCast(Me.MemberwiseClone, ObservableCollection(Of TINVARTPGExt))
+            Dim lTINVARTPGCollObsExt As New TINVARTPGCollObsExt
+            For Each itmTINVARTPG As TINVARTPGExt In Me
+                lTINVARTPGCollObsExt.Add(itmTINVARTPG)
+            Next
+            Return lTINVARTPGCollObsExt
 
         End Function
 
@@ -758,6 +776,7 @@ Namespace BASE
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As TINVARTPGCollObsExt
 
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lRetStr() As String = Split(pString, "|#|")
             Dim lTINVARTPG As TINVARTPGExt
 

@@ -210,7 +210,11 @@ Namespace BASE
     End Sub
 
     Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of NorriNix.EXT.TINVREPVNExt)
-        ShallowClone = CType(MemberwiseClone(), Collections.ObjectModel.Collection(Of NorriNix.EXT.TINVREPVNExt))
+        Dim lTINVREPVNColl As New NorriNix.EXT.TINVREPVNCollExt
+        For Each lTINVREPVNExt As NorriNix.EXT.TINVREPVNExt In Me
+            lTINVREPVNColl.Add(lTINVREPVNExt)
+        Next
+        ShallowClone = lTINVREPVNColl
     End Function
 
     ''' <summary>
@@ -248,10 +252,11 @@ Namespace BASE
     End Function
 
     ''' <summary>
-    ''' Appends to the existing items instead of replacing them. pString must not be empty: Split
-    ''' returns one empty element for it, and parsing that record throws.
+    ''' Appends to the existing items instead of replacing them. An empty pString, the text of an
+    ''' empty collection, adds no records.
     ''' </summary>
     Public Function Deserialize(pString As String) As NorriNix.EXT.TINVREPVNCollExt
+        If String.IsNullOrEmpty(pString) Then Return CType(Me, NorriNix.EXT.TINVREPVNCollExt)
         Dim lArray() As String = Split(pString, "|#|")
 
         Dim lTINVREPVNExt As NorriNix.EXT.TINVREPVNExt
@@ -280,7 +285,11 @@ Namespace BASE
     End Sub
 
     Public Overridable Function ShallowClone() As Collections.ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVREPVNExt)
-        ShallowClone = CType(MemberwiseClone(), Collections.ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVREPVNExt))
+        Dim lTINVREPVNObsColl As New NorriNix.EXT.TINVREPVNCollObsExt
+        For Each lTINVREPVNExt As NorriNix.EXT.TINVREPVNExt In Me
+            lTINVREPVNObsColl.Add(lTINVREPVNExt)
+        Next
+        ShallowClone = lTINVREPVNObsColl
     End Function
 
     Public Overridable Function DeepClone() As Collections.ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVREPVNExt)
@@ -311,6 +320,7 @@ Namespace BASE
     End Function
 
     Public Function Deserialize(pString As String) As NorriNix.EXT.TINVREPVNCollObsExt
+        If String.IsNullOrEmpty(pString) Then Return CType(Me, NorriNix.EXT.TINVREPVNCollObsExt)
         Dim lArray() As String = Split(pString, "|#|")
 
         Dim lTINVREPVNExt As NorriNix.EXT.TINVREPVNExt

@@ -248,11 +248,15 @@ Namespace BASE
         Inherits System.Collections.ObjectModel.Collection(Of EXT.TINVBBXDVExt)
 
         ''' <summary>
-        ''' MemberwiseClone copies the reference to the wrapped item list, so the clone and this
-        ''' collection share items, and an Add on one shows in the other.
+        ''' The clone is a new list holding the same items, so an Add on one does not show in the
+        ''' other.
         ''' </summary>
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of EXT.TINVBBXDVExt)
-            Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.Collection(Of EXT.TINVBBXDVExt))
+            Dim mydata As New EXT.TINVBBXDVCollExt()
+            For Each rec As EXT.TINVBBXDVExt In Me
+                mydata.Add(rec)
+            Next
+            Return mydata
         End Function
         ''' <summary>
         ''' Each item is copied with the record DeepClone, so edits to a copied item never reach the
@@ -288,10 +292,11 @@ Namespace BASE
             If Serialize.Length > 3 Then Serialize = Serialize.Remove(Serialize.Length - 3)
         End Function
         ''' <summary>
-        ''' Appends to any items already present. An empty input still splits into one empty part,
-        ''' which has too few fields, so it throws instead of giving an empty list.
+        ''' Appends to any items already present. An empty input, the text of an empty collection,
+        ''' adds no items.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TINVBBXDVCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim myarray As String() = Split(pString, "|#|")
 
             Dim buffer As EXT.TINVBBXDVExt
@@ -313,7 +318,11 @@ Namespace BASE
         Inherits ObjectModel.ObservableCollection(Of EXT.TINVBBXDVExt)
 
         Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TINVBBXDVExt)
-            Return DirectCast(Me.MemberwiseClone(), ObjectModel.ObservableCollection(Of EXT.TINVBBXDVExt))
+            Dim mydata As New EXT.TINVBBXDVCollObsExt()
+            For Each rec As EXT.TINVBBXDVExt In Me
+                mydata.Add(rec)
+            Next
+            Return mydata
         End Function
         Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TINVBBXDVExt)
             Dim mydata As New EXT.TINVBBXDVCollObsExt()
@@ -341,6 +350,7 @@ Namespace BASE
             If Serialize.Length > 3 Then Serialize = Serialize.Remove(Serialize.Length - 3)
         End Function
         Public Function Deserialize(ByVal pString As String) As EXT.TINVBBXDVCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim myarray As String() = Split(pString, "|#|")
 
             Dim buffer As EXT.TINVBBXDVExt

@@ -192,11 +192,15 @@ Namespace BASE
         Inherits System.Collections.ObjectModel.Collection(Of EXT.TINVBBXHDExt)
 
         ''' <summary>
-        ''' The clone shares the wrapped item list with this collection, so adding or removing
-        ''' through either one changes both.
+        ''' The clone is a new list holding the same items, so adding or removing through one does
+        ''' not change the other.
         ''' </summary>
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of EXT.TINVBBXHDExt)
-            Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.Collection(Of EXT.TINVBBXHDExt))
+            Dim mydata As New EXT.TINVBBXHDCollExt()
+            For Each rec As EXT.TINVBBXHDExt In Me
+                mydata.Add(rec)
+            Next
+            Return mydata
         End Function
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of EXT.TINVBBXHDExt)
             Dim mydata As New EXT.TINVBBXHDCollExt()
@@ -224,10 +228,11 @@ Namespace BASE
             If Serialize.Length > 3 Then Serialize = Serialize.Remove(Serialize.Length - 3)
         End Function
         ''' <summary>
-        ''' Adds to the existing items. An empty string yields one empty record text, which throws
-        ''' in the record Deserialize rather than giving an empty list.
+        ''' Adds to the existing items. An empty string, the text of an empty collection, adds no
+        ''' records.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TINVBBXHDCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim myarray As String() = Split(pString, "|#|")
 
             Dim buffer As EXT.TINVBBXHDExt
@@ -245,10 +250,14 @@ Namespace BASE
         Inherits ObjectModel.ObservableCollection(Of EXT.TINVBBXHDExt)
 
         ''' <summary>
-        ''' Shares the underlying list, in the same way as the plain collection clone.
+        ''' A new list with the same items, in the same way as the plain collection clone.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TINVBBXHDExt)
-            Return DirectCast(Me.MemberwiseClone(), ObjectModel.ObservableCollection(Of EXT.TINVBBXHDExt))
+            Dim mydata As New EXT.TINVBBXHDCollObsExt()
+            For Each rec As EXT.TINVBBXHDExt In Me
+                mydata.Add(rec)
+            Next
+            Return mydata
         End Function
         Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TINVBBXHDExt)
             Dim mydata As New EXT.TINVBBXHDCollObsExt()
@@ -276,6 +285,7 @@ Namespace BASE
             If Serialize.Length > 3 Then Serialize = Serialize.Remove(Serialize.Length - 3)
         End Function
         Public Function Deserialize(ByVal pString As String) As EXT.TINVBBXHDCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim myarray As String() = Split(pString, "|#|")
 
             Dim buffer As EXT.TINVBBXHDExt

@@ -13,11 +13,15 @@ Namespace BASE
     Inherits ObjectModel.Collection(Of NorriNix.EXT.TINVCatpgExt)
 
     ''' <summary>
-    ''' The copy shares the underlying item list, so adding or removing through either one changes
-    ''' both.
+    ''' The copy is a new list holding the same items, so adding or removing through one leaves the
+    ''' other alone.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObjectModel.Collection(Of NorriNix.EXT.TINVCatpgExt)
-      Return DirectCast(Me.MemberwiseClone, ObjectModel.Collection(Of NorriNix.EXT.TINVCatpgExt))
+      Dim lcTClone As New NorriNix.EXT.TINVCatpgCollExt
+      For Each TObject As NorriNix.EXT.TINVCatpgExt In Me
+        lcTClone.Add(TObject)
+      Next
+      Return lcTClone
     End Function
 
     ''' <summary>
@@ -55,7 +59,8 @@ Namespace BASE
     End Function
 
     Public Function Deserialize(pString As String) As NorriNix.EXT.TINVCatpgCollExt
-      ' Split of an empty string gives one empty element, so empty input still adds one entry.
+      ' Empty input adds no entries, matching what Serialize gives for an empty collection.
+      If String.IsNullOrEmpty(pString) Then Return CType(Me, NorriNix.EXT.TINVCatpgCollExt)
       Dim lcResult() As String = Split(pString, "|#|")
 
       Dim lcTINVCatpgStruct As NorriNix.EXT.TINVCatpgExt
@@ -84,10 +89,14 @@ Namespace BASE
     Inherits ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVCatpgExt)
 
     ''' <summary>
-    ''' The copy also keeps the handlers already subscribed to this collection's events.
+    ''' The copy is a new list holding the same items, without this collection's event handlers.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVCatpgExt)
-      Return DirectCast(Me.MemberwiseClone, ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVCatpgExt))
+      Dim lcTClone As New NorriNix.EXT.TINVCatpgCollObsExt
+      For Each TObject As NorriNix.EXT.TINVCatpgExt In Me
+        lcTClone.Add(TObject)
+      Next
+      Return lcTClone
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVCatpgExt)
@@ -120,6 +129,7 @@ Namespace BASE
     End Function
 
     Public Function Deserialize(pString As String) As NorriNix.EXT.TINVCatpgCollObsExt
+      If String.IsNullOrEmpty(pString) Then Return CType(Me, NorriNix.EXT.TINVCatpgCollObsExt)
       Dim lcResult() As String = Split(pString, "|#|")
 
       Dim lcTINVCatpgStruct As NorriNix.EXT.TINVCatpgExt

@@ -264,10 +264,14 @@ Namespace BASE
     Inherits ObjectModel.Collection(Of NorriNix.EXT.TINVCNLNKExt)
 
     ''' <summary>
-    ''' The copy shares the underlying item list with this collection.
+    ''' The copy is a new list holding the same items.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObjectModel.Collection(Of NorriNix.EXT.TINVCNLNKExt)
-      Return DirectCast(Me.MemberwiseClone, ObjectModel.Collection(Of NorriNix.EXT.TINVCNLNKExt))
+      Dim lcTClone As New NorriNix.EXT.TINVCNLNKCollExt
+      For Each TObject As NorriNix.EXT.TINVCNLNKExt In Me
+        lcTClone.Add(TObject)
+      Next
+      Return lcTClone
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.Collection(Of NorriNix.EXT.TINVCNLNKExt)
@@ -300,8 +304,8 @@ Namespace BASE
     End Function
 
     Public Function Deserialize(pString As String) As NorriNix.EXT.TINVCNLNKCollExt
-      ' Empty input still yields one empty element. Entry Deserialize then gets a single part and
-      ' throws IndexOutOfRangeException.
+      ' Empty input adds no entries, matching what Serialize gives for an empty collection.
+      If String.IsNullOrEmpty(pString) Then Return CType(Me, NorriNix.EXT.TINVCNLNKCollExt)
       Dim lcResult() As String = Split(pString, "|#|")
 
       Dim lcTINVCNLNKStruct As NorriNix.EXT.TINVCNLNKExt
@@ -320,7 +324,7 @@ Namespace BASE
   End Class
 
   ''' <summary>
-  ''' Observable variant. The ShallowClone copy also keeps subscribed handlers, and each Add in
+  ''' Observable variant. The ShallowClone copy keeps no subscribed handlers, and each Add in
   ''' Deserialize raises a change event.
   ''' </summary>
   <Serializable()> _
@@ -328,7 +332,11 @@ Namespace BASE
     Inherits ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVCNLNKExt)
 
     Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVCNLNKExt)
-      Return DirectCast(Me.MemberwiseClone, ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVCNLNKExt))
+      Dim lcTClone As New NorriNix.EXT.TINVCNLNKCollObsExt
+      For Each TObject As NorriNix.EXT.TINVCNLNKExt In Me
+        lcTClone.Add(TObject)
+      Next
+      Return lcTClone
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVCNLNKExt)
@@ -363,6 +371,7 @@ Namespace BASE
     Public Function Deserialize(pString As String) As NorriNix.EXT.TINVCNLNKCollObsExt
       ' Entries are split on "|#|" first and fields on "|@|" afterwards, so neither separator may
       ' occur in field text.
+      If String.IsNullOrEmpty(pString) Then Return CType(Me, NorriNix.EXT.TINVCNLNKCollObsExt)
       Dim lcResult() As String = Split(pString, "|#|")
 
       Dim lcTINVCNLNKStruct As NorriNix.EXT.TINVCNLNKExt

@@ -266,11 +266,14 @@ Namespace BASE
         Inherits Collections.ObjectModel.Collection(Of TINVEXPLGExt)
 
         ''' <summary>
-        ''' MemberwiseClone copies only the collection object, so the clone shares the same
-        ''' underlying item list and the same records.
+        ''' The clone is a new list holding the same records.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of TINVEXPLGExt)
-            Return CType(Me.MemberwiseClone(), Collections.ObjectModel.Collection(Of TINVEXPLGExt))
+            Dim mTINVEXPLGCollExt As New TINVEXPLGCollExt
+            For Each mTINVEXPLGExt As TINVEXPLGExt In Me
+                mTINVEXPLGCollExt.Add(mTINVEXPLGExt)
+            Next
+            Return mTINVEXPLGCollExt
         End Function
 
         ''' <summary>
@@ -313,12 +316,12 @@ Namespace BASE
 
 
         ''' <summary>
-        ''' Appends to the existing items instead of replacing them. An empty pString splits into
-        ''' one empty part, which the record parse then rejects, so at least one record is expected.
-        ''' The result is Me cast to TINVEXPLGCollExt, which throws InvalidCastException when this
+        ''' Appends to the existing items instead of replacing them. An empty pString, the text of an
+        ''' empty collection, adds no records. The result is Me cast to TINVEXPLGCollExt, which throws InvalidCastException when this
         ''' instance is not one.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As TINVEXPLGCollExt
+            If String.IsNullOrEmpty(pString) Then Return CType(Me, TINVEXPLGCollExt)
             Dim mTINVEXPLGCollString As String() = Split(pString, "|#|")
             Dim mTINVEXPLGstring As TINVEXPLGExt
 
@@ -342,10 +345,14 @@ Namespace BASE
         Inherits ObjectModel.ObservableCollection(Of TINVEXPLGExt)
 
         ''' <summary>
-        ''' The clone shares the underlying item list, as in the plain collection.
+        ''' The clone is a new list holding the same records, as in the plain collection.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of TINVEXPLGExt)
-            Return CType(Me.MemberwiseClone(), ObjectModel.ObservableCollection(Of TINVEXPLGExt))
+            Dim mTINVEXPLGCollObsExt As New TINVEXPLGCollObsExt
+            For Each mTINVEXPLGExt As TINVEXPLGExt In Me
+                mTINVEXPLGCollObsExt.Add(mTINVEXPLGExt)
+            Next
+            Return mTINVEXPLGCollObsExt
         End Function
 
         Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of TINVEXPLGExt)
@@ -385,6 +392,7 @@ Namespace BASE
         ''' CollectionChanged.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As TINVEXPLGCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return CType(Me, TINVEXPLGCollObsExt)
             Dim mTINVEXPLGCollString As String() = Split(pString, "|#|")
             Dim mTINVEXPLGstring As TINVEXPLGExt
             For Each mstring As String In mTINVEXPLGCollString

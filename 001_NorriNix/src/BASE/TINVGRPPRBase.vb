@@ -278,10 +278,14 @@ Namespace BASE
         Inherits Collections.ObjectModel.Collection(Of TINVGrpprExt)
 
         ''' <summary>
-        ''' The clone shares the underlying item list and the same records with this collection.
+        ''' The clone is a new list holding the same records as this collection.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of TINVGrpprExt)
-            Return CType(Me.MemberwiseClone(), Collections.ObjectModel.Collection(Of TINVGrpprExt))
+            Dim mTINVGrpprCollExt As New TINVGrpprCollExt
+            For Each mTINVGrpprExt As TINVGrpprExt In Me
+                mTINVGrpprCollExt.Add(mTINVGrpprExt)
+            Next
+            Return mTINVGrpprCollExt
         End Function
 
         ''' <summary>
@@ -323,11 +327,12 @@ Namespace BASE
 
 
         ''' <summary>
-        ''' Appends to the current items rather than replacing them. An empty pString yields one
-        ''' empty part, which the record parse rejects. The result is Me cast to TINVGrpprCollExt,
+        ''' Appends to the current items rather than replacing them. An empty pString, the text of an
+        ''' empty collection, adds no records. The result is Me cast to TINVGrpprCollExt,
         ''' which throws InvalidCastException when this instance is not one.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As TINVGrpprCollExt
+            If String.IsNullOrEmpty(pString) Then Return CType(Me, TINVGrpprCollExt)
             Dim mTINVGrpprCollString As String() = Split(pString, "|#|")
             Dim mTINVGrpprstring As TINVGrpprExt
 

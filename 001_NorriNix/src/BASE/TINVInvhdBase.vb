@@ -570,12 +570,15 @@ Namespace BASE
 #Region "Clone"
 
         ''' <summary>
-        ''' MemberwiseClone copies the reference to the list that Collection wraps. The clone and
-        ''' this collection share one list, so Add or Remove on either shows in both. The items
-        ''' themselves are shared as well.
+        ''' The clone is a new list, so Add or Remove on one does not show in the other. The items
+        ''' themselves are shared.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of EXT.TINVInvhdExt)
-            Return DirectCast(Me.MemberwiseClone(), Collection(Of EXT.TINVInvhdExt))
+            Dim tmpResult As New EXT.TINVInvhdCollExt
+            For Each tmpType As EXT.TINVInvhdExt In Me
+                tmpResult.Add(tmpType)
+            Next
+            Return tmpResult
         End Function
 
         ''' <summary>
@@ -621,10 +624,10 @@ Namespace BASE
 
         ''' <summary>
         ''' Items are appended to whatever the collection already holds; it is not cleared first. An
-        ''' empty string still splits into one empty part, and that item's CLng("") throws. So the
-        ''' text must hold at least one serialized header.
+        ''' empty string, the text of an empty collection, adds no headers.
         ''' </summary>
         Public Function Deserialize(pString As String) As EXT.TINVInvhdCollExt
+            If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TINVInvhdCollExt)
             Dim types() As String = Split(pString, "|#|")
             Dim lType As EXT.TINVInvhdExt
             For Each lString As String In types

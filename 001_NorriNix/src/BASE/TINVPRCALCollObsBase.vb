@@ -7,11 +7,15 @@ Public Class TINVPRCALCollObsBase
     Inherits ObjectModel.ObservableCollection(Of EXT.TINVPRCALExt)
 
     ''' <summary>
-    ''' The copy shares this collection's internal item list, so adding or removing items through
-    ''' either one shows in both.
+    ''' The copy is a new list holding the same items, so adding or removing items through one does
+    ''' not show in the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TINVPRCALExt)
-        Return DirectCast(MemberwiseClone(), ObjectModel.ObservableCollection(Of EXT.TINVPRCALExt))
+        Dim fTINVPRCALCollExt As New EXT.TINVPRCALCollObsExt
+        For Each fTINVPRCALExtCurrent As EXT.TINVPRCALExt In Me
+            fTINVPRCALCollExt.Add(fTINVPRCALExtCurrent)
+        Next
+        Return fTINVPRCALCollExt
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TINVPRCALExt)
@@ -41,8 +45,8 @@ Public Class TINVPRCALCollObsBase
     ''' Appends to the items already present rather than replacing them.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As EXT.TINVPRCALCollObsExt
-        ' Split of an empty string still yields one element, so one record is read from an empty
-        ' string.
+        ' An empty string, the text of an empty collection, adds no records.
+        If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TINVPRCALCollObsExt)
         Dim fTINVPRCALs As String() = Split(pString, "|#|")
         For Each fTINVPRCALCurrent As String In fTINVPRCALs
             Dim fTINVPRCALExt As New EXT.TINVPRCALExt

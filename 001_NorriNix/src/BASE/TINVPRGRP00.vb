@@ -172,10 +172,14 @@ Public Class TINVPRGRP00CollBase
     Inherits ObjectModel.Collection(Of EXT.TINVPrgrp00Ext)
 
     ''' <summary>
-    ''' The copy shares the internal item list, so changes through either collection show in both.
+    ''' The copy is a new list holding the same items, so changes through one do not show in the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EXT.TINVPrgrp00Ext)
-        Return DirectCast(MemberwiseClone(), ObjectModel.Collection(Of EXT.TINVPrgrp00Ext))
+        Dim fTINVPRGRP00CollExt As New EXT.TINVPrgrp00CollExt
+        For Each fTINVPRGRP00ExtCurrent As EXT.TINVPrgrp00Ext In Me
+            fTINVPRGRP00CollExt.Add(fTINVPRGRP00ExtCurrent)
+        Next
+        Return fTINVPRGRP00CollExt
     End Function
 
     ''' <summary>
@@ -208,10 +212,10 @@ Public Class TINVPRGRP00CollBase
     End Function
 
     ''' <summary>
-    ''' Appends to existing items. An empty string still splits into one element, and converting its
-    ''' empty id to Long throws, so an empty string does not read back as an empty collection.
+    ''' Appends to existing items. An empty string reads back as an empty collection.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As EXT.TINVPrgrp00CollExt
+        If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TINVPrgrp00CollExt)
         Dim fTINVPRGRP00s As String() = Split(pString, "|#|")
         For Each fTINVPRGRP00Current As String In fTINVPRGRP00s
             Dim fTINVPRGRP00Ext As New EXT.TINVPrgrp00Ext
@@ -229,11 +233,14 @@ Public Class TINVPRGRP00CollObsBase
     Inherits ObjectModel.ObservableCollection(Of EXT.TINVPrgrp00Ext)
 
     ''' <summary>
-    ''' Shares the internal item list with this collection, so changes through either one show in
-    ''' both.
+    ''' A new list holding the same items, so changes through one do not show in the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TINVPrgrp00Ext)
-        Return DirectCast(MemberwiseClone(), ObjectModel.ObservableCollection(Of EXT.TINVPrgrp00Ext))
+        Dim fTINVPRGRP00CollExt As New EXT.TINVPrgrp00CollObsExt
+        For Each fTINVPRGRP00ExtCurrent As EXT.TINVPrgrp00Ext In Me
+            fTINVPRGRP00CollExt.Add(fTINVPRGRP00ExtCurrent)
+        Next
+        Return fTINVPRGRP00CollExt
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TINVPrgrp00Ext)
@@ -263,10 +270,10 @@ Public Class TINVPRGRP00CollObsBase
     End Function
 
     ''' <summary>
-    ''' Appends to existing items; an empty string yields one element whose empty id fails to
-    ''' convert to Long.
+    ''' Appends to existing items; an empty string adds none.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As EXT.TINVPrgrp00CollObsExt
+        If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TINVPrgrp00CollObsExt)
         Dim fTINVPRGRP00s As String() = Split(pString, "|#|")
         For Each fTINVPRGRP00Current As String In fTINVPRGRP00s
             Dim fTINVPRGRP00Ext As New EXT.TINVPrgrp00Ext

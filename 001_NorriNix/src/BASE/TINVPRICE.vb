@@ -252,10 +252,14 @@ Public Class TINVPRICECollBase
     Inherits ObjectModel.Collection(Of EXT.TINVPriceExt)
 
     ''' <summary>
-    ''' The copy shares the internal item list, so changes through either collection show in both.
+    ''' The copy is a new list holding the same items, so changes through one do not show in the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EXT.TINVPriceExt)
-        Return DirectCast(MemberwiseClone(), ObjectModel.Collection(Of EXT.TINVPriceExt))
+        Dim fTINVPRICECollExt As New EXT.TINVPriceCollExt
+        For Each fTINVPRICEExtCurrent As EXT.TINVPriceExt In Me
+            fTINVPRICECollExt.Add(fTINVPRICEExtCurrent)
+        Next
+        Return fTINVPRICECollExt
     End Function
 
     ''' <summary>
@@ -288,11 +292,10 @@ Public Class TINVPRICECollBase
     End Function
 
     ''' <summary>
-    ''' Appends to existing items. An empty string still splits into one element, and converting its
-    ''' empty category id to Long throws, so an empty string does not read back as an empty
-    ''' collection.
+    ''' Appends to existing items. An empty string reads back as an empty collection.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As EXT.TINVPriceCollExt
+        If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TINVPriceCollExt)
         Dim fTINVPRICEs As String() = Split(pString, "|#|")
         For Each fTINVPRICECurrent As String In fTINVPRICEs
             Dim fTINVPRICEExt As New EXT.TINVPriceExt
@@ -310,11 +313,14 @@ Public Class TINVPRICECollObsBase
     Inherits ObjectModel.ObservableCollection(Of EXT.TINVPriceExt)
 
     ''' <summary>
-    ''' Shares the internal item list with this collection, so changes through either one show in
-    ''' both.
+    ''' A new list holding the same items, so changes through one do not show in the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TINVPriceExt)
-        Return DirectCast(MemberwiseClone(), ObjectModel.ObservableCollection(Of EXT.TINVPriceExt))
+        Dim fTINVPRICECollExt As New EXT.TINVPriceCollObsExt
+        For Each fTINVPRICEExtCurrent As EXT.TINVPriceExt In Me
+            fTINVPRICECollExt.Add(fTINVPRICEExtCurrent)
+        Next
+        Return fTINVPRICECollExt
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TINVPriceExt)
@@ -343,10 +349,10 @@ Public Class TINVPRICECollObsBase
     End Function
 
     ''' <summary>
-    ''' Appends to existing items; an empty string yields one element whose empty category id fails
-    ''' to convert to Long.
+    ''' Appends to existing items; an empty string adds none.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As EXT.TINVPriceCollObsExt
+        If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TINVPriceCollObsExt)
         Dim fTINVPRICEs As String() = Split(pString, "|#|")
         For Each fTINVPRICECurrent As String In fTINVPRICEs
             Dim fTINVPRICEExt As New EXT.TINVPriceExt

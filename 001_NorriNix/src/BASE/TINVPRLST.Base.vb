@@ -198,7 +198,11 @@ Namespace BASE
 
 
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of EXT.TINVPRLSTExt)
-            ShallowClone = DirectCast(Me.MemberwiseClone, System.Collections.ObjectModel.Collection(Of EXT.TINVPRLSTExt))
+            Dim destination As New EXT.TINVPRLSTCollExt
+            For Each i As EXT.TINVPRLSTExt In Me
+                destination.Add(i)
+            Next
+            ShallowClone = destination
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of EXT.TINVPRLSTExt)
@@ -234,6 +238,7 @@ Namespace BASE
 
         Public Overridable Function Deserialize(ByVal pString As String) As EXT.TINVPRLSTCollExt
 
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim s() As String = Split(pString, "|#|")
             Dim iLyObj As EXT.TINVPRLSTExt
 
@@ -276,7 +281,11 @@ Namespace BASE
         Inherits System.Collections.ObjectModel.ObservableCollection(Of EXT.TINVPRLSTExt)
 
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of EXT.TINVPRLSTExt)
-            ShallowClone = DirectCast(Me.MemberwiseClone, System.Collections.ObjectModel.ObservableCollection(Of EXT.TINVPRLSTExt))
+            Dim destination As New EXT.TINVPRLSTCollObsExt
+            For Each i As EXT.TINVPRLSTExt In Me
+                destination.Add(i)
+            Next
+            ShallowClone = destination
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of EXT.TINVPRLSTExt)
@@ -309,6 +318,7 @@ Namespace BASE
 
         Public Overridable Function Deserialize(ByVal pString As String) As EXT.TINVPRLSTCollObsExt
 
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim s() As String = Split(pString, "|#|")
             Dim iLyObj As EXT.TINVPRLSTExt
 
