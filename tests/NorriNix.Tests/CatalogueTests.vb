@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Xml.Serialization
 Imports NorriNix.CD.TCDINVErrorHandling
+Imports NorriNix.ENUMS
 Imports NorriNix.EXT
 Imports NorriNix.XSD
 Imports Xunit
@@ -31,6 +32,9 @@ Public Class CatalogueTests
 
         Assert.Equal("Payed", lHeader.InvoiceStatus)
         Assert.Equal("Credit_note", lHeader.InvoiceType)
+        Assert.NotEqual(EnumHelper.GetEnumDescription(TINVCreditNoteTypeEnum.cOnInvoiceLines),
+                        EnumHelper.GetEnumDescription(TINVCreditNoteTypeEnum.cOnInvoiceLinesRecreateToSameCustomer))
+        Assert.False(String.IsNullOrEmpty(EnumHelper.GetEnumDescription(TINVCreditNoteTypeEnum.cOnInvoiceLinesRecreateToSameCustomer)))
     End Sub
 
     <Fact>

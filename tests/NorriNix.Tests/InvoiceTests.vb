@@ -17,10 +17,16 @@ Public Class InvoiceTests
         Dim lLinesBack As TINVInvdtCollExt = New TINVInvdtCollExt().Deserialize(lLines.Serialize())
         Dim lLineBack As New TINVInvdtExt
         lLineBack.FillType(lLinesBack(1).DeepClone().FillStruct())
+        Dim lObsLines As New TINVInvdtCollObsExt From {lLines(0)}
+        Dim lObsClone As ObjectModel.ObservableCollection(Of TINVInvdtExt) = lObsLines.ShallowClone()
+        lObsClone.Add(lLines(1))
 
         Assert.Equal(lHeader.Serialize(), New TINVInvhdExt().Deserialize(lHeaderBack.Serialize()).Serialize())
         Assert.Equal(2, lLinesBack.Count)
         Assert.Equal(lLines(1).Serialize(), lLineBack.Serialize())
+        Assert.Empty(New TINVInvdtCollObsExt().Deserialize(New TINVInvdtCollObsExt().Serialize()))
+        Assert.Equal(1, lObsLines.Count)
+        Assert.Equal(2, lObsClone.Count)
     End Sub
 
     <Fact>
