@@ -192,11 +192,15 @@ Namespace BASE
 #Region "Declarations - Methods"
 
         ''' <summary>
-        ''' MemberwiseClone copies the reference to the wrapped item list. The clone and this
-        ''' collection therefore share one list: an Add or Remove on either shows in both.
+        ''' The clone is a new collection holding the same entities, so an Add or Remove on either
+        ''' does not show in the other.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of BriteVex.EXT.TARTREPLIExt)
-            Return DirectCast(MemberwiseClone(), Collections.ObjectModel.Collection(Of BriteVex.EXT.TARTREPLIExt))
+            Dim lvClonedColl As New BriteVex.EXT.TARTREPLICollExt
+            For Each lvEntity As BriteVex.EXT.TARTREPLIExt In Me
+                lvClonedColl.Add(lvEntity)
+            Next lvEntity
+            Return lvClonedColl
         End Function
 
         ''' <summary>
@@ -235,12 +239,12 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Appends to the existing items and does not clear first. Empty input splits into one
-        ''' empty segment, and that entity's Deserialize throws IndexOutOfRangeException. So the ""
-        ''' produced for an empty collection cannot be read back. Records added before a failing one
-        ''' remain in the collection.
+        ''' Appends to the existing items and does not clear first. Empty input, the "" produced for
+        ''' an empty collection, adds no record. Records added before a failing one remain in the
+        ''' collection.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTREPLICollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvArray As String() = Split(pString, "|#|")
 
             Dim lvEntity As BriteVex.EXT.TARTREPLIExt
@@ -267,12 +271,15 @@ Namespace BASE
 #Region "Declarations - Methods"
 
         ''' <summary>
-        ''' MemberwiseClone shares the wrapped item list and copies the event handler references.
-        ''' Handlers attached to this collection are therefore also called for changes made through
-        ''' the clone.
+        ''' The clone has its own item list and no event handlers, so changes made through the clone
+        ''' do not reach this collection or its handlers.
         ''' </summary>
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of BriteVex.EXT.TARTREPLIExt)
-            Return DirectCast(MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of BriteVex.EXT.TARTREPLIExt))
+            Dim lvClonedColl As New BriteVex.EXT.TARTREPLICollObsExt
+            For Each lvEntity As BriteVex.EXT.TARTREPLIExt In Me
+                lvClonedColl.Add(lvEntity)
+            Next lvEntity
+            Return lvClonedColl
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of BriteVex.EXT.TARTREPLIExt)
@@ -302,10 +309,11 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Appends without clearing, and raises one CollectionChanged per record. Empty input
-        ''' throws as described for TARTREPLICollBase.Deserialize.
+        ''' Appends without clearing, and raises one CollectionChanged per record. Empty input adds
+        ''' no record, as described for TARTREPLICollBase.Deserialize.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTREPLICollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvArray As String() = Split(pString, "|#|")
 
             Dim lvEntity As BriteVex.EXT.TARTREPLIExt
@@ -686,10 +694,14 @@ Namespace BASE
 #Region "Declarations - Methods"
 
         ''' <summary>
-        ''' The clone shares the wrapped item list with this collection.
+        ''' The clone has its own item list holding the same entities.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of BriteVex.EXT.TARTREPVNExt)
-            Return DirectCast(MemberwiseClone(), Collections.ObjectModel.Collection(Of BriteVex.EXT.TARTREPVNExt))
+            Dim lvClonedColl As New BriteVex.EXT.TARTREPVNCollExt
+            For Each lvEntity As BriteVex.EXT.TARTREPVNExt In Me
+                lvClonedColl.Add(lvEntity)
+            Next lvEntity
+            Return lvClonedColl
         End Function
 
         Public Overridable Function DeepClone() As Collections.ObjectModel.Collection(Of BriteVex.EXT.TARTREPVNExt)
@@ -720,10 +732,10 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Appends without clearing. Empty input throws inside the entity's Deserialize, so an
-        ''' empty collection's "" does not read back.
+        ''' Appends without clearing. Empty input, an empty collection's "", adds no record.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTREPVNCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvArray As String() = Split(pString, "|#|")
 
             Dim lvEntity As BriteVex.EXT.TARTREPVNExt
@@ -750,10 +762,14 @@ Namespace BASE
 #Region "Declarations - Methods"
 
         ''' <summary>
-        ''' Shares the item list and the subscribed handlers with this collection.
+        ''' The clone has its own item list and no subscribed handlers.
         ''' </summary>
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of BriteVex.EXT.TARTREPVNExt)
-            Return DirectCast(MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of BriteVex.EXT.TARTREPVNExt))
+            Dim lvClonedColl As New BriteVex.EXT.TARTREPVNCollObsExt
+            For Each lvEntity As BriteVex.EXT.TARTREPVNExt In Me
+                lvClonedColl.Add(lvEntity)
+            Next lvEntity
+            Return lvClonedColl
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of BriteVex.EXT.TARTREPVNExt)
@@ -786,6 +802,7 @@ Namespace BASE
         ''' Appends without clearing, raising one CollectionChanged per record.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTREPVNCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvArray As String() = Split(pString, "|#|")
 
             Dim lvEntity As BriteVex.EXT.TARTREPVNExt

@@ -11,7 +11,11 @@ Namespace BASE
 		Inherits ObservableCollection(Of TARTIMPLGExt)
 
 		Public Overridable Function ShallowClone() As ObservableCollection(Of TARTIMPLGExt)
-			Return MemberwiseClone()
+			Dim pColl As New TARTIMPLGCollObsExt
+			For Each pObj As TARTIMPLGExt In Me
+				pColl.Add(pObj)
+			Next
+			Return pColl
 		End Function
 
 		Public Overridable Function DeepClone() As ObservableCollection(Of TARTIMPLGExt)
@@ -47,6 +51,7 @@ Namespace BASE
 		''' record. A record's text containing "|#|" would split it in two.
 		''' </summary>
 		Public Function Deserialize(ByVal pString As String) As TARTIMPLGCollObsExt
+			If String.IsNullOrEmpty(pString) Then Return Me
 			Dim pStrArray() As String
 			Dim pObj As TARTIMPLGExt
 			pStrArray = Split(pString, "|#|")

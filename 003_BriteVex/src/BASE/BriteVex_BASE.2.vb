@@ -364,7 +364,11 @@ Public Class TARTPURCHCollBase
     '~~~	Méthode ShallowClone()
     Public Overridable Function ShallowClone() As Collection(Of TARTPURCHExt)
 
-        Return MemberwiseClone()
+        Dim pTARTPURCHColl As New TARTPURCHCollExt
+        For Each pvTARTPURCH As TARTPURCHExt In Me
+            pTARTPURCHColl.Add(pvTARTPURCH)
+        Next
+        Return pTARTPURCHColl
 
     End Function
 
@@ -411,6 +415,7 @@ Public Class TARTPURCHCollBase
     '~~~   Deserialize()
     Function Deserialize(ByVal pString As String) As TARTPURCHCollExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim sa() As String = Split(pString, "|#|")
         Dim pTARTPURCH As TARTPURCHExt
 
@@ -440,7 +445,11 @@ Public Class TARTPURCHCollObsBase
     '~~~	Méthode ShallowClone()
     Public Overridable Function ShallowClone() As ObservableCollection(Of TARTPURCHExt)
 
-        Return MemberwiseClone()
+        Dim pTARTPURCHColl As New TARTPURCHCollObsExt
+        For Each pvTARTPURCH As TARTPURCHExt In Me
+            pTARTPURCHColl.Add(pvTARTPURCH)
+        Next
+        Return pTARTPURCHColl
 
     End Function
 
@@ -486,6 +495,7 @@ Public Class TARTPURCHCollObsBase
     '~~~   Deserialize()
     Function Deserialize(ByVal pString As String) As TARTPURCHCollObsExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim sa() As String = Split(pString, "|#|")
         Dim pTARTPURCH As TARTPURCHExt
 

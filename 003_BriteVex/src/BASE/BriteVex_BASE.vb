@@ -10,12 +10,15 @@ Namespace BASE
 
 #Region "collection methodes"
         ''' <summary>
-        ''' MemberwiseClone copies the field references, so the clone shares this collection's inner
-        ''' item list and items. Adding to or removing from one is seen in the other. The DirectCast
-        ''' only succeeds because this class derives from ObservableCollection.
+        ''' The clone is a new TARTPackuCollObsExt holding the same items, so adding to or removing
+        ''' from one is not seen in the other.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TARTPackuExt)
-            Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of EXT.TARTPackuExt))
+            Dim lTARTPackuCollObsExt As New EXT.TARTPackuCollObsExt
+            For Each Item As EXT.TARTPackuExt In Me
+                lTARTPackuCollObsExt.Add(Item)
+            Next
+            Return lTARTPackuCollObsExt
         End Function
 
         ''' <summary>
@@ -60,6 +63,7 @@ Namespace BASE
         ''' it stands.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TARTPackuCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lStrings() As String
             lStrings = Split(pString, "|#|")
             Dim lItem As EXT.TARTPackuExt
@@ -523,11 +527,14 @@ Namespace BASE
 
 #Region "collection methodes"
         ''' <summary>
-        ''' The clone shares the inner list and the items with this collection, because
-        ''' MemberwiseClone copies only the references.
+        ''' The clone shares the items with this collection, but not its inner list.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of EXT.TARTPARPRExt)
-            Return DirectCast(Me.MemberwiseClone(), Collection(Of EXT.TARTPARPRExt))
+            Dim lTARTPARPRCollExt As New EXT.TARTPARPRCollExt
+            For Each Item As EXT.TARTPARPRExt In Me
+                lTARTPARPRCollExt.Add(Item)
+            Next
+            Return lTARTPARPRCollExt
         End Function
 
         ''' <summary>
@@ -567,6 +574,7 @@ Namespace BASE
         ''' TARTPARPRExt.Deserialize, so it needs at least 13 fields.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TARTPARPRCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lStrings() As String
             lStrings = Split(pString, "|#|")
             Dim lItem As EXT.TARTPARPRExt

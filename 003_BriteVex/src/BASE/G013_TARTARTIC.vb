@@ -445,11 +445,15 @@ Namespace BASE
         End Sub
 
         ''' <summary>
-        ''' Collection(Of T) wraps an inner list, and MemberwiseClone copies that reference. The
-        ''' clone and the original therefore share one list, and an Add on either shows up in both.
+        ''' The clone is a new collection holding the same records, so an Add on either does not
+        ''' show up in the other.
         ''' </summary>
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of TARTArticExt)
-            Return DirectCast(Me.MemberwiseClone, Collections.ObjectModel.Collection(Of TARTArticExt))
+            Dim pTARTARTICColl As New TARTArticCollExt
+            For Each pTARTARTIC As TARTArticExt In Me
+                pTARTARTICColl.Add(pTARTARTIC)
+            Next
+            Return pTARTARTICColl
         End Function
 
         ''' <summary>
@@ -489,8 +493,8 @@ Namespace BASE
         ''' Appends to the existing items instead of replacing them. Clear first for an exact copy.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As TARTArticCollExt
-            ' An empty input still splits into one empty part, and reading that part as a record
-            ' throws because it has fewer than 17 fields.
+            ' An empty input, as written for an empty collection, adds no record.
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim pArray As String() = Split(pString, "|#|")
             Dim pTARTARTICExt As TARTArticExt
             For Each pStr As String In pArray
@@ -516,10 +520,14 @@ Namespace BASE
         End Sub
 
         ''' <summary>
-        ''' The clone shares the wrapped list with this collection, as in the plain variant.
+        ''' The clone has a list of its own holding the same records, as in the plain variant.
         ''' </summary>
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of TARTArticExt)
-            Return DirectCast(Me.MemberwiseClone, Collections.ObjectModel.ObservableCollection(Of TARTArticExt))
+            Dim pTARTARTICColl As New TARTArticCollObsExt
+            For Each pTARTARTIC As TARTArticExt In Me
+                pTARTARTICColl.Add(pTARTARTIC)
+            Next
+            Return pTARTARTICColl
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of TARTArticExt)
@@ -547,6 +555,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As TARTArticCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim pArray As String() = Split(pString, "|#|")
             Dim pTARTARTICExt As TARTArticExt
             For Each pStr As String In pArray

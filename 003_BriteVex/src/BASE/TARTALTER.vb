@@ -276,9 +276,11 @@ Namespace BASE
         ''' </summary>
         ''' <returns>TARTALTERCollBase</returns>
         Public Overridable Function ShallowClone() As Collection(Of TARTAlterExt)
-            ' The shallow copy shares the underlying item list with this collection, so adding or
-            ' removing on either changes both.
-            Return Me.MemberwiseClone()
+            Dim lvStudyAlterCollExt As New TARTAlterCollExt
+            For Each lvTartAlterExtItem As TARTAlterExt In Me
+                lvStudyAlterCollExt.Add(lvTartAlterExtItem)
+            Next
+            Return lvStudyAlterCollExt
         End Function
 
         ''' <summary>
@@ -322,11 +324,10 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As TARTAlterCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvSerialised() As String
             Dim lvTARTAlterExt As TARTAlterExt
 
-            ' An empty input splits into one empty part. That part reaches the item's Deserialize
-            ' and throws there for the missing fields.
             lvSerialised = Split(pString, "|#|")
 
             For Each lvSerialisedItem As String In lvSerialised
@@ -369,9 +370,11 @@ Namespace BASE
         ''' </summary>
         ''' <returns>TARTALTERCollObsBase</returns>
         Public Overridable Function ShallowClone() As ObservableCollection(Of TARTAlterExt)
-            ' The shallow copy shares the item list with this collection and keeps the same event
-            ' subscribers.
-            Return Me.MemberwiseClone()
+            Dim lvTARTAlterCollExt As New TARTAlterCollObsExt
+            For Each lvTARTAlterExtItem As TARTAlterExt In Me
+                lvTARTAlterCollExt.Add(lvTARTAlterExtItem)
+            Next
+            Return lvTARTAlterCollExt
         End Function
 
         ''' <summary>
@@ -408,6 +411,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As TARTAlterCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvSerialised() As String
             Dim lvTARTAlterExt As TARTAlterExt
 

@@ -220,8 +220,11 @@ Namespace BASE
         ''' </summary>
         ''' <returns>TARTALTRICollBase</returns>
         Public Overridable Function ShallowClone() As Collection(Of TARTALTRIExt)
-            ' The shallow copy shares the item list with this collection.
-            Return Me.MemberwiseClone()
+            Dim lvStudyAlterCollExt As New TARTALTRICollExt
+            For Each lvTartAlterExtItem As TARTALTRIExt In Me
+                lvStudyAlterCollExt.Add(lvTartAlterExtItem)
+            Next
+            Return lvStudyAlterCollExt
         End Function
 
         ''' <summary>
@@ -262,11 +265,10 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As TARTALTRICollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvSerialised() As String
             Dim lvTARTALTRIExt As TARTALTRIExt
 
-            ' An empty input yields one empty part, and the item's Deserialize then throws on the
-            ' missing second field.
             lvSerialised = Split(pString, "|#|")
 
             For Each lvSerialisedItem As String In lvSerialised
@@ -328,8 +330,11 @@ Namespace BASE
         ''' </summary>
         ''' <returns>TARTALTRICollObsBase</returns>
         Public Overridable Function ShallowClone() As ObservableCollection(Of TARTALTRIExt)
-            ' The shallow copy shares the item list and keeps the same event subscribers.
-            Return Me.MemberwiseClone()
+            Dim lvTARTAlterCollExt As New TARTALTRICollObsExt
+            For Each lvTARTAlterExtItem As TARTALTRIExt In Me
+                lvTARTAlterCollExt.Add(lvTARTAlterExtItem)
+            Next
+            Return lvTARTAlterCollExt
         End Function
 
         ''' <summary>
@@ -366,6 +371,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As TARTALTRICollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvSerialised() As String
             Dim lvTARTALTRIExt As TARTALTRIExt
 

@@ -168,11 +168,15 @@ Public Class TARTBARANCollBase : Inherits System.Collections.ObjectModel.Collect
 #Region " ** TARTBARANCollBase Public Methods ** "
 
     ''' <summary>
-    ''' The copy wraps the same item list, so adding or removing through either collection changes
-    ''' both.
+    ''' The copy has its own item list holding the same items, so adding or removing through either
+    ''' collection leaves the other unchanged.
     ''' </summary>
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of BriteVex.EXT.TARTBARANExt)
-        Return Me.MemberwiseClone
+        Dim lvCollection As New BriteVex.EXT.TARTBARANCollExt
+        For Each lvEntity As BriteVex.EXT.TARTBARANExt In Me
+            lvCollection.Add(lvEntity)
+        Next
+        Return lvCollection
     End Function
 
     Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of BriteVex.EXT.TARTBARANExt)
@@ -213,12 +217,12 @@ Public Class TARTBARANCollBase : Inherits System.Collections.ObjectModel.Collect
     End Function
 
     ''' <summary>
-    ''' Appends to the existing items without clearing them. An empty string splits into one empty
-    ''' part, and the item Deserialize rejects that part, so the output of an empty collection does
-    ''' not read back.
+    ''' Appends to the existing items without clearing them. An empty string, the output of an empty
+    ''' collection, adds no item.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTBARANCollExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvStrArray() As String
         Dim lvEntity As BriteVex.EXT.TARTBARANExt
 
@@ -243,10 +247,14 @@ Public Class TARTBARANCollObsBase : Inherits System.Collections.ObjectModel.Obse
 #Region " ** TARTBARANCollObsBase Public Methods ** "
 
     ''' <summary>
-    ''' The copy wraps the same item list as this collection.
+    ''' The copy has its own item list holding the same items.
     ''' </summary>
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of BriteVex.EXT.TARTBARANExt)
-        Return Me.MemberwiseClone
+        Dim lvCollection As New BriteVex.EXT.TARTBARANCollObsExt
+        For Each lvEntity As BriteVex.EXT.TARTBARANExt In Me
+            lvCollection.Add(lvEntity)
+        Next
+        Return lvCollection
     End Function
 
     Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of BriteVex.EXT.TARTBARANExt)
@@ -285,10 +293,11 @@ Public Class TARTBARANCollObsBase : Inherits System.Collections.ObjectModel.Obse
     End Function
 
     ''' <summary>
-    ''' Appends without clearing. An empty string fails on its single empty part.
+    ''' Appends without clearing. An empty string adds no item.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTBARANCollObsExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvStrArray() As String
         Dim lvEntity As BriteVex.EXT.TARTBARANExt
 

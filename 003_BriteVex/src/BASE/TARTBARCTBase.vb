@@ -174,10 +174,15 @@ Public Class TARTBARCTCollBase : Inherits System.Collections.ObjectModel.Collect
 #Region " ** TARTBARCTCollBase Public Methods ** "
 
     ''' <summary>
-    ''' The copy wraps the same item list, so changes through either collection show in both.
+    ''' The copy has its own item list holding the same items, so adding or removing through either
+    ''' collection leaves the other unchanged.
     ''' </summary>
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of BriteVex.EXT.TARTBARCTExt)
-        Return Me.MemberwiseClone
+        Dim lvCollection As New BriteVex.EXT.TARTBARCTCollExt
+        For Each lvEntity As BriteVex.EXT.TARTBARCTExt In Me
+            lvCollection.Add(lvEntity)
+        Next
+        Return lvCollection
     End Function
 
     Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of BriteVex.EXT.TARTBARCTExt)
@@ -218,10 +223,11 @@ Public Class TARTBARCTCollBase : Inherits System.Collections.ObjectModel.Collect
 
     ''' <summary>
     ''' Appends without clearing. Each part is converted as in the item Deserialize, and an empty
-    ''' string fails on its single empty part.
+    ''' string adds no item.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTBARCTCollExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvStrArray() As String
         Dim lvEntity As BriteVex.EXT.TARTBARCTExt
 
@@ -246,10 +252,14 @@ Public Class TARTBARCTCollObsBase : Inherits System.Collections.ObjectModel.Obse
 #Region " ** TARTBARCTCollObsBase Public Methods ** "
 
     ''' <summary>
-    ''' The copy wraps the same item list as this collection.
+    ''' The copy has its own item list holding the same items.
     ''' </summary>
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of BriteVex.EXT.TARTBARCTExt)
-        Return Me.MemberwiseClone
+        Dim lvCollection As New BriteVex.EXT.TARTBARCTCollObsExt
+        For Each lvEntity As BriteVex.EXT.TARTBARCTExt In Me
+            lvCollection.Add(lvEntity)
+        Next
+        Return lvCollection
     End Function
 
     Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of BriteVex.EXT.TARTBARCTExt)
@@ -288,10 +298,11 @@ Public Class TARTBARCTCollObsBase : Inherits System.Collections.ObjectModel.Obse
     End Function
 
     ''' <summary>
-    ''' Appends without clearing. An empty string fails on its single empty part.
+    ''' Appends without clearing. An empty string adds no item.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTBARCTCollObsExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvStrArray() As String
         Dim lvEntity As BriteVex.EXT.TARTBARCTExt
 

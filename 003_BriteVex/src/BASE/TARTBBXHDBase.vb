@@ -163,10 +163,15 @@ Public Class TARTBBXHDCollBase : Inherits System.Collections.ObjectModel.Collect
 #Region " ** TARTBBXHDCollBase Public Methods ** "
 
     ''' <summary>
-    ''' The copy wraps the same item list, so changes through either collection show in both.
+    ''' The copy has its own item list holding the same items, so adding or removing through either
+    ''' collection leaves the other unchanged.
     ''' </summary>
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of BriteVex.EXT.TARTBBXHDExt)
-        Return Me.MemberwiseClone
+        Dim lvCollection As New BriteVex.EXT.TARTBBXHDCollExt
+        For Each lvEntity As BriteVex.EXT.TARTBBXHDExt In Me
+            lvCollection.Add(lvEntity)
+        Next
+        Return lvCollection
     End Function
 
     Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of BriteVex.EXT.TARTBBXHDExt)
@@ -205,11 +210,11 @@ Public Class TARTBBXHDCollBase : Inherits System.Collections.ObjectModel.Collect
     End Function
 
     ''' <summary>
-    ''' Appends without clearing. An empty string splits into one empty part, which the item
-    ''' Deserialize rejects.
+    ''' Appends without clearing. An empty string adds no item.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTBBXHDCollExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvStrArray() As String
         Dim lvEntity As BriteVex.EXT.TARTBBXHDExt
 

@@ -13,10 +13,10 @@ Public Class TARTBBXHDCollObsBase
     ''' </summary>
     ''' Erzeugt einen ShallowClone
     Public Overridable Function ShallowClone() As ObservableCollection(Of BriteVex.EXT.TARTBBXHDExt)
-        Dim lvData As ObservableCollection(Of BriteVex.EXT.TARTBBXHDExt)
-        ' MemberwiseClone copies field references. The clone therefore wraps the same inner item
-        ' list and the same items, and it carries this instance's current event subscriptions.
-        lvData = MyBase.MemberwiseClone
+        Dim lvData As New BriteVex.EXT.TARTBBXHDCollObsExt
+        For Each lvData1 As BriteVex.EXT.TARTBBXHDExt In Me
+            lvData.Add(lvData1)
+        Next
         Return lvData
     End Function
     ''' <summary>
@@ -56,8 +56,9 @@ Public Class TARTBBXHDCollObsBase
     ''' </summary>
     ''' Liest einen Serialize String ein
     Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTBBXHDCollObsExt
-        ' Items are appended to the current content rather than replacing it. Split returns one
-        ' element even for an empty string, so pString must hold at least one serialized item.
+        ' Items are appended to the current content rather than replacing it. An empty string
+        ' adds no item.
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvAllStrings() As String = Split(pString, "|#|")
         Dim lvTypData As BriteVex.EXT.TARTBBXHDExt
         For Each lvAktString As String In lvAllStrings

@@ -13,10 +13,10 @@ Public Class TARTBOMCOCollObsBase
     ''' </summary>
     ''' Erzeugt einen ShallowClone
     Public Overridable Function ShallowClone() As ObservableCollection(Of BriteVex.EXT.TARTBomcoExt)
-        Dim lvData As ObservableCollection(Of BriteVex.EXT.TARTBomcoExt)
-        ' The clone shares the inner item list, the items and the current CollectionChanged
-        ' subscribers with this instance.
-        lvData = MyBase.MemberwiseClone
+        Dim lvData As New BriteVex.EXT.TARTBomcoCollObsExt
+        For Each lvData1 As BriteVex.EXT.TARTBomcoExt In Me
+            lvData.Add(lvData1)
+        Next
         Return lvData
     End Function
     ''' <summary>
@@ -56,8 +56,9 @@ Public Class TARTBOMCOCollObsBase
     ''' </summary>
     ''' Liest einen Serialize String ein
     Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTBomcoCollObsExt
-        ' New lines are appended and raise CollectionChanged one at a time. An empty string still
-        ' yields one element, so at least one serialized line is required.
+        ' New lines are appended and raise CollectionChanged one at a time. An empty string adds
+        ' no line.
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvAllStrings() As String = Split(pString, "|#|")
         Dim lvTypData As BriteVex.EXT.TARTBomcoExt
         For Each lvAktString As String In lvAllStrings

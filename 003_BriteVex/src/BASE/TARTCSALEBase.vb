@@ -386,7 +386,11 @@ Namespace BASE
 
 #Region "ShallowClone"
         Public Overridable Function ShallowClone() As Collection(Of TARTCSALEExt)
-            Return CType(MemberwiseClone(), Collection(Of TARTCSALEExt))
+            Dim RetVal As New TARTCSALECollExt
+            For Each lvCurrent As TARTCSALEExt In Me
+                RetVal.Add(lvCurrent)
+            Next
+            Return RetVal
         End Function
 #End Region
 
@@ -444,6 +448,7 @@ Namespace BASE
 
 #Region "Deserialize"
         Public Overridable Function Deserialize(pString As String) As TARTCSALECollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvArray As String
             Dim lvMemberPart As String()
             lvMemberPart = Split(pString, "|#|")
@@ -503,7 +508,11 @@ Namespace BASE
 
 #Region "ShallowClone"
         Public Overridable Function ShallowClone() As ObservableCollection(Of TARTCSALEExt)
-            Return CType(MemberwiseClone(), ObservableCollection(Of TARTCSALEExt))
+            Dim RetVal As New TARTCSALECollObsExt
+            For Each lvCurrent As TARTCSALEExt In Me
+                RetVal.Add(lvCurrent)
+            Next
+            Return RetVal
         End Function
 #End Region
 
@@ -561,6 +570,7 @@ Namespace BASE
 
 #Region "Deserialize"
         Public Overridable Function Deserialize(pString As String) As TARTCSALECollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvArray As String
             Dim lvMemberPart As String()
             lvMemberPart = Split(pString, "|#|")

@@ -6,11 +6,14 @@ Namespace BASE
     Inherits ObservableCollection(Of BriteVex.EXT.TARTCURCDExt)
 
     ''' <summary>
-    ''' MemberwiseClone copies fields only, so reference-typed state stays shared with the original
-    ''' rather than copied.
+    ''' The clone has its own item list holding the same items.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of BriteVex.EXT.TARTCURCDExt)
-      Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of BriteVex.EXT.TARTCURCDExt))
+      Dim lvTARTCURCDCollObsExt As New BriteVex.EXT.TARTCURCDCollObsExt
+      For Each lvTARTCURCDExtEnum As BriteVex.EXT.TARTCURCDExt In Me
+        lvTARTCURCDCollObsExt.Add(lvTARTCURCDExtEnum)
+      Next
+      Return lvTARTCURCDCollObsExt
     End Function
 
     ''' <summary>
@@ -42,6 +45,7 @@ Namespace BASE
     End Function
 
     Public Function Deserialize(ByVal pString As String) As BriteVex.EXT.TARTCURCDCollObsExt
+      If String.IsNullOrEmpty(pString) Then Return Me
       Dim lvStringSplitCln As String() = Split(pString, "|#|")
       Dim lvTARTCURCDExt As BriteVex.EXT.TARTCURCDExt
       Dim lvclnTARTCURCDString As String

@@ -322,7 +322,11 @@ Namespace BASE
         Inherits Collection(Of EXT.TARTDocumExt)
 
         Public Overridable Function ShallowClone() As Collection(Of EXT.TARTDocumExt)
-            Return DirectCast(Me.MemberwiseClone(), Collection(Of EXT.TARTDocumExt))
+            Dim WINGS As New EXT.TARTDocumCollExt
+            For Each WING As EXT.TARTDocumExt In Me
+                WINGS.Add(WING)
+            Next
+            Return WINGS
         End Function
         ''' <summary>
         ''' Returns a TARTDocumCollExt typed as the base collection, with each item copied through
@@ -356,10 +360,10 @@ Namespace BASE
             Return lRet
         End Function
         ''' <summary>
-        ''' Callers must not pass an empty string: Split returns one empty element for it, and the
-        ''' item parser throws on that element.
+        ''' An empty string, as written for an empty list, adds no item.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TARTDocumCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim WINGS() As String = Split(pString, "|#|", , CompareMethod.Binary)
             Dim vWing As EXT.TARTDocumExt    'Variant Wing
             For Each WING As String In WINGS
@@ -378,7 +382,11 @@ Namespace BASE
     Public Class TARTDOCUMCollObsBase
         Inherits ObservableCollection(Of EXT.TARTDocumExt)
         Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TARTDocumExt)
-            Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of EXT.TARTDocumExt))
+            Dim WINGS As New EXT.TARTDocumCollObsExt
+            For Each WING As EXT.TARTDocumExt In Me
+                WINGS.Add(WING)
+            Next
+            Return WINGS
         End Function
         Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TARTDocumExt)
             Dim WINGS As New EXT.TARTDocumCollObsExt()
@@ -402,6 +410,7 @@ Namespace BASE
             Return lRet
         End Function
         Public Function Deserialize(ByVal pString As String) As EXT.TARTDocumCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim WINGS() As String = Split(pString, "|#|", , CompareMethod.Binary)
             Dim vWing As EXT.TARTDocumExt    'Variant Wing
             For Each WING As String In WINGS

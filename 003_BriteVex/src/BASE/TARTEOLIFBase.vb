@@ -118,15 +118,18 @@ Namespace BASE
 
     End Class
     ''' <summary>
-    ''' Deserialize appends to the existing items. An empty input string fails because Split yields
-    ''' one empty element, which lacks the date part.
+    ''' Deserialize appends to the existing items. An empty input string adds no item.
     ''' </summary>
     <Serializable()>
     Public Class TARTEOLIFCollBase
         Inherits Collection(Of EXT.TARTEOLIFExt)
 
         Public Overridable Function ShallowClone() As Collection(Of EXT.TARTEOLIFExt)
-            Return DirectCast(Me.MemberwiseClone(), Collection(Of EXT.TARTEOLIFExt))
+            Dim WINGS As New EXT.TARTEOLIFCollExt
+            For Each WING As EXT.TARTEOLIFExt In Me
+                WINGS.Add(WING)
+            Next
+            Return WINGS
         End Function
         Public Overridable Function DeepClone() As Collection(Of EXT.TARTEOLIFExt)
             Dim WINGS As New EXT.TARTEOLIFCollExt()
@@ -151,6 +154,7 @@ Namespace BASE
             Return lRet
         End Function
         Public Function Deserialize(ByVal pString As String) As EXT.TARTEOLIFCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim WINGS() As String = Split(pString, "|#|", , CompareMethod.Binary)
             Dim vWing As EXT.TARTEOLIFExt    'Variant Wing
             For Each WING As String In WINGS
@@ -165,7 +169,11 @@ Namespace BASE
     Public Class TARTEOLIFCollObsBase
         Inherits ObservableCollection(Of EXT.TARTEOLIFExt)
         Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TARTEOLIFExt)
-            Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of EXT.TARTEOLIFExt))
+            Dim WINGS As New EXT.TARTEOLIFCollObsExt
+            For Each WING As EXT.TARTEOLIFExt In Me
+                WINGS.Add(WING)
+            Next
+            Return WINGS
         End Function
         Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TARTEOLIFExt)
             Dim WINGS As New EXT.TARTEOLIFCollObsExt()
@@ -189,6 +197,7 @@ Namespace BASE
             Return lRet
         End Function
         Public Function Deserialize(ByVal pString As String) As EXT.TARTEOLIFCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim WINGS() As String = Split(pString, "|#|", , CompareMethod.Binary)
             Dim vWing As EXT.TARTEOLIFExt    'Variant Wing
             For Each WING As String In WINGS

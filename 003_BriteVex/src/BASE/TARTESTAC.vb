@@ -273,11 +273,15 @@ Namespace BASE
 		Inherits Collection(Of EXT.TARTESTACExt)
 
 		''' <summary>
-		''' The clone shares the inner item list with this collection, so adding or removing in
-		''' either shows in both.
+		''' The clone has its own item list holding the same entities, so adding or removing in
+		''' either does not show in the other.
 		''' </summary>
 		Public Overridable Function ShallowClone() As Collection(Of EXT.TARTESTACExt)
-			Return CType(Me.MemberwiseClone, Collection(Of EXT.TARTESTACExt))
+			Dim mObj As New EXT.TARTESTACCollExt
+			For Each lItem As EXT.TARTESTACExt In Me
+				mObj.Add(lItem)
+			Next
+			Return mObj
 		End Function
 		''' <summary>
 		''' Each item is copied with DeepClone, so the new list and its entities are independent of
@@ -317,12 +321,12 @@ Namespace BASE
 		End Function
 
 		''' <summary>
-		''' Appends to the items already present and does not clear first. An empty string yields
-		''' one empty record, which throws in the entity's Deserialize. The result of serializing an
-		''' empty collection therefore cannot be read back.
+		''' Appends to the items already present and does not clear first. An empty string, the
+		''' result of serializing an empty collection, adds no record.
 		''' </summary>
 		Public Function Deserialize(ByVal pString As String) As EXT.TARTESTACCollExt
 
+			If String.IsNullOrEmpty(pString) Then Return Me
 			' Temporaeren Array mit den Record-Separator-Zeichen erzeugen
 			Dim lsSplitArray() As String = Split(pString, "|#|")
 			Dim lvEntity As EXT.TARTESTACExt
@@ -345,11 +349,15 @@ Namespace BASE
 		Inherits ObservableCollection(Of EXT.TARTESTACExt)
 
 		''' <summary>
-		''' The clone shares the inner item list with this collection, so changes to either show in
-		''' both.
+		''' The clone has its own item list holding the same entities, so changes to either list do
+		''' not show in the other.
 		''' </summary>
 		Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TARTESTACExt)
-			Return CType(Me.MemberwiseClone, ObservableCollection(Of EXT.TARTESTACExt))
+			Dim mObj As New EXT.TARTESTACCollObsExt
+			For Each lItem As EXT.TARTESTACExt In Me
+				mObj.Add(lItem)
+			Next
+			Return mObj
 		End Function
 		Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TARTESTACExt)
 			Dim mObj As New EXT.TARTESTACCollObsExt
@@ -388,6 +396,7 @@ Namespace BASE
 		''' </summary>
 		Public Function Deserialize(ByVal pString As String) As EXT.TARTESTACCollObsExt
 
+			If String.IsNullOrEmpty(pString) Then Return Me
 			' Temporaeren Array mit den Record-Separator-Zeichen erzeugen
 			Dim lsSplitArray() As String = Split(pString, "|#|")
 			Dim lvEntity As EXT.TARTESTACExt

@@ -196,10 +196,14 @@ Namespace BASE
 		Inherits Collection(Of EXT.TARTEXCHGExt)
 
 		''' <summary>
-		''' The clone shares the inner item list with this collection.
+		''' The clone has its own item list holding the same entities.
 		''' </summary>
 		Public Overridable Function ShallowClone() As Collection(Of EXT.TARTEXCHGExt)
-			Return CType(Me.MemberwiseClone, Collection(Of EXT.TARTEXCHGExt))
+			Dim mObj As New EXT.TARTEXCHGCollExt
+			For Each lItem As EXT.TARTEXCHGExt In Me
+				mObj.Add(lItem)
+			Next
+			Return mObj
 		End Function
 		''' <summary>
 		''' Items are copied one by one, so the result and its entities are independent of this
@@ -239,11 +243,11 @@ Namespace BASE
 		End Function
 
 		''' <summary>
-		''' Appends to existing items without clearing. An empty input string yields one empty
-		''' record, whose Deserialize throws.
+		''' Appends to existing items without clearing. An empty input string adds no record.
 		''' </summary>
 		Public Function Deserialize(ByVal pString As String) As EXT.TARTEXCHGCollExt
 
+			If String.IsNullOrEmpty(pString) Then Return Me
 			' Temporaeren Array mit den Record-Separator-Zeichen erzeugen
 			Dim lsSplitArray() As String = Split(pString, "|#|")
 			Dim lvEntity As EXT.TARTEXCHGExt
@@ -265,7 +269,11 @@ Namespace BASE
 		Inherits ObservableCollection(Of EXT.TARTEXCHGExt)
 
 		Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TARTEXCHGExt)
-			Return CType(Me.MemberwiseClone, ObservableCollection(Of EXT.TARTEXCHGExt))
+			Dim mObj As New EXT.TARTEXCHGCollObsExt
+			For Each lItem As EXT.TARTEXCHGExt In Me
+				mObj.Add(lItem)
+			Next
+			Return mObj
 		End Function
 		Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TARTEXCHGExt)
 			Dim mObj As New EXT.TARTEXCHGCollObsExt
@@ -303,6 +311,7 @@ Namespace BASE
 		''' </summary>
 		Public Function Deserialize(ByVal pString As String) As EXT.TARTEXCHGCollObsExt
 
+			If String.IsNullOrEmpty(pString) Then Return Me
 			' Temporaeren Array mit den Record-Separator-Zeichen erzeugen
 			Dim lsSplitArray() As String = Split(pString, "|#|")
 			Dim lvEntity As EXT.TARTEXCHGExt

@@ -231,12 +231,16 @@ End Class
 #Region "TARTEXCHR_CurrencyEx_Functions"
 
     ''' <summary>
-    ''' MemberwiseClone shares the backing list of Collection(Of T), so adding or removing through
-    ''' either instance shows in both.
+    ''' The clone has its own backing list holding the same items, so adding or removing through
+    ''' either instance does not show in the other.
     ''' </summary>
     Public Overridable Overloads Function ShallowClone() As Collection(Of EXT.TARTEXCHRExt)
 
-        Return DirectCast(MemberwiseClone(), Collection(Of EXT.TARTEXCHRExt))
+        Dim pNewTARTEXCHRColl As New EXT.TARTEXCHRCollExt
+        For Each pTARTEXCHR As EXT.TARTEXCHRExt In Me
+            pNewTARTEXCHRColl.Add(pTARTEXCHR)
+        Next
+        Return pNewTARTEXCHRColl
 
     End Function
 
@@ -282,12 +286,13 @@ End Class
     End Function
 
     ''' <summary>
-    ''' Appends to the items already present without clearing them. An empty string still splits
-    ''' into one empty part, which throws in the item's Deserialize, so the empty output of
-    ''' Serialize does not read back. Items added before a failing part stay in the collection.
+    ''' Appends to the items already present without clearing them. An empty string, the output of
+    ''' Serialize for an empty collection, adds no item. Items added before a failing part stay in
+    ''' the collection.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As EXT.TARTEXCHRCollExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim pArr() As String = Split(pString, "|#|")
 
         Dim pTARTEXCHR As EXT.TARTEXCHRExt
@@ -319,11 +324,15 @@ End Class
 #Region "TARTEXCHR_CurrencyEx_Functions"
 
     ''' <summary>
-    ''' The clone shares the backing list with the original, as in TARTEXCHRCollBase.
+    ''' The clone has its own backing list, as in TARTEXCHRCollBase.
     ''' </summary>
     Public Overridable Overloads Function ShallowClone() As ObservableCollection(Of EXT.TARTEXCHRExt)
 
-        Return DirectCast(MemberwiseClone(), ObservableCollection(Of EXT.TARTEXCHRExt))
+        Dim pNewTARTEXCHRColl As New EXT.TARTEXCHRCollObsExt
+        For Each pTARTEXCHR As EXT.TARTEXCHRExt In Me
+            pNewTARTEXCHRColl.Add(pTARTEXCHR)
+        Next
+        Return pNewTARTEXCHRColl
 
     End Function
 
@@ -366,6 +375,7 @@ End Class
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As EXT.TARTEXCHRCollObsExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim pArr() As String = Split(pString, "|#|")
 
         Dim pTARTEXCHR As EXT.TARTEXCHRExt

@@ -230,11 +230,16 @@ End Class
 #Region "TARTGROUP_CurrencyEx_Functions"
 
     ''' <summary>
-    ''' MemberwiseClone shares the backing list, so changes through either instance show in both.
+    ''' The clone has its own backing list holding the same items, so adding or removing through
+    ''' either instance does not show in the other.
     ''' </summary>
     Public Overridable Overloads Function ShallowClone() As Collection(Of EXT.TARTGroupExt)
 
-        Return DirectCast(MemberwiseClone(), Collection(Of EXT.TARTGroupExt))
+        Dim pNewTARTGROUPColl As New EXT.TARTGroupCollExt
+        For Each pTARTGROUP As EXT.TARTGroupExt In Me
+            pNewTARTGROUPColl.Add(pTARTGROUP)
+        Next
+        Return pNewTARTGROUPColl
 
     End Function
 
@@ -279,11 +284,12 @@ End Class
     End Function
 
     ''' <summary>
-    ''' Appends without clearing. An empty string splits into one empty part, which throws in the
-    ''' item's Deserialize. Items added before a failing part remain.
+    ''' Appends without clearing. An empty string adds no item. Items added before a failing part
+    ''' remain.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As EXT.TARTGroupCollExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim pArr() As String = Split(pString, "|#|")
 
         Dim pTARTGROUP As EXT.TARTGroupExt
@@ -315,11 +321,15 @@ End Class
 #Region "TARTGROUP_CurrencyEx_Functions"
 
     ''' <summary>
-    ''' The clone shares the backing list with the original.
+    ''' The clone has its own backing list holding the same items.
     ''' </summary>
     Public Overridable Overloads Function ShallowClone() As ObservableCollection(Of EXT.TARTGroupExt)
 
-        Return DirectCast(MemberwiseClone(), ObservableCollection(Of EXT.TARTGroupExt))
+        Dim pNewTARTGROUPColl As New EXT.TARTGroupCollObsExt
+        For Each pTARTGROUP As EXT.TARTGroupExt In Me
+            pNewTARTGROUPColl.Add(pTARTGROUP)
+        Next
+        Return pNewTARTGROUPColl
 
     End Function
 
@@ -362,6 +372,7 @@ End Class
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As EXT.TARTGroupCollObsExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim pArr() As String = Split(pString, "|#|")
 
         Dim pTARTGROUP As EXT.TARTGroupExt

@@ -12,10 +12,10 @@ Public Class TARTIMHDRCollBase
 
 	'ShallowClone overridable function Clone all element values from TARTIMHDRExt to new TARTIMHDRExt element instances
 	Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of EXT.TARTImhdrExt)
-		Dim cloneTARTIMHDRColl As Collections.ObjectModel.Collection(Of EXT.TARTImhdrExt)
-		' The copy shares the inner item list with this collection, so adding or removing in one
-		' shows in the other.
-		cloneTARTIMHDRColl = MemberwiseClone()
+		Dim cloneTARTIMHDRColl As New EXT.TARTImhdrCollExt
+		For Each TARTIMHDR As EXT.TARTImhdrExt In Me
+			cloneTARTIMHDRColl.Add(TARTIMHDR)
+		Next
 		Return cloneTARTIMHDRColl
 
 	End Function
@@ -56,7 +56,8 @@ Public Class TARTIMHDRCollBase
 	'Deserialize String pString and split on Pipe characters to populate the elements of TARTIMHDRExt collection 
 	Function Deserialize(ByVal pString As String) As EXT.TARTImhdrCollExt
 		' Appends to the existing elements instead of replacing them. Each piece needs its full
-		' set of fields, so pString must not be empty.
+		' set of fields; an empty pString adds no element.
+		If String.IsNullOrEmpty(pString) Then Return Me
 		Dim members() As String = Split(pString, "|#|")
 		Dim newTARTIMHDRExt As EXT.TARTImhdrExt
 		For Each member In members

@@ -12,10 +12,10 @@ Inherits Collections.ObjectModel.ObservableCollection(Of EXT.TARTImhdrExt)
 
 	'ShallowClone overridable function Clone all element values from TARTIMHDRExt to new TARTIMHDRExt element instances
 	Public Overridable Function ShallowClone() As Collections.ObjectModel.ObservableCollection(Of EXT.TARTImhdrExt)
-		Dim cloneTARTIMHDRColl As Collections.ObjectModel.ObservableCollection(Of EXT.TARTImhdrExt)
-		' The copy shares the inner item list with this collection, so changes in one show in the
-		' other.
-		cloneTARTIMHDRColl = MemberwiseClone()
+		Dim cloneTARTIMHDRColl As New EXT.TARTImhdrCollObsExt
+		For Each TARTIMHDR As EXT.TARTImhdrExt In Me
+			cloneTARTIMHDRColl.Add(TARTIMHDR)
+		Next
 		Return cloneTARTIMHDRColl
 
 	End Function
@@ -56,7 +56,8 @@ Inherits Collections.ObjectModel.ObservableCollection(Of EXT.TARTImhdrExt)
 	'Deserialize String pString and split on Pipe characters to populate the elements of TARTIMHDRExt collection 
 	Function Deserialize(ByVal pString As String) As EXT.TARTImhdrCollObsExt
 		' Appends to the existing elements, raising CollectionChanged once per Add. Each piece
-		' needs its full set of fields, so pString must not be empty.
+		' needs its full set of fields; an empty pString adds no element.
+		If String.IsNullOrEmpty(pString) Then Return Me
 		Dim members() As String = Split(pString, "|#|")
 		Dim newTARTIMHDRExt As EXT.TARTImhdrExt
 		For Each member In members

@@ -162,7 +162,11 @@ Namespace BASE
         Inherits ObjectModel.Collection(Of EXT.TARTImpchExt)
 
         Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EXT.TARTImpchExt)
-            Return MemberwiseClone()
+            Dim oClone As New EXT.TARTImpchCollExt
+            For Each oItem As EXT.TARTImpchExt In Me
+                oClone.Add(oItem)
+            Next
+            Return oClone
         End Function
 
         Public Overridable Function DeepClone() As ObjectModel.Collection(Of EXT.TARTImpchExt)
@@ -193,10 +197,10 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' New items are appended to the existing ones. An empty string adds one item, and that
-        ''' item's Deserialize then throws because there are too few parts.
+        ''' New items are appended to the existing ones. An empty string adds no item.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TARTImpchCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim strArray() As String = Split(pString, "|#|")
             Dim oItem As EXT.TARTImpchExt
 
@@ -216,7 +220,11 @@ Namespace BASE
         Inherits ObjectModel.ObservableCollection(Of EXT.TARTImpchExt)
 
         Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TARTImpchExt)
-            Return MemberwiseClone()
+            Dim oClone As New EXT.TARTImpchCollObsExt
+            For Each oItem As EXT.TARTImpchExt In Me
+                oClone.Add(oItem)
+            Next
+            Return oClone
         End Function
 
         Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TARTImpchExt)
@@ -247,6 +255,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As EXT.TARTImpchCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim strArray() As String = Split(pString, "|#|")
             Dim oItem As EXT.TARTImpchExt
 

@@ -290,7 +290,11 @@ Namespace BASE
         Inherits ObjectModel.Collection(Of EXT.TARTIMPLGExt)
 
         Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EXT.TARTIMPLGExt)
-            Return MemberwiseClone()
+            Dim oClone As New EXT.TARTIMPLGCollExt
+            For Each oItem As EXT.TARTIMPLGExt In Me
+                oClone.Add(oItem)
+            Next
+            Return oClone
         End Function
 
         Public Overridable Function DeepClone() As ObjectModel.Collection(Of EXT.TARTIMPLGExt)
@@ -323,8 +327,8 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As EXT.TARTIMPLGCollExt
-            ' Existing items are kept and new ones appended. An empty string splits into one empty
-            ' part, whose Deserialize then throws converting the empty status text.
+            ' Existing items are kept and new ones appended. An empty string adds no item.
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim strArray() As String = Split(pString, "|#|")
             Dim oItem As EXT.TARTIMPLGExt
 

@@ -8,7 +8,11 @@ Public Class TARTLOGCHCollObsBase
 
     Public Overridable Function ShallowClone() As ObservableCollection(Of TARTLOGCHExt)
 
-        Return MyBase.MemberwiseClone
+        Dim pCollection As New EXT.TARTLOGCHCollObsExt
+        For Each TARTLOGCHExt As TARTLOGCHExt In Me
+            pCollection.Add(TARTLOGCHExt)
+        Next TARTLOGCHExt
+        Return pCollection
 
     End Function
 
@@ -56,6 +60,7 @@ Public Class TARTLOGCHCollObsBase
 
     Public Function Deserialize(ByVal pString As String) As EXT.TARTLOGCHCollObsExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvArray As String() = Split(pString, "|#|")
         Dim lvTARTLOGCHExt As EXT.TARTLOGCHExt
 

@@ -9,9 +9,11 @@ Namespace BASE
         Inherits ObservableCollection(Of BriteVex.EXT.TARTPARPRExt)
 
         Public Overridable Function ShallowClone() As ObservableCollection(Of BriteVex.EXT.TARTPARPRExt)
-            ' Only this collection object is copied; the items are not cloned, so a change to an
-            ' item shows in both.
-            Return MemberwiseClone()
+            Dim lvRetColl As New BriteVex.EXT.TARTPARPRCollObsExt
+            For Each xEnum As BriteVex.EXT.TARTPARPRExt In Me
+                lvRetColl.Add(xEnum)
+            Next
+            Return lvRetColl
         End Function
 
         Public Overridable Function DeepClone() As ObservableCollection(Of BriteVex.EXT.TARTPARPRExt)
@@ -42,8 +44,8 @@ Namespace BASE
             Dim xStr As String = pString
             Dim xValue As String = String.Empty
 
-            ' Adds to any items already present. An empty string still splits into one empty part,
-            ' so one item is built from it.
+            ' Adds to any items already present. An empty string adds no item.
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim xSplitValues() As String = Split(xStr, "|#|")
             For Each xValue In xSplitValues
                 Dim xItem As BriteVex.EXT.TARTPARPRExt = New BriteVex.EXT.TARTPARPRExt()

@@ -297,8 +297,11 @@ Namespace BASE
         Inherits Collection(Of BriteVex.EXT.TARTPRSMPExt)
 
         Public Overridable Function ShallowClone() As Collection(Of BriteVex.EXT.TARTPRSMPExt)
-            ' Only this collection object is copied; the items are not cloned.
-            Return MemberwiseClone()
+            Dim lvRetColl As New BriteVex.EXT.TARTPRSMPCollExt
+            For Each xEnum As BriteVex.EXT.TARTPRSMPExt In Me
+                lvRetColl.Add(xEnum)
+            Next
+            Return lvRetColl
         End Function
 
         Public Overridable Function DeepClone() As Collection(Of BriteVex.EXT.TARTPRSMPExt)
@@ -332,8 +335,8 @@ Namespace BASE
             Dim xStr As String = pString
             Dim xValue As String = String.Empty
 
-            ' Adds to any items already present. An empty string yields one empty part, and
-            ' building a record from it throws because it has fewer than ten parts.
+            ' Adds to any items already present. An empty string adds no item.
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim xSplitValues() As String = Split(xStr, "|#|")
             For Each xValue In xSplitValues
                 Dim xItem As BriteVex.EXT.TARTPRSMPExt = New BriteVex.EXT.TARTPRSMPExt()
@@ -353,7 +356,11 @@ Namespace BASE
         Inherits ObservableCollection(Of BriteVex.EXT.TARTPRSMPExt)
 
         Public Overridable Function ShallowClone() As ObservableCollection(Of BriteVex.EXT.TARTPRSMPExt)
-            Return MemberwiseClone()
+            Dim lvRetColl As New BriteVex.EXT.TARTPRSMPCollObsExt
+            For Each xEnum As BriteVex.EXT.TARTPRSMPExt In Me
+                lvRetColl.Add(xEnum)
+            Next
+            Return lvRetColl
         End Function
 
         Public Overridable Function DeepClone() As ObservableCollection(Of BriteVex.EXT.TARTPRSMPExt)
@@ -381,6 +388,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(pString As String) As BriteVex.EXT.TARTPRSMPCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim xStr As String = pString
             Dim xValue As String = String.Empty
 

@@ -475,11 +475,15 @@ Public Class TARTPURPRCollBase
   Inherits Collection(Of EXT.TARTPURPRExt)
   
   ''' <summary>
-  ''' MemberwiseClone copies the reference to the inner list, so the clone and the original share
-  ''' their items. Adding or removing items in one also changes the other.
+  ''' The clone gets a new inner list holding the same items, so adding or removing items in one
+  ''' does not change the other.
   ''' </summary>
   Public Overridable Function ShallowClone() As Collection(Of EXT.TARTPURPRExt)
-    Return Me.MemberwiseClone()
+    Dim T100 As New EXT.TARTPURPRCollExt
+    For Each item As EXT.TARTPURPRExt In Me
+      T100.Add(item)
+    Next
+    Return T100
   End Function
 
   ''' <summary>
@@ -513,11 +517,11 @@ Public Class TARTPURPRCollBase
   End Function
 
   ''' <summary>
-  ''' Appends to the items already present instead of replacing them. An empty string still splits
-  ''' into one empty part, and that part fails in the record Deserialize. Empty input must therefore
-  ''' be handled before calling this.
+  ''' Appends to the items already present instead of replacing them. An empty string, as written
+  ''' for an empty collection, adds no item.
   ''' </summary>
   Public Function Deserialize(pString As String) As EXT.TARTPURPRCollExt
+    If String.IsNullOrEmpty(pString) Then Return Me
     Dim T200() As String = Split(pString, "|#|")
     Dim T100 As EXT.TARTPURPRExt
     For Each T500 As String In T200
@@ -535,11 +539,15 @@ Public Class TARTPURPRCollObsBase
   Inherits ObservableCollection(Of EXT.TARTPURPRExt)
   
   ''' <summary>
-  ''' MemberwiseClone copies the reference to the inner list, so the clone and the original share
-  ''' their items. Changes made through one also show up in the other.
+  ''' The clone gets a new inner list holding the same items, so adding or removing through one
+  ''' does not show up in the other.
   ''' </summary>
   Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TARTPURPRExt)
-    Return Me.MemberwiseClone()
+    Dim T100 As New EXT.TARTPURPRCollObsExt
+    For Each item As EXT.TARTPURPRExt In Me
+      T100.Add(item)
+    Next
+    Return T100
   End Function
 
   Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TARTPURPRExt)
@@ -569,10 +577,11 @@ Public Class TARTPURPRCollObsBase
   End Function
 
   ''' <summary>
-  ''' Each added item raises CollectionChanged. Existing items are kept, and an empty string fails
-  ''' for the same reason as in TARTPURPRCollBase.Deserialize.
+  ''' Each added item raises CollectionChanged. Existing items are kept, and an empty string adds
+  ''' no item, as in TARTPURPRCollBase.Deserialize.
   ''' </summary>
   Public Function Deserialize(pString As String) As EXT.TARTPURPRCollObsExt
+    If String.IsNullOrEmpty(pString) Then Return Me
     Dim T200() As String = Split(pString, "|#|")
     Dim T100 As EXT.TARTPURPRExt
     For Each T500 As String In T200

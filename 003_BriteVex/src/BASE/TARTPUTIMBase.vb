@@ -296,11 +296,15 @@ Public Class TARTPUTIMCollBase
     Inherits System.Collections.ObjectModel.Collection(Of TARTPUTIMExt)
 
     ''' <summary>
-    ''' MemberwiseClone copies the reference to the wrapped item list, so the clone and this
-    ''' collection share one list. Adding or removing through either shows in both.
+    ''' The clone gets a new item list holding the same items, so adding or removing through either
+    ''' does not show in the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of TARTPUTIMExt)
-        Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.Collection(Of TARTPUTIMExt))
+        Dim cloned As New TARTPUTIMCollExt
+        For Each lvItem As TARTPUTIMExt In Me
+            cloned.Add(lvItem)
+        Next
+        Return cloned
     End Function
 
     Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of TARTPUTIMExt)
@@ -329,10 +333,11 @@ Public Class TARTPUTIMCollBase
     End Function
 
     ''' <summary>
-    ''' Appends to the items already present instead of replacing them. Split of an empty string
-    ''' gives one empty part, which has too few fields, so pass only non-empty text.
+    ''' Appends to the items already present instead of replacing them. An empty string adds no
+    ''' item.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As TARTPUTIMCollExt
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim aArrString() As String
         Dim aItemTARTPUTIM As TARTPUTIMExt
 
@@ -356,10 +361,14 @@ Public Class TARTPUTIMCollObsBase
     Inherits System.Collections.ObjectModel.ObservableCollection(Of TARTPUTIMExt)
 
     ''' <summary>
-    ''' Shares the wrapped item list with the source, as the plain collection does.
+    ''' Gets a new item list holding the same items, as the plain collection does.
     ''' </summary>
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of TARTPUTIMExt)
-        Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of TARTPUTIMExt))
+        Dim cloned As New TARTPUTIMCollObsExt
+        For Each lvItem As TARTPUTIMExt In Me
+            cloned.Add(lvItem)
+        Next
+        Return cloned
     End Function
 
     Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of TARTPUTIMExt)
@@ -386,6 +395,7 @@ Public Class TARTPUTIMCollObsBase
     End Function
 
     Public Function Deserialize(ByVal pString As String) As TARTPUTIMCollObsExt
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim aArrString() As String
         Dim aItemTARTPUTIM As TARTPUTIMExt
 

@@ -338,9 +338,11 @@ Namespace BASE
 
         ''' <summary> Get a ShallowClone </summary>
         Public Overridable Function ShallowClone() As Collection(Of TARTReplaExt)
-            ' The clone shares the inner item list with this collection, so changes through one
-            ' show in the other.
-            Return DirectCast(Me.MemberwiseClone(), Collection(Of TARTReplaExt))
+            Dim TARTRELPLACollClone As New TARTReplaCollExt
+            For Each TARTRELPLA As TARTReplaExt In Me
+                TARTRELPLACollClone.Add(TARTRELPLA)
+            Next
+            Return TARTRELPLACollClone
         End Function
 
         ''' <summary> Get a DeepClone </summary>
@@ -383,8 +385,8 @@ Namespace BASE
         Public Function Deserialize(ByVal pString As String) As TARTReplaCollExt
 
             Dim TARTRELPLAExt As TARTReplaExt
-            ' Items are appended to existing contents. An empty string still gives one element,
-            ' which is passed to the item Deserialize.
+            ' Items are appended to existing contents. An empty string adds no item.
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim TARTRELPLACollStrings As String() = Split(pString, "|#|")
 
             For Each TARTRELPLA As String In TARTRELPLACollStrings
@@ -412,9 +414,11 @@ Namespace BASE
 
         ''' <summary> Get a ShallowClone </summary>
         Public Overridable Function ShallowClone() As ObservableCollection(Of TARTReplaExt)
-            ' The clone shares the inner item list with this collection, so changes through one
-            ' show in the other.
-            Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of TARTReplaExt))
+            Dim TARTReplaCollobsClone As New TARTReplaCollobsExt
+            For Each TARTREP As TARTReplaExt In Me
+                TARTReplaCollobsClone.Add(TARTREP)
+            Next
+            Return TARTReplaCollobsClone
         End Function
 
         ''' <summary> Get a DeepClone </summary>
@@ -456,7 +460,8 @@ Namespace BASE
         Public Function Deserialize(ByVal pString As String) As TARTReplaCollobsExt
             Dim TARTReplaItem As TARTReplaExt
             ' Items are appended to existing contents, and each Add raises CollectionChanged. An
-            ' empty string still gives one element.
+            ' empty string adds no item.
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim TARTReplaCollStrings As String() = Split(pString, "|#|")
 
             For Each TARTREP As String In TARTReplaCollStrings

@@ -268,9 +268,11 @@ Namespace BASE
 
         ''' <summary> Get a ShallowClone </summary>
         Public Overridable Function ShallowClone() As Collection(Of TARTREPEPExt)
-            ' The clone shares the inner item list with this collection, so changes through one
-            ' show in the other.
-            Return DirectCast(Me.MemberwiseClone(), Collection(Of TARTREPEPExt))
+            Dim TARTREPEpColl As New TARTREPEPCollExt
+            For Each TARTREPEp As TARTREPEPExt In Me
+                TARTREPEpColl.Add(TARTREPEp)
+            Next
+            Return TARTREPEpColl
         End Function
 
         ''' <summary> Get a DeepClone </summary>
@@ -312,8 +314,8 @@ Namespace BASE
         ''' <summary> Deserialize the Object </summary>
         Public Function Deserialize(ByVal pString As String) As TARTREPEPCollExt
             Dim TARTREPEpItem As TARTREPEPExt
-            ' Items are appended to existing contents. An empty string still gives one element,
-            ' which is passed to the item Deserialize.
+            ' Items are appended to existing contents. An empty string adds no item.
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim TARTREPEpCollStrings As String() = Split(pString, "|#|")
 
             For Each TARTREPEp As String In TARTREPEpCollStrings
@@ -342,9 +344,11 @@ Namespace BASE
 
         ''' <summary> Get a ShallowClone </summary>
         Public Overridable Function ShallowClone() As ObservableCollection(Of TARTREPEPExt)
-            ' The clone shares the inner item list with this collection, so changes through one
-            ' show in the other.
-            Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of TARTREPEPExt))
+            Dim TARTREPEpCollObs As New TARTREPEPCollObsExt
+            For Each TARTREPEp As TARTREPEPExt In Me
+                TARTREPEpCollObs.Add(TARTREPEp)
+            Next
+            Return TARTREPEpCollObs
         End Function
 
         ''' <summary> Get a DeepClone </summary>
@@ -386,7 +390,8 @@ Namespace BASE
         Public Function Deserialize(ByVal pString As String) As TARTREPEPCollObsExt
             Dim TARTREPEpItem As TARTREPEPExt
             ' Items are appended to existing contents, and each Add raises CollectionChanged. An
-            ' empty string still gives one element.
+            ' empty string adds no item.
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim TARTREPEpCollStrings As String() = Split(pString, "|#|")
 
             For Each TARTREPEp As String In TARTREPEpCollStrings

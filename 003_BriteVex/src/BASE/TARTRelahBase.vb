@@ -66,7 +66,11 @@ Public Class TARTRelahCollBase
     Inherits System.Collections.ObjectModel.Collection(Of TARTRelahExt)
 
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of TARTRelahExt)
-        Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.Collection(Of TARTRelahExt))
+        Dim lvCollection As New TARTRelahCollExt
+        For Each lvEntity As TARTRelahExt In Me
+            lvCollection.Add(lvEntity)
+        Next
+        Return lvCollection
     End Function
 
 End Class
@@ -74,7 +78,11 @@ Public Class TARTRelahCollObsBase
     Inherits System.Collections.ObjectModel.ObservableCollection(Of TARTRelahExt)
 
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of TARTRelahExt)
-        Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of TARTRelahExt))
+        Dim lvCollection As New TARTRelahCollObsBase
+        For Each lvEntity As TARTRelahExt In Me
+            lvCollection.Add(lvEntity)
+        Next
+        Return lvCollection
     End Function
 
 End Class

@@ -236,11 +236,15 @@ Public Class TARTSALESCollBase
     Inherits ObjectModel.Collection(Of EXT.TARTSALESExt)
 
     ''' <summary>
-    ''' The copy shares the inner item list with the original, so an add or remove through either
-    ''' shows in both. Only DeepClone gives separate items.
+    ''' The copy has its own inner item list holding the same items, so an add or remove through
+    ''' either does not show in the other. Only DeepClone gives separate items.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of EXT.TARTSALESExt)
-        Return CType(Me.MemberwiseClone, Collections.ObjectModel.Collection(Of EXT.TARTSALESExt))
+        Dim rT7TARTSALESColl As New EXT.TARTSALESCollExt
+        For Each xTARTSALES As EXT.TARTSALESExt In Me
+            rT7TARTSALESColl.Add(xTARTSALES)
+        Next
+        Return rT7TARTSALESColl
     End Function
 
     Public Overridable Function DeepClone() As Collections.ObjectModel.Collection(Of EXT.TARTSALESExt)
@@ -291,12 +295,15 @@ Public Class TARTSALESCollObsBase
     Inherits ObjectModel.ObservableCollection(Of EXT.TARTSALESExt)
 
     ''' <summary>
-    ''' Shares the item list with the original, as in the plain collection. It also copies the
-    ''' CollectionChanged handlers, so observers of the original are notified of changes made
-    ''' through the copy.
+    ''' Has its own item list, as in the plain collection, and no CollectionChanged handlers, so
+    ''' observers of the original are not notified of changes made through the copy.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TARTSALESExt)
-        Return CType(Me.MemberwiseClone, ObjectModel.ObservableCollection(Of EXT.TARTSALESExt))
+        Dim rT7TARTSALESColl As New EXT.TARTSALESCollObsExt
+        For Each xTARTSALES As EXT.TARTSALESExt In Me
+            rT7TARTSALESColl.Add(xTARTSALES)
+        Next
+        Return rT7TARTSALESColl
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TARTSALESExt)

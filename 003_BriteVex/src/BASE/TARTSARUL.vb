@@ -232,11 +232,15 @@ Public Class TARTSARULCollBase
     Inherits ObjectModel.Collection(Of EXT.TARTSARULExt)
 
     ''' <summary>
-    ''' The copy shares the inner item list with the original, so changes through either show in
-    ''' both.
+    ''' The copy has its own inner item list holding the same rules, so adding or removing through
+    ''' either does not show in the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of EXT.TARTSARULExt)
-        Return CType(Me.MemberwiseClone, Collections.ObjectModel.Collection(Of EXT.TARTSARULExt))
+        Dim rT7TARTSARULColl As New EXT.TARTSARULCollExt
+        For Each xTARTSARUL As EXT.TARTSARULExt In Me
+            rT7TARTSARULColl.Add(xTARTSARUL)
+        Next
+        Return rT7TARTSARULColl
     End Function
 
     ''' <summary>
@@ -291,11 +295,15 @@ Public Class TARTSARULCollObsBase
     Inherits ObjectModel.ObservableCollection(Of EXT.TARTSARULExt)
 
     ''' <summary>
-    ''' Shares the item list and copies the CollectionChanged handlers, so observers of the original
-    ''' also see changes made through the copy.
+    ''' Has its own item list and no CollectionChanged handlers, so observers of the original do not
+    ''' see changes made through the copy.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TARTSARULExt)
-        Return CType(Me.MemberwiseClone, ObjectModel.ObservableCollection(Of EXT.TARTSARULExt))
+        Dim rT7TARTSARULColl As New EXT.TARTSARULCollObsExt
+        For Each xTARTSARUL As EXT.TARTSARULExt In Me
+            rT7TARTSARULColl.Add(xTARTSARUL)
+        Next
+        Return rT7TARTSARULColl
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TARTSARULExt)

@@ -484,11 +484,15 @@ Public Class TARTVALIDCollBase
 
 #Region "Clone Shallow/deep"
     ''' <summary>
-    ''' The copy shares the inner item list, so adds and removes through either collection are seen
-    ''' by both.
+    ''' The copy has its own inner item list holding the same records, so adds and removes through
+    ''' either collection are not seen by the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of BriteVex.EXT.TARTVALIDExt)
-        Return CType(Me.MemberwiseClone(), System.Collections.ObjectModel.Collection(Of BriteVex.EXT.TARTVALIDExt))
+        Dim myNewObj As New BriteVex.EXT.TARTVALIDCollExt
+        For Each singleObj2 As BriteVex.EXT.TARTVALIDExt In Me
+            myNewObj.Add(singleObj2)
+        Next
+        Return myNewObj
     End Function
 
     ''' <summary>
@@ -534,12 +538,13 @@ Public Class TARTVALIDCollBase
     End Function
 
     ''' <summary>
-    ''' Appends to the existing items instead of replacing them. An empty input splits into one
-    ''' empty part, whose record parse fails, so the text of an empty collection does not read back.
+    ''' Appends to the existing items instead of replacing them. An empty input, the text of an
+    ''' empty collection, adds no record.
     ''' Returning Me as TARTVALIDCollExt works only when this is one.
     ''' </summary>
     Public Function Deserialize(pString As String) As BriteVex.EXT.TARTVALIDCollExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim arrayString() As String = Split(pString, "|#|")
 
         For Each singleString As String In arrayString
@@ -564,7 +569,11 @@ Public Class TARTVALIDCollObsBase
 
 #Region "Clone Shallow/deep"
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of BriteVex.EXT.TARTVALIDExt)
-        Return CType(Me.MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of BriteVex.EXT.TARTVALIDExt))
+        Dim myNewObj As New BriteVex.EXT.TARTVALIDCollObsExt
+        For Each singleObj2 As BriteVex.EXT.TARTVALIDExt In Me
+            myNewObj.Add(singleObj2)
+        Next
+        Return myNewObj
     End Function
 
     Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of BriteVex.EXT.TARTVALIDExt)
@@ -603,6 +612,7 @@ Public Class TARTVALIDCollObsBase
 
     Public Function Deserialize(pString As String) As BriteVex.EXT.TARTVALIDCollObsExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim arrayString() As String = Split(pString, "|#|")
 
         For Each singleString As String In arrayString

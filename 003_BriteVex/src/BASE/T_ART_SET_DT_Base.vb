@@ -208,11 +208,14 @@ Namespace BASE
         Inherits Collections.ObjectModel.Collection(Of EXT.TARTSETDTExt)
 
         ''' <summary>
-        ''' MemberwiseClone copies the reference to the inner item list, so the clone and this
-        ''' collection share the same items.
+        ''' The clone has its own inner item list holding the same items.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EXT.TARTSETDTExt)
-            Return CType(MemberwiseClone(), ObjectModel.Collection(Of EXT.TARTSETDTExt))
+            Dim lColl As New EXT.TARTSETDTCollExt
+            For Each lT As EXT.TARTSETDTExt In Me
+                lColl.Add(lT)
+            Next
+            Return lColl
         End Function
 
         ''' <summary>
@@ -251,11 +254,11 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Appends to any existing items instead of replacing them. An empty string still splits
-        ''' into one empty element, which fails to parse, so it does not yield an empty list.
+        ''' Appends to any existing items instead of replacing them. An empty string adds no items.
         ''' Returning Me as TARTSETDTCollExt requires this instance to be of that type.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TARTSETDTCollExt
+            If String.IsNullOrEmpty(pString) Then Return (Me)
             Dim lStr() As String = Split(pString, "|#|")
             Dim lTDt As EXT.TARTSETDTExt
 
@@ -277,10 +280,14 @@ Namespace BASE
         Inherits Collections.ObjectModel.ObservableCollection(Of EXT.TARTSETDTExt)
 
         ''' <summary>
-        ''' The clone shares the inner item list with this collection.
+        ''' The clone has its own inner item list holding the same items.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TARTSETDTExt)
-            Return CType(MemberwiseClone(), ObjectModel.ObservableCollection(Of EXT.TARTSETDTExt))
+            Dim lColl As New EXT.TARTSETDTCollObsExt
+            For Each lT As EXT.TARTSETDTExt In Me
+                lColl.Add(lT)
+            Next
+            Return lColl
         End Function
 
         Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TARTSETDTExt)
@@ -312,10 +319,10 @@ Namespace BASE
 
 
         ''' <summary>
-        ''' Appends to existing items. An empty string fails to parse rather than giving an empty
-        ''' list.
+        ''' Appends to existing items. An empty string adds no items.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TARTSETDTCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return (Me)
             Dim lStr() As String = Split(pString, "|#|")
             Dim lTDt As EXT.TARTSETDTExt
 
