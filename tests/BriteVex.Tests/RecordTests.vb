@@ -13,10 +13,15 @@ Public Class RecordTests
         Dim lBack As TARTBARANCollExt = New TARTBARANCollExt().Deserialize(lColl.Serialize())
         Dim lClone = lColl.DeepClone()
         lClone(1).fldBarcode = "changed"
+        Dim lShallow = lColl.ShallowClone()
+        lShallow.RemoveAt(0)
+        Dim lEmptyBack As TARTBARANCollExt = New TARTBARANCollExt().Deserialize(New TARTBARANCollExt().Serialize())
 
         Assert.Equal(2, lBack.Count)
         Assert.Equal("B2|@|5401|@|y|@|d", lBack(1).Serialize())
         Assert.Equal("5401", lColl(1).fldBarcode)
+        Assert.Equal(2, lColl.Count)
+        Assert.Empty(lEmptyBack)
     End Sub
 
     <Fact>
