@@ -279,28 +279,27 @@ Namespace BASE
         Public Overridable Function Serialize() As String
             Dim myTmpString As String = String.Empty
             myTmpString = myTmpString & Me.fldId.ToString & "|@|"
-            ' ToString on a string field that is Nothing throws NullReferenceException. Clear sets
-            ' every string to String.Empty, so a cleared record serializes without that error.
-            myTmpString = myTmpString & Me.fldStateCd.ToString & "|@|"
-            myTmpString = myTmpString & Me.fldLanguageCd.ToString & "|@|"
-            myTmpString = myTmpString & Me.fldName.ToString & "|@|"
-            myTmpString = myTmpString & Me.fldDescription.ToString & "|@|"
-            myTmpString = myTmpString & Me.fldComment.ToString & "|@|"
-            myTmpString = myTmpString & Me.fldCountryIsoCd.ToString & "|@|"
-            myTmpString = myTmpString & Me.fldState.ToString & "|@|"
-            myTmpString = myTmpString & Me.fldPostalCode.ToString & "|@|"
-            myTmpString = myTmpString & Me.fldCityName.ToString & "|@|"
-            myTmpString = myTmpString & Me.fldPostBox.ToString & "|@|"
-            myTmpString = myTmpString & Me.fldAddressLine1.ToString & "|@|"
-            myTmpString = myTmpString & Me.fldAddressLine2.ToString & "|@|"
-            myTmpString = myTmpString & Me.fldAddressLine3.ToString & "|@|"
+            ' A string field that is Nothing is written as an empty value.
+            myTmpString = myTmpString & Me.fldStateCd & "|@|"
+            myTmpString = myTmpString & Me.fldLanguageCd & "|@|"
+            myTmpString = myTmpString & Me.fldName & "|@|"
+            myTmpString = myTmpString & Me.fldDescription & "|@|"
+            myTmpString = myTmpString & Me.fldComment & "|@|"
+            myTmpString = myTmpString & Me.fldCountryIsoCd & "|@|"
+            myTmpString = myTmpString & Me.fldState & "|@|"
+            myTmpString = myTmpString & Me.fldPostalCode & "|@|"
+            myTmpString = myTmpString & Me.fldCityName & "|@|"
+            myTmpString = myTmpString & Me.fldPostBox & "|@|"
+            myTmpString = myTmpString & Me.fldAddressLine1 & "|@|"
+            myTmpString = myTmpString & Me.fldAddressLine2 & "|@|"
+            myTmpString = myTmpString & Me.fldAddressLine3 & "|@|"
             ' DateTime.ToString uses the current culture, and CType back to DateTime parses with
             ' the current culture too. Write and read under the same culture, or the dates may
             ' fail to parse or come back as different days.
             myTmpString = myTmpString & Me.fldBirthdayDt.ToString & "|@|"
             myTmpString = myTmpString & Me.fldStartEmploymentDt.ToString & "|@|"
             myTmpString = myTmpString & Me.fldEndDeploymentDt.ToString & "|@|"
-            myTmpString = myTmpString & Me.fldDummy200.ToString & "|@|"
+            myTmpString = myTmpString & Me.fldDummy200 & "|@|"
             ' Removes the trailing three-character "|@|" added after the last field.
             myTmpString = myTmpString.Remove(myTmpString.Length - 3)
             Return myTmpString
@@ -441,9 +440,13 @@ Namespace BASE
         Inherits Collections.ObjectModel.Collection(Of EvraRio.EXT.TRELEmploExt)
 
         Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of EvraRio.EXT.TRELEmploExt)
-            ' The copy shares the same stored items, so changing an item through either list shows
-            ' in both.
-            Return DirectCast(MyBase.MemberwiseClone, Collections.ObjectModel.Collection(Of EvraRio.EXT.TRELEmploExt))
+            ' The copy is a new list holding the same items, so adding or removing in either list
+            ' does not show in the other.
+            Dim myClone As New EvraRio.EXT.TRELEmploCollExt
+            For Each myData As EvraRio.EXT.TRELEmploExt In Me
+                myClone.Add(myData)
+            Next
+            Return myClone
         End Function
 
         Public Overridable Function DeepClone() As Collections.ObjectModel.Collection(Of EvraRio.EXT.TRELEmploExt)
@@ -480,9 +483,8 @@ Namespace BASE
 
         Public Function Deserialize(pString As String) As EvraRio.EXT.TRELEmploCollExt
             Dim myTmpArr()          As String
-            ' Splitting an empty string gives one empty part, whose id then fails to convert. The
-            ' empty text written for an empty list therefore throws here instead of giving an
-            ' empty list.
+            ' The empty text written for an empty list adds no records.
+            If String.IsNullOrEmpty(pString) Then Return Me
             myTmpArr = Split(pString, "|#|")
             Dim myData As EvraRio.EXT.TRELEmploExt
             For Each myVal As String In myTmpArr
@@ -504,9 +506,13 @@ Namespace BASE
         Inherits Collections.ObjectModel.ObservableCollection(Of EvraRio.EXT.TRELEmploExt)
 
         Public Overridable Function ShallowClone() As Collections.ObjectModel.ObservableCollection(Of EvraRio.EXT.TRELEmploExt)
-            ' The copy shares the same stored items, so changing an item through either list shows
-            ' in both.
-            Return DirectCast(MyBase.MemberwiseClone, Collections.ObjectModel.ObservableCollection(Of EvraRio.EXT.TRELEmploExt))
+            ' The copy is a new list holding the same items, without this list's handlers, so
+            ' adding or removing in either list does not show in the other.
+            Dim myClone As New EvraRio.EXT.TRELEmploCollObsExt
+            For Each myData As EvraRio.EXT.TRELEmploExt In Me
+                myClone.Add(myData)
+            Next
+            Return myClone
         End Function
 
         Public Overridable Function DeepClone() As Collections.ObjectModel.ObservableCollection(Of EvraRio.EXT.TRELEmploExt)
@@ -541,9 +547,8 @@ Namespace BASE
 
         Public Function Deserialize(pString As String) As EvraRio.EXT.TRELEmploCollObsExt
             Dim myTmpArr()          As String
-            ' Splitting an empty string gives one empty part, whose id then fails to convert. The
-            ' empty text written for an empty list therefore throws here instead of giving an
-            ' empty list.
+            ' The empty text written for an empty list adds no records.
+            If String.IsNullOrEmpty(pString) Then Return Me
             myTmpArr = Split(pString, "|#|")
             Dim myData As EvraRio.EXT.TRELEmploExt
             For Each myVal As String In myTmpArr

@@ -66,8 +66,8 @@ Namespace BASE
 #End Region
 #Region "Primitive Methods"
     ''' <summary>
-    ''' Strings are reset to String.Empty rather than Nothing, which lets Serialize call ToString on
-    ''' them. Each assignment goes through its setter and raises a change notification.
+    ''' Strings are reset to String.Empty rather than Nothing. Each assignment goes through its
+    ''' setter and raises a change notification.
     ''' </summary>
     Overrides Sub Clear()
         fldId = 0
@@ -100,17 +100,16 @@ Namespace BASE
     End Function
     ''' <summary>
     ''' Worked example: Id 7, StateCd "A", Name "X", with Description and Dummy200 empty, gives
-    ''' "7|@|A|@|X|@||@|". Every string field must be non-Nothing, for example after Clear, since
-    ''' ToString on Nothing throws.
+    ''' "7|@|A|@|X|@||@|". A string field that is Nothing is written as an empty value.
     ''' </summary>
     Overridable Function Serialize() As String
         Dim _Sep As String = "|@|"
         Dim _String As String = String.Empty
         _String &= Me.fldId.ToString & _Sep
-        _String &= Me.fldStateCd.ToString & _Sep
-        _String &= Me.fldName.ToString & _Sep
-        _String &= Me.fldDescription.ToString & _Sep
-        _String &= Me.fldDummy200.ToString & _Sep
+        _String &= Me.fldStateCd & _Sep
+        _String &= Me.fldName & _Sep
+        _String &= Me.fldDescription & _Sep
+        _String &= Me.fldDummy200 & _Sep
         ' remove last separator
         _String = _String.Remove(_String.Length - 3)
         Return _String
@@ -173,11 +172,15 @@ End Class
 <Serializable()> Public Class TRELRESOUCollBase
     Inherits Collection(Of EXT.TRELResouExt)
     ''' <summary>
-    ''' MemberwiseClone copies the reference to the inner item list, so the clone and this
-    ''' collection share their items. Adding or removing through either shows in both.
+    ''' The clone is a new collection holding the same items. Adding or removing through either
+    ''' does not show in the other.
     ''' </summary>
     Overridable Function ShallowClone() As Collection(Of EXT.TRELResouExt)
-        Return DirectCast(Me.MemberwiseClone(), Collection(Of EXT.TRELResouExt))
+        Dim _ObjColl As New EXT.TRELResouCollExt
+        For Each _Itm As EXT.TRELResouExt In Me
+            _ObjColl.Add(_Itm)
+        Next
+        Return _ObjColl
     End Function
     ''' <summary>
     ''' Each item is rebuilt through its own DeepClone, so no item is shared with this collection. A
@@ -212,11 +215,11 @@ End Class
         Return _RecordsString
     End Function
     ''' <summary>
-    ''' Appends to the items already held rather than replacing them. Split on empty text yields one
-    ''' empty record whose parse throws, so the empty string from an empty collection's Serialize
-    ''' does not read back.
+    ''' Appends to the items already held rather than replacing them. The empty string from an
+    ''' empty collection's Serialize adds no items.
     ''' </summary>
     Function Deserialize(ByVal pString As String) As EXT.TRELResouCollExt
+        If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TRELResouCollExt)
         Dim _RecordSep As String = "|#|"
         Dim _Records() As String = Split(pString, _RecordSep)
         Dim _Item As EXT.TRELResouExt
@@ -233,11 +236,15 @@ End Class
 <Serializable()> Public Class TRELRESOUCollObsBase
     Inherits ObservableCollection(Of EXT.TRELResouExt)
     ''' <summary>
-    ''' As with the plain collection, the item list is shared. The CollectionChanged handlers are
-    ''' copied too, so changes made through the clone notify this collection's subscribers.
+    ''' As with the plain collection, the clone is a new collection holding the same items. It
+    ''' starts with no subscribers.
     ''' </summary>
     Overridable Function ShallowClone() As ObservableCollection(Of EXT.TRELResouExt)
-        Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of EXT.TRELResouExt))
+        Dim _ObjColl As New EXT.TRELResouCollObsExt
+        For Each _Itm As EXT.TRELResouExt In Me
+            _ObjColl.Add(_Itm)
+        Next
+        Return _ObjColl
     End Function
     ''' <summary>
     ''' Items are rebuilt as in the plain collection's DeepClone, and the new collection starts with
@@ -267,6 +274,7 @@ End Class
         Return _RecordsString
     End Function
     Function Deserialize(ByVal pString As String) As EXT.TRELResouCollObsExt
+        If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TRELResouCollObsExt)
         Dim _RecordSep As String = "|#|"
         Dim _Records() As String = Split(pString, _RecordSep)
         Dim _Item As EXT.TRELResouExt
@@ -412,14 +420,14 @@ End Class
     Overridable Function Serialize() As String
         Dim _Sep As String = "|@|"
         Dim _String As String = String.Empty
-        _String &= Me.fldRelPointerTable.ToString & _Sep
-        _String &= Me.fldRelPointerCd.ToString & _Sep
+        _String &= Me.fldRelPointerTable & _Sep
+        _String &= Me.fldRelPointerCd & _Sep
         _String &= Me.fldRelPointerId.ToString & _Sep
-        _String &= Me.fldPeriod.ToString & _Sep
+        _String &= Me.fldPeriod & _Sep
         _String &= Me.fldType.ToString & _Sep
         _String &= Me.fldValue.ToString & _Sep
         _String &= Me.fldFlagSet1.ToString & _Sep
-        _String &= Me.fldDummy50.ToString & _Sep
+        _String &= Me.fldDummy50 & _Sep
         ' remove last separator
         _String = _String.Remove(_String.Length - 3)
         Return _String
@@ -490,13 +498,17 @@ End Class
 End Class
 
 ''' <summary>
-''' Same behaviour as the resource collection: shared list on ShallowClone, "|#|" between records,
+''' Same behaviour as the resource collection: new list on ShallowClone, "|#|" between records,
 ''' and appending on Deserialize.
 ''' </summary>
 <Serializable()> Public Class TRELSTATSCollBase
     Inherits Collection(Of EXT.TRELSTATSExt)
     Overridable Function ShallowClone() As Collection(Of EXT.TRELSTATSExt)
-        Return DirectCast(Me.MemberwiseClone(), Collection(Of EXT.TRELSTATSExt))
+        Dim _ObjColl As New EXT.TRELSTATSCollExt
+        For Each _Itm As EXT.TRELSTATSExt In Me
+            _ObjColl.Add(_Itm)
+        Next
+        Return _ObjColl
     End Function
     Overridable Function DeepClone() As Collection(Of EXT.TRELSTATSExt)
         Dim _ObjColl As New EXT.TRELSTATSCollExt
@@ -522,6 +534,7 @@ End Class
         Return _RecordsString
     End Function
     Function Deserialize(ByVal pString As String) As EXT.TRELSTATSCollExt
+        If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TRELSTATSCollExt)
         Dim _RecordSep As String = "|#|"
         Dim _Records() As String = Split(pString, _RecordSep)
         Dim _Item As EXT.TRELSTATSExt
@@ -535,12 +548,17 @@ End Class
 End Class
 
 ''' <summary>
-''' Same behaviour as the observable resource collection, including shared handlers on ShallowClone.
+''' Same behaviour as the observable resource collection, including a clone without handlers on
+''' ShallowClone.
 ''' </summary>
 <Serializable()> Public Class TRELSTATSCollObsBase
     Inherits ObservableCollection(Of EXT.TRELSTATSExt)
     Overridable Function ShallowClone() As ObservableCollection(Of EXT.TRELSTATSExt)
-        Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of EXT.TRELSTATSExt))
+        Dim _ObjColl As New EXT.TRELSTATSCollObsExt
+        For Each _Itm As EXT.TRELSTATSExt In Me
+            _ObjColl.Add(_Itm)
+        Next
+        Return _ObjColl
     End Function
     Overridable Function DeepClone() As ObservableCollection(Of EXT.TRELSTATSExt)
         Dim _ObjColl As New EXT.TRELSTATSCollObsExt
@@ -566,6 +584,7 @@ End Class
         Return _RecordsString
     End Function
     Function Deserialize(ByVal pString As String) As EXT.TRELSTATSCollObsExt
+        If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TRELSTATSCollObsExt)
         Dim _RecordSep As String = "|#|"
         Dim _Records() As String = Split(pString, _RecordSep)
         Dim _Item As EXT.TRELSTATSExt
@@ -726,18 +745,26 @@ End Class
 Public Class TRELTagCollBase
     Inherits Collection(Of EXT.TRELTagExt)
     Overridable Function ShallowClone() As Collection(Of EXT.TRELTagExt)
-        Return DirectCast(Me.MemberwiseClone(), Collection(Of EXT.TRELTagExt))
+        Dim _ObjColl As New EXT.TRELTagCollExt
+        For Each _Itm As EXT.TRELTagExt In Me
+            _ObjColl.Add(_Itm)
+        Next
+        Return _ObjColl
     End Function
 End Class
 
 ''' <summary>
-''' Not marked Serializable; ShallowClone shares the item list and the handlers as in the other
-''' observable collections.
+''' Not marked Serializable; ShallowClone gives a new list of the same items without the handlers,
+''' as in the other observable collections.
 ''' </summary>
 Public Class TRELTagCollObsBase
     Inherits ObservableCollection(Of EXT.TRELTagExt)
     Overridable Function ShallowClone() As ObservableCollection(Of EXT.TRELTagExt)
-        Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of EXT.TRELTagExt))
+        Dim _ObjColl As New TRELTagCollObsBase
+        For Each _Itm As EXT.TRELTagExt In Me
+            _ObjColl.Add(_Itm)
+        Next
+        Return _ObjColl
     End Function
 End Class
 

@@ -37,11 +37,15 @@ Namespace BASE
 
 
         ''' <summary>
-        ''' MemberwiseClone copies the reference to the inner item list, so the clone and this
-        ''' collection share one list. Adding or removing through either one changes both.
+        ''' The clone is a new collection holding the same elements, without this collection's
+        ''' handlers. Adding or removing through either one does not change the other.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObservableCollection(Of TRELCompaExt)
-            Return MemberwiseClone()
+            Dim pCollObs As New TRELCompaCollObsExt
+            For Each pElementV As TRELCompaExt In Me
+                pCollObs.Add(pElementV)
+            Next
+            Return pCollObs
         End Function
 
         ''' <summary>
@@ -78,8 +82,8 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As TRELCompaCollObsExt
-            ' Split of an empty string returns one empty piece, and that piece goes to element
-            ' Deserialize and fails there. Pass only text holding at least one element.
+            ' Empty text, as Serialize gives for an empty collection, adds no elements.
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim pdis() As String = Split(pString, "|#|", , vbBinaryCompare)
             Dim pvar As TRELCompaExt
 
@@ -243,18 +247,17 @@ Namespace BASE
         ''' <summary>
         ''' The seven fields are joined by "|@|". For ContactId 5, PointerTable "A", PointerCd "B",
         ''' PointerId 7, Tbl_CONTY_ID0 2, Value "x" and Dummy200 "", the result is
-        ''' "5|@|A|@|B|@|7|@|2|@|x|@|". String fields must not be Nothing, since ToString is called
-        ''' on each one. Clear sets them to String.Empty.
+        ''' "5|@|A|@|B|@|7|@|2|@|x|@|". A string field that is Nothing is written as an empty value.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim pOut As String = String.Empty
             pOut = pOut & fldContactId.ToString & "|@|"
-            pOut = pOut & fldPointerTable.ToString & "|@|"
-            pOut = pOut & fldPointerCd.ToString & "|@|"
+            pOut = pOut & fldPointerTable & "|@|"
+            pOut = pOut & fldPointerCd & "|@|"
             pOut = pOut & fldPointerId.ToString & "|@|"
             pOut = pOut & fldTbl_CONTY_ID0.ToString & "|@|"
-            pOut = pOut & fldValue.ToString & "|@|"
-            pOut = pOut & fldDummy200.ToString & "|@|"
+            pOut = pOut & fldValue & "|@|"
+            pOut = pOut & fldDummy200 & "|@|"
 
             ' Every field appends a separator, so the last three characters are always the
             ' trailing "|@|".
@@ -347,7 +350,11 @@ Namespace BASE
     Public Class TRELCONTACollBase
         Inherits Collection(Of TRELContaExt)
         Public Overridable Function ShallowClone() As Collection(Of TRELContaExt)
-            Return MemberwiseClone()
+            Dim pColl As New TRELContaCollExt
+            For Each pElementV As TRELContaExt In Me
+                pColl.Add(pElementV)
+            Next
+            Return pColl
         End Function
 
         ''' <summary>
@@ -376,8 +383,7 @@ Namespace BASE
                 pOutFinal = pOutFinal & pOut & "|#|"
             Next
 
-            ' This strips the final "|#|". An empty collection yields String.Empty, and that text
-            ' does not load back through Deserialize.
+            ' This strips the final "|#|". An empty collection yields String.Empty.
             If pOutFinal.Length > 3 Then
                 pOutFinal = pOutFinal.Remove(pOutFinal.Length - 3)
             End If
@@ -385,6 +391,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As TRELContaCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim pdis() As String = Split(pString, "|#|", , vbBinaryCompare)
             Dim pvar As TRELContaExt
 
@@ -414,11 +421,15 @@ Namespace BASE
 
 
         ''' <summary>
-        ''' The clone shares the inner item list with this collection. Use DeepClone for an
-        ''' independent copy.
+        ''' The clone is a new list holding the same elements. Use DeepClone for independent
+        ''' elements.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObservableCollection(Of TRELContaExt)
-            Return MemberwiseClone()
+            Dim pCollObs As New TRELContaCollObsExt
+            For Each pElementV As TRELContaExt In Me
+                pCollObs.Add(pElementV)
+            Next
+            Return pCollObs
         End Function
 
         Public Overridable Function DeepClone() As ObservableCollection(Of TRELContaExt)
@@ -450,6 +461,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As TRELContaCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim pdis() As String = Split(pString, "|#|", , vbBinaryCompare)
             Dim pvar As TRELContaExt
 
@@ -587,16 +599,16 @@ Namespace BASE
 
         ''' <summary>
         ''' For Id 3, TrCd "T", Description "D", Reserved 0, Selectable 1 and Dummy20 "", the result
-        ''' is "3|@|T|@|D|@|0|@|1|@|". String fields must not be Nothing.
+        ''' is "3|@|T|@|D|@|0|@|1|@|". A string field that is Nothing is written as empty.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim pOut As String = String.Empty
             pOut = pOut & fldId.ToString & "|@|"
-            pOut = pOut & fldTrCd.ToString & "|@|"
-            pOut = pOut & fldDescription.ToString & "|@|"
+            pOut = pOut & fldTrCd & "|@|"
+            pOut = pOut & fldDescription & "|@|"
             pOut = pOut & fldReserved.ToString & "|@|"
             pOut = pOut & fldSelectable.ToString & "|@|"
-            pOut = pOut & fldDummy20.ToString & "|@|"
+            pOut = pOut & fldDummy20 & "|@|"
 
             pOut = pOut.Remove(pOut.Length - 3)
 
@@ -676,7 +688,11 @@ Namespace BASE
     Public Class TRELCONTYCollBase
         Inherits Collection(Of TRELContyExt)
         Public Overridable Function ShallowClone() As Collection(Of TRELContyExt)
-            Return MemberwiseClone()
+            Dim pColl As New TRELContyCollExt
+            For Each pElementV As TRELContyExt In Me
+                pColl.Add(pElementV)
+            Next
+            Return pColl
         End Function
 
         Public Overridable Function DeepClone() As Collection(Of TRELContyExt)
@@ -708,6 +724,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As TRELContyCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim pdis() As String = Split(pString, "|#|", , vbBinaryCompare)
             Dim pvar As TRELContyExt
 
@@ -736,7 +753,11 @@ Namespace BASE
 
 
         Public Overridable Function ShallowClone() As ObservableCollection(Of TRELContyExt)
-            Return MemberwiseClone()
+            Dim pCollObs As New TRELContyCollObsExt
+            For Each pElementV As TRELContyExt In Me
+                pCollObs.Add(pElementV)
+            Next
+            Return pCollObs
         End Function
 
         Public Overridable Function DeepClone() As ObservableCollection(Of TRELContyExt)
@@ -768,6 +789,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As TRELContyCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim pdis() As String = Split(pString, "|#|", , vbBinaryCompare)
             Dim pvar As TRELContyExt
 

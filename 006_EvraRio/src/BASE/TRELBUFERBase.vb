@@ -140,7 +140,7 @@ Public Class TRELBUFERBase
 
     ''' <summary>
     ''' Nothing for a Date is Date.MinValue, so cleared dates hold 1/1/0001 00:00:00. Strings become
-    ''' String.Empty rather than Nothing, so Serialize can call ToString on them.
+    ''' String.Empty rather than Nothing.
     ''' </summary>
     Public Overrides Sub Clear()
         Me.fldId = 0
@@ -189,14 +189,14 @@ Public Class TRELBUFERBase
 
     ''' <summary>
     ''' The twelve fields are written in declaration order, which is the order Deserialize reads
-    ''' them. A string field holding Nothing throws at its ToString. A value containing "|@|" shifts
+    ''' them. A string field holding Nothing is written as empty. A value containing "|@|" shifts
     ''' every later field on read.
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim lvType As String = String.Empty
         lvType += Me.fldId.ToString + "|@|"
-        lvType += Me.fldPointerTable.ToString + "|@|"
-        lvType += Me.fldPointerCd.ToString + "|@|"
+        lvType += Me.fldPointerTable + "|@|"
+        lvType += Me.fldPointerCd + "|@|"
         lvType += Me.fldPointerId.ToString + "|@|"
         ' Dates are written in the current culture's general format, which keeps no fractional
         ' seconds. Reading them back needs the same culture.
@@ -204,10 +204,10 @@ Public Class TRELBUFERBase
         lvType += Me.fldExecutionDateTime.ToString + "|@|"
         lvType += Me.fldActionCd.ToString + "|@|"
         lvType += Me.fldStatusCd.ToString + "|@|"
-        lvType += Me.fldParameter.ToString + "|@|"
-        lvType += Me.fldDestination.ToString + "|@|"
+        lvType += Me.fldParameter + "|@|"
+        lvType += Me.fldDestination + "|@|"
         lvType += Me.fldFlagSet1.ToString + "|@|"
-        lvType += Me.fldDummy200.ToString + "|@|"
+        lvType += Me.fldDummy200 + "|@|"
 
         ' This cuts the trailing separator. Twelve fields leave eleven separators, so "...|@|x|@|"
         ' ends as "...|@|x".
@@ -316,11 +316,15 @@ Public Class TRELBUFERCollBase
     Inherits Collection(Of TRELBUFERExt)
 
     ''' <summary>
-    ''' MemberwiseClone copies only the wrapper. The clone wraps the same inner list, so adding to
-    ''' or removing from either one changes both.
+    ''' The clone is a new list holding the same items, so adding to or removing from either one
+    ''' does not change the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of TRELBUFERExt)
-        Return CType(Me.MemberwiseClone, Collection(Of TRELBUFERExt))
+        Dim lvCollExt As New TRELBUFERCollExt
+        For Each lvExt As TRELBUFERExt In Me
+            lvCollExt.Add(lvExt)
+        Next
+        Return lvCollExt
     End Function
 
     ''' <summary>
@@ -367,11 +371,11 @@ Public Class TRELBUFERCollBase
     End Function
 
     ''' <summary>
-    ''' Items are appended to those already present, because the list is not cleared first. Split of
-    ''' an empty string yields one empty element, and parsing that element throws. So the empty text
-    ''' written for an empty list throws here instead of giving an empty list.
+    ''' Items are appended to those already present, because the list is not cleared first. The
+    ''' empty text written for an empty list adds no items.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As TRELBUFERCollExt
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvArray() As String = Split(pString, "|#|")
         Dim lvItem As TRELBUFERExt
         For Each lvElem As String In lvArray
@@ -389,7 +393,11 @@ Public Class TRELBUFERCollObsBase
     Inherits System.Collections.ObjectModel.ObservableCollection(Of TRELBUFERExt)
 
     Public Overridable Function ShallowClone() As ObservableCollection(Of TRELBUFERExt)
-        Return CType(Me.MemberwiseClone, ObservableCollection(Of TRELBUFERExt))
+        Dim lvCollExt As New TRELBUFERCollObsExt
+        For Each lvExt As TRELBUFERExt In Me
+            lvCollExt.Add(lvExt)
+        Next
+        Return lvCollExt
     End Function
 
     Public Overridable Function DeepClone() As ObservableCollection(Of TRELBUFERExt)
@@ -431,9 +439,10 @@ Public Class TRELBUFERCollObsBase
     End Function
 
     ''' <summary>
-    ''' Items are appended without clearing. An empty string throws, as in TRELBUFERCollBase.
+    ''' Items are appended without clearing. An empty string adds no items, as in TRELBUFERCollBase.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As TRELBUFERCollObsExt
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvArray() As String = Split(pString, "|#|")
         Dim lvItem As TRELBUFERExt
         For Each lvElem As String In lvArray

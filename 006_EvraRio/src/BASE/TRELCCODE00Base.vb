@@ -83,8 +83,7 @@ Namespace BASE
 
     ' Clear
     Public Overrides Sub Clear()
-        ' Strings reset to empty rather than Nothing, because Serialize calls ToString on them and
-        ' would throw on Nothing.
+        ' Strings reset to empty rather than Nothing.
         fldId = 0
         fldDescription = String.Empty
         fldReserved = 0
@@ -118,11 +117,11 @@ Namespace BASE
         cRet &= fldId.ToString & "" & "|@|"
         ' Text fields must not contain "|@|" or "|#|", or the record or collection splits in the
         ' wrong place.
-        cRet &= fldDescription.ToString & "" & "|@|"
+        cRet &= fldDescription & "" & "|@|"
         cRet &= fldReserved.ToString & "" & "|@|"
         cRet &= fldSelectable.ToString & "" & "|@|"
-        cRet &= fldIsoCode.ToString & "" & "|@|"
-        cRet &= fldDummy18.ToString & "" & "|@|"
+        cRet &= fldIsoCode & "" & "|@|"
+        cRet &= fldDummy18 & "" & "|@|"
         ' Drops only the final separator, so an empty last field still keeps the "|@|" before it.
         cRet = cRet.Remove(cRet.Length - 3)
         Return cRet

@@ -296,8 +296,7 @@ Namespace BASE
 
         ''' <summary>
         ''' Resets every field through its setter, so each one raises a change notification. Strings
-        ''' become empty rather than Nothing, which Serialize needs, because ToString on a string
-        ''' field that is Nothing throws NullReferenceException.
+        ''' become empty rather than Nothing.
         ''' </summary>
         Public Overrides Sub Clear()
 
@@ -382,39 +381,39 @@ Namespace BASE
 #Region " Serialize / Deserialize "
 
         ''' <summary>
-        ''' Precondition: no string field is Nothing. A field that contains "|@|" would split in two
-        ''' when read back and shift every later field by one index.
+        ''' A string field that is Nothing is written as empty. A field that contains "|@|" would
+        ''' split in two when read back and shift every later field by one index.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim lString As String = String.Empty
 
             lString = lString & fldId.ToString & "|@|"
-            lString = lString & fldStateCd.ToString & "|@|"
-            lString = lString & fldLanguageCd.ToString & "|@|"
-            lString = lString & fldOwnInd.ToString & "|@|"
-            lString = lString & fldName.ToString & "|@|"
-            lString = lString & fldDescription.ToString & "|@|"
-            lString = lString & fldComment.ToString & "|@|"
-            lString = lString & fldCountryIsoCd.ToString & "|@|"
-            lString = lString & fldState.ToString & "|@|"
-            lString = lString & fldPostalCode.ToString & "|@|"
-            lString = lString & fldCityName.ToString & "|@|"
-            lString = lString & fldPostBox.ToString & "|@|"
-            lString = lString & fldAddressLine1.ToString & "|@|"
-            lString = lString & fldAddressLine2.ToString & "|@|"
-            lString = lString & fldAddressLine3.ToString & "|@|"
-            lString = lString & fldRELUid.ToString & "|@|"
-            lString = lString & fldVatCountryCd.ToString & "|@|"
-            lString = lString & fldVatNr.ToString & "|@|"
+            lString = lString & fldStateCd & "|@|"
+            lString = lString & fldLanguageCd & "|@|"
+            lString = lString & fldOwnInd & "|@|"
+            lString = lString & fldName & "|@|"
+            lString = lString & fldDescription & "|@|"
+            lString = lString & fldComment & "|@|"
+            lString = lString & fldCountryIsoCd & "|@|"
+            lString = lString & fldState & "|@|"
+            lString = lString & fldPostalCode & "|@|"
+            lString = lString & fldCityName & "|@|"
+            lString = lString & fldPostBox & "|@|"
+            lString = lString & fldAddressLine1 & "|@|"
+            lString = lString & fldAddressLine2 & "|@|"
+            lString = lString & fldAddressLine3 & "|@|"
+            lString = lString & fldRELUid & "|@|"
+            lString = lString & fldVatCountryCd & "|@|"
+            lString = lString & fldVatNr & "|@|"
             ' Written in the current culture's date format, so Deserialize must run under the same
             ' culture to read it back.
             lString = lString & fldVatLastValidate.ToString & "|@|"
-            lString = lString & fldLegalForm.ToString & "|@|"
-            lString = lString & fldIban.ToString & "|@|"
-            lString = lString & fldBicSwift.ToString & "|@|"
-            lString = lString & fldDomiciliationNr.ToString & "|@|"
+            lString = lString & fldLegalForm & "|@|"
+            lString = lString & fldIban & "|@|"
+            lString = lString & fldBicSwift & "|@|"
+            lString = lString & fldDomiciliationNr & "|@|"
             lString = lString & fldFlagSet1.ToString & "|@|"
-            lString = lString & fldDummy198.ToString & "|@|"
+            lString = lString & fldDummy198 & "|@|"
 
             ' Drops the trailing "|@|". Example: fields "7", "A" give "7|@|A|@|", trimmed to
             ' "7|@|A".

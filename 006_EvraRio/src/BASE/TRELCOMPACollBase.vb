@@ -15,11 +15,15 @@ Namespace BASE
 #Region " Shallow- and Deep cloning "
 
         ''' <summary>
-        ''' The copy shares the underlying item list, so adding or removing items in either one
-        ''' shows in both.
+        ''' The copy is a new list holding the same items, so adding or removing items in either one
+        ''' does not show in the other.
         ''' </summary>
         Public Overridable Function [ShallowClone]() As Collection(Of TRELCompaExt)
-            Return CType(Me.MemberwiseClone, Collection(Of TRELCompaExt))
+            Dim lNew As New TRELCompaCollExt
+            For Each lExisting As TRELCompaExt In Me
+                lNew.Add(lExisting)
+            Next
+            Return lNew
         End Function
 
         Public Overridable Function [DeepClone]() As Collection(Of TRELCompaExt)

@@ -241,24 +241,23 @@ Namespace BASE
         Public Overridable Function Serialize() As String
             Dim lValue As String = String.Empty
             lValue += fldId.ToString & "|@|"
-            ' String fields must not be Nothing here, since calling ToString on Nothing throws.
-            ' After Clear they hold String.Empty, which passes.
-            lValue += fldDocGUID.ToString & "|@|"
-            lValue += fldPointerTable.ToString & "|@|"
-            lValue += fldPointerCd.ToString & "|@|"
+            ' A string field that is Nothing is written as an empty value.
+            lValue += fldDocGUID & "|@|"
+            lValue += fldPointerTable & "|@|"
+            lValue += fldPointerCd & "|@|"
             lValue += fldPointerId.ToString & "|@|"
             lValue += fldDocType.ToString & "|@|"
-            lValue += fldDocumentKey.ToString & "|@|"
+            lValue += fldDocumentKey & "|@|"
             ' DateTime.ToString uses the current culture's general format, which has no fractions
             ' of a second, so a round trip keeps whole seconds only.
             lValue += fldDateTimeDocument.ToString & "|@|"
-            lValue += fldFileType.ToString & "|@|"
+            lValue += fldFileType & "|@|"
             lValue += fldStateCd.ToString & "|@|"
-            lValue += fldDescription.ToString & "|@|"
-            lValue += fldLanguageCd.ToString & "|@|"
+            lValue += fldDescription & "|@|"
+            lValue += fldLanguageCd & "|@|"
             lValue += fldVersion.ToString & "|@|"
             lValue += fldFlagSet1.ToString & "|@|"
-            lValue += fldDummy200.ToString & "|@|"
+            lValue += fldDummy200 & "|@|"
             ' Every field is followed by "|@|", so removing the last three characters drops only
             ' the final separator. Fifteen fields leave fourteen separators, as in
             ' "5|@|abc|@|...|@|0|@|x".
@@ -384,9 +383,13 @@ Namespace BASE
         Inherits Collection(Of TRELDOCARExt)
 
         Public Overridable Function ShallowClone() As Collection(Of TRELDOCARExt)
-            ' The copy shares the item list that Collection(Of T) holds internally, so adding or
-            ' removing on either shows in both. DeepClone gives separate records.
-            Return CType(Me.MemberwiseClone(), Collection(Of TRELDOCARExt))
+            ' The copy is a new list holding the same records, so adding or removing on either does
+            ' not show in the other. DeepClone gives separate records.
+            Dim lCollection As New TRELDOCARCollExt
+            For Each lTRELDOCAR As TRELDOCARExt In Me
+                lCollection.Add(lTRELDOCAR)
+            Next
+            Return lCollection
         End Function
 
         Public Overridable Function DeepClone() As Collection(Of TRELDOCARExt)
@@ -415,9 +418,9 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As TRELDOCARCollExt
-            ' Split on an empty string still returns one empty part, so "" does not give an empty
-            ' collection; that part reaches the record Deserialize with too few fields. Parsed
+            ' An empty string, as Serialize gives for an empty collection, adds no records. Parsed
             ' records are appended after any items already present.
+            If String.IsNullOrEmpty(pString) Then Return CType(Me, TRELDOCARCollExt)
             Dim lArray() As String = Split(pString, "|#|")
             Dim lTRELDOCAR As TRELDOCARExt
             For Each lString As String In lArray
@@ -440,9 +443,13 @@ Namespace BASE
         Inherits ObservableCollection(Of TRELDOCARExt)
 
         Public Overridable Function ShallowClone() As ObservableCollection(Of TRELDOCARExt)
-            ' The copy shares the item list held by the Collection(Of T) base, so adding or
-            ' removing on either shows in both.
-            Return CType(Me.MemberwiseClone(), ObservableCollection(Of TRELDOCARExt))
+            ' The copy is a new list holding the same records, without this list's handlers, so
+            ' adding or removing on either does not show in the other.
+            Dim lCollection As New TRELDOCARCollObsExt
+            For Each lTRELDOCAR As TRELDOCARExt In Me
+                lCollection.Add(lTRELDOCAR)
+            Next
+            Return lCollection
         End Function
 
         Public Overridable Function DeepClone() As ObservableCollection(Of TRELDOCARExt)
@@ -469,8 +476,9 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As TRELDOCARCollObsExt
-            ' Split on an empty string still returns one empty part, so "" does not give an empty
-            ' collection. Parsed records are appended after any items already present.
+            ' An empty string adds no records. Parsed records are appended after any items already
+            ' present.
+            If String.IsNullOrEmpty(pString) Then Return CType(Me, TRELDOCARCollObsExt)
             Dim lArray() As String = Split(pString, "|#|")
             Dim lTRELDOCAR As TRELDOCARExt
             For Each lString As String In lArray

@@ -203,8 +203,7 @@ Namespace BASE
 
         ''' <summary>
         ''' Resets through the properties, so each of the sixteen setters calls
-        ''' NotifyPropertyChanged. Strings become empty rather than Nothing, which Serialize depends
-        ''' on.
+        ''' NotifyPropertyChanged. Strings become empty rather than Nothing.
         ''' </summary>
         Public Overrides Sub Clear()
             fldId = 0
@@ -263,30 +262,29 @@ Namespace BASE
 
         ''' <summary>
         ''' Writes the sixteen fields in a fixed order joined by "|@|". Deserialize reads them back
-        ''' by position, so the order here and the indexes there must change together. Every string
-        ''' field must be set first, because ToString on a Nothing string throws. Clear leaves them
-        ''' all empty. A value that itself contains "|@|" splits into extra parts and shifts every
-        ''' later field.
+        ''' by position, so the order here and the indexes there must change together. A string
+        ''' field that is Nothing is written as empty. A value that itself contains "|@|" splits into
+        ''' extra parts and shifts every later field.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim lvRetval As String = String.Empty
             'Standalone Serializer
             lvRetval &= fldId.ToString & "|@|"
-            lvRetval &= fldStateCd.ToString & "|@|"
-            lvRetval &= fldLanguageCd.ToString & "|@|"
-            lvRetval &= fldName.ToString & "|@|"
-            lvRetval &= fldDescription.ToString & "|@|"
-            lvRetval &= fldComment.ToString & "|@|"
-            lvRetval &= fldCountryIsoCd.ToString & "|@|"
-            lvRetval &= fldState.ToString & "|@|"
-            lvRetval &= fldPostalCode.ToString & "|@|"
-            lvRetval &= fldCityName.ToString & "|@|"
-            lvRetval &= fldPostBox.ToString & "|@|"
-            lvRetval &= fldAddressLine1.ToString & "|@|"
-            lvRetval &= fldAddressLine2.ToString & "|@|"
-            lvRetval &= fldAddressLine3.ToString & "|@|"
-            lvRetval &= fldCostCentre.ToString & "|@|"
-            lvRetval &= fldDummy200.ToString & "|@|"
+            lvRetval &= fldStateCd & "|@|"
+            lvRetval &= fldLanguageCd & "|@|"
+            lvRetval &= fldName & "|@|"
+            lvRetval &= fldDescription & "|@|"
+            lvRetval &= fldComment & "|@|"
+            lvRetval &= fldCountryIsoCd & "|@|"
+            lvRetval &= fldState & "|@|"
+            lvRetval &= fldPostalCode & "|@|"
+            lvRetval &= fldCityName & "|@|"
+            lvRetval &= fldPostBox & "|@|"
+            lvRetval &= fldAddressLine1 & "|@|"
+            lvRetval &= fldAddressLine2 & "|@|"
+            lvRetval &= fldAddressLine3 & "|@|"
+            lvRetval &= fldCostCentre & "|@|"
+            lvRetval &= fldDummy200 & "|@|"
             ' Cuts the trailing "|@|" by its 3 characters. Sixteen fields give fifteen separators:
             ' Id 7 with all strings empty yields "7" followed by fifteen "|@|".
             lvRetval = lvRetval.Remove(lvRetval.Length - 3)
@@ -416,11 +414,15 @@ Namespace BASE
         End Sub
 
         ''' <summary>
-        ''' MemberwiseClone copies the reference to the inner item list, so the clone and this
-        ''' collection share their items: adding or removing through either shows in both.
+        ''' The clone is a new collection holding the same items: adding or removing through either
+        ''' does not show in the other.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of TRELDeparExt)
-            Return CType(Me.MemberwiseClone(), Collection(Of TRELDeparExt))
+            Dim lvRetval As New TRELDeparCollExt
+            For Each lvItem As TRELDeparExt In Me
+                lvRetval.Add(lvItem)
+            Next
+            Return lvRetval
         End Function
 
         ''' <summary>
@@ -458,11 +460,11 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Adds to whatever is already in the collection; it does not clear first. An empty string
-        ''' splits into one empty part, and CLng on that empty id throws, so an empty collection's
-        ''' text cannot be read back here.
+        ''' Adds to whatever is already in the collection; it does not clear first. An empty string,
+        ''' an empty collection's text, adds no items.
         ''' </summary>
         Public Function Deserialize(pString As String) As TRELDeparCollExt
+            If String.IsNullOrEmpty(pString) Then Return CType(CObj(Me), TRELDeparCollExt)
             Dim lvTmpItems() As String = Split(pString, "|#|")
             Dim lvItem As TRELDeparExt
             For Each lvTmpItem As String In lvTmpItems
@@ -485,11 +487,15 @@ Namespace BASE
         End Sub
 
         ''' <summary>
-        ''' The clone shares the inner item list with this collection, as in
-        ''' TRELDEPARCollBase.ShallowClone.
+        ''' The clone is a new collection holding the same items, as in
+        ''' TRELDEPARCollBase.ShallowClone, and it has none of this collection's handlers.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObservableCollection(Of TRELDeparExt)
-            Return CType(Me.MemberwiseClone(), ObservableCollection(Of TRELDeparExt))
+            Dim lvRetval As New TRELDeparCollObsExt
+            For Each lvItem As TRELDeparExt In Me
+                lvRetval.Add(lvItem)
+            Next
+            Return lvRetval
         End Function
 
         Public Overridable Function DeepClone() As ObservableCollection(Of TRELDeparExt)
@@ -525,6 +531,7 @@ Namespace BASE
         ''' once per item.
         ''' </summary>
         Public Function Deserialize(pString As String) As TRELDeparCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return CType(CObj(Me), TRELDeparCollObsExt)
             Dim lvTmpItems() As String = Split(pString, "|#|")
             Dim lvItem As TRELDeparExt
             For Each lvTmpItem As String In lvTmpItems

@@ -338,8 +338,7 @@ Public Class TRELENTERBase
 #Region "Methods"
 
     ''' <summary>
-    ''' Strings are reset to String.Empty rather than Nothing because Serialize calls ToString on
-    ''' every field, and a cleared record must still serialize.
+    ''' Strings are reset to String.Empty rather than Nothing.
     ''' </summary>
     Public Overrides Sub Clear()
 
@@ -454,58 +453,57 @@ Public Class TRELENTERBase
 
         lvTRELEnterExt = lvTRELEnterExt + Me.fldId.ToString() + "|@|"
 
-        ' ToString on a field that is Nothing throws a NullReferenceException, so every string
-        ' field must be set before serializing.
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldStateCd.ToString() + "|@|"
+        ' A string field that is Nothing is written as an empty value.
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldStateCd + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldLanguageCd.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldLanguageCd + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldRELUid.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldRELUid + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldOwnInd.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldOwnInd + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldName.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldName + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldDescription.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldDescription + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldComment.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldComment + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldCountryIsoCd.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldCountryIsoCd + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldState.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldState + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldPostalCode.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldPostalCode + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldCityName.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldCityName + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldPostBox.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldPostBox + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldAddressLine1.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldAddressLine1 + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldAddressLine2.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldAddressLine2 + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldAddressLine3.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldAddressLine3 + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldVatCountryCd.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldVatCountryCd + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldVatNr.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldVatNr + "|@|"
 
         ' Date.ToString uses the current culture's general format, which keeps seconds but drops
         ' milliseconds. Text written under one culture may be misread or rejected when read under
         ' another.
         lvTRELEnterExt = lvTRELEnterExt + Me.fldVatLastValidate.ToString() + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldEnterNr.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldEnterNr + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldLegalForm.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldLegalForm + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldIban.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldIban + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldBicSwift.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldBicSwift + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldDomiciliationNr.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldDomiciliationNr + "|@|"
 
-        lvTRELEnterExt = lvTRELEnterExt + Me.fldDummy200.ToString() + "|@|"
+        lvTRELEnterExt = lvTRELEnterExt + Me.fldDummy200 + "|@|"
         ' Drops the trailing |@| left by the last field. For example, "5|@|A|@|" becomes "5|@|A".
         ' The string always holds at least 24 delimiters, so the length is never below 3.
         lvTRELEnterExt = lvTRELEnterExt.Remove(lvTRELEnterExt.Length - 3)
@@ -697,12 +695,16 @@ Public Class TRELENTERCollBase
 #Region "Methods"
 
     ''' <summary>
-    ''' Collection(Of T) keeps its items in an inner list. A memberwise copy shares that list, so
-    ''' adding to or removing from the clone also changes the original.
+    ''' Builds a new list holding the same items, so adding to or removing from the clone does not
+    ''' change the original.
     ''' </summary>
     Overridable Function ShallowClone() As Collection(Of TRELEnterExt)
 
-        Return Me.MemberwiseClone()
+        Dim lvTo As New TRELEnterCollExt()
+        For Each lvFromItem As TRELEnterExt In Me
+            lvTo.Add(lvFromItem)
+        Next
+        Return lvTo
     End Function
 
     ''' <summary>
@@ -756,8 +758,8 @@ Public Class TRELENTERCollBase
     ''' </summary>
     Function Deserialize(ByVal pString As String) As TRELEnterCollExt
         Dim lvTRELEnterCollExt As TRELEnterExt
-        ' Split on an empty string yields one empty element. The item Deserialize then throws when
-        ' it converts that element to Long.
+        ' An empty string, as Serialize gives for an empty collection, adds no items.
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvCollection() = Split(pString, "|#|")
         For Each lvString In lvCollection
             lvTRELEnterCollExt = New TRELEnterExt()

@@ -75,8 +75,7 @@ Namespace BASE
 
       ' Clear.
       Public Overrides Sub Clear()
-         ' String fields are reset to String.Empty rather than Nothing, because Serialize calls
-         ' ToString on each one.
+         ' String fields are reset to String.Empty rather than Nothing.
          fldId = 0
          fldStateCd = String.Empty
          fldDescription = String.Empty
@@ -109,9 +108,9 @@ Namespace BASE
          ' The field order must match the indexes in Deserialize. Example: 5, "A", "X", "" gives
          ' "5|@|A|@|X|@|", which splits back into four parts.
          pString &= fldId.ToString() & "|@|"
-         pString &= fldStateCd.ToString() & "|@|"
-         pString &= fldDescription.ToString() & "|@|"
-         pString &= fldDummy20.ToString() & "|@|"
+         pString &= fldStateCd & "|@|"
+         pString &= fldDescription & "|@|"
+         pString &= fldDummy20 & "|@|"
 
          ' Removes the trailing "|@|" added after the last field.
          pString = pString.Remove(pString.Length - 3)

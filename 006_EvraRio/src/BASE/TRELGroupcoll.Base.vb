@@ -19,9 +19,13 @@ Namespace BASE
 #Region " Methods "
    ' Shallow copy.
    Public Overridable Function ShallowClone() As Collection(Of TRELGroupExt)
-      ' The clone shares the underlying item list, so changes made through either one show in
-      ' both.
-      Return DirectCast (Me.MemberwiseClone(), Collection (Of TRELGroupExt))
+      ' The clone is a new list holding the same records, so adding or removing through either
+      ' one does not show in the other.
+      Dim pTargetTRELGroupCollExt As New TRELGroupCollExt()  ' Create Object.
+      For Each pSourceTRELGroupExt As TRELGroupExt In Me
+         pTargetTRELGroupCollExt.Add (pSourceTRELGroupExt)
+      Next pSourceTRELGroupExt
+      Return pTargetTRELGroupCollExt
    End Function 'ShallowClone
 
    ' Deep copy.
@@ -52,10 +56,11 @@ Namespace BASE
    End Function
 
    ''' <summary>
-   ''' Appends without clearing. String.Empty still splits into one empty element, and CLng of that
-   ''' part throws.
+   ''' Appends without clearing. String.Empty, as Serialize gives for an empty collection, adds no
+   ''' items.
    ''' </summary>
    Public Function Deserialize (pString As String) As TRELGroupCollExt
+      If String.IsNullOrEmpty (pString) Then Return Me
       Dim ArrayString() As String = Split (pString, "|#|")
       Dim pTRELGroupExt As TRELGroupExt
 

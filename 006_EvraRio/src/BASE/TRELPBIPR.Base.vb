@@ -66,7 +66,7 @@ Namespace BASE
       Public Overrides Sub Clear()
          fldRELCompaId = 0
          fldSalesGroupSequence = 0
-         ' Reset to String.Empty rather than Nothing, because Serialize calls ToString on it.
+         ' Reset to String.Empty rather than Nothing.
          fldDummy200 = String.Empty
       End Sub 'Clear
 
@@ -96,7 +96,7 @@ Namespace BASE
          ' "42|@|3|@|", which splits back into three parts.
          pString &= fldRELCompaId.ToString() & "|@|"
          pString &= fldSalesGroupSequence.ToString() & "|@|"
-         pString &= fldDummy200.ToString() & "|@|"
+         pString &= fldDummy200 & "|@|"
 
          pString = pString.Remove(pString.Length - 3)
 

@@ -12,8 +12,12 @@ Namespace BASE
 
         '****** ShallowClone ******
         Public Overridable Function ShallowClone() As ObservableCollection(Of TRELPBIPRExt)
-            ' The copy shares the original's underlying item list.
-            Return DirectCast(MyBase.MemberwiseClone(), ObservableCollection(Of TRELPBIPRExt))
+            ' The copy is a new list holding the original's items.
+            Dim wColl = New TRELPBIPRCollObsExt
+            For Each wTRELPbipr As TRELPBIPRExt In Me
+                wColl.Add(wTRELPbipr)
+            Next
+            Return wColl
         End Function
 
         '****** DeepClone ******
@@ -46,6 +50,7 @@ Namespace BASE
 
         '****** Deserialize ******
         Public Function Deserialize(ByVal pString As String) As TRELPBIPRCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim wRecordSeparator As String = "|#|"
             Dim wRecords() As String
             wRecords = Split(pString, wRecordSeparator)

@@ -73,8 +73,7 @@ Namespace BASE
 
         '****** Clear ******
         Public Overrides Sub Clear()
-            ' Empty strings rather than Nothing, because Serialize calls ToString on each field
-            ' and needs a value there.
+            ' Empty strings rather than Nothing.
             fldGroup = String.Empty
             fldCode = String.Empty
             fldDescription = String.Empty
@@ -106,12 +105,12 @@ Namespace BASE
             Dim wRecordSeparator As String = "|@|"
             Dim wString As String = String.Empty
 
-            ' Every field must be set and must not contain "|@|" or "|#|", or the text will not
-            ' split back into the same four fields.
-            wString += Me.fldGroup.ToString & wRecordSeparator
-            wString += Me.fldCode.ToString & wRecordSeparator
-            wString += Me.fldDescription.ToString & wRecordSeparator
-            wString += Me.fldDummy20.ToString & wRecordSeparator
+            ' No field may contain "|@|" or "|#|", or the text will not split back into the same
+            ' four fields. A field that is Nothing is written as empty.
+            wString += Me.fldGroup & wRecordSeparator
+            wString += Me.fldCode & wRecordSeparator
+            wString += Me.fldDescription & wRecordSeparator
+            wString += Me.fldDummy20 & wRecordSeparator
 
 
             ' Drops the trailing separator. For example, fields A, 01, X and empty build
@@ -182,9 +181,13 @@ Namespace BASE
 
         '****** ShallowClone ******
         Public Overridable Function ShallowClone() As Collection(Of TRELPdtraExt)
-            ' The copy shares the original's underlying item list, so adding or removing items in
-            ' one shows in the other.
-            Return DirectCast(MyBase.MemberwiseClone(), Collection(Of TRELPdtraExt))
+            ' The copy is a new list holding the original's items, so adding or removing items in
+            ' one does not show in the other.
+            Dim wCollection = New TRELPdtraCollExt
+            For Each wTRELPdtra As TRELPdtraExt In Me
+                wCollection.Add(wTRELPdtra)
+            Next
+            Return wCollection
         End Function
 
         '****** DeepClone ******
@@ -220,13 +223,14 @@ Namespace BASE
 
         '****** Deserialize ******
         Public Function Deserialize(ByVal pString As String) As TRELPdtraCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim wRecordSeparator As String = "|#|"
             Dim wRecords() As String
             wRecords = Split(pString, wRecordSeparator)
 
             Dim wColl As TRELPdtraExt
             ' Records are appended to the existing items without clearing them first. Empty input
-            ' splits into one empty part, and that record's parse fails at the second field.
+            ' returned above, before the split.
             For Each wString As String In wRecords
                 wColl = New TRELPdtraExt()
                 wColl.Deserialize(wString)
@@ -244,8 +248,12 @@ Namespace BASE
 
         '****** ShallowClone ******
         Public Overridable Function ShallowClone() As ObservableCollection(Of TRELPdtraExt)
-            ' The copy shares the original's underlying item list.
-            Return DirectCast(MyBase.MemberwiseClone(), ObservableCollection(Of TRELPdtraExt))
+            ' The copy is a new list holding the original's items.
+            Dim wColl = New TRELPdtraCollObsExt
+            For Each wTRELPdtra As TRELPdtraExt In Me
+                wColl.Add(wTRELPdtra)
+            Next
+            Return wColl
         End Function
 
         '****** DeepClone ******
@@ -278,6 +286,7 @@ Namespace BASE
 
         '****** Deserialize ******
         Public Function Deserialize(ByVal pString As String) As TRELPdtraCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim wRecordSeparator As String = "|#|"
             Dim wRecords() As String
             wRecords = Split(pString, wRecordSeparator)

@@ -75,8 +75,7 @@ Namespace BASE
 
       ' Clear.
       Public Overrides Sub Clear()
-         ' String fields are reset to String.Empty rather than Nothing, because Serialize calls
-         ' ToString on each one.
+         ' String fields are reset to String.Empty rather than Nothing.
          fldType = String.Empty
          fldValue = String.Empty
          fldDataType = String.Empty
@@ -108,10 +107,10 @@ Namespace BASE
 
          ' The field order must match the indexes in Deserialize. Example: "a", "b", "c", "" gives
          ' "a|@|b|@|c|@|", which splits back into four parts.
-         pString &= fldType.ToString() & "|@|"
-         pString &= fldValue.ToString() & "|@|"
-         pString &= fldDataType.ToString() & "|@|"
-         pString &= fldDummy20.ToString() & "|@|"
+         pString &= fldType & "|@|"
+         pString &= fldValue & "|@|"
+         pString &= fldDataType & "|@|"
+         pString &= fldDummy20 & "|@|"
 
          ' Removes the trailing "|@|" added after the last field.
          pString = pString.Remove(pString.Length - 3)

@@ -19,9 +19,13 @@ Namespace BASE
 #Region " Methods "
    ' Shallow copy.
    Public Overridable Function ShallowClone() As Collection(Of TRELParamExt)
-      ' The clone shares the underlying item list, so changes made through either one show in
-      ' both.
-      Return DirectCast (Me.MemberwiseClone(), Collection (Of TRELParamExt))
+      ' The clone is a new list holding the same records, so adding or removing through either
+      ' one does not show in the other.
+      Dim pTargetTRELParamCollExt As New TRELParamCollExt()  ' Create Object.
+      For Each pSourceTRELParamExt As TRELParamExt In Me
+         pTargetTRELParamCollExt.Add (pSourceTRELParamExt)
+      Next pSourceTRELParamExt
+      Return pTargetTRELParamCollExt
    End Function 'ShallowClone
 
    ' Deep copy.
@@ -52,10 +56,11 @@ Namespace BASE
    End Function
 
    ''' <summary>
-   ''' Appends without clearing. String.Empty still yields one element with no "|@|", and reading
-   ''' its second part throws.
+   ''' Appends without clearing. String.Empty, as Serialize gives for an empty collection, adds no
+   ''' items.
    ''' </summary>
    Public Function Deserialize (pString As String) As TRELParamCollExt
+      If String.IsNullOrEmpty (pString) Then Return Me
       Dim ArrayString() As String = Split (pString, "|#|")
       Dim pTRELParamExt As TRELParamExt
 

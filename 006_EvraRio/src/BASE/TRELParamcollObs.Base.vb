@@ -19,9 +19,13 @@ Namespace BASE
 #Region " Methods "
    ' Shallow copy.
    Public Overridable Function ShallowClone() As ObservableCollection(Of TRELParamExt)
-      ' The clone shares the underlying item list, so changes made through either one show in
-      ' both.
-      Return DirectCast (Me.MemberwiseClone(), ObservableCollection (Of TRELParamExt))
+      ' The clone is a new list holding the same records, so adding or removing through either
+      ' one does not show in the other.
+      Dim pTargetTRELParamCollObsExt As New TRELParamCollObsExt()  ' Create Object.
+      For Each pSourceTRELParamExt As TRELParamExt In Me
+         pTargetTRELParamCollObsExt.Add (pSourceTRELParamExt)
+      Next pSourceTRELParamExt
+      Return pTargetTRELParamCollObsExt
    End Function 'ShallowClone
 
    ' Deep copy.
@@ -52,10 +56,11 @@ Namespace BASE
    End Function
 
    ''' <summary>
-   ''' Appends without clearing, and each Add raises CollectionChanged. String.Empty still yields
-   ''' one element, and reading its second part throws.
+   ''' Appends without clearing, and each Add raises CollectionChanged. String.Empty, as Serialize
+   ''' gives for an empty collection, adds no items.
    ''' </summary>
    Public Function Deserialize (pString As String) As TRELParamCollObsExt
+      If String.IsNullOrEmpty (pString) Then Return Me
       Dim ArrayString() As String = Split (pString, "|#|")
       Dim pTRELParamExt As TRELParamExt
 

@@ -19,9 +19,13 @@ Namespace BASE
 #Region " Methods "
    ' Shallow copy.
    Public Overridable Function ShallowClone() As Collection(Of TRELPBIPRExt)
-      ' The clone shares the underlying item list, so changes made through either one show in
-      ' both.
-      Return DirectCast (Me.MemberwiseClone(), Collection (Of TRELPBIPRExt))
+      ' The clone is a new list holding the same records, so adding or removing through either
+      ' one does not show in the other.
+      Dim pTargetTRELPBIPRCollExt As New TRELPBIPRCollExt()  ' Create Object.
+      For Each pSourceTRELPBIPRExt As TRELPBIPRExt In Me
+         pTargetTRELPBIPRCollExt.Add (pSourceTRELPBIPRExt)
+      Next pSourceTRELPBIPRExt
+      Return pTargetTRELPBIPRCollExt
    End Function 'ShallowClone
 
    ' Deep copy.
@@ -52,10 +56,11 @@ Namespace BASE
    End Function
 
    ''' <summary>
-   ''' Appends without clearing. String.Empty still splits into one empty element, and CLng of that
-   ''' part throws.
+   ''' Appends without clearing. String.Empty, as Serialize gives for an empty collection, adds no
+   ''' items.
    ''' </summary>
    Public Function Deserialize (pString As String) As TRELPBIPRCollExt
+      If String.IsNullOrEmpty (pString) Then Return Me
       Dim ArrayString() As String = Split (pString, "|#|")
       Dim pTRELPBIPRExt As TRELPBIPRExt
 

@@ -262,7 +262,7 @@ Inherits WellaVan.GLBTypeBase
 
         ''' <summary>
         ''' Goes through the properties, so each reset raises a notification. Strings become
-        ''' String.Empty rather than Nothing, which keeps Serialize able to call ToString on them.
+        ''' String.Empty rather than Nothing.
         ''' </summary>
         Public Overrides Sub Clear()
             fldId = 0
@@ -315,8 +315,8 @@ Inherits WellaVan.GLBTypeBase
 
         ''' <summary>
         ''' Writes the 13 fields in a fixed order, separated by "|@|". That order is the format
-        ''' Deserialize reads by index. String fields must not be Nothing, and no value may contain
-        ''' "|@|" or "|#|", or the fields shift on reading.
+        ''' Deserialize reads by index. A Nothing string field is written as empty, and no value may
+        ''' contain "|@|" or "|#|", or the fields shift on reading.
         ''' </summary>
         Public Overridable Function Serialize() As string
             Dim lvString As String
@@ -324,17 +324,17 @@ Inherits WellaVan.GLBTypeBase
 
             lvString = lvString & (fldId.ToString) & "|@|"
             lvString = lvString & (fldParentId.ToString) & "|@|"
-            lvString = lvString & (fldPointerTable.ToString) & "|@|"
-            lvString = lvString & (fldPointerCd.ToString) & "|@|"
+            lvString = lvString & (fldPointerTable) & "|@|"
+            lvString = lvString & (fldPointerCd) & "|@|"
             lvString = lvString & (fldPointerId.ToString) & "|@|"
             lvString = lvString & (fldSortNr.ToString) & "|@|"
-            lvString = lvString & (fldDisplay1.ToString) & "|@|"
-            lvString = lvString & (fldDisplay2.ToString) & "|@|"
-            lvString = lvString & (fldDisplay3.ToString) & "|@|"
-            lvString = lvString & (fldDisplay4.ToString) & "|@|"
-            lvString = lvString & (fldDisplay5.ToString) & "|@|"
-            lvString = lvString & (fldSystemIndicator.ToString) & "|@|"
-            lvString = lvString & (fldDummy20.ToString) & "|@|"
+            lvString = lvString & (fldDisplay1) & "|@|"
+            lvString = lvString & (fldDisplay2) & "|@|"
+            lvString = lvString & (fldDisplay3) & "|@|"
+            lvString = lvString & (fldDisplay4) & "|@|"
+            lvString = lvString & (fldDisplay5) & "|@|"
+            lvString = lvString & (fldSystemIndicator) & "|@|"
+            lvString = lvString & (fldDummy20) & "|@|"
 
             ' Drops the trailing delimiter, which is always there because every field appends one.
             ' Example: Id 5, ParentId 2, PointerId 9, SortNr 1 and all strings empty give
@@ -461,11 +461,15 @@ Public Class TRELRELAT00CollBase
 
 
     ''' <summary>
-    ''' MemberwiseClone copies only this object's own fields, so the clone does not get copies of
-    ''' the records.
+    ''' The clone is a new list holding the same records, so it does not get copies of the records,
+    ''' and adding or removing in either list does not show in the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EvraRio.EXT.TRELRelat00Ext)
-    Return Me.MemberwiseClone()
+        Dim lvColl as New EvraRio.EXT.TRELRelat00CollExt
+        For Each lvItem As EvraRio.EXT.TRELRelat00Ext In Me
+            lvColl.Add(lvItem)
+        Next
+        Return lvColl
     End Function
 
     ''' <summary>
@@ -508,10 +512,10 @@ Public Class TRELRELAT00CollBase
 
     ''' <summary>
     ''' Appends the parsed records to the items already held and does not clear first. An empty
-    ''' string still splits into one empty part, whose first CLng throws, so an empty list's text
-    ''' does not read back.
+    ''' string, an empty list's text, adds no records.
     ''' </summary>
     Public Function Deserialize(pString As String) As EvraRio.EXT.TRELRelat00CollExt
+        If String.IsNullOrEmpty(pString) Then Return CType(Me, EvraRio.EXT.TRELRelat00CollExt)
         Dim lvStringColl() As String
         lvStringColl = Split(pString, "|#|")
 
@@ -537,7 +541,11 @@ Public Class TRELRELAT00CollObsBase
 
 
     Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EvraRio.EXT.TRELRelat00Ext)
-    Return Me.MemberwiseClone()
+        Dim lvColl as New EvraRio.EXT.TRELRelat00CollObsExt
+        For Each lvItem As EvraRio.EXT.TRELRelat00Ext In Me
+            lvColl.Add(lvItem)
+        Next
+        Return lvColl
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EvraRio.EXT.TRELRelat00Ext)
@@ -578,6 +586,7 @@ Public Class TRELRELAT00CollObsBase
     ''' CollectionChanged.
     ''' </summary>
     Public Function Deserialize(pString As String) As EvraRio.EXT.TRELRelat00CollObsExt
+        If String.IsNullOrEmpty(pString) Then Return CType(Me, EvraRio.EXT.TRELRelat00CollObsExt)
         Dim lvStringColl() As String
         lvStringColl = Split(pString, "|#|")
 

@@ -90,7 +90,7 @@ Inherits WellaVan.GLBTypeBase
         End Property
 
         ''' <summary>
-        ''' Strings are reset to String.Empty, not Nothing, so Serialize can call ToString on them.
+        ''' Strings are reset to String.Empty, not Nothing.
         ''' </summary>
         Public Overrides Sub Clear()
             fldId = 0
@@ -128,9 +128,9 @@ Inherits WellaVan.GLBTypeBase
             lvString = String.Empty
 
             lvString = lvString & (fldId.ToString) & "|@|"
-            lvString = lvString & (fldStateCd.ToString) & "|@|"
-            lvString = lvString & (fldDescription.ToString) & "|@|"
-            lvString = lvString & (fldDummy20.ToString) & "|@|"
+            lvString = lvString & (fldStateCd) & "|@|"
+            lvString = lvString & (fldDescription) & "|@|"
+            lvString = lvString & (fldDummy20) & "|@|"
 
             ' Removes the trailing delimiter. Example: Id 7, StateCd "A", Description "x" and an
             ' empty Dummy20 give "7|@|A|@|x|@|".
@@ -201,7 +201,11 @@ Public Class TRELRESGRCollBase
 
 
     Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EvraRio.EXT.TRELResgrExt)
-    Return Me.MemberwiseClone()
+        Dim lvColl as New EvraRio.EXT.TRELResgrCollExt
+        For Each lvItem As EvraRio.EXT.TRELResgrExt In Me
+            lvColl.Add(lvItem)
+        Next
+        Return lvColl
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.Collection(Of EvraRio.EXT.TRELResgrExt)
@@ -238,10 +242,10 @@ Public Class TRELRESGRCollBase
     End Function
 
     ''' <summary>
-    ''' Appends to the existing items. An empty string still yields one empty part that fails in
-    ''' CLng, so an empty list's text does not read back.
+    ''' Appends to the existing items. An empty string, an empty list's text, adds no items.
     ''' </summary>
     Public Function Deserialize(pString As String) As EvraRio.EXT.TRELResgrCollExt
+        If String.IsNullOrEmpty(pString) Then Return CType(Me, EvraRio.EXT.TRELResgrCollExt)
         Dim lvStringColl() As String
         lvStringColl = Split(pString, "|#|")
 
@@ -267,7 +271,11 @@ Public Class TRELRESGRCollObsBase
 
 
     Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EvraRio.EXT.TRELResgrExt)
-    Return Me.MemberwiseClone()
+        Dim lvColl as New EvraRio.EXT.TRELResgrCollObsExt
+        For Each lvItem As EvraRio.EXT.TRELResgrExt In Me
+            lvColl.Add(lvItem)
+        Next
+        Return lvColl
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EvraRio.EXT.TRELResgrExt)
@@ -304,6 +312,7 @@ Public Class TRELRESGRCollObsBase
     End Function
 
     Public Function Deserialize(pString As String) As EvraRio.EXT.TRELResgrCollObsExt
+        If String.IsNullOrEmpty(pString) Then Return CType(Me, EvraRio.EXT.TRELResgrCollObsExt)
         Dim lvStringColl() As String
         lvStringColl = Split(pString, "|#|")
 

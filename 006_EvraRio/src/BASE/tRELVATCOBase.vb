@@ -46,8 +46,7 @@ Namespace BASE
         End Property
 
         ''' <summary>
-        ''' Strings are reset to empty rather than Nothing, so Serialize, which calls ToString on
-        ''' each field, still works on a cleared record.
+        ''' Strings are reset to empty rather than Nothing.
         ''' </summary>
         Public Overrides Sub Clear()
             fldVatCode = String.Empty
@@ -77,16 +76,16 @@ Namespace BASE
 
         ''' <summary>
         ''' Fields are joined with |@| and the trailing three-character delimiter is cut. For
-        ''' example, code A, VAT 19.5 and an empty dummy give A|@|19.5|@|. Fields must not be
-        ''' Nothing or contain |@|.
+        ''' example, code A, VAT 19.5 and an empty dummy give A|@|19.5|@|. Fields must not contain
+        ''' |@|; a Nothing string is written as empty.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim lResultString As String = String.Empty
-            lResultString &= Me.fldVatCode.ToString & "|@|"
+            lResultString &= Me.fldVatCode & "|@|"
             ' The Decimal text uses the current culture, as CDec does in Deserialize, so both
             ' sides need the same culture.
             lResultString &= Me.fldVAT.ToString & "|@|"
-            lResultString &= Me.fldDummy20.ToString & "|@|"
+            lResultString &= Me.fldDummy20 & "|@|"
             lResultString = lResultString.Remove(lResultString.Length - 3)
             Return lResultString
         End Function
@@ -140,10 +139,14 @@ Namespace BASE
         Inherits Collection(Of Ext.TRELVATCOExt)
 
         ''' <summary>
-        ''' MemberwiseClone copies references only, so the clone shares the original's item storage.
+        ''' The clone is a new collection holding the original's records, not its item storage.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of Ext.TRELVATCOExt)
-            Return CType(Me.MemberwiseClone(), Collection(Of Ext.TRELVATCOExt))
+            Dim lTRELVATCOCollExt As New Ext.TRELVATCOCollExt
+            For Each mTRELVATCOExt As Ext.TRELVATCOExt In Me
+                lTRELVATCOCollExt.Add(mTRELVATCOExt)
+            Next
+            Return lTRELVATCOCollExt
         End Function
 
         ''' <summary>
@@ -179,10 +182,11 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Appends to the existing items without clearing them. An empty input splits into one
-        ''' empty part, and the record Deserialize throws on it.
+        ''' Appends to the existing items without clearing them. An empty input, an empty
+        ''' collection's text, adds no records.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As Ext.TRELVATCOCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim TRELVATCOArray As String() = Split(pString, "|#|")
             Dim lTRELVATCOExt As Ext.TRELVATCOExt
             For Each mTRELVATCOString As String In TRELVATCOArray
@@ -200,7 +204,11 @@ Namespace BASE
         Inherits ObservableCollection(Of Ext.TRELVATCOExt)
 
         Public Overridable Function ShallowClone() As ObservableCollection(Of Ext.TRELVATCOExt)
-            Return CType(Me.MemberwiseClone(), ObservableCollection(Of Ext.TRELVATCOExt))
+            Dim lTRELVATCOCollObsExt As New Ext.TRELVATCOCollObsExt
+            For Each mTRELVATCOExt As Ext.TRELVATCOExt In Me
+                lTRELVATCOCollObsExt.Add(mTRELVATCOExt)
+            Next
+            Return lTRELVATCOCollObsExt
         End Function
 
         ''' <summary>
@@ -234,6 +242,7 @@ Namespace BASE
         ''' Same parsing as the plain collection, including the append and empty-input behaviour.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As Ext.TRELVATCOCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim TRELVATCOArray As String() = Split(pString, "|#|")
             Dim lTRELVATCOExt As Ext.TRELVATCOExt
             For Each mTRELVATCOString As String In TRELVATCOArray
