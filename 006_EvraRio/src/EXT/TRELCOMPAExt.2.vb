@@ -10,8 +10,8 @@ Public Class TRELCompaExt
     Inherits TRELCOMPABase
 
     ''' <summary>
-    ''' Writing either part rebuilds fldIban, which splits the joined text again at two characters.
-    ''' Example: country "BEL" with account "123" ends as country "BE" and account "L123".
+    ''' Writing either part keeps the parts as given and announces fldIban, which is read from both
+    ''' parts.
     ''' </summary>
     Public Property IbanCountry As String
         Get
@@ -20,9 +20,7 @@ Public Class TRELCompaExt
         Set(value As String)
             pvIbanCountry = value
             NotifyPropertyChanged("IbanCountry")
-            ' Listeners get IbanCountry twice, once above and once from the new split in fldIban,
-            ' followed by IbanAccount and fldIban.
-            fldIban = IbanCountry & IbanAccount
+            NotifyPropertyChanged("fldIban")
         End Set
     End Property
 
@@ -33,7 +31,7 @@ Public Class TRELCompaExt
         Set(value As String)
             pvIbanAccount = value
             NotifyPropertyChanged("IbanAccount")
-            fldIban = IbanCountry & IbanAccount
+            NotifyPropertyChanged("fldIban")
         End Set
     End Property
     Public Property IsSelected As Boolean
