@@ -26,6 +26,8 @@ Public Class LineTests
     Public Sub EnumTextComesFromResources()
         Assert.Equal("Use address line 1 for the locations name (mandatory)",
                      EnumHelper.GetEnumDescription(TRELPARMapAddressLineEnum.AddressLine1))
+        Assert.Equal(EnumHelper.GetEnumDescription(TRELPARMapAddressLineEnum.AddressLine1),
+                     EnumHelper.GetEnumDescription(New List(Of TRELPARMapAddressLineEnum), TRELPARMapAddressLineEnum.AddressLine1))
     End Sub
 
 End Class

@@ -43,6 +43,28 @@ Public Class RecordTests
         Assert.Equal(2, lEmployeesBack.Count)
         Assert.Equal(New Date(1980, 2, 3), lEmployeesBack(0).fldBirthdayDt)
         Assert.Equal(lEmployees.Serialize(), lEmployeesBack.Serialize())
+
+        Dim lPersons As New TRELPrivaCollExt
+        Assert.Empty(New TRELPrivaCollExt().Deserialize(lPersons.Serialize()))
+        lPersons.Add(New TRELPrivaExt With {.fldId = 7})
+        Dim lPersonsClone = lPersons.ShallowClone()
+        lPersonsClone.Add(New TRELPrivaExt With {.fldId = 8})
+        Assert.Single(lPersons)
+    End Sub
+
+    <Fact>
+    Public Sub PersonKeepsItsIbanPartsAndEmptyStructFields()
+        Dim lPerson As New TRELPrivaExt With {.fldIban = "BE68539007547034"}
+        lPerson.IbanCountry = "B"
+        Assert.Equal("68539007547034", lPerson.IbanAccount)
+        Assert.Equal("B68539007547034", lPerson.fldIban)
+
+        lPerson = New TRELPrivaExt
+        lPerson.FillType(New TRELPRIVAStruct With {.fldId = 4, .fldName = "Ann"})
+        Dim lBack As TRELPrivaExt = New TRELPrivaExt().Deserialize(lPerson.Serialize())
+        Assert.Equal(4, lBack.fldId)
+        Assert.Equal("Ann", lBack.fldName)
+        Assert.Equal("", lBack.fldCityName)
     End Sub
 
 End Class
