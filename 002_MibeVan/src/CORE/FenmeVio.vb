@@ -327,7 +327,7 @@ Public Module GLBApplicationExtension
                 If My.Application.Info.AssemblyName = lAssemblyName Then
 
                     lPosition = "1.2"
-                    lAssembly = Assembly.GetExecutingAssembly
+                    lAssembly = Assembly.GetEntryAssembly
 
                     lInfo = String.Format("The {0} resolved to the application name, the application is returned.", lAssemblyName)
                     lMessage = String.Format("lAssemblyName={0}", lAssemblyName)
