@@ -398,10 +398,10 @@ Namespace BASE
 
         ''' <summary>
         ''' Appends the parsed items to whatever the collection already holds; it does not clear
-        ''' first. An empty string splits into one empty part whose item fails to parse, so the
-        ''' input must hold at least one item.
+        ''' first. An empty string adds no item.
         ''' </summary>
         Public Function Deserialize(pString As String) As TGLBUIDASCollBase
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim splitString As String() = Split(pString, "|#|")
             Dim item As TGLBUIDASExt
             For Each currentString As String In splitString

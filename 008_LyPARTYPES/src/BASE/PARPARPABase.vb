@@ -76,6 +76,7 @@ Public Class TPARPARPACollBase
         Dim aRes As TPARPARPACollExt
         Dim aResItem As TPARPARPAExt
         Dim aCol As String()
+        If String.IsNullOrEmpty(pString) Then Return Me
         aCol = Split(pString, "|#|")
 
         For Each aStr As String In aCol
@@ -152,6 +153,7 @@ Public Class TPARPARPACollObsBase
         Dim aRes As TPARPARPACollObsExt
         Dim aResItem As TPARPARPAExt
         Dim aCol As String()
+        If String.IsNullOrEmpty(pString) Then Return Me
         aCol = Split(pString, "|#|")
 
         For Each aStr As String In aCol
@@ -436,7 +438,7 @@ Public Class TPARPARPABase
         aRes.fldGroupId = fldGroupId
         aRes.fldSequence = fldSequence
         aRes.fldStateCd = fldStateCd
-        aRes.fldDefaultValue = fldDefaultValue
+        aRes.fldDefaultValue = If(fldDefaultValue Is Nothing, Nothing, CType(fldDefaultValue.Clone(), Byte()))
         aRes.fldDummy200 = fldDummy200
 
         Return aRes

@@ -51,11 +51,12 @@ Public Class TPARPARVACollBase
     End Function
     ''' <summary>
     ''' Appends to this collection instead of replacing it, and returns Me. Item text must not
-    ''' contain "|#|". An empty input still adds one item, deserialized from an empty string.
+    ''' contain "|#|". An empty input adds no item.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As TPARPARVACollExt
         Dim tmpColl As String()
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         tmpColl = Split(pString, "|#|")
         For Each item As String In tmpColl
             Dim pTPARPARVAExt As New TPARPARVAExt

@@ -51,11 +51,12 @@ Public Class TPARPARVACollObsBase
     End Function
     ''' <summary>
     ''' Appends to this collection and returns Me. Each added item raises CollectionChanged. An
-    ''' empty input adds one item.
+    ''' empty input adds no item.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As TPARPARVACollObsExt
         Dim tmpColl As String()
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         tmpColl = Split(pString, "|#|")
         For Each item As String In tmpColl
             Dim pTPARPARVAExt As New TPARPARVAExt
