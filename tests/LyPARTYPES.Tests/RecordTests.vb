@@ -20,6 +20,13 @@ Public Class RecordTests
 
         lBack.FillType(New TPARPARPAStruct With {.fldStateCd = "", .fldDataType = ""})
         Assert.Equal(0S, lBack.fldStateCd)
+
+        Assert.Empty(New TPARPARGRCollExt().Deserialize(New TPARPARGRCollExt().Serialize()))
+
+        Dim lValue As New TPARPARVAExt With {.fldValue = {1, 2, 3}}
+        Dim lCopy As TPARPARVAExt = lValue.DeepClone()
+        lCopy.fldValue(0) = 9
+        Assert.Equal(New Byte() {1, 2, 3}, lValue.fldValue)
     End Sub
 
 End Class

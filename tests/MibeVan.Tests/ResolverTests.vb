@@ -16,6 +16,7 @@ Public Class ResolverTests
         Dim lService As New GLBWinServiceCore
         Try
             Assert.NotNull(lService.ResolveAssembly(Nothing, New ResolveEventArgs("PluginX, Version=1.0.0.0, Culture=neutral")))
+            Assert.NotNull(lService.ResolveAssembly(Nothing, New ResolveEventArgs("PluginX")))
             Assert.Null(lService.ResolveAssembly(Nothing, New ResolveEventArgs("PluginY, Version=1.0.0.0, Culture=neutral")))
         Finally
             RemoveHandler AppDomain.CurrentDomain.AssemblyResolve, AddressOf lService.ResolveAssembly

@@ -18,6 +18,10 @@ Public Class SettingsTests
         Dim lIni As String = Path.Combine(LoadSettings("COMPANY", {}, "[GLB.LANGUAGECD]en"), "FenmeVio.ini")
         Assert.Equal(0, BGLBSetting.SetSetting(lIni, "GLB", "LanguageCd", "de"))
         Assert.Equal("de", BGLBSetting.GetSetting(lIni, "GLB", "LanguageCd"))
+
+        ' A read that stops on a bad boolean value leaves the file free to edit.
+        lIni = Path.Combine(LoadSettings("COMPANY", {}, "[GLB.LOGDEBUG]"), "FenmeVio.ini")
+        Assert.Equal(0, BGLBSetting.SetSetting(lIni, "GLB", "LogDebug", "True"))
     End Sub
 
 End Class
