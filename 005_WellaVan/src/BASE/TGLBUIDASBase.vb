@@ -360,11 +360,15 @@ Namespace BASE
         End Sub
 
         ''' <summary>
-        ''' MemberwiseClone copies the reference to the inner item list, so the clone shares that
-        ''' list. Adding or removing on either collection shows in both.
+        ''' A new list holding the same items, so adding or removing on either collection does not
+        ''' show in the other.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of TGLBUIDASExt)
-            Return CType(Me.MemberwiseClone(), Collection(Of TGLBUIDASExt))
+            Dim lColl As New TGLBUIDASCollExt
+            For Each item As TGLBUIDASExt In Me
+                lColl.Add(item)
+            Next
+            Return lColl
         End Function
 
         ''' <summary>

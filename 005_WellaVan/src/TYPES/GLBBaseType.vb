@@ -438,15 +438,13 @@ Namespace TYPES
 		''' </summary>
 		Public Overridable Function ShallowClone() As Collection(Of GLBThriftEndpointType)
 
-			'siehe: http://www.codeproject.com/Tips/426205/Shallow-Copy-and-Deep-Copy-in-Csharp
-			'From Microsoft
-			'MemberwiseClone creates a shallow copy by creating a new object, 
-			'and then copying the nonstatic fields of the current object to the new object. 
-			'If a field is a value type, a bit-by-bit copy of the field is performed. 
-			'If a field is a reference type, the reference is copied but the referred 
-			'object is not; therefore, the original object and its clone refer to the same object.
+			Dim myNewColl As New GLBThriftEndpointCollType
+			myNewColl.ConnectionMode = Me.ConnectionMode
+			For Each myThriftType As GLBThriftEndpointType In Me
+				myNewColl.Add(myThriftType)
+			Next
 
-			Return DirectCast(Me.MemberwiseClone(), Collection(Of GLBThriftEndpointType))
+			Return myNewColl
 
 		End Function
 

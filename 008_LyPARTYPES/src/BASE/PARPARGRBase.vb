@@ -15,12 +15,16 @@ Public Class TPARPARGRCollBase
     Inherits Collection(Of TPARPARGRExt)
 
     ''' <summary>
-    ''' The clone shares the inner item list with this collection. Use DeepClone for independent
-    ''' items.
+    ''' A new list holding the same items, so adding or removing on either does not show in the
+    ''' other. Use DeepClone for independent items.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of TPARPARGRExt)
 
-        Return MemberwiseClone()
+        Dim aRes As New TPARPARGRCollExt
+        For Each aData As TPARPARGRExt In Me
+            aRes.Add(aData)
+        Next
+        Return aRes
 
     End Function
 
@@ -94,7 +98,11 @@ Public Class TPARPARGRCollObsBase
 
     Public Overridable Function ShallowClone() As ObservableCollection(Of TPARPARGRExt)
 
-        Return MemberwiseClone()
+        Dim aRes As New TPARPARGRCollObsExt
+        For Each aData As TPARPARGRExt In Me
+            aRes.Add(aData)
+        Next
+        Return aRes
 
     End Function
 

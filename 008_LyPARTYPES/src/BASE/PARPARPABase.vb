@@ -16,13 +16,16 @@ Public Class TPARPARPACollBase
     Inherits Collection(Of TPARPARPAExt)
 
     ''' <summary>
-    ''' MemberwiseClone copies the reference to the inner item list, so the clone and this
-    ''' collection share the same items and the same storage. Adding to one shows in the other; use
-    ''' DeepClone for an independent copy.
+    ''' A new list holding the same items, so adding or removing on either does not show in the
+    ''' other. Use DeepClone for independent items.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of TPARPARPAExt)
 
-        Return MemberwiseClone()
+        Dim aRes As New TPARPARPACollExt
+        For Each aData As TPARPARPAExt In Me
+            aRes.Add(aData)
+        Next
+        Return aRes
 
     End Function
 
@@ -103,12 +106,16 @@ Public Class TPARPARPACollObsBase
     Inherits ObservableCollection(Of TPARPARPAExt)
 
     ''' <summary>
-    ''' The clone shares the inner item list with this collection. Use DeepClone for independent
-    ''' items.
+    ''' A new list holding the same items, so adding or removing on either does not show in the
+    ''' other. Use DeepClone for independent items.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of TPARPARPAExt)
 
-        Return MemberwiseClone()
+        Dim aRes As New TPARPARPACollObsExt
+        For Each aData As TPARPARPAExt In Me
+            aRes.Add(aData)
+        Next
+        Return aRes
 
     End Function
 

@@ -7,11 +7,15 @@ Public Class TPARPARVACollBase
     Inherits Collection(Of TPARPARVAExt)
 
     ''' <summary>
-    ''' The copy is a new wrapper over the same item list, so adding, removing or changing items
-    ''' through either one shows in the other.
+    ''' A new list holding the same items, without this list's handlers, so adding or removing
+    ''' on either does not show in the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of TPARPARVAExt)
-        Return CType(MyBase.MemberwiseClone(), Collection(Of TPARPARVAExt))
+        Dim CollClone As New TPARPARVACollExt
+        For Each Item As TPARPARVAExt In Me
+            CollClone.Add(Item)
+        Next
+        Return CollClone
     End Function
 
     ''' <summary>

@@ -7,11 +7,15 @@ Public Class TPARPARVACollObsBase
     Inherits ObservableCollection(Of TPARPARVAExt)
 
     ''' <summary>
-    ''' The copy shares the item list and the CollectionChanged handlers already attached to this
-    ''' instance, so a change through either one reaches both.
+    ''' A new list holding the same items, without this list's handlers, so adding or removing
+    ''' on either does not show in the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of TPARPARVAExt)
-        Return CType(MyBase.MemberwiseClone(), ObservableCollection(Of TPARPARVAExt))
+        Dim CollClone As New TPARPARVACollObsExt
+        For Each Item As TPARPARVAExt In Me
+            CollClone.Add(Item)
+        Next
+        Return CollClone
     End Function
 
     ''' <summary>
