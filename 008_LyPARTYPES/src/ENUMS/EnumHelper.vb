@@ -19,12 +19,12 @@ Public Class EnumHelper
   End Function
 
         ''' <summary>
-        ''' Finds the field by the constant's name on the runtime type of pEnumType, not on the
-        ''' constant's own type. It falls back to the constant's name.
+        ''' Finds the field by the constant's name on the constant's own type. It falls back to the
+        ''' constant's name.
         ''' </summary>
         Public Shared Function GetEnumDescription(pEnumType As System.Collections.IEnumerable, pEnumConstant As [Enum]) As String
 
-            Dim fi As System.Reflection.FieldInfo = pEnumType.GetType().GetField(pEnumConstant.ToString())
+            Dim fi As System.Reflection.FieldInfo = pEnumConstant.GetType().GetField(pEnumConstant.ToString())
             Dim aattr As System.ComponentModel.DescriptionAttribute() = CType(fi.GetCustomAttributes(GetType(System.ComponentModel.DescriptionAttribute), False), System.ComponentModel.DescriptionAttribute())
 
             If aattr.Length > 0 Then
