@@ -615,6 +615,7 @@ Public Class TORDLINHDExt
     ''' DateTime() is DateTime.MinValue, and Nothing on a numeric property stores 0.
     ''' </summary>
     Public Overrides Sub Clear()
+        MyBase.Clear()
         ArticleDescription = String.Empty
         CategoryDescription = String.Empty
 
