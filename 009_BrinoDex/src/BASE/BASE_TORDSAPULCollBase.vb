@@ -7,13 +7,13 @@ Namespace BASE
     <Serializable()> Public Class TORDSAPULCollBase
         Inherits ObjectModel.Collection(Of EXT.TORDSAPULExt)
 
-        ''' <summary>
-        ''' MemberwiseClone copies the reference to the inner item list, so the copy and this
-        ''' collection share one list. Adding or removing in either one shows in both.
-        ''' </summary>
         Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of EXT.TORDSAPULExt)
 
-            Return DirectCast(MyBase.MemberwiseClone(), Collections.ObjectModel.Collection(Of EXT.TORDSAPULExt))
+            Dim clonedColl As New EXT.TORDSAPULCollExt
+            For Each member As EXT.TORDSAPULExt In Me
+                clonedColl.Add(member)
+            Next
+            Return clonedColl
 
         End Function
 
@@ -55,11 +55,11 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Appends to the items already held and does not clear them first. Input must hold at
-        ''' least one item, because an empty string splits into one empty part whose item parse
-        ''' throws. The final cast throws unless this instance is a TORDSAPULCollExt.
+        ''' Appends to the items already held and does not clear them first. An empty string adds
+        ''' nothing. The final cast throws unless this instance is a TORDSAPULCollExt.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TORDSAPULCollExt
+            If String.IsNullOrEmpty(pString) Then Return CType(CObj(Me), EXT.TORDSAPULCollExt)
 
             Dim parts() As String
             parts = Split(pString, "|#|")
@@ -82,13 +82,13 @@ Namespace BASE
     <Serializable()> Public Class TORDSAPULCollObsBase
         Inherits ObjectModel.ObservableCollection(Of EXT.TORDSAPULExt)
 
-        ''' <summary>
-        ''' Same list sharing as the plain collection. CollectionChanged handlers are copied too, so
-        ''' they also fire for changes made through the clone.
-        ''' </summary>
         Public Overridable Function ShallowClone() As Collections.ObjectModel.ObservableCollection(Of EXT.TORDSAPULExt)
 
-            Return DirectCast(MyBase.MemberwiseClone(), Collections.ObjectModel.ObservableCollection(Of EXT.TORDSAPULExt))
+            Dim clonedColl As New EXT.TORDSAPULCollObsExt
+            For Each member As EXT.TORDSAPULExt In Me
+                clonedColl.Add(member)
+            Next
+            Return clonedColl
 
         End Function
 
@@ -129,6 +129,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As EXT.TORDSAPULCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return CType(CObj(Me), EXT.TORDSAPULCollObsExt)
 
             Dim parts() As String
             parts = Split(pString, "|#|")

@@ -7,13 +7,13 @@ Namespace BASE
     <Serializable()> Public Class TORDSUPDNCollBase
         Inherits ObjectModel.Collection(Of EXT.TORDSUPDNExt)
 
-        ''' <summary>
-        ''' The copy shares the inner item list with the original, because MemberwiseClone copies
-        ''' the reference. Changes to one appear in the other; use DeepClone for a separate list.
-        ''' </summary>
         Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of EXT.TORDSUPDNExt)
 
-            Return DirectCast(MyBase.MemberwiseClone(), Collections.ObjectModel.Collection(Of EXT.TORDSUPDNExt))
+            Dim clonedColl As New EXT.TORDSUPDNCollExt
+            For Each member As EXT.TORDSUPDNExt In Me
+                clonedColl.Add(member)
+            Next
+            Return clonedColl
 
         End Function
 
@@ -58,11 +58,11 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Adds to the current contents rather than replacing them. An empty string splits into one
-        ''' empty part, and that part's item parse throws. Throws InvalidCastException unless called
-        ''' on a TORDSUPDNCollExt.
+        ''' Adds to the current contents rather than replacing them. An empty string adds nothing.
+        ''' Throws InvalidCastException unless called on a TORDSUPDNCollExt.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TORDSUPDNCollExt
+            If String.IsNullOrEmpty(pString) Then Return CType(CObj(Me), EXT.TORDSUPDNCollExt)
 
             Dim parts() As String
             parts = Split(pString, "|#|")
@@ -85,13 +85,13 @@ Namespace BASE
     <Serializable()> Public Class TORDSUPDNCollObsBase
         Inherits ObjectModel.ObservableCollection(Of EXT.TORDSUPDNExt)
 
-        ''' <summary>
-        ''' Besides sharing the item list, the clone keeps the CollectionChanged handlers of this
-        ''' collection.
-        ''' </summary>
         Public Overridable Function ShallowClone() As Collections.ObjectModel.ObservableCollection(Of EXT.TORDSUPDNExt)
 
-            Return DirectCast(MyBase.MemberwiseClone(), Collections.ObjectModel.ObservableCollection(Of EXT.TORDSUPDNExt))
+            Dim clonedColl As New EXT.TORDSUPDNCollObsExt
+            For Each member As EXT.TORDSUPDNExt In Me
+                clonedColl.Add(member)
+            Next
+            Return clonedColl
 
         End Function
 
@@ -132,6 +132,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As EXT.TORDSUPDNCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return CType(CObj(Me), EXT.TORDSUPDNCollObsExt)
 
             Dim parts() As String
             parts = Split(pString, "|#|")

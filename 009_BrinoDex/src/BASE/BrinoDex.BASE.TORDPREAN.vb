@@ -291,20 +291,19 @@ Namespace BASE
         ''' <summary>
         ''' Joins all 18 fields with "|@|" in a fixed order that Deserialize reads by position. A
         ''' field value containing "|@|" or "|#|" would shift every later field when read back.
-        ''' Every string field must be non-Nothing here, because ToString on Nothing raises
-        ''' NullReferenceException; Clear leaves them as String.Empty.
+        ''' A string field that is Nothing is written as empty text.
         ''' </summary>
         Public Overridable Function Serialize() As String
 
             Dim tRet As String = String.Empty
 
             tRet = tRet & Me.fldState.ToString & "|@|"
-            tRet = tRet & Me.fldBrand.ToString & "|@|"
+            tRet = tRet & Me.fldBrand & "|@|"
             tRet = tRet & Me.fldPurchOrderCategoryId.ToString & "|@|"
             tRet = tRet & Me.fldPurchOrderId.ToString & "|@|"
             tRet = tRet & Me.fldPurchOrderLine.ToString & "|@|"
-            tRet = tRet & Me.fldSupplPointerTable.ToString & "|@|"
-            tRet = tRet & Me.fldSupplPointerCd.ToString & "|@|"
+            tRet = tRet & Me.fldSupplPointerTable & "|@|"
+            tRet = tRet & Me.fldSupplPointerCd & "|@|"
             tRet = tRet & Me.fldSupplPointerId.ToString & "|@|"
             ' Decimal and DateTime text uses the current culture, so 12.5 may be written as
             ' "12,5", and reading it back needs the same culture. The default DateTime text holds
@@ -314,11 +313,11 @@ Namespace BASE
             tRet = tRet & Me.fldETADateTimeStart.ToString & "|@|"
             tRet = tRet & Me.fldETADateTimeEnd.ToString & "|@|"
             tRet = tRet & Me.fldPurchUniqueId.ToString & "|@|"
-            tRet = tRet & Me.fldArticleNameOrder.ToString & "|@|"
-            tRet = tRet & Me.fldArticleNameExpected.ToString & "|@|"
+            tRet = tRet & Me.fldArticleNameOrder & "|@|"
+            tRet = tRet & Me.fldArticleNameExpected & "|@|"
             tRet = tRet & Me.fldFlagSet1.ToString & "|@|"
             tRet = tRet & Me.fldNetPriceSupplier.ToString & "|@|"
-            tRet = tRet & Me.fldDUMMY_152.ToString & "|@|"
+            tRet = tRet & Me.fldDUMMY_152 & "|@|"
 
             ' There are always 18 separators, so the last three characters are always the trailing
             ' "|@|". A cleared record, for example, starts "0|@||@|0|@|..." and ends without a
@@ -476,13 +475,12 @@ Namespace BASE
     Public Class TORDPREANCollBase
         Inherits ObjectModel.Collection(Of EXT.TORDPREANExt)
 
-        ''' <summary>
-        ''' MemberwiseClone copies the reference to the collection's internal item store, so the
-        ''' clone and this list share their items. Adding or removing through one shows in the
-        ''' other.
-        ''' </summary>
         Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EXT.TORDPREANExt)
-            Return CType(Me.MemberwiseClone(), ObjectModel.Collection(Of EXT.TORDPREANExt))
+            Dim tRet As New EXT.TORDPREANCollExt
+            For Each qType In Me
+                tRet.Add(qType)
+            Next
+            Return tRet
         End Function
 
         ''' <summary>
@@ -526,10 +524,11 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Appends to the existing items and does not empty the list first. An empty string splits
-        ''' into one empty part, and that part fails conversion in the record's Deserialize.
+        ''' Appends to the existing items and does not empty the list first. An empty string adds
+        ''' nothing.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TORDPREANCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
 
             Dim tArray() As String = Split(pString, "|#|")
             Dim tType As EXT.TORDPREANExt
@@ -554,11 +553,12 @@ Namespace BASE
     Public Class TORDPREANCollObsBase
         Inherits ObjectModel.ObservableCollection(Of EXT.TORDPREANExt)
 
-        ''' <summary>
-        ''' As with the plain list, the clone shares the item store with this list.
-        ''' </summary>
         Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TORDPREANExt)
-            Return CType(Me.MemberwiseClone(), ObjectModel.ObservableCollection(Of EXT.TORDPREANExt))
+            Dim tRet As New EXT.TORDPREANCollObsExt
+            For Each qType In Me
+                tRet.Add(qType)
+            Next
+            Return tRet
         End Function
 
         Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TORDPREANExt)
@@ -602,6 +602,7 @@ Namespace BASE
         ''' CollectionChanged.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TORDPREANCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
 
             Dim tArray() As String = Split(pString, "|#|")
             Dim tType As EXT.TORDPREANExt

@@ -418,30 +418,30 @@ Public Class TORDESTMGBase
         ReturnString = ReturnString & Me.fldInvoiceCat.ToString() & "|@|"
         ReturnString = ReturnString & Me.fldInvoiceId.ToString() & "|@|"
         ReturnString = ReturnString & Me.fldLineId.ToString() & "|@|"
-        ReturnString = ReturnString & Me.fldSource.ToString() & "|@|"
+        ReturnString = ReturnString & Me.fldSource & "|@|"
         ReturnString = ReturnString & Me.fldInvoiceDate.ToString() & "|@|"
-        ReturnString = ReturnString & Me.fldBrand.ToString() & "|@|"
+        ReturnString = ReturnString & Me.fldBrand & "|@|"
         ReturnString = ReturnString & Me.fldOrderCategoryId.ToString() & "|@|"
         ReturnString = ReturnString & Me.fldOrderId.ToString() & "|@|"
         ReturnString = ReturnString & Me.fldOrderLine.ToString() & "|@|"
-        ReturnString = ReturnString & Me.fldCustRELPointerTable.ToString() & "|@|"
-        ReturnString = ReturnString & Me.fldCustRELPointerCd.ToString() & "|@|"
+        ReturnString = ReturnString & Me.fldCustRELPointerTable & "|@|"
+        ReturnString = ReturnString & Me.fldCustRELPointerCd & "|@|"
         ReturnString = ReturnString & Me.fldCustRELPointerId.ToString() & "|@|"
-        ReturnString = ReturnString & Me.fldSupplPointerTable.ToString() & "|@|"
-        ReturnString = ReturnString & Me.fldSupplPointerCd.ToString() & "|@|"
+        ReturnString = ReturnString & Me.fldSupplPointerTable & "|@|"
+        ReturnString = ReturnString & Me.fldSupplPointerCd & "|@|"
         ReturnString = ReturnString & Me.fldSupplPointerId.ToString() & "|@|"
         ReturnString = ReturnString & Me.fldTBL_INVPRGRP00_ID.ToString() & "|@|"
         ReturnString = ReturnString & Me.fldPurchOrderCategoryId.ToString() & "|@|"
         ReturnString = ReturnString & Me.fldPurchOrderId.ToString() & "|@|"
         ReturnString = ReturnString & Me.fldPurchOrderLine.ToString() & "|@|"
-        ReturnString = ReturnString & Me.fldArticleNameOrder.ToString() & "|@|"
+        ReturnString = ReturnString & Me.fldArticleNameOrder & "|@|"
         ReturnString = ReturnString & Me.fldQuantity.ToString() & "|@|"
         ReturnString = ReturnString & Me.fldPurchNetPrice.ToString() & "|@|"
         ReturnString = ReturnString & Me.fldPurchCostPrice.ToString() & "|@|"
         ReturnString = ReturnString & Me.fldOrderNetPrice.ToString() & "|@|"
         ReturnString = ReturnString & Me.fldOrderCalcPrice.ToString() & "|@|"
         ReturnString = ReturnString & Me.fldInvSalesPrice.ToString() & "|@|"
-        ReturnString = ReturnString & Me.fldDUMMY_80.ToString() & "|@|"
+        ReturnString = ReturnString & Me.fldDUMMY_80 & "|@|"
 
         ReturnString = ReturnString.Remove(ReturnString.Length - 3)
 
@@ -529,7 +529,11 @@ Public Class TORDESTMGCollBase
 
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of EXT.TORDESTMGExt)
 
-        Return DirectCast(Me.MemberwiseClone, System.Collections.ObjectModel.Collection(Of EXT.TORDESTMGExt))
+        Dim Clone As New EXT.TORDESTMGCollExt
+        For Each LI As EXT.TORDESTMGExt In Me
+            Clone.Add(LI)
+        Next
+        Return Clone
 
     End Function
 
@@ -574,6 +578,7 @@ Public Class TORDESTMGCollBase
     End Function
 
     Public Overridable Function Deserialize(ByVal pString As String) As EXT.TORDESTMGCollExt
+        If String.IsNullOrEmpty(pString) Then Return DirectCast(CObj(Me), EXT.TORDESTMGCollExt)
 
         Dim ArrayString() As String = Split(pString, "|#|")
         Dim LI As EXT.TORDESTMGExt
@@ -625,7 +630,11 @@ Public Class TORDESTMGCollObsBase
 
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of EXT.TORDESTMGExt)
 
-        Return DirectCast(Me.MemberwiseClone, System.Collections.ObjectModel.ObservableCollection(Of EXT.TORDESTMGExt))
+        Dim Clone As New EXT.TORDESTMGCollObsExt
+        For Each LI As EXT.TORDESTMGExt In Me
+            Clone.Add(LI)
+        Next
+        Return Clone
 
     End Function
 
@@ -670,6 +679,7 @@ Public Class TORDESTMGCollObsBase
     End Function
 
     Public Overridable Function Deserialize(ByVal pString As String) As EXT.TORDESTMGCollObsExt
+        If String.IsNullOrEmpty(pString) Then Return DirectCast(CObj(Me), EXT.TORDESTMGCollObsExt)
 
         Dim ArrayString() As String = Split(pString, "|#|")
         Dim LI As EXT.TORDESTMGExt
@@ -865,7 +875,7 @@ Public Class TORDLINDTBase
         ReturnString = ReturnString & Me.fldTBL_ORDSTATE.ToString() & "|@|"
         ReturnString = ReturnString & Me.fldQuantity.ToString() & "|@|"
         ReturnString = ReturnString & Me.fldUserId.ToString() & "|@|"
-        ReturnString = ReturnString & Me.fldDummy20.ToString() & "|@|"
+        ReturnString = ReturnString & Me.fldDummy20 & "|@|"
 
         ReturnString = ReturnString.Remove(ReturnString.Length - 3)
 

@@ -413,7 +413,7 @@ Namespace BASE
 
             'serialize the result
             pvSerializedString = pvSerializedString & Me.fldState.ToString & "|@|"
-            pvSerializedString = pvSerializedString & Me.fldBrand.ToString & "|@|"
+            pvSerializedString = pvSerializedString & Me.fldBrand & "|@|"
             pvSerializedString = pvSerializedString & Me.fldPurchOrderCategoryId.ToString & "|@|"
             pvSerializedString = pvSerializedString & Me.fldPurchOrderId.ToString & "|@|"
             pvSerializedString = pvSerializedString & Me.fldPurchOrderLine.ToString & "|@|"
@@ -421,16 +421,16 @@ Namespace BASE
             pvSerializedString = pvSerializedString & Me.fldOrigPurchOrderLine.ToString & "|@|"
             pvSerializedString = pvSerializedString & Me.fldPurchUniqueId.ToString & "|@|"
             pvSerializedString = pvSerializedString & Me.fldPurchOrderDateTime.ToString & "|@|"
-            pvSerializedString = pvSerializedString & Me.fldArticleNameOrder.ToString & "|@|"
-            pvSerializedString = pvSerializedString & Me.fldArticleNameSupplier.ToString & "|@|"
-            pvSerializedString = pvSerializedString & Me.fldSupplPointerTable.ToString & "|@|"
-            pvSerializedString = pvSerializedString & Me.fldSupplPointerCd.ToString & "|@|"
+            pvSerializedString = pvSerializedString & Me.fldArticleNameOrder & "|@|"
+            pvSerializedString = pvSerializedString & Me.fldArticleNameSupplier & "|@|"
+            pvSerializedString = pvSerializedString & Me.fldSupplPointerTable & "|@|"
+            pvSerializedString = pvSerializedString & Me.fldSupplPointerCd & "|@|"
             pvSerializedString = pvSerializedString & Me.fldSupplPointerId.ToString & "|@|"
             pvSerializedString = pvSerializedString & Me.fldQuantityOrdered.ToString & "|@|"
             pvSerializedString = pvSerializedString & Me.fldQuantityDelivered.ToString & "|@|"
             pvSerializedString = pvSerializedString & Me.fldNetPrice.ToString & "|@|"
             pvSerializedString = pvSerializedString & Me.fldCostPrice.ToString & "|@|"
-            pvSerializedString = pvSerializedString & Me.fldCurrencyCd.ToString & "|@|"
+            pvSerializedString = pvSerializedString & Me.fldCurrencyCd & "|@|"
             pvSerializedString = pvSerializedString & Me.fldETA.ToString & "|@|"
             pvSerializedString = pvSerializedString & Me.fldQuantityToCancel.ToString & "|@|"
             pvSerializedString = pvSerializedString & Me.fldQuantityCancelled.ToString & "|@|"
@@ -438,9 +438,9 @@ Namespace BASE
             pvSerializedString = pvSerializedString & Me.fldQuantityToKeep.ToString & "|@|"
             pvSerializedString = pvSerializedString & Me.fldFirstArrivalDateTime.ToString & "|@|"
             pvSerializedString = pvSerializedString & Me.fldQuantityInvoiced.ToString & "|@|"
-            pvSerializedString = pvSerializedString & Me.fldComment.ToString & "|@|"
-            pvSerializedString = pvSerializedString & Me.fldDistributionCode.ToString & "|@|"
-            pvSerializedString = pvSerializedString & Me.fldDUMMY_59.ToString & "|@|"
+            pvSerializedString = pvSerializedString & Me.fldComment & "|@|"
+            pvSerializedString = pvSerializedString & Me.fldDistributionCode & "|@|"
+            pvSerializedString = pvSerializedString & Me.fldDUMMY_59 & "|@|"
 
             'Remove "|@|"-symbol at the end
             pvSerializedString = pvSerializedString.Remove(pvSerializedString.Length - 3)
@@ -523,7 +523,11 @@ Namespace BASE
         Inherits System.Collections.ObjectModel.Collection(Of BrinoDex.EXT.TORDPURCHExt)
 
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of BrinoDex.EXT.TORDPURCHExt)
-            Return CType(Me.MemberwiseClone, System.Collections.ObjectModel.Collection(Of BrinoDex.EXT.TORDPURCHExt))
+            Dim NewCollection As New BrinoDex.EXT.TORDPURCHCollExt
+            For Each _item As BrinoDex.EXT.TORDPURCHExt In Me
+                NewCollection.Add(_item)
+            Next
+            Return NewCollection
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of BrinoDex.EXT.TORDPURCHExt)
@@ -554,6 +558,7 @@ Namespace BASE
         End Function
 
         Public Overridable Function Deserialize(pString As String) As BrinoDex.EXT.TORDPURCHCollExt
+            If String.IsNullOrEmpty(pString) Then Return CType(Me, BrinoDex.EXT.TORDPURCHCollExt)
             Dim pArray() As String
 
             'deserialize pString to the variable pArray
@@ -601,7 +606,11 @@ Namespace BASE
         Inherits System.Collections.ObjectModel.ObservableCollection(Of BrinoDex.EXT.TORDPURCHExt)
 
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of BrinoDex.EXT.TORDPURCHExt)
-            Return CType(Me.MemberwiseClone, System.Collections.ObjectModel.ObservableCollection(Of BrinoDex.EXT.TORDPURCHExt))
+            Dim NewCollection As New BrinoDex.EXT.TORDPURCHCollObsExt
+            For Each _item As BrinoDex.EXT.TORDPURCHExt In Me
+                NewCollection.Add(_item)
+            Next
+            Return NewCollection
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of BrinoDex.EXT.TORDPURCHExt)
@@ -632,6 +641,7 @@ Namespace BASE
         End Function
 
         Public Overridable Function Deserialize(pString As String) As BrinoDex.EXT.TORDPURCHCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return CType(Me, BrinoDex.EXT.TORDPURCHCollObsExt)
             Dim pArray() As String
 
             'deserialize pString to the variable pArray

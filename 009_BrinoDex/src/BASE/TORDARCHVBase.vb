@@ -111,15 +111,15 @@ Inherits WellaVan.GLBTypeBase
 
     ''' <summary>
     ''' Fields go out in this fixed order, joined by "|@|", and Deserialize reads them back by
-    ''' position. Example: 12, 345, 7, "X" gives "12|@|345|@|7|@|X". fldDummy10 must not be Nothing
-    ''' and must not contain "|@|" or "|#|".
+    ''' position. Example: 12, 345, 7, "X" gives "12|@|345|@|7|@|X". fldDummy10 must not contain
+    ''' "|@|" or "|#|".
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim lvRet As String = String.Empty
         lvRet += Me.fldCategoryId.ToString & "|@|"
         lvRet += Me.fldOrderId.ToString & "|@|"
         lvRet += Me.fldYear.ToString & "|@|"
-        lvRet += Me.fldDummy10.ToString & "|@|"
+        lvRet += Me.fldDummy10 & "|@|"
 
         ' Drops the trailing separator. Four are always written, so the length is never below
         ' three.
@@ -203,11 +203,14 @@ Inherits System.Collections.ObjectModel.Collection(Of TORDARCHVExt)
 #Region " Clone functions "
 
     ''' <summary>
-    ''' Copies only the collection object. The items are the same instances, and the underlying item
-    ''' list is shared, so adds and removes show in both.
+    ''' Copies only the collection object. The items are the same instances in a new list.
     ''' </summary>
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of TORDARCHVExt)
-        Return CType(MyBase.MemberwiseClone, System.Collections.ObjectModel.Collection(Of TORDARCHVExt))
+        Dim lvCollection As New TORDARCHVCollExt
+        For Each lvItem As TORDARCHVExt In Me
+            lvCollection.Add(lvItem)
+        Next
+        Return lvCollection
     End Function
 
     Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of TORDARCHVExt)
@@ -249,10 +252,10 @@ Inherits System.Collections.ObjectModel.Collection(Of TORDARCHVExt)
     End Function
 
     ''' <summary>
-    ''' Appends to the existing items. An empty string still splits into one empty part, whose item
-    ''' Deserialize throws.
+    ''' Appends to the existing items. An empty string adds nothing.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As TORDARCHVCollExt
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvTmpStr() As String = Split(pString, "|#|", , CompareMethod.Binary)
 
         Dim lvItem As TORDARCHVExt
@@ -281,7 +284,11 @@ Inherits System.Collections.ObjectModel.ObservableCollection(Of TORDARCHVExt)
 #Region " Clone functions "
 
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of TORDARCHVExt)
-        Return CType(MyBase.MemberwiseClone, System.Collections.ObjectModel.ObservableCollection(Of TORDARCHVExt))
+        Dim lvCollection As New TORDARCHVCollObsExt
+        For Each lvItem As TORDARCHVExt In Me
+            lvCollection.Add(lvItem)
+        Next
+        Return lvCollection
     End Function
 
     ''' <summary>
@@ -323,10 +330,11 @@ Inherits System.Collections.ObjectModel.ObservableCollection(Of TORDARCHVExt)
     End Function
 
     ''' <summary>
-    ''' Appends to the existing items, raising a change notification per item. An empty string still
-    ''' splits into one empty part, which throws.
+    ''' Appends to the existing items, raising a change notification per item. An empty string
+    ''' adds nothing.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As TORDARCHVCollObsExt
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvTmpStr() As String = Split(pString, "|#|", , CompareMethod.Binary)
 
         Dim lvItem As TORDARCHVExt

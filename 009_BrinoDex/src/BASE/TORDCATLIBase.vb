@@ -164,8 +164,7 @@ Inherits WellaVan.GLBTypeBase
     ''' <summary>
     ''' Fields go out in this fixed order, joined by "|@|", and Deserialize reads them back by
     ''' position, so both must change together. Example: 1, 2, 3, 4, 5, 6, 7, "X" gives
-    ''' "1|@|2|@|3|@|4|@|5|@|6|@|7|@|X". fldDummy176 must not be Nothing and must not contain "|@|"
-    ''' or "|#|".
+    ''' "1|@|2|@|3|@|4|@|5|@|6|@|7|@|X". fldDummy176 must not contain "|@|" or "|#|".
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim lvRet As String = String.Empty
@@ -176,7 +175,7 @@ Inherits WellaVan.GLBTypeBase
         lvRet += Me.fldTBL_RELCATEG00_SUPPL.ToString & "|@|"
         lvRet += Me.fldTBL_INVCATEG00.ToString & "|@|"
         lvRet += Me.fldTBL_BUNDLECATEG00.ToString & "|@|"
-        lvRet += Me.fldDummy176.ToString & "|@|"
+        lvRet += Me.fldDummy176 & "|@|"
 
         ' Drops the trailing separator. Eight are always written, so the length is never below
         ' three.
@@ -286,11 +285,14 @@ Inherits System.Collections.ObjectModel.Collection(Of TORDCATLIExt)
 #Region " Clone functions "
 
     ''' <summary>
-    ''' Copies only the collection object. The items are the same instances, and the underlying item
-    ''' list is shared, so adds and removes show in both.
+    ''' Copies only the collection object. The items are the same instances in a new list.
     ''' </summary>
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of TORDCATLIExt)
-        Return CType(MyBase.MemberwiseClone, System.Collections.ObjectModel.Collection(Of TORDCATLIExt))
+        Dim lvCollection As New TORDCATLICollExt
+        For Each lvItem As TORDCATLIExt In Me
+            lvCollection.Add(lvItem)
+        Next
+        Return lvCollection
     End Function
 
     ''' <summary>
@@ -335,10 +337,10 @@ Inherits System.Collections.ObjectModel.Collection(Of TORDCATLIExt)
     End Function
 
     ''' <summary>
-    ''' Appends to the existing items rather than replacing them. An empty string still splits into
-    ''' one empty part, whose item Deserialize throws, so pString must hold at least one item.
+    ''' Appends to the existing items rather than replacing them. An empty string adds nothing.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As TORDCATLICollExt
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvTmpStr() As String = Split(pString, "|#|", , CompareMethod.Binary)
 
         Dim lvItem As TORDCATLIExt
@@ -370,7 +372,11 @@ Inherits System.Collections.ObjectModel.ObservableCollection(Of TORDCATLIExt)
     ''' Copies only the collection object; the items are the same instances.
     ''' </summary>
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of TORDCATLIExt)
-        Return CType(MyBase.MemberwiseClone, System.Collections.ObjectModel.ObservableCollection(Of TORDCATLIExt))
+        Dim lvCollection As New TORDCATLICollObsExt
+        For Each lvItem As TORDCATLIExt In Me
+            lvCollection.Add(lvItem)
+        Next
+        Return lvCollection
     End Function
 
     ''' <summary>
@@ -414,10 +420,11 @@ Inherits System.Collections.ObjectModel.ObservableCollection(Of TORDCATLIExt)
     End Function
 
     ''' <summary>
-    ''' Appends to the existing items, raising a change notification per item. An empty string still
-    ''' splits into one empty part, which throws.
+    ''' Appends to the existing items, raising a change notification per item. An empty string
+    ''' adds nothing.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As TORDCATLICollObsExt
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvTmpStr() As String = Split(pString, "|#|", , CompareMethod.Binary)
 
         Dim lvItem As TORDCATLIExt

@@ -143,15 +143,15 @@ Namespace BASE
         Public Overridable Function Serialize() As String
             Dim OutputString As String = String.Empty
             '-------------------------
-            OutputString &= fldCustomerPointerTable.ToString() & "|@|"
-            OutputString &= fldCustomerPointerCd.ToString() & "|@|"
+            OutputString &= fldCustomerPointerTable & "|@|"
+            OutputString &= fldCustomerPointerCd & "|@|"
             OutputString &= fldCustomerPointerId.ToString() & "|@|"
-            OutputString &= fldBrand.ToString() & "|@|"
-            OutputString &= fldSupplierPointerTable.ToString() & "|@|"
-            OutputString &= fldSupplierPointerCd.ToString() & "|@|"
+            OutputString &= fldBrand & "|@|"
+            OutputString &= fldSupplierPointerTable & "|@|"
+            OutputString &= fldSupplierPointerCd & "|@|"
             OutputString &= fldSupplierPointerId.ToString() & "|@|"
             OutputString &= fldFlagset1.ToString() & "|@|"
-            OutputString &= fldDummy18.ToString() & "|@|"
+            OutputString &= fldDummy18 & "|@|"
             '-------------------------
             OutputString = OutputString.Remove(OutputString.Length - 3)
             Return OutputString
@@ -200,7 +200,11 @@ Namespace BASE
         ' TYPE : TORDCUSUP
         '-------------------------------------------------------------------------------------
         Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EXT.TORDCUSUPExt)
-            Return DirectCast(MemberwiseClone(), ObjectModel.Collection(Of EXT.TORDCUSUPExt))
+            Dim tCollExt As New EXT.TORDCUSUPCollExt
+            For Each tExtType As EXT.TORDCUSUPExt In Me
+                tCollExt.Add(tExtType)
+            Next
+            Return tCollExt
         End Function
         '=========================
         Public Overridable Function DeepClone() As ObjectModel.Collection(Of EXT.TORDCUSUPExt)
@@ -232,6 +236,7 @@ Namespace BASE
         End Function
         '=========================
         Public Overridable Function Deserialize(pString As String) As EXT.TORDCUSUPCollExt
+            If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TORDCUSUPCollExt)
             Dim MyStringArray As String() = Split(pString, "|#|")
             Dim tTORDCUSUPExt As EXT.TORDCUSUPExt
             '-------------------------
@@ -269,7 +274,11 @@ Namespace BASE
         ' TYPE : TORDCUSUP
         '-------------------------------------------------------------------------------------
         Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TORDCUSUPExt)
-            Return DirectCast(MemberwiseClone(), ObjectModel.ObservableCollection(Of EXT.TORDCUSUPExt))
+            Dim tCollExt As New EXT.TORDCUSUPCollObsExt
+            For Each tExtType As EXT.TORDCUSUPExt In Me
+                tCollExt.Add(tExtType)
+            Next
+            Return tCollExt
         End Function
         '=========================
         Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TORDCUSUPExt)
@@ -301,6 +310,7 @@ Namespace BASE
         End Function
         '=========================
         Public Overridable Function Deserialize(pString As String) As EXT.TORDCUSUPCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TORDCUSUPCollObsExt)
             Dim MyStringArray As String() = Split(pString, "|#|")
             Dim tTORDCUSUPExt As EXT.TORDCUSUPExt
             '-------------------------

@@ -16,7 +16,11 @@ Public Class TORDLINDTCollBase
     Inherits Collection(Of EXT.TORDLINDTExt)
 
     Public Overridable Function ShallowClone() As Collection(Of EXT.TORDLINDTExt)
-        Return DirectCast(MyBase.MemberwiseClone(), Collection(Of EXT.TORDLINDTExt))
+        Dim vCollNew As New EXT.TORDLINDTCollExt
+        For Each vObjOld As EXT.TORDLINDTExt In Me
+            vCollNew.Add(vObjOld)
+        Next
+        Return vCollNew
     End Function
 
     Public Overridable Function DeepClone() As Collection(Of EXT.TORDLINDTExt)
@@ -46,6 +50,7 @@ Public Class TORDLINDTCollBase
 
     Public Overridable Function Deserialize(pString As String) As EXT.TORDLINDTCollExt
         Dim Temp() As String
+        If pString = String.Empty Then Return Me
         Temp = Strings.Split(pString, "|#|")
         For Each pSubString As String In Temp
             Dim vObj As New EXT.TORDLINDTExt
@@ -100,7 +105,11 @@ Public Class TORDLINDTCollObsBase
     Inherits ObservableCollection(Of EXT.TORDLINDTExt)
 
     Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TORDLINDTExt)
-        Return DirectCast(MyBase.MemberwiseClone(), ObservableCollection(Of EXT.TORDLINDTExt))
+        Dim vCollNew As New EXT.TORDLINDTCollObsExt
+        For Each vObjOld As EXT.TORDLINDTExt In Me
+            vCollNew.Add(vObjOld)
+        Next
+        Return vCollNew
     End Function
 
     Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TORDLINDTExt)
@@ -129,6 +138,7 @@ Public Class TORDLINDTCollObsBase
 
     Public Overridable Function Deserialize(pString As String) As EXT.TORDLINDTCollObsExt
         Dim Temp() As String
+        If pString = String.Empty Then Return Me
         Temp = Strings.Split(pString, "|#|")
         For Each pSubString As String In Temp
             Dim vObj As New EXT.TORDLINDTExt

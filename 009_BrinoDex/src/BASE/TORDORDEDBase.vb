@@ -346,8 +346,7 @@ Public Class TORDORDEDBase : Inherits GLBTypeBase
     Public Overridable Function Serialize() As String
         Dim lvString As String = String.Empty
         ' Fields are written in a fixed order, each followed by "|@|". Numeric ToString uses the
-        ' current culture. A string field that is Nothing throws NullReferenceException here, so
-        ' string fields must hold at least String.Empty.
+        ' current culture. A string field that is Nothing is written as empty text.
         lvString &= Me.fldCategoryId.ToString & "|@|"
         lvString &= Me.fldOrderId.ToString & "|@|"
         lvString &= Me.fldOrderLine.ToString & "|@|"
@@ -355,8 +354,8 @@ Public Class TORDORDEDBase : Inherits GLBTypeBase
         lvString &= Me.fldOriginalOrderLine.ToString & "|@|"
         lvString &= Me.fldUniqueId.ToString & "|@|"
         lvString &= Me.fldTBL_ORDSTATE.ToString & "|@|"
-        lvString &= Me.fldArticleName.ToString & "|@|"
-        lvString &= Me.fldArticleDescription.ToString & "|@|"
+        lvString &= Me.fldArticleName & "|@|"
+        lvString &= Me.fldArticleDescription & "|@|"
         lvString &= Me.fldQuantityOrdered.ToString & "|@|"
         lvString &= Me.fldQuantityDelivered.ToString & "|@|"
         lvString &= Me.fldQuantityInvoiced.ToString & "|@|"
@@ -369,8 +368,8 @@ Public Class TORDORDEDBase : Inherits GLBTypeBase
         lvString &= Me.fldVat.ToString & "|@|"
         lvString &= Me.fldVatValue.ToString & "|@|"
         lvString &= Me.fldFlagSet1.ToString & "|@|"
-        lvString &= Me.fldComment.ToString & "|@|"
-        lvString &= Me.fldDummy100.ToString & "|@|"
+        lvString &= Me.fldComment & "|@|"
+        lvString &= Me.fldDummy100 & "|@|"
         ' Drops the trailing three-character separator, for example "5|@|7|@|" becomes "5|@|7".
         ' There are always 23 separators, so the length never drops below 3.
         lvString = lvString.Remove(lvString.Length - 3)
@@ -540,10 +539,11 @@ Public Class TORDORDEDCollBase : Inherits ObjectModel.Collection(Of TORDORDEDExt
 #Region " Helper routines "
 
     Public Overridable Function ShallowClone() As ObjectModel.Collection(Of TORDORDEDExt)
-        ' MemberwiseClone copies the reference to the inner list that Collection(Of T) keeps its
-        ' items in. The clone and this collection therefore share one item list: an add or remove
-        ' through either is seen by both, and the items are the same objects.
-        Return DirectCast(MemberwiseClone(), ObjectModel.Collection(Of TORDORDEDExt))
+        Dim lvReturn As New TORDORDEDCollExt
+        For Each iItem As TORDORDEDExt In Me
+            lvReturn.Add(iItem)
+        Next
+        Return lvReturn
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.Collection(Of TORDORDEDExt)
@@ -576,9 +576,9 @@ Public Class TORDORDEDCollBase : Inherits ObjectModel.Collection(Of TORDORDEDExt
     End Function
 
     Public Function Deserialize(ByVal pString As String) As TORDORDEDCollExt
-        ' Items are appended to whatever this collection already holds. An empty string still
-        ' splits into one empty part, whose first field fails to convert, so the empty result of
-        ' Serialize on an empty collection cannot be read back here.
+        ' Items are appended to whatever this collection already holds. An empty string, the
+        ' result of Serialize on an empty collection, adds nothing.
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim lvStringSplit() As String = Split(pString, "|#|")
         Dim lvItem As TORDORDEDExt
         For Each iString As String In lvStringSplit

@@ -205,11 +205,11 @@ Public Class TORDPUINVBase
     Public Overridable Function Serialize() As String
         Dim pString As String = String.Empty
 
-        pString &= fldDocumentSupplier.ToString &  "|@|"
+        pString &= fldDocumentSupplier &  "|@|"
         pString &= fldDocumentId.ToString &  "|@|"
         pString &= fldDateTimeDocument.ToString &  "|@|"
-        pString &= fldSupplPointerTable.ToString &  "|@|"
-        pString &= fldSupplPointerCd.ToString &  "|@|"
+        pString &= fldSupplPointerTable &  "|@|"
+        pString &= fldSupplPointerCd &  "|@|"
         pString &= fldSupplPointerId.ToString &  "|@|"
         pString &= fldPurchOrderCategoryId.ToString &  "|@|"
         pString &= fldPurchOrderId.ToString &  "|@|"
@@ -217,7 +217,7 @@ Public Class TORDPUINVBase
         pString &= fldQuantityInvoiced.ToString &  "|@|"
         pString &= fldNetPrice.ToString &  "|@|"
         pString &= fldFlagSet1.ToString &  "|@|"
-        pString &= fldDUMMY_150.ToString &  "|@|"
+        pString &= fldDUMMY_150 &  "|@|"
 
         ' Truncate by last '|@|' delimiter
         pString = pString.Remove(pString.Length-3)

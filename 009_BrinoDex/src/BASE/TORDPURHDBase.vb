@@ -181,14 +181,14 @@ Namespace BASE
             pvSerializedString = pvSerializedString & Me.fldPurchOrderCategoryId.ToString & "|@|"
             pvSerializedString = pvSerializedString & Me.fldPurchOrderId.ToString & "|@|"
             pvSerializedString = pvSerializedString & Me.fldState.ToString & "|@|"
-            pvSerializedString = pvSerializedString & Me.fldSupplPointerTable.ToString & "|@|"
-            pvSerializedString = pvSerializedString & Me.fldSupplPointerCd.ToString & "|@|"
+            pvSerializedString = pvSerializedString & Me.fldSupplPointerTable & "|@|"
+            pvSerializedString = pvSerializedString & Me.fldSupplPointerCd & "|@|"
             pvSerializedString = pvSerializedString & Me.fldSupplPointerId.ToString & "|@|"
             pvSerializedString = pvSerializedString & Me.fldCreationDateTime.ToString & "|@|"
             pvSerializedString = pvSerializedString & Me.fldLastUserId.ToString & "|@|"
-            pvSerializedString = pvSerializedString & Me.fldTag.ToString & "|@|"
-            pvSerializedString = pvSerializedString & Me.fldRemark.ToString & "|@|"
-            pvSerializedString = pvSerializedString & Me.fldDUMMY_200.ToString & "|@|"
+            pvSerializedString = pvSerializedString & Me.fldTag & "|@|"
+            pvSerializedString = pvSerializedString & Me.fldRemark & "|@|"
+            pvSerializedString = pvSerializedString & Me.fldDUMMY_200 & "|@|"
 
             'Remove "|@|"-symbol at the end
             pvSerializedString = pvSerializedString.Remove(pvSerializedString.Length - 3)

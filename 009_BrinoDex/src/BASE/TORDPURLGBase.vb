@@ -119,7 +119,7 @@ Public Class TORDPURLGBase : Inherits WellaVan.GLBTypeBase
   StringPadre = StringPadre & Me.fldQuantity.ToString & "|@|"
   StringPadre = StringPadre & Me.fldUserId.ToString & "|@|"
   StringPadre = StringPadre & Me.fldDATETIMEREG.ToString & "|@|"
-  StringPadre = StringPadre & Me.fldDUMMY_100.ToString & "|@|"
+  StringPadre = StringPadre & Me.fldDUMMY_100 & "|@|"
   StringPadre = StringPadre.Remove(StringPadre.Length - 3)
   Return StringPadre
  End Function

@@ -80,7 +80,7 @@ Public Class TORDRANGEBase : Inherits WellaVan.GLBTypeBase
   StringPadre = StringPadre & Me.fldStatus.ToString & "|@|"
   StringPadre = StringPadre & Me.fldMinOrderNr.ToString & "|@|"
   StringPadre = StringPadre & Me.fldMaxOrderNr.ToString & "|@|"
-  StringPadre = StringPadre & Me.fldDummy20.ToString & "|@|"
+  StringPadre = StringPadre & Me.fldDummy20 & "|@|"
   StringPadre = StringPadre.Remove(StringPadre.Length - 3)
   Return StringPadre
  End Function

@@ -216,10 +216,9 @@ Namespace BASE
 			' and reader must share it.
 			lString += fldQuantityOrdered.ToString() + "|@|"
 			lString += fldQuantityCancelled.ToString() + "|@|"
-			' fldDUMMY_200 must not be Nothing here or ToString throws. Clear sets it to
-			' String.Empty. As the last field, an empty value leaves the text ending in "|@|",
-			' which still splits into ten pieces.
-			lString += fldDUMMY_200.ToString() + "|@|"
+			' A Nothing fldDUMMY_200 is written as empty text. As the last field, an empty value
+			' leaves the text ending in "|@|", which still splits into ten pieces.
+			lString += fldDUMMY_200 + "|@|"
 			lString = lString.Remove(lString.Length - 3)
 			Return lString
 

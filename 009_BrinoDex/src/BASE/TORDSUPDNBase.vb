@@ -163,8 +163,7 @@ Namespace BASE
         End Property
 
         ''' <summary>
-        ''' Strings become String.Empty, not Nothing. Serialize needs this because it calls ToString
-        ''' on every field.
+        ''' Strings become String.Empty, not Nothing.
         ''' </summary>
         Public Overrides Sub Clear()
 
@@ -224,27 +223,26 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Throws NullReferenceException if any string field is Nothing, so call Clear or set every
-        ''' field first. The field order here is the text format and must match Deserialize index
-        ''' for index.
+        ''' A string field that is Nothing is written as empty text. The field order here is the
+        ''' text format and must match Deserialize index for index.
         ''' </summary>
         Public Overridable Function Serialize() As String
 
             Dim itemAsString As String = String.Empty
-            itemAsString = itemAsString & fldBrand.ToString & "|@|"
-            itemAsString = itemAsString & fldPointerTable.ToString & "|@|"
-            itemAsString = itemAsString & fldPointerCd.ToString & "|@|"
+            itemAsString = itemAsString & fldBrand & "|@|"
+            itemAsString = itemAsString & fldPointerTable & "|@|"
+            itemAsString = itemAsString & fldPointerCd & "|@|"
             itemAsString = itemAsString & fldPointerId.ToString & "|@|"
-            itemAsString = itemAsString & fldType.ToString & "|@|"
-            itemAsString = itemAsString & fldInfo_1.ToString & "|@|"
-            itemAsString = itemAsString & fldInfo_2.ToString & "|@|"
-            itemAsString = itemAsString & fldInfo_3.ToString & "|@|"
-            itemAsString = itemAsString & fldInfo_4.ToString & "|@|"
-            itemAsString = itemAsString & fldInfo_5.ToString & "|@|"
-            itemAsString = itemAsString & fldFormat.ToString & "|@|"
+            itemAsString = itemAsString & fldType & "|@|"
+            itemAsString = itemAsString & fldInfo_1 & "|@|"
+            itemAsString = itemAsString & fldInfo_2 & "|@|"
+            itemAsString = itemAsString & fldInfo_3 & "|@|"
+            itemAsString = itemAsString & fldInfo_4 & "|@|"
+            itemAsString = itemAsString & fldInfo_5 & "|@|"
+            itemAsString = itemAsString & fldFormat & "|@|"
             itemAsString = itemAsString & fldFormatType.ToString & "|@|"
             itemAsString = itemAsString & fldFlagset1.ToString & "|@|"
-            itemAsString = itemAsString & fldDummy16.ToString & "|@|"
+            itemAsString = itemAsString & fldDummy16 & "|@|"
             ' Cuts the last "|@|". The 14 fields give 14 separators before this line and 13 after
             ' it.
             itemAsString = itemAsString.Remove(itemAsString.Length - 3)

@@ -153,14 +153,14 @@ Namespace BASE
         Public Overridable Function Serialize() As String
 
             Dim itemAsString As String = String.Empty
-            itemAsString = itemAsString & fldBrand.ToString & "|@|"
-            itemAsString = itemAsString & fldSupplPointerTable1.ToString & "|@|"
-            itemAsString = itemAsString & fldSupplPointerCd1.ToString & "|@|"
+            itemAsString = itemAsString & fldBrand & "|@|"
+            itemAsString = itemAsString & fldSupplPointerTable1 & "|@|"
+            itemAsString = itemAsString & fldSupplPointerCd1 & "|@|"
             itemAsString = itemAsString & fldSupplPointerId1.ToString & "|@|"
-            itemAsString = itemAsString & fldSupplPointerTable2.ToString & "|@|"
-            itemAsString = itemAsString & fldSupplPointerCd2.ToString & "|@|"
+            itemAsString = itemAsString & fldSupplPointerTable2 & "|@|"
+            itemAsString = itemAsString & fldSupplPointerCd2 & "|@|"
             itemAsString = itemAsString & fldSupplPointerId2.ToString & "|@|"
-            itemAsString = itemAsString & fldDUMMY_100.ToString & "|@|"
+            itemAsString = itemAsString & fldDUMMY_100 & "|@|"
             itemAsString = itemAsString.Remove(itemAsString.Length - 3)
 
             Return itemAsString

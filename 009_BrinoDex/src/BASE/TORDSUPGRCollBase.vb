@@ -2,14 +2,18 @@ Namespace BASE
 
     ''' <summary>
     ''' A list of TORDSUPGRExt group links, joined with "|#|" as text; an empty list gives "".
-    ''' ShallowClone shares the inner item list with the original.
+    ''' ShallowClone puts the same items in a new list.
     ''' </summary>
     <Serializable()> Public Class TORDSUPGRCollBase
         Inherits ObjectModel.Collection(Of EXT.TORDSUPGRExt)
 
         Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of EXT.TORDSUPGRExt)
 
-            Return DirectCast(MyBase.MemberwiseClone(), Collections.ObjectModel.Collection(Of EXT.TORDSUPGRExt))
+            Dim clonedColl As New EXT.TORDSUPGRCollExt
+            For Each member As EXT.TORDSUPGRExt In Me
+                clonedColl.Add(member)
+            Next
+            Return clonedColl
 
         End Function
 
@@ -50,10 +54,11 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Appends without clearing. Throws on an empty string, whose single empty part has no
-        ''' fields, and unless this instance is a TORDSUPGRCollExt.
+        ''' Appends without clearing; an empty string adds nothing. Throws unless this instance is
+        ''' a TORDSUPGRCollExt.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TORDSUPGRCollExt
+            If String.IsNullOrEmpty(pString) Then Return CType(CObj(Me), EXT.TORDSUPGRCollExt)
 
             Dim parts() As String
             parts = Split(pString, "|#|")

@@ -5,12 +5,12 @@ Namespace BASE
 Public Class TORDTGSGRCollObsBase
     Inherits ObservableCollection(Of TORDTGSGRExt)
 
-    ''' <summary>
-    ''' MemberwiseClone shares the underlying item list, so adding or removing in the copy also
-    ''' changes this collection.
-    ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of TORDTGSGRExt)
-        Return CType(Me.MemberwiseClone, ObservableCollection(Of TORDTGSGRExt))
+        Dim tmpColl As New TORDTGSGRCollObsExt
+        For Each tmp As TORDTGSGRExt In Me
+            tmpColl.Add(tmp)
+        Next
+        Return tmpColl
     End Function
 
     Public Overridable Function DeepClone() As ObservableCollection(Of TORDTGSGRExt)
@@ -46,6 +46,7 @@ Public Class TORDTGSGRCollObsBase
     ''' CollectionChanged. The final cast needs this instance to be a TORDTGSGRCollObsExt.
     ''' </summary>
     Public Function Deserialize(pString As String) As TORDTGSGRCollObsExt
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim arrayData As String()
         arrayData = Split(pString, "|#|")
         Dim tORDTGSGRExt As TORDTGSGRExt

@@ -256,11 +256,10 @@ Public Class TORDTGSUPBase
         ' The field order here is the text format and must match the indexes in Deserialize. With
         ' 12 fields, the result holds 11 "|@|" separators once the trailing one is removed.
         Dim result = String.Empty
-        ' Every string field must be non-Nothing, because ToString is called on each. Clear sets
-        ' them to String.Empty.
-        result &= fldBrand.ToString & "|@|"
-        result &= fldPointerTable.ToString & "|@|"
-        result &= fldPointerCd.ToString & "|@|"
+        ' A string field that is Nothing is written as empty text.
+        result &= fldBrand & "|@|"
+        result &= fldPointerTable & "|@|"
+        result &= fldPointerCd & "|@|"
         result &= fldPointerId.ToString & "|@|"
         ' Decimal and Date values are written with the current culture's ToString, so the text
         ' reads back correctly only under the same culture settings.
@@ -269,9 +268,9 @@ Public Class TORDTGSUPBase
         result &= fldLastDay.ToString & "|@|"
         result &= fldState.ToString & "|@|"
         result &= fldOrigLastDay.ToString & "|@|"
-        result &= fldCurrencyCd.ToString & "|@|"
+        result &= fldCurrencyCd & "|@|"
         result &= fldSupplierGroupId.ToString & "|@|"
-        result &= fldDummy85.ToString & "|@|"
+        result &= fldDummy85 & "|@|"
         'Remove last Delimiter
         result = result.Remove(result.Length - 3)
         'Return TORDTGSUP
@@ -320,9 +319,11 @@ Public Class TORDTGSUPCollBase
     ''' Performs a shallow copy of TORDTGSUPCollBase and returns a TORDTGSUPCollExt
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of TORDTGSUPExt)
-        ' MemberwiseClone shares the underlying item list, so changes made through either
-        ' collection show in both.
-        Return CType(Me.MemberwiseClone, Collection(Of TORDTGSUPExt))
+        Dim tmpColl As New TORDTGSUPCollExt
+        For Each tmp As TORDTGSUPExt In Me
+            tmpColl.Add(tmp)
+        Next
+        Return tmpColl
     End Function
 
     ''' <summary>
@@ -365,8 +366,8 @@ Public Class TORDTGSUPCollBase
     ''' </summary>
     ''' <param name="pString">(fld1|@|fld2|@|fld3|@|fld4|@|...|#| fld1|@|fld2|@|fld3|@|fld4|@|...)</param>
     Public Function Deserialize(pString As String) As TORDTGSUPCollExt
-        ' Split on an empty string still returns one element, so empty input reaches the record
-        ' Deserialize and throws. Pass at least one record.
+        ' An empty string, as Serialize gives for an empty collection, adds no record.
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim arrayString As String()
         'Split by {|#|}
         arrayString = Split(pString, "|#|")
@@ -392,8 +393,11 @@ Public Class TORDTGSUPCollObsBase
     ''' Performs a shallow copy of TORDTGSUPCollObsBase
     ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of TORDTGSUPExt)
-        ' This is the same shared-list copy as in TORDTGSUPCollBase.
-        Return CType(Me.MemberwiseClone, ObservableCollection(Of TORDTGSUPExt))
+        Dim tmpColl As New TORDTGSUPCollObsExt
+        For Each tmp As TORDTGSUPExt In Me
+            tmpColl.Add(tmp)
+        Next
+        Return tmpColl
     End Function
 
     ''' <summary>
@@ -435,7 +439,8 @@ Public Class TORDTGSUPCollObsBase
     ''' </summary>
     ''' <param name="pString">(fld1|@|fld2|@|fld3|@|fld4|@|...|#| fld1|@|fld2|@|fld3|@|fld4|@|...)</param>
     Public Function Deserialize(pString As String) As TORDTGSUPCollObsExt
-        ' An empty string still splits into one element and throws in the record Deserialize.
+        ' An empty string, as Serialize gives for an empty collection, adds no record.
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim arrayString As String()
         'Split by {|#|}
         arrayString = Split(pString, "|#|")

@@ -173,13 +173,12 @@ Public Class TORDWEBHKBase
         Dim result = String.Empty
         result &= fldCategoryId.ToString & "|@|"
         result &= fldOrderId.ToString & "|@|"
-        ' The string fields must be non-Nothing here, because ToString is called on them. Clear
-        ' sets them to String.Empty.
-        result &= fldExternalSupplierCd.ToString & "|@|"
-        result &= fldExternalOrderId.ToString & "|@|"
+        ' A string field that is Nothing is written as empty text.
+        result &= fldExternalSupplierCd & "|@|"
+        result &= fldExternalOrderId & "|@|"
         result &= fldTBL_ORDSTATE.ToString & "|@|"
-        result &= fldWebHook.ToString & "|@|"
-        result &= fldDummy89.ToString & "|@|"
+        result &= fldWebHook & "|@|"
+        result &= fldDummy89 & "|@|"
         'Remove last Delimiter
         result = result.Remove(result.Length - 3)
         'Return TORDWEBHK
@@ -280,8 +279,11 @@ Public Class TORDWEBHKCollBase
     ''' Performs a shallow copy of TORDWEBHKCollBase and returns a TORDWEBHKCollExt
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of TORDWEBHKExt)
-        ' MemberwiseClone shares the underlying item list with this collection.
-        Return CType(Me.MemberwiseClone, Collection(Of TORDWEBHKExt))
+        Dim tmpColl As New TORDWEBHKCollExt
+        For Each tmp As TORDWEBHKExt In Me
+            tmpColl.Add(tmp)
+        Next
+        Return tmpColl
     End Function
 
     ''' <summary>
@@ -323,8 +325,8 @@ Public Class TORDWEBHKCollBase
     ''' </summary>
     ''' <param name="pString">(fld1|@|fld2|@|fld3|@|fld4|@|...|#| fld1|@|fld2|@|fld3|@|fld4|@|...)</param>
     Public Function Deserialize(pString As String) As TORDWEBHKCollExt
-        ' Split on an empty string returns one element, so an empty input throws in the record
-        ' Deserialize.
+        ' An empty string, as Serialize gives for an empty collection, adds no record.
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim arrayString As String()
         'Split by {|#|}
         arrayString = Split(pString, "|#|")
@@ -350,8 +352,11 @@ Public Class TORDWEBHKCollObsBase
     ''' Performs a shallow copy of TORDWEBHKCollObsBase
     ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of TORDWEBHKExt)
-        ' MemberwiseClone shares the underlying item list with this collection.
-        Return CType(Me.MemberwiseClone, ObservableCollection(Of TORDWEBHKExt))
+        Dim tmpColl As New TORDWEBHKCollObsExt
+        For Each tmp As TORDWEBHKExt In Me
+            tmpColl.Add(tmp)
+        Next
+        Return tmpColl
     End Function
 
     ''' <summary>
@@ -393,7 +398,8 @@ Public Class TORDWEBHKCollObsBase
     ''' </summary>
     ''' <param name="pString">(fld1|@|fld2|@|fld3|@|fld4|@|...|#| fld1|@|fld2|@|fld3|@|fld4|@|...)</param>
     Public Function Deserialize(pString As String) As TORDWEBHKCollObsExt
-        ' An empty string still yields one element and throws in the record Deserialize.
+        ' An empty string, as Serialize gives for an empty collection, adds no record.
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim arrayString As String()
         'Split by {|#|}
         arrayString = Split(pString, "|#|")

@@ -205,8 +205,9 @@ Namespace BASE
         ''' Class to String
         ''' </summary>
         Public Overridable Function Serialize() As String
-            ' Field order and count must match the indexes in Deserialize. A Nothing string makes
-            ' ToString throw, and text containing "|@|" or "|#|" breaks the record when read back.
+            ' Field order and count must match the indexes in Deserialize. A Nothing string is
+            ' written as empty text, and text containing "|@|" or "|#|" breaks the record when read
+            ' back.
             Dim strTMP As String = String.Empty
             strTMP &= fldId.ToString() & "|@|"
             strTMP &= fldState.ToString() & "|@|"
@@ -214,13 +215,13 @@ Namespace BASE
             strTMP &= fldOrderId.ToString() & "|@|"
             strTMP &= fldOrderLine.ToString() & "|@|"
             strTMP &= fldSeqId.ToString() & "|@|"
-            strTMP &= fldPointerTable.ToString() & "|@|"
+            strTMP &= fldPointerTable & "|@|"
             strTMP &= fldPointerId.ToString() & "|@|"
             ' Decimal.ToString keeps the scale, so 2.50 is written as "2.50" and reads back as
             ' 2.50.
             strTMP &= fldQuantity.ToString() & "|@|"
             strTMP &= fldDelivered.ToString() & "|@|"
-            strTMP &= fldDummy_50.ToString() & "|@|"
+            strTMP &= fldDummy_50 & "|@|"
             ' Drops only the trailing "|@|". An empty fldDummy_50 leaves the text ending in "|@|",
             ' so Split still returns 11 parts.
             strTMP = strTMP.Remove(strTMP.Length - 3)
@@ -267,8 +268,11 @@ Namespace BASE
         End Sub
 
         Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of EXT.TORDPACKAExt)
-            ' The copy shares the item store with this list.
-            Return CType(MemberwiseClone(), ObjectModel.Collection(Of EXT.TORDPACKAExt))
+            Dim tmp As New EXT.TORDPACKACollExt
+            For Each thisItem As EXT.TORDPACKAExt In Me
+                tmp.Add(thisItem)
+            Next
+            Return tmp
         End Function
 
         Public Overridable Function DeepClone() As Collections.ObjectModel.Collection(Of EXT.TORDPACKAExt)
@@ -299,9 +303,9 @@ Namespace BASE
 
         ''' <summary>String to Class Collection</summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TORDPACKACollExt
-            ' Records are appended to existing items. An empty string yields one empty part, and
-            ' CLng on it throws InvalidCastException.
-            Dim arrStrg() As String = Split(pString, "|#|")
+            ' Records are appended to existing items. An empty string yields no parts, so an empty
+            ' list's text reads back as no records.
+            Dim arrStrg() As String = If(String.IsNullOrEmpty(pString), New String() {}, Split(pString, "|#|"))
             Dim tmp As EXT.TORDPACKAExt
 
             For Each thisitem As String In arrStrg
@@ -326,8 +330,11 @@ Namespace BASE
         End Sub
 
         Public Overridable Function ShallowClone() As Collections.ObjectModel.ObservableCollection(Of EXT.TORDPACKAExt)
-            ' The copy shares the item store and does not raise this list's handlers.
-            Return CType(MemberwiseClone(), ObjectModel.ObservableCollection(Of EXT.TORDPACKAExt))
+            Dim tmp As New EXT.TORDPACKACollObsExt
+            For Each thisItem As EXT.TORDPACKAExt In Me
+                tmp.Add(thisItem)
+            Next
+            Return tmp
         End Function
 
         Public Overridable Function DeepClone() As Collections.ObjectModel.ObservableCollection(Of EXT.TORDPACKAExt)
@@ -357,8 +364,9 @@ Namespace BASE
 
         ''' <summary>String to Class Collection</summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TORDPACKACollObsExt
-            ' Records are appended. An empty string yields one empty part whose parse throws.
-            Dim arrStrg() As String = Split(pString, "|#|")
+            ' Records are appended. An empty string yields no parts, so an empty list's text reads
+            ' back as no records.
+            Dim arrStrg() As String = If(String.IsNullOrEmpty(pString), New String() {}, Split(pString, "|#|"))
             Dim tmp As EXT.TORDPACKAExt
 
             For Each thisitem As String In arrStrg
