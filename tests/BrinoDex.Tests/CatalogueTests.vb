@@ -20,7 +20,11 @@ Public Class CatalogueTests
         For Each lEnum As Type In GetType(TORDParameterDescription2Type).Assembly.GetTypes().Where(Function(t) t.IsEnum AndAlso t.Namespace = "BrinoDex.ENUMS.PAR.ORD.PARPA")
             For Each lMember As [Enum] In [Enum].GetValues(lEnum)
                 Dim lId As Long = Convert.ToInt64(lMember)
-                Assert.Equal(BrinoDex.ENUMS.EnumHelper.GetEnumDescription(lMember), lCatalogue.GetInfo(lDomain, (lId \ 1000) * 1000, lId).flxName)
+                Dim lInfo = lCatalogue.GetInfo(lDomain, (lId \ 1000) * 1000, lId)
+                Assert.Equal(BrinoDex.ENUMS.EnumHelper.GetEnumDescription(lMember), lInfo.flxName)
+                Assert.Equal(BrinoDex.ENUMS.EnumHelper.GetEnumDescription(lMember), BrinoDex.ENUMS.EnumHelper.GetEnumDescription([Enum].GetValues(lEnum), lMember))
+                ' Each option is a value of its own.
+                Assert.Equal(lInfo.flxTPARParameterOptionCollObs.Count, lInfo.flxTPARParameterOptionCollObs.Select(Function(o) o.flxValueObject).Distinct().Count())
             Next
         Next
     End Sub

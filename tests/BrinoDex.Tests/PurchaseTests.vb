@@ -21,6 +21,26 @@ Public Class PurchaseTests
         Assert.Equal(2, lBytes.Count)
         Assert.Equal("ABC", lBytes(1).fldBrand)
         Assert.Equal(30D, lBytes(0).TotalCost)
+
+        ' An empty list's text reads back as an empty list, and a line with no brand is written.
+        Assert.Empty(New TORDPURCHCollExt().Deserialize(New TORDPURCHCollExt().Serialize()))
+        Assert.Equal("", New TORDPURCHExt().Deserialize(NewLine(12, Nothing).Serialize()).fldBrand)
+
+        ' A shallow copy shares the lines but not the list.
+        Dim lShallow As Collections.ObjectModel.Collection(Of TORDPURCHExt) = lColl.ShallowClone()
+        lShallow.Add(NewLine(12, "XYZ"))
+        Assert.Equal(2, lColl.Count)
+        Assert.Same(lColl(0), lShallow(0))
+    End Sub
+
+    <Fact>
+    Public Sub ClearLeavesNoValueOfTheFormerLine()
+        Dim lLine As TORDPURCHExt = NewLine(10, "GAU")
+        lLine.TransferToSupplierName = "Supplier A"
+
+        lLine.Clear()
+
+        Assert.Equal(String.Empty, lLine.TransferToSupplierName)
     End Sub
 
     <Fact>
