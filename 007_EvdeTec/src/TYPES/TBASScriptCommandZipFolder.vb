@@ -59,9 +59,13 @@ Public Class TBASScriptCommandZipFolder
         '/// Check if destination already exists
         If File.Exists(Path.Combine(lDestinationPath, lZipFileName)) Then
             If Not (DeleteBeforeOverwrite) Then
-                Execute.ReturnCode = -100
-                Execute.ReturnInfo = $"Destination file already exists ({lDestinationPath})"
-                OnNotify(Execute.ReturnInfo)
+                If Not (IgnoreErrors) Then
+                    Execute.ReturnCode = -100
+                    Execute.ReturnInfo = $"Destination file already exists ({lDestinationPath})"
+                    OnNotify(Execute.ReturnInfo)
+                Else
+                    InProcessing = True
+                End If
             Else
                 File.Delete(Path.Combine(lDestinationPath, lZipFileName))
             End If
@@ -79,7 +83,10 @@ Public Class TBASScriptCommandZipFolder
             ' The result report runs only while the return code is still 0.
             If Execute.ReturnCode = 0 Then
 
-                Compression.ZipFile.CreateFromDirectory(lSourcePath, Path.Combine(lDestinationPath, lZipFileName))
+                Try
+                    Compression.ZipFile.CreateFromDirectory(lSourcePath, Path.Combine(lDestinationPath, lZipFileName))
+                Catch ex As Exception When IgnoreErrors
+                End Try
 
                 If File.Exists(Path.Combine(lDestinationPath, lZipFileName)) Then
 
