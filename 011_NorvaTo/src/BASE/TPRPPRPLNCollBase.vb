@@ -50,10 +50,10 @@ Namespace BASE
         End Function
         ''' <summary>
         ''' Appends to the current items rather than replacing them, and returns Me, which must be a
-        ''' TPRPPRPLNCollExt. An empty string still splits into one part, so at least one item is
-        ''' always added.
+        ''' TPRPPRPLNCollExt. An empty string adds no items.
         ''' </summary>
         Function Deserialize(ByVal pString As String) As EXT.TPRPPRPLNCollExt
+            If pString = String.Empty Then Return Me
             Dim lLines() As String = Split(pString, "|#|")
             Dim lObjTemp As EXT.TPRPPRPLNExt
             For Each item As String In lLines
@@ -97,6 +97,7 @@ Namespace BASE
             Return lReturnTemp
         End Function
         Function Deserialize(ByVal pString As String) As EXT.TPRPPRPLNCollObsExt
+            If pString = String.Empty Then Return Me
             Dim lLines() As String = Split(pString, "|#|")
             Dim lObjTemp As EXT.TPRPPRPLNExt
             For Each item As String In lLines

@@ -53,8 +53,8 @@ Public Class TPRPPRPVOCollBase
   ''' Deserialize a string back to the collection object
   ''' </summary>
   Public Function Deserialize(ByVal pString As String) As TPRPPrpVOCollExt
-    ' Items are added to the existing ones, not in place of them. An empty string still splits
-    ' into one element, so Deserialize is called once with it.
+    ' Items are added to the existing ones, not in place of them. An empty string adds no items.
+    If String.IsNullOrEmpty(pString) Then Return CType(Me, TPRPPrpVOCollExt)
     Dim lstringColl() As String = Split(pString, "|#|")
     Dim lTPRPPrpVOExt As TPRPPRPVOExt
     For Each lString As String In lstringColl

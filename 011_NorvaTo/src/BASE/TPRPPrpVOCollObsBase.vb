@@ -54,7 +54,8 @@ Public Class TPRPPRPVOCollObsBase
   ''' </summary>
   Public Function Deserialize(ByVal pString As String) As TPRPPrpVOCollObsExt
     ' Items are added to the existing ones, and each Add raises CollectionChanged. An empty string
-    ' still yields one element.
+    ' adds no items.
+    If String.IsNullOrEmpty(pString) Then Return CType(Me, TPRPPrpVOCollObsExt)
     Dim lstringColl() As String = Split(pString, "|#|")
     Dim lTPRPPrpVOExt As TPRPPRPVOExt
     For Each lString As String In lstringColl

@@ -333,10 +333,8 @@ Namespace TYPES.ADMINISTRATION
             lresult.Value = Me.Value
             lresult.DefaultInd = Me.DefaultInd
             lresult.DomainShortCode = Me.DomainShortCode
-            ' Byte arrays are reference types, so the copy and the source hold the same array
-            ' instance. Changing its bytes in place affects both, while assigning a new array to
-            ' either affects only that one.
-            lresult.DefaultValue = Me.DefaultValue
+            ' The byte array is copied, so changing its bytes in place affects only one of them.
+            lresult.DefaultValue = If(Me.DefaultValue Is Nothing, Nothing, DirectCast(Me.DefaultValue.Clone(), Byte()))
             lresult.Description = Me.Description
             lresult.GroupId = Me.GroupId
             lresult.Id = Me.Id
