@@ -41,6 +41,47 @@ Public Class ScriptTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub IgnoredErrorsAndExcludedNamesLeaveTargetsAlone()
+        Dim lRoot = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Dim lIn = Path.Combine(lRoot, "in")
+        Dim lOut = Path.Combine(lRoot, "out")
+        Directory.CreateDirectory(lIn)
+        Directory.CreateDirectory(lOut)
+        For Each lName In {"a", "c", "d"}
+            File.WriteAllText(Path.Combine(lIn, lName & ".txt"), lName.ToUpper())
+        Next
+        File.WriteAllText(Path.Combine(lOut, "c.txt"), "old C")
+        File.WriteAllText(Path.Combine(lOut, "hello.txt"), "old")
+        Dim lScript As New TBASScriptScriptType
+        Dim lText = String.Join(vbLf,
+            $"VARIABLE|@|NAME=ROOT|@|VALUE={lRoot}|@|READONLY",
+            "COPY|@|SOURCE=[@ROOT]/in|@|DESTINATION=[@ROOT]/out|@|MASK=*.txt|@|EXCLUDE=c.txt;d.txt|@|DELETEBEFORECOPY=True",
+            "COPY|@|SOURCE=[@ROOT]/in|@|DESTINATION=[@ROOT]/out|@|MASK=*.txt|@|IGNOREERRORS=True",
+            "CREATEFILE|@|DESTINATION=[@ROOT]/out|@|FILENAME=hello.txt|@|DATA=new|@|IGNOREERRORS=True")
+        Try
+            Assert.Equal(0, LoadText(lScript, lText).ReturnCode)
+            Assert.Equal(0, lScript.Run().ReturnCode)
+            Assert.Equal("A", File.ReadAllText(Path.Combine(lOut, "a.txt")))
+            Assert.Equal("old C", File.ReadAllText(Path.Combine(lOut, "c.txt")))
+            Assert.Equal("D", File.ReadAllText(Path.Combine(lOut, "d.txt")))
+            Assert.Equal("old", File.ReadAllText(Path.Combine(lOut, "hello.txt")))
+        Finally
+            Directory.Delete(lRoot, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EmptyRecordListsAndFileCopyPartsGoThroughTheirForms()
+        Dim lRows As New EXT.TBASTreeh01CollObsExt
+        Assert.Empty(lRows.Deserialize(New EXT.TBASTreeh01CollObsExt().Serialize()))
+        Dim lPart As New TBASFileCopyType With {.FilePath = "a.zip", .PartIdx = 2, .TotalParts = 3, .TotalSize = 5, .PartSize = 2, .PartData = New Byte() {7, 8}}
+        Dim lStruct As Object = lPart.FillStructThrift()
+        Dim lBack As New TBASFileCopyType
+        lBack.FillTypeThrift(lStruct)
+        Assert.Equal({"a.zip", "2", "3", "5", "2", "78"}, {lBack.FilePath, lBack.PartIdx.ToString(), lBack.TotalParts.ToString(), lBack.TotalSize.ToString(), lBack.PartSize.ToString(), String.Concat(lBack.PartData)})
+    End Sub
+
     Private Shared Function SavedLines(pScript As TBASScriptScriptType) As String()
         Return pScript.Variables.Cast(Of TBASScriptCommandType).Concat(pScript.Commands).Select(
             Function(c)

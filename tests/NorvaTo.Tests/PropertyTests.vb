@@ -28,7 +28,8 @@ Public Class PropertyTests
             {"DateTime", #5/6/2024 7:08:09 AM#}, {"Integer", 42}, {"LNString", "wide ü"}, {"Long", 1099511627776L},
             {"LString", "l"}, {"MLNString", "ml ü"}, {"MLString", "ml"}, {"MNString", "mn ü"}, {"MString", "m"},
             {"NString", "n ü"}, {"PointerART", "A-1"}, {"Short", 7S}, {"String", "s"}, {"Decimal", 2.5D},
-            {"VOList", "a;b"}, {"Email", "a@b.c"}, {"Enum", "E1"}, {"Recipe", "a|u|2.5;"}, {"Password", "secret"}}
+            {"VOList", "a;b"}, {"Email", "a@b.c"}, {"Enum", "E1"}, {"Recipe", "a|u|2.5;"}, {"Password", "secret"},
+            {"R_ShortData", 7S}, {"R_DataPath", "p"}, {"R_Decimal", 2.5D}}
         For Each lSample In lSamples
             Dim lValue As New TPRPPrpvaExt With {.fldPRPPR_ID = 12, .fldPointerId = 7, .fldPointerTable = "T", .fldPointerCd = "C", .DataType = lSample.Key}
             lValue.ValueObject = lSample.Value
@@ -61,6 +62,8 @@ Public Class PropertyTests
         lEta.Deserialize("3|20240506|0830;")
         Assert.Equal("06/05/2024 08:30", lEta(0).DateString & " " & lEta(0).TimeString)
         Assert.Equal("3|20240506|0830;", lEta.Serialize())
+        Assert.Empty(New TPRPPrpihCollExt().Deserialize(New TPRPPrpihCollExt().Serialize()))
+        Assert.Empty(New TPRPPrpprCollObsExt().Deserialize(New TPRPPrpprCollObsExt().Serialize()))
     End Sub
 
     <Fact>
@@ -86,6 +89,30 @@ Public Class PropertyTests
         Dim lGroup As New TPRPPrpgrExt With {.IsTemplate = True, .CanAssign = True}
         Assert.True(lGroup.DeepClone().IsTemplate)
         Assert.True(lGroup.DeepClone().CanAssign)
+    End Sub
+
+    <Fact>
+    Public Sub DeepClonesOwnTheirBytes()
+        Dim lProperty As New TPRPPrpprExt With {.fldDefaultValue = New Byte() {1}}
+        lProperty.TPRPPrpva.DataType = "ByteArray"
+        lProperty.TPRPPrpva.ValueObject = New Byte() {1}
+        Dim lClone = lProperty.DeepClone()
+        lClone.fldDefaultValue(0) = 9
+        lClone.TPRPPrpva.fldLongValue(0) = 9
+        Assert.Equal(New Byte() {1}, lProperty.fldDefaultValue)
+        Assert.Equal(New Byte() {1}, lProperty.TPRPPrpva.ValueObject)
+    End Sub
+
+    <Fact>
+    Public Sub ThriftFillWritesIntoTheStructTheCallerHandsIn()
+        Dim lGroup As New TPRPPrpgrExt With {.fldId = 20000, .fldName = "G", .fldDescription = "d", .fldStateCd = "A", .fldFlagset1 = 3, .fldDummy_198 = ""}
+        Dim lStruct As Object = New NorvaTo.STRUCT.TPRPPRPGRStruct
+
+        lGroup.FillStructThrift(lStruct)
+        Dim lBack As New TPRPPrpgrExt
+        lBack.FillTypeThrift(lStruct)
+
+        Assert.Equal(lGroup.Serialize(), lBack.Serialize())
     End Sub
 
 End Class
