@@ -107,16 +107,16 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Writes the columns in declaration order, each followed by "|@|". String columns must not
-        ''' be Nothing, because ToString is called on them. Clear sets them to String.Empty instead.
-        ''' A value that contains "|@|" shifts every later field when the text is read back.
+        ''' Writes the columns in declaration order, each followed by "|@|". A string column that is
+        ''' Nothing is written as empty text. A value that contains "|@|" shifts every later field
+        ''' when the text is read back.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim lvSerialString As String = String.Empty
 
-            lvSerialString = lvSerialString & Me.fldARTName.ToString & "|@|"
+            lvSerialString = lvSerialString & Me.fldARTName & "|@|"
             lvSerialString = lvSerialString & Me.fldId.ToString & "|@|"
-            lvSerialString = lvSerialString & Me.fldDummy20.ToString & "|@|"
+            lvSerialString = lvSerialString & Me.fldDummy20 & "|@|"
 
             ' Drops the trailing "|@|". Example: ARTName "ABC", Id 42 and Dummy20 "" give
             ' "ABC|@|42|@||@|", which becomes "ABC|@|42|@|". The three separators always make the
@@ -568,15 +568,15 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Ten columns separated by "|@|", with the trailing separator removed. The string columns
-        ''' must not be Nothing.
+        ''' Ten columns separated by "|@|", with the trailing separator removed. A string column that
+        ''' is Nothing is written as empty text.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim lvSerialString As String = String.Empty
 
-            lvSerialString = lvSerialString & Me.fldBrand.ToString & "|@|"
+            lvSerialString = lvSerialString & Me.fldBrand & "|@|"
             lvSerialString = lvSerialString & Me.fldType.ToString & "|@|"
-            lvSerialString = lvSerialString & Me.fldRegion.ToString & "|@|"
+            lvSerialString = lvSerialString & Me.fldRegion & "|@|"
             lvSerialString = lvSerialString & Me.fldVersionNr.ToString & "|@|"
             lvSerialString = lvSerialString & Me.fldStateCd.ToString & "|@|"
             ' Uses the current culture's general date format, which has no fractional seconds. The
@@ -584,8 +584,8 @@ Namespace BASE
             lvSerialString = lvSerialString & Me.fldCreationDt.ToString & "|@|"
             lvSerialString = lvSerialString & Me.fldActualDeltaNumber.ToString & "|@|"
             lvSerialString = lvSerialString & Me.fldActiveDeltaNumber.ToString & "|@|"
-            lvSerialString = lvSerialString & Me.fldCurrencyCd.ToString & "|@|"
-            lvSerialString = lvSerialString & Me.fldDummy1.ToString & "|@|"
+            lvSerialString = lvSerialString & Me.fldCurrencyCd & "|@|"
+            lvSerialString = lvSerialString & Me.fldDummy1 & "|@|"
 
             lvSerialString = lvSerialString.Remove(lvSerialString.Length - 3)
             Return lvSerialString

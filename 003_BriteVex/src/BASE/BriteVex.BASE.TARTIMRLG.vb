@@ -128,8 +128,7 @@ Namespace BASE
 
 		''' <summary>
 		''' Resets through the setters, so each field raises its own notification. Numbers become 0
-		''' and the date becomes Date.MinValue. Strings become empty rather than Nothing, which
-		''' Serialize depends on.
+		''' and the date becomes Date.MinValue. Strings become empty rather than Nothing.
 		''' </summary>
 		Public Overrides Sub Clear()
 			fldStatus = Nothing
@@ -173,22 +172,22 @@ Namespace BASE
 
 		''' <summary>
 		''' Fields are joined with "|@|" in the fixed order that Deserialize reads back by index,
-		''' and this order differs from TARTIMSLG. Every string field, including the supplier table
-		''' and code, must be non-Nothing because ToString is called on each. The date uses the
-		''' current culture's format.
+		''' and this order differs from TARTIMSLG. A string field that is Nothing, including the
+		''' supplier table and code, is written as empty text. The date uses the current culture's
+		''' format.
 		''' </summary>
 		Public Overridable Function Serialize() As String
 			Dim lvString As String = String.Empty
 			lvString &= Me.fldStatus.ToString() & "|@|"
-			lvString &= Me.fldBrandShortCode.ToString() & "|@|"
+			lvString &= Me.fldBrandShortCode & "|@|"
 			lvString &= Me.fldVersionId.ToString() & "|@|"
 			lvString &= Me.fldSeqId.ToString() & "|@|"
-			lvString &= Me.fldSupplierPointerTable.ToString() & "|@|"
-			lvString &= Me.fldSupplierPointerCd.ToString() & "|@|"
+			lvString &= Me.fldSupplierPointerTable & "|@|"
+			lvString &= Me.fldSupplierPointerCd & "|@|"
 			lvString &= Me.fldSupplierPointerId.ToString() & "|@|"
-			lvString &= Me.fldImportName.ToString() & "|@|"
+			lvString &= Me.fldImportName & "|@|"
 			lvString &= Me.fldImportDateTime.ToString() & "|@|"
-			lvString &= Me.fldDummy20.ToString() & "|@|"
+			lvString &= Me.fldDummy20 & "|@|"
 			' Drops the trailing "|@|" left after the last field.
 			lvString = lvString.Remove(lvString.Length - 3)
 			Return lvString

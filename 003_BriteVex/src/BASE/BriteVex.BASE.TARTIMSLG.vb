@@ -106,8 +106,7 @@ Namespace BASE
 
 		''' <summary>
 		''' Resets through the setters, so each field raises its own notification. Numbers become 0
-		''' and the date becomes Date.MinValue. Strings become empty rather than Nothing, which
-		''' Serialize depends on.
+		''' and the date becomes Date.MinValue. Strings become empty rather than Nothing.
 		''' </summary>
 		Public Overrides Sub Clear()
 			fldStatus = Nothing
@@ -147,19 +146,19 @@ Namespace BASE
 
 		''' <summary>
 		''' Fields are joined with "|@|" in the fixed order that Deserialize reads back by index, so
-		''' change both together. Every string field must be non-Nothing, since ToString is called
-		''' on each one. The date is written in the current culture's format.
+		''' change both together. A string field that is Nothing is written as empty text. The date
+		''' is written in the current culture's format.
 		''' </summary>
 		Public Overridable Function Serialize() As String
 			Dim lvString As String = String.Empty
 			lvString &= Me.fldStatus.ToString() & "|@|"
-			lvString &= Me.fldBrandShortCode.ToString() & "|@|"
-			lvString &= Me.fldRegionCode.ToString() & "|@|"
+			lvString &= Me.fldBrandShortCode & "|@|"
+			lvString &= Me.fldRegionCode & "|@|"
 			lvString &= Me.fldVersionId.ToString() & "|@|"
 			lvString &= Me.fldSeqId.ToString() & "|@|"
-			lvString &= Me.fldImportName.ToString() & "|@|"
+			lvString &= Me.fldImportName & "|@|"
 			lvString &= Me.fldImportDateTime.ToString() & "|@|"
-			lvString &= Me.fldDummy20.ToString() & "|@|"
+			lvString &= Me.fldDummy20 & "|@|"
 			' Drops the trailing "|@|" left after the last field.
 			lvString = lvString.Remove(lvString.Length - 3)
 			Return lvString

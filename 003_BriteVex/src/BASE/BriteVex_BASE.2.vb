@@ -223,19 +223,19 @@ Public Class TARTPURCHBase
 
         Dim pString As String = String.Empty
 
-        pString &= Me.fldSupplierPointerTable.ToString + "|@|"
-        pString &= Me.fldSupplierPointerCd.ToString + "|@|"
+        pString &= Me.fldSupplierPointerTable + "|@|"
+        pString &= Me.fldSupplierPointerCd + "|@|"
         pString &= Me.fldSupplierPointerId.ToString + "|@|"
-        pString &= Me.fldArticleName.ToString + "|@|"
-        pString &= Me.fldSupplierArticleName.ToString + "|@|"
+        pString &= Me.fldArticleName + "|@|"
+        pString &= Me.fldSupplierArticleName + "|@|"
         pString &= Me.fldPurchasePrice.ToString + "|@|"
         pString &= Me.fldPurchaseTotalCost.ToString + "|@|"
         pString &= Me.fldDiscountPerc.ToString + "|@|"
         pString &= Me.fldOrderQuantity.ToString + "|@|"
         pString &= Me.fldLastUpdatedDate.ToString + "|@|"
-        pString &= Me.fldCurrencyCd.ToString + "|@|"
-        pString &= Me.fldDiscountCodeSuppl.ToString + "|@|"
-        pString &= Me.fldDummy30.ToString + "|@|"
+        pString &= Me.fldCurrencyCd + "|@|"
+        pString &= Me.fldDiscountCodeSuppl + "|@|"
+        pString &= Me.fldDummy30 + "|@|"
 
         pString = pString.Remove(pString.Length - 3)
 
@@ -761,20 +761,20 @@ Public Class TARTPURCOBase
         Dim pString As String = String.Empty
 
         pString &= Me.fldState.ToString + "|@|"
-        pString &= Me.fldSupplierPointerTable.ToString + "|@|"
+        pString &= Me.fldSupplierPointerTable + "|@|"
         pString &= Me.fldSupplierPointerId.ToString + "|@|"
-        pString &= Me.fldCustomerPointerTable.ToString + "|@|"
+        pString &= Me.fldCustomerPointerTable + "|@|"
         pString &= Me.fldCustomerPointerId.ToString + "|@|"
-        pString &= Me.fldArticleName.ToString + "|@|"
-        pString &= Me.fldReference.ToString + "|@|"
+        pString &= Me.fldArticleName + "|@|"
+        pString &= Me.fldReference + "|@|"
         pString &= Me.fldPurchasePrice.ToString + "|@|"
         pString &= Me.fldPurchaseTotalCost.ToString + "|@|"
         pString &= Me.fldMaxOrderQuantity.ToString + "|@|"
         pString &= Me.fldConsumedQuantity.ToString + "|@|"
         pString &= Me.fldBeginDatePrice.ToString + "|@|"
         pString &= Me.fldEndDatePrice.ToString + "|@|"
-        pString &= Me.fldCurrencyCd.ToString + "|@|"
-        pString &= Me.fldDummy50.ToString + "|@|"
+        pString &= Me.fldCurrencyCd + "|@|"
+        pString &= Me.fldDummy50 + "|@|"
 
         pString = pString.Remove(pString.Length - 3)
 

@@ -252,8 +252,7 @@ Namespace BASE
 
 #Region "Methodes for properties"
         ''' <summary>
-        ''' String fields are reset to String.Empty rather than Nothing, because Serialize calls
-        ''' ToString on each of them and would throw on Nothing.
+        ''' String fields are reset to String.Empty rather than Nothing.
         ''' </summary>
         Public Overrides Sub Clear()
             fldType = 0
@@ -312,13 +311,13 @@ Namespace BASE
         Public Overridable Function Serialize() As String
             Dim lstring As String = String.Empty
             lstring = lstring & Me.fldType.ToString & "|@|"
-            ' String fields must not be Nothing, or ToString throws. They must also not contain
-            ' "|@|" or "|#|", because both are used as separators when the text is read back.
-            lstring = lstring & Me.fldShortcodeBrand.ToString & "|@|"
-            lstring = lstring & Me.fldSupplierPointerTable.ToString & "|@|"
-            lstring = lstring & Me.fldSupplierPointerCd.ToString & "|@|"
+            ' A string field that is Nothing is written as empty text. No field may contain "|@|" or
+            ' "|#|", because both are used as separators when the text is read back.
+            lstring = lstring & Me.fldShortcodeBrand & "|@|"
+            lstring = lstring & Me.fldSupplierPointerTable & "|@|"
+            lstring = lstring & Me.fldSupplierPointerCd & "|@|"
             lstring = lstring & Me.fldSupplierPointerId.ToString & "|@|"
-            lstring = lstring & Me.fldRegionCode.ToString & "|@|"
+            lstring = lstring & Me.fldRegionCode & "|@|"
             ' Decimal.ToString uses the current culture, for example "1,5" versus "1.5". Text
             ' written under one culture parses correctly only under a culture with the same
             ' decimal separator.
@@ -328,7 +327,7 @@ Namespace BASE
             lstring = lstring & Me.fldDiscountFactor.ToString & "|@|"
             lstring = lstring & Me.fldOffsetOfPrice.ToString & "|@|"
             lstring = lstring & Me.fldSaleRuleId.ToString & "|@|"
-            lstring = lstring & Me.fldDummy12.ToString & "|@|"
+            lstring = lstring & Me.fldDummy12 & "|@|"
             ' This removes only the trailing "|@|". A field that is itself empty still leaves an
             ' empty slot between separators.
             lstring = lstring.Remove(lstring.Length - 3)

@@ -270,21 +270,20 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Writes 17 values in field order, separated by "|@|". Every string field must be
-        ''' non-Nothing, because calling ToString on Nothing throws. Clear sets them to
-        ''' String.Empty. A value that itself contains "|@|" shifts every later field when the text
-        ''' is read back.
+        ''' Writes 17 values in field order, separated by "|@|". A string field that is Nothing is
+        ''' written as empty text. A value that itself contains "|@|" shifts every later field when
+        ''' the text is read back.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim pReturn As String = String.Empty
             pReturn &= Me.fldId.ToString & "|@|"
-            pReturn &= Me.fldName.ToString & "|@|"
-            pReturn &= Me.fldDescription1.ToString & "|@|"
-            pReturn &= Me.fldDescription2.ToString & "|@|"
-            pReturn &= Me.fldDescription3.ToString & "|@|"
-            pReturn &= Me.fldStateCd.ToString & "|@|"
-            pReturn &= Me.fldDimCd.ToString & "|@|"
-            pReturn &= Me.fldBarcode.ToString & "|@|"
+            pReturn &= Me.fldName & "|@|"
+            pReturn &= Me.fldDescription1 & "|@|"
+            pReturn &= Me.fldDescription2 & "|@|"
+            pReturn &= Me.fldDescription3 & "|@|"
+            pReturn &= Me.fldStateCd & "|@|"
+            pReturn &= Me.fldDimCd & "|@|"
+            pReturn &= Me.fldBarcode & "|@|"
             pReturn &= Me.fldFlagSet1.ToString & "|@|"
             pReturn &= Me.fldFlagSet2.ToString & "|@|"
             pReturn &= Me.fldFlagSet3.ToString & "|@|"
@@ -295,7 +294,7 @@ Namespace BASE
             ' a culture that parses the same format.
             pReturn &= Me.fldCreationDate.ToString & "|@|"
             pReturn &= Me.fldLastUsedDate.ToString & "|@|"
-            pReturn &= Me.fldDummy184.ToString & "|@|"
+            pReturn &= Me.fldDummy184 & "|@|"
             ' Drops the trailing "|@|". For example, 17 values leave 16 separators between them.
             pReturn = pReturn.Remove(pReturn.Length - 3)
             Return pReturn
@@ -641,8 +640,7 @@ Namespace BASE
         End Property
 
         ''' <summary>
-        ''' Every field is a string, so after a clear Serialize can run without hitting a Nothing
-        ''' value.
+        ''' Every field is a string, and each is set to String.Empty.
         ''' </summary>
         Public Overrides Sub Clear()
             Me.fldParentPointerTable = String.Empty
@@ -667,15 +665,15 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' All 5 fields must be non-Nothing, and none may contain "|@|".
+        ''' A field that is Nothing is written as empty text. No field may contain "|@|".
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim pReturn As String = String.Empty
-            pReturn &= Me.fldParentPointerTable.ToString & "|@|"
-            pReturn &= Me.fldParentPointerCd.ToString & "|@|"
-            pReturn &= Me.fldPointerTable.ToString & "|@|"
-            pReturn &= Me.fldPointerCd.ToString & "|@|"
-            pReturn &= Me.fldDummy20.ToString & "|@|"
+            pReturn &= Me.fldParentPointerTable & "|@|"
+            pReturn &= Me.fldParentPointerCd & "|@|"
+            pReturn &= Me.fldPointerTable & "|@|"
+            pReturn &= Me.fldPointerCd & "|@|"
+            pReturn &= Me.fldDummy20 & "|@|"
             ' For example, "a|@|b|@|c|@|d|@|e|@|" is 20 characters and becomes
             ' "a|@|b|@|c|@|d|@|e".
             pReturn = pReturn.Remove(pReturn.Length - 3)

@@ -109,8 +109,7 @@ Namespace BASE
             fldEncryptedId = 0
             ' Nothing for a Date is its default value, the first instant of year 1, not a null.
             fldInsertDate = Nothing
-            ' The text field is cleared to an empty string so that Serialize, which calls ToString
-            ' on it, still has a value after Clear.
+            ' The text field is cleared to an empty string.
             fldDummy20 = String.Empty
 
         End Sub
@@ -161,7 +160,7 @@ Namespace BASE
             lvSerialised &= fldInsertDate.ToString + "|@|"
             ' No field text may contain "|@|" or "|#|", because both are split on when reading
             ' back.
-            lvSerialised &= fldDummy20.ToString + "|@|"
+            lvSerialised &= fldDummy20 + "|@|"
 
             lvSerialised = lvSerialised.Remove(lvSerialised.Length - 3)
 

@@ -75,7 +75,7 @@ Namespace BASE
         Public Overrides Sub Clear()
 
             ' Clear goes through the setters, so each property raises a notification. Text fields
-            ' become empty strings, which Serialize can still call ToString on.
+            ' become empty strings.
             fldARTName = String.Empty
             fldId = 0
             fldDummy20 = String.Empty
@@ -117,10 +117,10 @@ Namespace BASE
 
             ' Fields are written in the order Deserialize reads them. For example, "Name", 7 and
             ' "x" give "Name|@|7|@|x".
-            lvSerialised &= fldARTName.ToString + "|@|"
+            lvSerialised &= fldARTName + "|@|"
             lvSerialised &= fldId.ToString + "|@|"
             ' The trailing separator is removed below, three characters, leaving none at the end.
-            lvSerialised &= fldDummy20.ToString + "|@|"
+            lvSerialised &= fldDummy20 + "|@|"
 
             lvSerialised = lvSerialised.Remove(lvSerialised.Length - 3)
 

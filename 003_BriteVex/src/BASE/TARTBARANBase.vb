@@ -89,16 +89,15 @@ Public Class TARTBARANBase
 
     ''' <summary>
     ''' Joins the fields with "|@|" and cuts the trailing delimiter. For example "A", "123", "x", ""
-    ''' gives "A|@|123|@|x|@|". Every field must be non-Nothing because ToString is called on each
-    ''' one, and Clear sets them all to empty strings. A value that contains "|@|" or "|#|" shifts
-    ''' the fields when the text is read back.
+    ''' gives "A|@|123|@|x|@|". A field that is Nothing is written as empty text. A value that
+    ''' contains "|@|" or "|#|" shifts the fields when the text is read back.
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim lvString As String = String.Empty
-        lvString &= fldARTARTIC_Name.ToString & "|@|"
-        lvString &= fldBarcode.ToString & "|@|"
-        lvString &= fldAscii.ToString & "|@|"
-        lvString &= fldDummy_100.ToString & "|@|"
+        lvString &= fldARTARTIC_Name & "|@|"
+        lvString &= fldBarcode & "|@|"
+        lvString &= fldAscii & "|@|"
+        lvString &= fldDummy_100 & "|@|"
         lvString = lvString.Remove(lvString.Length - 3)
 
         Return lvString

@@ -94,14 +94,14 @@ Public Class TARTBARCTBase
     ''' The Id and the date are written with ToString in the current culture. The general date
     ''' format keeps only whole seconds, so milliseconds are lost on a round trip. For example
     ''' barcode "ABC", Id 42 and an empty fldDummy20 give "ABC|@|42|@|" followed by the date text.
-    ''' fldBarcode and fldDummy20 must be non-Nothing.
+    ''' A Nothing fldBarcode or fldDummy20 is written as empty text.
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim lvString As String = String.Empty
-        lvString &= fldBarcode.ToString & "|@|"
+        lvString &= fldBarcode & "|@|"
         lvString &= fldARTARTIC_Id.ToString & "|@|"
         lvString &= fldDateTimeFirtReg.ToString & "|@|"
-        lvString &= fldDummy20.ToString & "|@|"
+        lvString &= fldDummy20 & "|@|"
         lvString = lvString.Remove(lvString.Length - 3)
 
         Return lvString

@@ -84,16 +84,16 @@ Public Class TARTBBXHDBase
     End Function
 
     ''' <summary>
-    ''' The Id is written as decimal text, so 7, "N", "P", "" gives "7|@|N|@|P|@|". fldName,
-    ''' fldFilePath and fldDummy100 must be non-Nothing. A path that contains "|@|" shifts the
-    ''' fields when read back.
+    ''' The Id is written as decimal text, so 7, "N", "P", "" gives "7|@|N|@|P|@|". A Nothing
+    ''' fldName, fldFilePath or fldDummy100 is written as empty text. A path that contains "|@|"
+    ''' shifts the fields when read back.
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim lvString As String = String.Empty
         lvString &= fldBlackBoxId.ToString & "|@|"
-        lvString &= fldName.ToString & "|@|"
-        lvString &= fldFilePath.ToString & "|@|"
-        lvString &= fldDummy100.ToString & "|@|"
+        lvString &= fldName & "|@|"
+        lvString &= fldFilePath & "|@|"
+        lvString &= fldDummy100 & "|@|"
         lvString = lvString.Remove(lvString.Length - 3)
 
         Return lvString

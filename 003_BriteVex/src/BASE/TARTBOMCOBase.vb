@@ -116,7 +116,7 @@ Public Class TARTBOMCOBase
     ''' zurückgesetzt.
     Public Overrides Sub Clear()
         ' The reset goes through the properties, so each field raises PropertyChanged. String
-        ' fields get String.Empty rather than Nothing, which Serialize depends on.
+        ' fields get String.Empty rather than Nothing.
         Me.fldBOMST_PointerTable = String.Empty
         Me.fldBOMST_PointerCd = String.Empty
         Me.fldBOMST_BomId = 0
@@ -168,21 +168,21 @@ Public Class TARTBOMCOBase
         ' index, so the order here and there must match. Example before the last separator is cut:
         ' "ART|@|A1|@|42|@|3|@|ART|@|B2|@|7|@|1,5|@|10|@||@|".
         Dim lvSerializeString As String = String.Empty
-        ' ToString on a string field that is Nothing throws NullReferenceException, so every
-        ' string field must be set first (Clear does this). No value may contain "|@|" or "|#|".
-        lvSerializeString = lvSerializeString & Me.fldBOMST_PointerTable.ToString & "|@|"
-        lvSerializeString = lvSerializeString & Me.fldBOMST_PointerCd.ToString & "|@|"
+        ' A string field that is Nothing is written as empty text. No value may contain "|@|" or
+        ' "|#|".
+        lvSerializeString = lvSerializeString & Me.fldBOMST_PointerTable & "|@|"
+        lvSerializeString = lvSerializeString & Me.fldBOMST_PointerCd & "|@|"
         lvSerializeString = lvSerializeString & Me.fldBOMST_BomId.ToString & "|@|"
         lvSerializeString = lvSerializeString & Me.fldSeqNr.ToString & "|@|"
-        lvSerializeString = lvSerializeString & Me.fldPointerTable.ToString & "|@|"
-        lvSerializeString = lvSerializeString & Me.fldPointerCd.ToString & "|@|"
+        lvSerializeString = lvSerializeString & Me.fldPointerTable & "|@|"
+        lvSerializeString = lvSerializeString & Me.fldPointerCd & "|@|"
         lvSerializeString = lvSerializeString & Me.fldPointerId.ToString & "|@|"
         ' Decimal.ToString follows the current culture, so 1.5 is written "1,5" under German
         ' settings. Deserialize also parses with the current culture, so both sides need the same
         ' culture.
         lvSerializeString = lvSerializeString & Me.fldAmount.ToString & "|@|"
         lvSerializeString = lvSerializeString & Me.fldPosition.ToString & "|@|"
-        lvSerializeString = lvSerializeString & Me.fldDummy_16.ToString & "|@|"
+        lvSerializeString = lvSerializeString & Me.fldDummy_16 & "|@|"
         lvSerializeString = lvSerializeString.Remove(lvSerializeString.Length - 3)
         Return lvSerializeString
     End Function

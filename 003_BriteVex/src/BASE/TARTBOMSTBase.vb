@@ -118,16 +118,16 @@ Public Class TARTBOMSTBase
         ' Six fields are joined by "|@|" in the order that Deserialize reads back by index.
         ' Example: "ART|@|A1|@|7|@|42|@|<date>|@|".
         Dim lvSerializeString As String = String.Empty
-        ' String fields must not be Nothing here (Clear sets them to String.Empty), and no value
-        ' may contain "|@|" or "|#|".
-        lvSerializeString = lvSerializeString & Me.fldPointerTable.ToString & "|@|"
-        lvSerializeString = lvSerializeString & Me.fldPointerCd.ToString & "|@|"
+        ' A string field that is Nothing is written as empty text. No value may contain "|@|" or
+        ' "|#|".
+        lvSerializeString = lvSerializeString & Me.fldPointerTable & "|@|"
+        lvSerializeString = lvSerializeString & Me.fldPointerCd & "|@|"
         lvSerializeString = lvSerializeString & Me.fldPointerId.ToString & "|@|"
         lvSerializeString = lvSerializeString & Me.fldBomId.ToString & "|@|"
         ' DateTime.ToString uses the current culture's short date and long time, so milliseconds
         ' are lost. Deserialize parses with the current culture, so both sides need the same one.
         lvSerializeString = lvSerializeString & Me.fldStartDate.ToString & "|@|"
-        lvSerializeString = lvSerializeString & Me.fldDummy20.ToString & "|@|"
+        lvSerializeString = lvSerializeString & Me.fldDummy20 & "|@|"
         lvSerializeString = lvSerializeString.Remove(lvSerializeString.Length - 3)
         Return lvSerializeString
     End Function

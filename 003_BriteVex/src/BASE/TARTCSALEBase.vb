@@ -185,15 +185,15 @@ Namespace BASE
         Public Overridable Function Serialize() As String
             Dim Result As String = String.Empty
 
-            Result &= fldArticleName.ToString & "|@|"
-            Result &= fldPeriod.ToString & "|@|"
+            Result &= fldArticleName & "|@|"
+            Result &= fldPeriod & "|@|"
             Result &= fldCalculatedSale.ToString & "|@|"
             Result &= fldUserId.ToString & "|@|"
             Result &= fldOrderCount.ToString & "|@|"
             Result &= fldCustRELPointerId.ToString & "|@|"
             Result &= fldAverageNetPrice.ToString & "|@|"
             Result &= fldCategoryId.ToString & "|@|"
-            Result &= fldDummy_21.ToString & "|@|"
+            Result &= fldDummy_21 & "|@|"
 
             Result = Result.Remove(Result.Length - 3)
 

@@ -129,8 +129,7 @@ Namespace BASE
         End Property
 
         ''' <summary>
-        ''' Strings are reset to String.Empty rather than Nothing so that Serialize, which calls
-        ''' ToString on every field, still works on a cleared record.
+        ''' Strings are reset to String.Empty rather than Nothing.
         ''' </summary>
         Public Overrides Sub Clear()
             fldId = 0
@@ -179,25 +178,25 @@ Namespace BASE
         End Function
         ''' <summary>
         ''' Field order here is the text format, since Deserialize reads by position, so both lists
-        ''' must change together. String fields must not be Nothing or contain "|@|". Example: Id 7,
-        ''' StateCd 1, other numbers 0 and all strings empty give
+        ''' must change together. A string field that is Nothing is written as empty text. No field
+        ''' may contain "|@|". Example: Id 7, StateCd 1, other numbers 0 and all strings empty give
         ''' "7|@|1|@||@||@||@|0|@|0|@|0|@||@||@||@|0|@|".
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim ret As String = String.Empty
             ret += Me.fldId.ToString() + "|@|"
             ret += Me.fldStateCd.ToString() + "|@|"
-            ret += Me.fldDescription.ToString() + "|@|"
-            ret += Me.fldPointerTable.ToString() + "|@|"
-            ret += Me.fldPointerCd.ToString() + "|@|"
+            ret += Me.fldDescription + "|@|"
+            ret += Me.fldPointerTable + "|@|"
+            ret += Me.fldPointerCd + "|@|"
             ret += Me.fldPointerId.ToString() + "|@|"
             ret += Me.fldTBL_DOCDOCUM.ToString() + "|@|"
             ret += Me.fldTBL_LANLANGC.ToString() + "|@|"
-            ret += Me.fldFileName.ToString() + "|@|"
-            ret += Me.fldFileType.ToString() + "|@|"
-            ret += Me.fldVersion.ToString() + "|@|"
+            ret += Me.fldFileName + "|@|"
+            ret += Me.fldFileType + "|@|"
+            ret += Me.fldVersion + "|@|"
             ret += Me.fldFlagSet1.ToString() + "|@|"
-            ret += Me.fldDummy200.ToString() + "|@|"
+            ret += Me.fldDummy200 + "|@|"
             ' Only the trailing separator is dropped, leaving 12 separators for 13 fields.
             ret = ret.Remove(ret.Length - 3)
             Return ret

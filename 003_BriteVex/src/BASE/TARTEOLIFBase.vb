@@ -39,8 +39,7 @@ Namespace BASE
 
         Public Overrides Sub Clear()
             fldARTName = String.Empty
-            ' DateTime.MinValue serves as the cleared date. Strings become String.Empty so
-            ' Serialize can call ToString on them.
+            ' DateTime.MinValue serves as the cleared date. Strings become String.Empty.
             fldEndOfLifeDate = System.DateTime.MinValue
             fldDummy20 = String.Empty
         End Sub
@@ -66,9 +65,9 @@ Namespace BASE
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim ret As String = String.Empty
-            ret += Me.fldARTName.ToString() + "|@|"
+            ret += Me.fldARTName + "|@|"
             ret += Me.fldEndOfLifeDate.ToString() + "|@|"
-            ret += Me.fldDummy20.ToString() + "|@|"
+            ret += Me.fldDummy20 + "|@|"
             ret = ret.Remove(ret.Length - 3)
             Return ret
         End Function

@@ -110,8 +110,7 @@ Namespace BASE
 		End Property
 
 		''' <summary>
-		''' Strings are reset to empty rather than Nothing, so Serialize can call ToString on them
-		''' afterwards. Dates fall back to DateTime.MinValue.
+		''' Strings are reset to empty rather than Nothing. Dates fall back to DateTime.MinValue.
 		''' </summary>
 		Public Overrides Sub Clear()
 
@@ -152,15 +151,16 @@ Namespace BASE
 		End Function
 
 		''' <summary>
-		''' Field order here must match the indexes in Deserialize. String fields must not be
-		''' Nothing. No value may contain "|@|" or "|#|", or the fields shift when read back.
+		''' Field order here must match the indexes in Deserialize. A string field that is Nothing is
+		''' written as empty text. No value may contain "|@|" or "|#|", or the fields shift when read
+		''' back.
 		''' </summary>
 		Public Overridable Function Serialize() As String
 			Dim lsTemp As String = String.Empty
 
 			lsTemp &= Me.fldStateCd.ToString() & "|@|"
-			lsTemp &= Me.fldSupplierPointerTable.ToString() & "|@|"
-			lsTemp &= Me.fldSupplierPointerCd.ToString() & "|@|"
+			lsTemp &= Me.fldSupplierPointerTable & "|@|"
+			lsTemp &= Me.fldSupplierPointerCd & "|@|"
 			lsTemp &= Me.fldSupplierPointerId.ToString() & "|@|"
 			lsTemp &= Me.fldVersionNr.ToString() & "|@|"
 			' Dates are written in the current culture's default format, which drops fractions of
@@ -168,8 +168,8 @@ Namespace BASE
 			' same culture.
 			lsTemp &= Me.fldCreationDt.ToString() & "|@|"
 			lsTemp &= Me.fldExpiredDate.ToString() & "|@|"
-			lsTemp &= Me.fldCurrencyCd.ToString() & "|@|"
-			lsTemp &= Me.fldDummy50.ToString() & "|@|"
+			lsTemp &= Me.fldCurrencyCd & "|@|"
+			lsTemp &= Me.fldDummy50 & "|@|"
 
 			' Strips the trailing separator. The record always ends with "|@|", so the length is
 			' at least 3.

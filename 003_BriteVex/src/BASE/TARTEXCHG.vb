@@ -66,8 +66,7 @@ Namespace BASE
 		End Property
 
 		''' <summary>
-		''' Strings become empty rather than Nothing, which Serialize relies on. The rate returns to
-		''' 0.
+		''' Strings become empty rather than Nothing. The rate returns to 0.
 		''' </summary>
 		Public Overrides Sub Clear()
 
@@ -100,8 +99,8 @@ Namespace BASE
 		End Function
 
 		''' <summary>
-		''' Field order must match indexes 0 to 4 in Deserialize. String fields must not be Nothing,
-		''' and no value may contain "|@|" or "|#|".
+		''' Field order must match indexes 0 to 4 in Deserialize. A string field that is Nothing is
+		''' written as empty text, and no value may contain "|@|" or "|#|".
 		''' </summary>
 		Public Overridable Function Serialize() As String
 			Dim lsTemp As String = String.Empty
@@ -109,12 +108,12 @@ Namespace BASE
 			' Written in the current culture's default date format, which drops fractions of a
 			' second, and parsed back with the current culture.
 			lsTemp &= Me.fldActiveFromDateTime.ToString() & "|@|"
-			lsTemp &= Me.fldFromCurrencyCd.ToString() & "|@|"
-			lsTemp &= Me.fldToCurrencyCd.ToString() & "|@|"
+			lsTemp &= Me.fldFromCurrencyCd & "|@|"
+			lsTemp &= Me.fldToCurrencyCd & "|@|"
 			' The rate uses the current culture's decimal separator and is parsed back the same
 			' way. Under a comma culture 1.5 is written "1,5", so both ends need the same culture.
 			lsTemp &= Me.fldExchangeRate.ToString() & "|@|"
-			lsTemp &= Me.fldDummy20.ToString() & "|@|"
+			lsTemp &= Me.fldDummy20 & "|@|"
 
 			' Strips the trailing "|@|" that the last field always adds.
 			lsTemp = lsTemp.Remove(lsTemp.Length - 3)

@@ -76,21 +76,20 @@ Namespace BASE
     End Function
 
     ''' <summary>
-    ''' Every string field must be non-Nothing, since ToString is called on each; Clear sets them to
-    ''' empty. No value may contain "|@|" or "|#|", or Deserialize and the collection split it
-    ''' apart.
+    ''' A string field that is Nothing is written as empty text. No value may contain "|@|" or
+    ''' "|#|", or Deserialize and the collection split it apart.
     ''' </summary>
     Public Overridable Function Serialize() As String
 
         Dim pReturnValue As String = String.Empty
 
-        pReturnValue += fldCurrency1.ToString + "|@|"
-        pReturnValue += fldCurrency2.ToString + "|@|"
+        pReturnValue += fldCurrency1 + "|@|"
+        pReturnValue += fldCurrency2 + "|@|"
         ' Decimal and Date text follow the current culture, and the date text drops any fraction
         ' of a second, so a round trip needs the same culture on both ends.
         pReturnValue += fldExchangeRate.ToString + "|@|"
         pReturnValue += fldStartDateTime.ToString + "|@|"
-        pReturnValue += fldDummy20.ToString + "|@|"
+        pReturnValue += fldDummy20 + "|@|"
 
         ' Drops the separator after the last field, leaving four "|@|" between five fields.
         pReturnValue = pReturnValue.Remove(pReturnValue.Length - 3)

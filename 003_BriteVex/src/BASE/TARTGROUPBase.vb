@@ -75,18 +75,18 @@ Namespace BASE
 
     ''' <summary>
     ''' For example, id 5, state "A", description "Tools", parent 2 and an empty fldDummy12 give
-    ''' "5|@|A|@|Tools|@|2|@|". String fields must be non-Nothing, since ToString is called on them,
-    ''' and must not contain "|@|" or "|#|".
+    ''' "5|@|A|@|Tools|@|2|@|". A string field that is Nothing is written as empty text. No field
+    ''' may contain "|@|" or "|#|".
     ''' </summary>
     Public Overridable Function Serialize() As String
 
         Dim pReturnValue As String = String.Empty
 
         pReturnValue += fldId.ToString + "|@|"
-        pReturnValue += fldStateCd.ToString + "|@|"
-        pReturnValue += fldDescription.ToString + "|@|"
+        pReturnValue += fldStateCd + "|@|"
+        pReturnValue += fldDescription + "|@|"
         pReturnValue += fldParentGroupId.ToString + "|@|"
-        pReturnValue += fldDummy12.ToString + "|@|"
+        pReturnValue += fldDummy12 + "|@|"
 
         ' Strips the separator after the last field. An empty last field therefore still leaves a
         ' trailing "|@|".

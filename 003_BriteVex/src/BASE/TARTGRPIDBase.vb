@@ -68,8 +68,9 @@ Namespace BASE
     End Function
 
     ''' <summary>
-    ''' String fields must be non-Nothing and free of "|@|" and "|#|". For example, group 7, state
-    ''' 1, brand "X", class "B" and an empty fldDummy20 give "7|@|1|@|X|@|B|@|".
+    ''' A string field that is Nothing is written as empty text. No field may contain "|@|" or
+    ''' "|#|". For example, group 7, state 1, brand "X", class "B" and an empty fldDummy20 give
+    ''' "7|@|1|@|X|@|B|@|".
     ''' </summary>
     Public Overridable Function Serialize() As String
 
@@ -77,9 +78,9 @@ Namespace BASE
 
         pReturnValue += fldGroupId.ToString + "|@|"
         pReturnValue += fldStateCd.ToString + "|@|"
-        pReturnValue += fldBrand.ToString + "|@|"
-        pReturnValue += fldSupplierClass.ToString + "|@|"
-        pReturnValue += fldDummy20.ToString + "|@|"
+        pReturnValue += fldBrand + "|@|"
+        pReturnValue += fldSupplierClass + "|@|"
+        pReturnValue += fldDummy20 + "|@|"
 
         pReturnValue = pReturnValue.Remove(pReturnValue.Length - 3)
 

@@ -146,7 +146,7 @@ Public Class TARTIMHDRBase
 	Private pvDummy200 As String
 	''' <summary>
 	''' Resets every field through its setter, so one notification fires per field. Strings become
-	''' empty rather than Nothing because Serialize calls ToString on each string.
+	''' empty rather than Nothing.
 	''' </summary>
 	Public Overrides Sub Clear()
 		'initialise all properties
@@ -207,23 +207,23 @@ Public Class TARTIMHDRBase
 		' fields give twelve separators: Brand "AB", SupplierPointerId 42, RowOffset 3, rest
 		' cleared gives "AB|@||@||@||@|42|@||@||@||@|3|@||@||@|" then the date and "|@|".
 		Dim sScriptStr As String = String.Empty
-		' A string field that is Nothing throws here. A value containing "|@|" splits into extra
-		' fields when read back.
-		sScriptStr = sScriptStr & fldBrand.ToString & "|@|"
-		sScriptStr = sScriptStr & fldHeaderNormalized.ToString & "|@|"
-		sScriptStr = sScriptStr & fldSupplierPointerTable.ToString & "|@|"
-		sScriptStr = sScriptStr & fldSupplierPointerCd.ToString & "|@|"
+		' A string field that is Nothing is written as empty text. A value containing "|@|" splits
+		' into extra fields when read back.
+		sScriptStr = sScriptStr & fldBrand & "|@|"
+		sScriptStr = sScriptStr & fldHeaderNormalized & "|@|"
+		sScriptStr = sScriptStr & fldSupplierPointerTable & "|@|"
+		sScriptStr = sScriptStr & fldSupplierPointerCd & "|@|"
 		sScriptStr = sScriptStr & fldSupplierPointerId.ToString & "|@|"
-		sScriptStr = sScriptStr & fldHeaderSource.ToString & "|@|"
-		sScriptStr = sScriptStr & fldFileName.ToString & "|@|"
-		sScriptStr = sScriptStr & fldTableName.ToString & "|@|"
+		sScriptStr = sScriptStr & fldHeaderSource & "|@|"
+		sScriptStr = sScriptStr & fldFileName & "|@|"
+		sScriptStr = sScriptStr & fldTableName & "|@|"
 		sScriptStr = sScriptStr & fldRowOffset.ToString & "|@|"
-		sScriptStr = sScriptStr & fldKeyIndex.ToString & "|@|"
-		sScriptStr = sScriptStr & fldFileType.ToString & "|@|"
+		sScriptStr = sScriptStr & fldKeyIndex & "|@|"
+		sScriptStr = sScriptStr & fldFileType & "|@|"
 		' Date.ToString uses the current culture, so the text must be read back under the same
 		' culture.
 		sScriptStr = sScriptStr & fldDate.ToString & "|@|"
-		sScriptStr = sScriptStr & fldDummy200.ToString & "|@|"
+		sScriptStr = sScriptStr & fldDummy200 & "|@|"
 	
 		' Every field ends with "|@|", so the string always has at least 3 characters and this
 		' drops only the trailing separator.

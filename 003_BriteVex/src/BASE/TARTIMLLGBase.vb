@@ -86,7 +86,7 @@ Public Class TARTIMLLGBase
 	Private pvDummy12 As String
 	''' <summary>
 	''' Resets every field through its setter, so one notification fires per field. Strings become
-	''' empty rather than Nothing because Serialize calls ToString on each string.
+	''' empty rather than Nothing.
 	''' </summary>
 	Public Overrides Sub Clear()
 		'initialise all properties
@@ -133,16 +133,16 @@ Public Class TARTIMLLGBase
 		' empty last field.
 		Dim sScriptStr As String = String.Empty
 		sScriptStr = sScriptStr & fldStatus.ToString & "|@|"
-		' A string field that is Nothing throws here. A value containing "|@|" splits into extra
-		' fields when read back.
-		sScriptStr = sScriptStr & fldBrandShortCode.ToString & "|@|"
-		sScriptStr = sScriptStr & fldLanguageCode.ToString & "|@|"
-		sScriptStr = sScriptStr & fldImportName.ToString & "|@|"
+		' A string field that is Nothing is written as empty text. A value containing "|@|" splits
+		' into extra fields when read back.
+		sScriptStr = sScriptStr & fldBrandShortCode & "|@|"
+		sScriptStr = sScriptStr & fldLanguageCode & "|@|"
+		sScriptStr = sScriptStr & fldImportName & "|@|"
 		' Date.ToString uses the current culture, so the text must be read back under the same
 		' culture.
 		sScriptStr = sScriptStr & fldImportDateTime.ToString & "|@|"
 		sScriptStr = sScriptStr & fldVersion.ToString & "|@|"
-		sScriptStr = sScriptStr & fldDummy12.ToString & "|@|"
+		sScriptStr = sScriptStr & fldDummy12 & "|@|"
 	
 		sScriptStr = sScriptStr.Remove(sScriptStr.Length - 3)
 

@@ -57,8 +57,8 @@ Namespace BASE
 #End Region
 
         ''' <summary>
-        ''' Fields become empty strings rather than Nothing, which Serialize needs. Each assignment
-        ''' goes through its property, so one change notification is raised per field.
+        ''' Fields become empty strings rather than Nothing. Each assignment goes through its
+        ''' property, so one change notification is raised per field.
         ''' </summary>
         Public Overrides Sub Clear()
             fldType = String.Empty
@@ -89,12 +89,11 @@ Namespace BASE
 
         Public Overridable Function Serialize() As String
             Dim strRet As String = String.Empty
-            ' ToString on a field that is Nothing throws NullReferenceException. Every field must
-            ' be set before this runs, for example by Clear.
-            strRet &= fldType.ToString & "|@|"
-            strRet &= fldImportName.ToString & "|@|"
-            strRet &= fldName.ToString & "|@|"
-            strRet &= fldDummy20.ToString & "|@|"
+            ' A field that is Nothing is written as empty text.
+            strRet &= fldType & "|@|"
+            strRet &= fldImportName & "|@|"
+            strRet &= fldName & "|@|"
+            strRet &= fldDummy20 & "|@|"
             ' Drops only the last separator. Example: "A", "B", "C" and an empty Dummy20 give
             ' "A|@|B|@|C|@|", which splits back into four parts with the last one empty.
             strRet = strRet.Remove(strRet.Length - 3)

@@ -123,8 +123,8 @@ Namespace BASE
 #End Region
 
         ''' <summary>
-        ''' Strings become empty rather than Nothing so Serialize can call ToString on them. Each
-        ''' assignment raises its own change notification.
+        ''' Strings become empty rather than Nothing. Each assignment raises its own change
+        ''' notification.
         ''' </summary>
         Public Overrides Sub Clear()
             fldStatus = 0
@@ -173,19 +173,18 @@ Namespace BASE
             ' "I" and an empty Dummy20 give "1|@|AB|@|7|@|2|@|T|@|C|@|9|@|I|@|", then the date
             ' text, then a final "|@|" with nothing after it.
             strRet &= fldStatus.ToString & "|@|"
-            ' ToString on a string field that is Nothing throws NullReferenceException, so the
-            ' string fields must be set first, for example by Clear.
-            strRet &= fldBrandShortCode.ToString & "|@|"
+            ' A string field that is Nothing is written as empty text.
+            strRet &= fldBrandShortCode & "|@|"
             strRet &= fldVersionId.ToString & "|@|"
             strRet &= fldSeqId.ToString & "|@|"
-            strRet &= fldSupplierPointerTable.ToString & "|@|"
-            strRet &= fldSupplierPointerCd.ToString & "|@|"
+            strRet &= fldSupplierPointerTable & "|@|"
+            strRet &= fldSupplierPointerCd & "|@|"
             strRet &= fldSupplierPointerId.ToString & "|@|"
-            strRet &= fldImportName.ToString & "|@|"
+            strRet &= fldImportName & "|@|"
             ' Date.ToString uses the current culture's general format, which has no fractional
             ' seconds, so 10:15:30.250 comes back as 10:15:30.
             strRet &= fldImportDateTime.ToString & "|@|"
-            strRet &= fldDummy20.ToString & "|@|"
+            strRet &= fldDummy20 & "|@|"
             strRet = strRet.Remove(strRet.Length - 3)
             Return strRet
         End Function

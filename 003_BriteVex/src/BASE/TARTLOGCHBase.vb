@@ -142,8 +142,7 @@ Public Class TARTLOGCHBase
 
 	''' <summary>
 	''' Resets every field to its empty value, and each assignment raises its own notification.
-	''' String fields become String.Empty because Serialize calls ToString on each one and cannot
-	''' take Nothing.
+	''' String fields become String.Empty.
 	''' </summary>
 	Public Overrides Sub Clear()
 
@@ -212,25 +211,25 @@ Public Class TARTLOGCHBase
 
     ''' <summary>
     ''' Writes the ten fields in this fixed order, separated by "|@|". Deserialize reads them back
-    ''' by position, so both lists must change together. No string field may be Nothing or contain
-    ''' "|@|" or "|#|", or the parts shift when split.
+    ''' by position, so both lists must change together. A string field that is Nothing is written
+    ''' as empty text. No field may contain "|@|" or "|#|", or the parts shift when split.
     ''' </summary>
     Public Overridable Function Serialize() As String
 
         Dim lvSerialize As String = String.Empty
 
-        lvSerialize = lvSerialize & fldUserName.ToString & "|@|"
+        lvSerialize = lvSerialize & fldUserName & "|@|"
         lvSerialize = lvSerialize & fldType.ToString & "|@|"
-        lvSerialize = lvSerialize & fldRegion.ToString & "|@|"
+        lvSerialize = lvSerialize & fldRegion & "|@|"
         lvSerialize = lvSerialize & fldVersionNr.ToString & "|@|"
-        lvSerialize = lvSerialize & fldArticleName.ToString & "|@|"
-        lvSerialize = lvSerialize & fldActionValue.ToString & "|@|"
-        lvSerialize = lvSerialize & fldOldValue.ToString & "|@|"
-        lvSerialize = lvSerialize & fldNewValue.ToString & "|@|"
+        lvSerialize = lvSerialize & fldArticleName & "|@|"
+        lvSerialize = lvSerialize & fldActionValue & "|@|"
+        lvSerialize = lvSerialize & fldOldValue & "|@|"
+        lvSerialize = lvSerialize & fldNewValue & "|@|"
         ' DateTime.ToString uses the current culture's general format, which has whole seconds
         ' only. Reading it back needs the same culture, and any fraction of a second is lost.
         lvSerialize = lvSerialize & fldDateTimeChange.ToString & "|@|"
-        lvSerialize = lvSerialize & fldDummy20.ToString & "|@|"
+        lvSerialize = lvSerialize & fldDummy20 & "|@|"
         ' Cuts the trailing "|@|". For example, "u|@|1|@|" ends as "u|@|1".
         lvSerialize = lvSerialize.Remove(lvSerialize.Length - 3)
 

@@ -81,8 +81,7 @@ Public Class TARTNAMXXBase
 #Region "Clear Method"
 
 	''' <summary>
-	''' Sets every field to String.Empty, and each assignment raises its own notification. Serialize
-	''' calls ToString on each field and cannot take Nothing.
+	''' Sets every field to String.Empty, and each assignment raises its own notification.
 	''' </summary>
 	Public Overrides Sub Clear()
 
@@ -134,18 +133,18 @@ Public Class TARTNAMXXBase
 
     ''' <summary>
     ''' Writes the five fields in this fixed order, separated by "|@|". Deserialize reads them by
-    ''' position, so both lists must change together. No field may be Nothing or contain "|@|" or
-    ''' "|#|".
+    ''' position, so both lists must change together. A field that is Nothing is written as empty
+    ''' text. No field may contain "|@|" or "|#|".
     ''' </summary>
     Public Overridable Function Serialize() As String
 
         Dim lvSerialize As String = String.Empty
 
-        lvSerialize = lvSerialize & fldArticleName.ToString & "|@|"
-        lvSerialize = lvSerialize & fldDescription1.ToString & "|@|"
-        lvSerialize = lvSerialize & fldDescription2.ToString & "|@|"
-        lvSerialize = lvSerialize & fldDescription3.ToString & "|@|"
-        lvSerialize = lvSerialize & fldDummy20.ToString & "|@|"
+        lvSerialize = lvSerialize & fldArticleName & "|@|"
+        lvSerialize = lvSerialize & fldDescription1 & "|@|"
+        lvSerialize = lvSerialize & fldDescription2 & "|@|"
+        lvSerialize = lvSerialize & fldDescription3 & "|@|"
+        lvSerialize = lvSerialize & fldDummy20 & "|@|"
         ' Cuts the trailing "|@|". For example, "A|@|d1|@|d2|@|d3|@|x|@|" ends as
         ' "A|@|d1|@|d2|@|d3|@|x".
         lvSerialize = lvSerialize.Remove(lvSerialize.Length - 3)

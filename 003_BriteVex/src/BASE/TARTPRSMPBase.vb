@@ -182,22 +182,22 @@ Namespace BASE
         ''' <summary>
         ''' Fields are joined in fixed order by "|@|", and Deserialize reads them back by index. Any
         ''' change of order must be made in both. Example: status 1 and brand "AB" start the text as
-        ''' "1|@|AB|@|". A string field still Nothing makes its ToString call throw.
+        ''' "1|@|AB|@|". A string field that is Nothing is written as empty text.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim lvRetstr As String = String.Empty
             lvRetstr = lvRetstr & fldStatus.ToString & "|@|"
-            lvRetstr = lvRetstr & fldBrandShortCode.ToString & "|@|"
-            lvRetstr = lvRetstr & fldRegionCode.ToString & "|@|"
+            lvRetstr = lvRetstr & fldBrandShortCode & "|@|"
+            lvRetstr = lvRetstr & fldRegionCode & "|@|"
             lvRetstr = lvRetstr & fldVersionId.ToString & "|@|"
             lvRetstr = lvRetstr & fldSeqId.ToString & "|@|"
             lvRetstr = lvRetstr & fldExtBrandSeqId.ToString & "|@|"
             ' This text uses the current culture and drops fractions of a second. Reading it back
             ' needs the same culture and yields whole seconds only.
             lvRetstr = lvRetstr & fldDateTimeFile.ToString & "|@|"
-            lvRetstr = lvRetstr & fldFileName.ToString & "|@|"
-            lvRetstr = lvRetstr & fldRenamedFileName.ToString & "|@|"
-            lvRetstr = lvRetstr & fldDummy20.ToString & "|@|"
+            lvRetstr = lvRetstr & fldFileName & "|@|"
+            lvRetstr = lvRetstr & fldRenamedFileName & "|@|"
+            lvRetstr = lvRetstr & fldDummy20 & "|@|"
 
             ' This cuts the trailing "|@|". Ten fields always come before it, so the string is
             ' never shorter than three characters.

@@ -392,37 +392,37 @@ Public Class TARTPUDECBase
 
     ''' <summary>
     ''' Writes all 23 fields, each followed by "|@|", in the index order Deserialize reads them. A
-    ''' field added or moved here must move there as well. Every string field must be non-Nothing,
-    ''' because .ToString is called on it; Clear leaves them as empty strings.
+    ''' field added or moved here must move there as well. A string field that is Nothing is
+    ''' written as empty text.
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim lvReturn As String = String.Empty
 
-        lvReturn += Me.fldBrand.ToString + "|@|"
+        lvReturn += Me.fldBrand + "|@|"
         lvReturn += Me.fldARTCatId.ToString + "|@|"
-        lvReturn += Me.fldSupplPointerTable.ToString + "|@|"
-        lvReturn += Me.fldSupplPointerCd.ToString + "|@|"
+        lvReturn += Me.fldSupplPointerTable + "|@|"
+        lvReturn += Me.fldSupplPointerCd + "|@|"
         lvReturn += Me.fldSupplPointerId.ToString + "|@|"
         lvReturn += Me.fldFlagset1.ToString + "|@|"
-        lvReturn += Me.fldDeliveryTime.ToString + "|@|"
+        lvReturn += Me.fldDeliveryTime + "|@|"
         ' Decimal.ToString keeps the scale, so 1.50 is written as "1.50", and it uses the current
         ' culture's decimal separator.
         lvReturn += Me.fldDecisionFactor.ToString + "|@|"
-        lvReturn += Me.fldMO_DeliveryTime.ToString + "|@|"
+        lvReturn += Me.fldMO_DeliveryTime + "|@|"
         lvReturn += Me.fldMO_CutOffTime.ToString + "|@|"
-        lvReturn += Me.fldTU_DeliveryTime.ToString + "|@|"
+        lvReturn += Me.fldTU_DeliveryTime + "|@|"
         lvReturn += Me.fldTU_CutOffTime.ToString + "|@|"
-        lvReturn += Me.fldWE_DeliveryTime.ToString + "|@|"
+        lvReturn += Me.fldWE_DeliveryTime + "|@|"
         lvReturn += Me.fldWE_CutOffTime.ToString + "|@|"
-        lvReturn += Me.fldTH_DeliveryTime.ToString + "|@|"
+        lvReturn += Me.fldTH_DeliveryTime + "|@|"
         lvReturn += Me.fldTH_CutOffTime.ToString + "|@|"
-        lvReturn += Me.fldFR_DeliveryTime.ToString + "|@|"
+        lvReturn += Me.fldFR_DeliveryTime + "|@|"
         lvReturn += Me.fldFR_CutOffTime.ToString + "|@|"
-        lvReturn += Me.fldSA_DeliveryTime.ToString + "|@|"
+        lvReturn += Me.fldSA_DeliveryTime + "|@|"
         lvReturn += Me.fldSA_CutOffTime.ToString + "|@|"
-        lvReturn += Me.fldSU_DeliveryTime.ToString + "|@|"
+        lvReturn += Me.fldSU_DeliveryTime + "|@|"
         lvReturn += Me.fldSU_CutOffTime.ToString + "|@|"
-        lvReturn += Me.fldDummy_89.ToString + "|@|"
+        lvReturn += Me.fldDummy_89 + "|@|"
 
         ' Drops the trailing delimiter; 3 is the length of "|@|". For example "A|@|5|@|" becomes
         ' "A|@|5", which Split turns back into two parts.

@@ -254,8 +254,8 @@ Public Class TARTPURPRBase
 
   ''' <summary>
   ''' Nothing on a value type gives its default, so numbers become 0 and dates become Date.MinValue.
-  ''' Strings become String.Empty rather than Nothing, which keeps Serialize from failing. Every
-  ''' assignment raises its own change notification.
+  ''' Strings become String.Empty rather than Nothing. Every assignment raises its own change
+  ''' notification.
   ''' </summary>
   Public Overrides Sub Clear()
     fldLastArticleName = String.Empty 
@@ -320,11 +320,11 @@ Public Class TARTPURPRBase
   ''' <summary>
   ''' Fields are joined by "|@|" in the same order as the indexes 0 to 19 in Deserialize. No string
   ''' field may contain "|@|" or "|#|", or the fields and records will split in the wrong places. A
-  ''' string field left as Nothing makes ToString throw.
+  ''' string field that is Nothing is written as empty text.
   ''' </summary>
   Public Overridable Function Serialize() As String
     Dim T100 As String = String.Empty
-    T100 = T100 & fldLastArticleName.ToString & "|@|"
+    T100 = T100 & fldLastArticleName & "|@|"
     ' Date and Decimal ToString use the current culture, and the default date format drops
     ' fractional seconds. A round trip therefore needs the same culture on both sides and keeps
     ' times only to the second.
@@ -333,8 +333,8 @@ Public Class TARTPURPRBase
     T100 = T100 & fldCorrection.ToString & "|@|"
     T100 = T100 & fldQuantity.ToString & "|@|"
     T100 = T100 & fldActualStock.ToString & "|@|"
-    T100 = T100 & fldSupplRELPointerTable.ToString & "|@|"
-    T100 = T100 & fldSupplRELPointerCd.ToString & "|@|"
+    T100 = T100 & fldSupplRELPointerTable & "|@|"
+    T100 = T100 & fldSupplRELPointerCd & "|@|"
     T100 = T100 & fldSupplPrefPointerId.ToString & "|@|"
     T100 = T100 & fldDeliveryTime.ToString & "|@|"
     T100 = T100 & fldSupplRushPointerId.ToString & "|@|"
@@ -346,7 +346,7 @@ Public Class TARTPURPRBase
     T100 = T100 & fldOrderedInPeriod.ToString & "|@|"
     T100 = T100 & fldUserId.ToString & "|@|"
     T100 = T100 & fldRequestId.ToString & "|@|"
-    T100 = T100 & fldDummy18.ToString & "|@|"
+    T100 = T100 & fldDummy18 & "|@|"
     ' Drops the trailing "|@|". For example, "A|@|B|@|" becomes "A|@|B".
     T100 = T100.Remove(T100.Length - 3)
     Return T100

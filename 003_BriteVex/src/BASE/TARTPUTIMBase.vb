@@ -125,8 +125,7 @@ Public Class TARTPUTIMBase
 
     ''' <summary>
     ''' Resets through the properties, not the fields, so each of the ten fields raises its own
-    ''' notification. Strings become empty rather than Nothing, which keeps Serialize from failing
-    ''' on a null string.
+    ''' notification. Strings become empty rather than Nothing.
     ''' </summary>
     Public Overrides Sub Clear()
         fldBrand = String.Empty
@@ -175,16 +174,16 @@ Public Class TARTPUTIMBase
 
     ''' <summary>
     ''' Joins the ten fields with "|@|" in the fixed order Deserialize reads by index, so adding or
-    ''' reordering a field must change both. String fields must not be Nothing. No value may contain
-    ''' "|@|" or "|#|", or the fields shift on reading.
+    ''' reordering a field must change both. A string field that is Nothing is written as empty
+    ''' text. No value may contain "|@|" or "|#|", or the fields shift on reading.
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim xmlStr As String = String.Empty
-        xmlStr &= fldBrand.ToString & "|@|"
+        xmlStr &= fldBrand & "|@|"
         xmlStr &= fldARTCatId.ToString & "|@|"
 
-        xmlStr &= fldSupplPointerTable.ToString & "|@|"
-        xmlStr &= fldSupplPointerCd.ToString & "|@|"
+        xmlStr &= fldSupplPointerTable & "|@|"
+        xmlStr &= fldSupplPointerCd & "|@|"
         xmlStr &= fldSupplPointerId.ToString & "|@|"
         xmlStr &= fldWeekDay.ToString & "|@|"
         ' TimeSpan text does not depend on culture. For example, 8 h 30 min gives "08:30:00",
@@ -194,7 +193,7 @@ Public Class TARTPUTIMBase
         ' culture. Deserialize parses with the current culture too, so both ends must share it.
         xmlStr &= fldTargetPercentage.ToString & "|@|"
         xmlStr &= fldFlagset1.ToString & "|@|"
-        xmlStr &= fldDummy_100.ToString & "|@|"
+        xmlStr &= fldDummy_100 & "|@|"
         ' Drops the trailing delimiter: "A|@|5|@|...|@|" loses its last three characters. Ten
         ' fields always leave more than three characters.
         xmlStr = xmlStr.Remove(xmlStr.Length - 3)

@@ -136,21 +136,21 @@ Public Class TARTRELLGBase
 
     ''' <summary>
     ''' Writes eight fields joined by "|@|" in the order Deserialize reads them, by index 0 to 7.
-    ''' String fields must not be Nothing, and no value may contain "|@|".
+    ''' A string field that is Nothing is written as empty text, and no value may contain "|@|".
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim xmlStr As String = String.Empty
-        xmlStr &= fldRELUid.ToString & "|@|"
-        xmlStr &= fldPointerTable.ToString & "|@|"
-        xmlStr &= fldPointerCd.ToString & "|@|"
+        xmlStr &= fldRELUid & "|@|"
+        xmlStr &= fldPointerTable & "|@|"
+        xmlStr &= fldPointerCd & "|@|"
         xmlStr &= fldPointerId.ToString & "|@|"
-        xmlStr &= fldArticleName.ToString & "|@|"
+        xmlStr &= fldArticleName & "|@|"
         ' Date text uses the current culture's general format, which has no fractional seconds, so
         ' a registration at 10:15:30.750 reads back as 10:15:30. Day and month order also follows
         ' the culture, so text written under one culture can fail or be misread under another.
         xmlStr &= fldRegistrationDt.ToString & "|@|"
         xmlStr &= fldSource.ToString & "|@|"
-        xmlStr &= fldDummy16.ToString & "|@|"
+        xmlStr &= fldDummy16 & "|@|"
         ' Removes the trailing "|@|". Eight fields always leave more than three characters.
         xmlStr = xmlStr.Remove(xmlStr.Length - 3)
         Return xmlStr

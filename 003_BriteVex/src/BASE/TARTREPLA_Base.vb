@@ -89,8 +89,7 @@ Namespace BASE
 #Region "fldDummy18"
 
         ''' <summary>
-        ''' This starts as Nothing. Serialize calls ToString on it, so it must be set or Clear must
-        ''' run first.
+        ''' This starts as Nothing, which Serialize writes as empty text.
         ''' </summary>
         Private pvDummy18 As String
 
@@ -160,7 +159,7 @@ Namespace BASE
             ' within one culture and to whole seconds.
             TARTReplaString &= Me.fldInsertDate.ToString() & "|@|"
             TARTReplaString &= Me.fldFlagset1.ToString() & "|@|"
-            TARTReplaString &= Me.fldDummy18.ToString() & "|@|"
+            TARTReplaString &= Me.fldDummy18 & "|@|"
             ' Five separators were appended, so removing the last three characters always drops
             ' the trailing "|@|".
             TARTReplaString = TARTReplaString.Remove(TARTReplaString.Length - 3)

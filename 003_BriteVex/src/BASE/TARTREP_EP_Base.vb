@@ -55,9 +55,8 @@ Namespace BASE
 #Region "fldEndPoint"
 
         ''' <summary>
-        ''' String fields start as Nothing. Serialize calls ToString on them, so they must be set or
-        ''' Clear must run first. Text containing "|@|" or "|#|" would shift the fields when split
-        ''' again.
+        ''' String fields start as Nothing, which Serialize writes as empty text. Text containing
+        ''' "|@|" or "|#|" would shift the fields when split again.
         ''' </summary>
         Private pvEndPoint As String
 
@@ -115,7 +114,7 @@ Namespace BASE
         ''' <summary> Clear the Type </summary>
         Public Overrides Sub [Clear]()
             ' Assigning Nothing to Int16 or Int64 stores 0. Strings get String.Empty rather than
-            ' Nothing, so Serialize can run right after Clear.
+            ' Nothing.
             Me.fldState = Nothing
             Me.fldEndPointId = Nothing
             Me.fldEndPoint = String.Empty
@@ -158,9 +157,9 @@ Namespace BASE
             ' "2|@|15|@|A|@|B|@|".
             TARTREPEPString &= Me.fldState.ToString() & "|@|"
             TARTREPEPString &= Me.fldEndPointId.ToString() & "|@|"
-            TARTREPEPString &= Me.fldEndPoint.ToString() & "|@|"
-            TARTREPEPString &= Me.fldDescription.ToString() & "|@|"
-            TARTREPEPString &= Me.fldDummy_50.ToString() & "|@|"
+            TARTREPEPString &= Me.fldEndPoint & "|@|"
+            TARTREPEPString &= Me.fldDescription & "|@|"
+            TARTREPEPString &= Me.fldDummy_50 & "|@|"
             ' Five separators were appended, so removing the last three characters always drops
             ' exactly the trailing "|@|".
             TARTREPEPString = TARTREPEPString.Remove(TARTREPEPString.Length - 3)

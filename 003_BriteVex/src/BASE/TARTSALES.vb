@@ -148,15 +148,14 @@ Public Class TARTSALESBase
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim rString As String = String.Empty
-        ' ToString on a string field needs a value, so a field left Nothing throws here. Clear
-        ' leaves String.Empty instead.
-        rString += Me.fldRegionCode.ToString & "|@|"
-        rString += Me.fldArticleName.ToString & "|@|"
+        ' A string field that is Nothing is written as empty text.
+        rString += Me.fldRegionCode & "|@|"
+        rString += Me.fldArticleName & "|@|"
         rString += Me.fldSalesPrice.ToString & "|@|"
         rString += Me.fldOrderQuantity.ToString & "|@|"
         rString += Me.fldLastUpdatedDate.ToString & "|@|"
-        rString += Me.fldCurrencyCd.ToString & "|@|"
-        rString += Me.fldDummy17.ToString & "|@|"
+        rString += Me.fldCurrencyCd & "|@|"
+        rString += Me.fldDummy17 & "|@|"
         ' Drops the trailing "|@|", so "EU|@|Pen|@|" becomes "EU|@|Pen".
         rString = rString.Remove(rString.Length - 3)
         Return rString

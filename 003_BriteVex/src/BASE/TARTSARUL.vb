@@ -151,9 +151,8 @@ Public Class TARTSARULBase
         rString += Me.fldValue.ToString & "|@|"
         rString += Me.fldCostfactor.ToString & "|@|"
         rString += Me.fldRounding.ToString & "|@|"
-        ' fldDummy_100 is the only reference-typed field, so it is the one that throws here when
-        ' Nothing.
-        rString += Me.fldDummy_100.ToString & "|@|"
+        ' fldDummy_100 is the only reference-typed field; Nothing is written as empty text.
+        rString += Me.fldDummy_100 & "|@|"
         ' Trims the last "|@|", so "5|@|1|@|" becomes "5|@|1".
         rString = rString.Remove(rString.Length - 3)
         Return rString

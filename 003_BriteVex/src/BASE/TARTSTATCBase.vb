@@ -186,8 +186,8 @@ Namespace BASE
         Public Overridable Function Serialize() As String
 
             Dim pLine As String = String.Empty
-            pLine = pLine & Me.fldBrandShortCode.ToString() & "|@|"
-            pLine = pLine & Me.fldArticleName.ToString() & "|@|"
+            pLine = pLine & Me.fldBrandShortCode & "|@|"
+            pLine = pLine & Me.fldArticleName & "|@|"
             pLine = pLine & Me.fldVar1.ToString() & "|@|"
             pLine = pLine & Me.fldVar2.ToString() & "|@|"
             pLine = pLine & Me.fldVar3.ToString() & "|@|"
@@ -198,7 +198,7 @@ Namespace BASE
             pLine = pLine & Me.fldVar8.ToString() & "|@|"
             pLine = pLine & Me.fldVar9.ToString() & "|@|"
             pLine = pLine & Me.fldVar10.ToString() & "|@|"
-            pLine = pLine & Me.fldDummy20.ToString() & "|@|"
+            pLine = pLine & Me.fldDummy20 & "|@|"
 
             ' Remove the trailing separator and exit
             pLine = pLine.Remove(pLine.Length - 3)

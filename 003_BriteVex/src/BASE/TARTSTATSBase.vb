@@ -124,13 +124,13 @@ Namespace BASE
         Public Overridable Function Serialize() As String
 
             Dim pLine As String = String.Empty
-            pLine = pLine & Me.fldBrandShortCode.ToString() & "|@|"
-            pLine = pLine & Me.fldArticleName.ToString() & "|@|"
+            pLine = pLine & Me.fldBrandShortCode & "|@|"
+            pLine = pLine & Me.fldArticleName & "|@|"
             pLine = pLine & Me.fldSalesQuantity.ToString() & "|@|"
             pLine = pLine & Me.fldOutstandingPurchQty.ToString() & "|@|"
             pLine = pLine & Me.fldRevenue.ToString() & "|@|"
             pLine = pLine & Me.fldInStock.ToString() & "|@|"
-            pLine = pLine & Me.fldDummy20.ToString() & "|@|"
+            pLine = pLine & Me.fldDummy20 & "|@|"
 
             ' Remove the trailing separator and exit
             pLine = pLine.Remove(pLine.Length - 3)

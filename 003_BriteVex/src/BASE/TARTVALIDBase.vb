@@ -197,9 +197,8 @@ Public Class TARTVALIDBase
 
 #Region "Clear"
     ''' <summary>
-    ''' Strings are reset to empty rather than Nothing, so Serialize can call ToString on them
-    ''' afterwards. Each assignment goes through its property and raises its own change
-    ''' notification.
+    ''' Strings are reset to empty rather than Nothing. Each assignment goes through its
+    ''' property and raises its own change notification.
     ''' </summary>
     Public Overrides Sub Clear()
 
@@ -282,12 +281,12 @@ Public Class TARTVALIDBase
     ''' <summary>
     ''' Joins the fields in fixed order with |@| and drops the trailing separator, so fields "A", 2
     ''' and 7 would give "A|@|2|@|7". A value containing |@| shifts every later field on
-    ''' Deserialize. Both string fields must not be Nothing, since ToString is called on them.
+    ''' Deserialize. A string field that is Nothing is written as empty text.
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim SerializedReturn As String = String.Empty
 
-        SerializedReturn += fldBrandShortCode.ToString + "|@|"
+        SerializedReturn += fldBrandShortCode + "|@|"
         SerializedReturn += fldVersionNr.ToString + "|@|"
         SerializedReturn += fldActionId.ToString + "|@|"
         SerializedReturn += fldStatus.ToString + "|@|"
@@ -300,7 +299,7 @@ Public Class TARTVALIDBase
         SerializedReturn += fldSectionGuid.ToString + "|@|"
 
         SerializedReturn += fldUserID.ToString + "|@|"
-        SerializedReturn += fldDummy_50.ToString + "|@|"
+        SerializedReturn += fldDummy_50 + "|@|"
 
         ' The eleven separators make the text at least 33 characters long here, so removing the
         ' last 3 is always in range.

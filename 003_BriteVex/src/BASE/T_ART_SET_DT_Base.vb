@@ -80,7 +80,7 @@ Namespace BASE
         ''' <summary>
         ''' Resets each field through its property, so one change notification fires per field. The
         ''' date becomes Nothing, which for Date is DateTime.MinValue. The strings become empty
-        ''' rather than Nothing, so Serialize can still call ToString on them.
+        ''' rather than Nothing.
         ''' </summary>
         Overrides Sub Clear()
             fldStatus = 0
@@ -117,7 +117,7 @@ Namespace BASE
         ''' Writes the six fields in a fixed order, joined by "|@|". Deserialize reads them back by
         ''' position, so both methods must change together. For status 1, set 42, type 3 and file
         ''' "a.txt", the text starts "1|@|42|@|3|@|a.txt|@|". A value that contains "|@|" shifts
-        ''' every later field. A string field that is Nothing throws here.
+        ''' every later field. A string field that is Nothing is written as empty text.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim lStr As String = String.Empty
@@ -125,10 +125,10 @@ Namespace BASE
             lStr &= fldStatus.ToString & "|@|"
             lStr &= fldSetId.ToString & "|@|"
             lStr &= fldType.ToString & "|@|"
-            lStr &= fldFileName.ToString & "|@|"
+            lStr &= fldFileName & "|@|"
             ' The date is written in the current culture's format.
             lStr &= fldImportDateTime.ToString & "|@|"
-            lStr &= fldDummy_50.ToString & "|@|"
+            lStr &= fldDummy_50 & "|@|"
             ' Drops the "|@|" left after the last field.
             lStr = lStr.Remove(lStr.Length - 3)
             Return (lStr)

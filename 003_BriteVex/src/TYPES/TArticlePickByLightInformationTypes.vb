@@ -97,18 +97,18 @@ Public Class TArticlePickByLightInformationTypes
     End Function
     ''' <summary>
     ''' Six fields in a fixed order that Deserialize reads by position. Values 5, "A", "T", 2, 1.5
-    ''' and "S1" give "5|@|A|@|T|@|2|@|1.5|@|S1". The text fields must not be Nothing or contain
-    ''' "|@|" or "|#|".
+    ''' and "S1" give "5|@|A|@|T|@|2|@|1.5|@|S1". A text field that is Nothing is written as
+    ''' empty text. No value may contain "|@|" or "|#|".
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim pvResult As String = String.Empty
         pvResult &= PointerId.ToString & "|@|"
-        pvResult &= PointerCd.ToString & "|@|"
-        pvResult &= PointerTable.ToString & "|@|"
+        pvResult &= PointerCd & "|@|"
+        pvResult &= PointerTable & "|@|"
         pvResult &= PickNr.ToString & "|@|"
         ' Uses the current culture, and so does the conversion back in Deserialize.
         pvResult &= Quantity.ToString & "|@|"
-        pvResult &= SerialNumber.ToString & "|@|"
+        pvResult &= SerialNumber & "|@|"
         ' Drops the trailing "|@|", which is always present.
         pvResult = pvResult.Remove(pvResult.Length - 3)
         Return pvResult
