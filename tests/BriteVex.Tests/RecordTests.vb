@@ -67,8 +67,10 @@ Public Class RecordTests
             .fldVar3 = 30, .fldVar4 = 40, .fldVar5 = 50, .fldVar6 = 60, .fldVar7 = 70, .fldVar8 = 80, .fldVar9 = 90, .fldVar10 = 100, .fldDummy20 = ""}
 
         Dim lBack As TARTSTATCExt = New TARTSTATCExt().Deserialize(lStat.Serialize())
+        Dim lNoText As New TARTSTATCExt With {.fldBrandShortCode = Nothing, .fldArticleName = Nothing, .fldVar1 = 2, .fldDummy20 = Nothing}
 
         Assert.Equal(lStat.Serialize(), lBack.Serialize())
+        Assert.Equal("|@||@|2|@|0|@|0|@|0|@|0|@|0|@|0|@|0|@|0|@|0|@|", lNoText.Serialize())
     End Sub
 
     <Fact>
