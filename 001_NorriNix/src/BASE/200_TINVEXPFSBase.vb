@@ -164,15 +164,15 @@ Namespace BASE
 		Public Overridable Function Serialize() As String
 			Dim lRet As String = String.Empty
 
-			lRet = lRet & fldArtBrandShortCode.ToString() & "|@|"
+			lRet = lRet & fldArtBrandShortCode & "|@|"
 			lRet = lRet & fldVersion.ToString() & "|@|"
 			lRet = lRet & fldTBL_INVPRGRP_ID.ToString() & "|@|"
-			lRet = lRet & fldRegionCode.ToString() & "|@|"
+			lRet = lRet & fldRegionCode & "|@|"
 			lRet = lRet & fldState.ToString() & "|@|"
-			lRet = lRet & fldTBL_CURCD00.ToString() & "|@|"
+			lRet = lRet & fldTBL_CURCD00 & "|@|"
 			lRet = lRet & fldCategoryId.ToString() & "|@|"
 			lRet = lRet & fldCustomerId.ToString() & "|@|"
-			lRet = lRet & fldDummy04.ToString() & "|@|"
+			lRet = lRet & fldDummy04 & "|@|"
 			lRet = lRet.Remove(lRet.Length - 3)
 
 			Return lRet

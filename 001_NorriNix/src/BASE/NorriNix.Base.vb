@@ -289,9 +289,9 @@ Namespace BASE
       strResult = strResult & fldActionUserId.ToString & "|@|"
       ' The text fields are written as they are. A value containing "|@|" or "|#|" would split
       ' into extra fields or items when read back.
-      strResult = strResult & fldOldValue.ToString & "|@|"
-      strResult = strResult & fldNewValue.ToString & "|@|"
-      strResult = strResult & fldDummy100.ToString & "|@|"
+      strResult = strResult & fldOldValue & "|@|"
+      strResult = strResult & fldNewValue & "|@|"
+      strResult = strResult & fldDummy100 & "|@|"
       ' Every field is followed by "|@|", so removing the last three characters drops only the
       ' trailing separator. For example, "5|@|7|@|" becomes "5|@|7".
       strResult = strResult.Remove(strResult.Length - 3)
@@ -704,7 +704,7 @@ Namespace BASE
       ' same culture to read the percentage back.
       strResult = strResult & fldPERC.ToString & "|@|"
       strResult = strResult & fldBASE.ToString & "|@|"
-      strResult = strResult & fldDummy_20.ToString & "|@|"
+      strResult = strResult & fldDummy_20 & "|@|"
       ' This drops the trailing "|@|". For example, "1|@|2|@|" becomes "1|@|2".
       strResult = strResult.Remove(strResult.Length - 3)
       Return strResult

@@ -278,9 +278,8 @@ Namespace BASE
 
         ''' <summary>
         ''' In VB, Nothing on a Long, Integer or Decimal property means zero, so every numeric
-        ''' field becomes 0. String fields become String.Empty rather than Nothing, which
-        ''' Serialize needs because it calls ToString on each one. Each assignment goes through
-        ''' its setter, so Clear raises 23 notifications.
+        ''' field becomes 0. String fields become String.Empty rather than Nothing. Each
+        ''' assignment goes through its setter, so Clear raises 23 notifications.
         ''' </summary>
         Public Overrides Sub Clear()
             fldInvoiceId = Nothing
@@ -360,12 +359,12 @@ Namespace BASE
                 ' fields end up with 22 separators once the trailing one is removed.
                 lvRet = lvRet & .fldInvoiceId.ToString & "|@|"
                 lvRet = lvRet & .fldLineId.ToString & "|@|"
-                lvRet = lvRet & .fldARTPointerTable.ToString & "|@|"
-                lvRet = lvRet & .fldARTPointerCd.ToString & "|@|"
+                lvRet = lvRet & .fldARTPointerTable & "|@|"
+                lvRet = lvRet & .fldARTPointerCd & "|@|"
                 lvRet = lvRet & .fldARTPointerId.ToString & "|@|"
-                lvRet = lvRet & .fldARTDescription.ToString & "|@|"
-                lvRet = lvRet & .fldSOURCEPointerTable.ToString & "|@|"
-                lvRet = lvRet & .fldSOURCEPointerCd.ToString & "|@|"
+                lvRet = lvRet & .fldARTDescription & "|@|"
+                lvRet = lvRet & .fldSOURCEPointerTable & "|@|"
+                lvRet = lvRet & .fldSOURCEPointerCd & "|@|"
                 lvRet = lvRet & .fldSOURCEPointerId.ToString & "|@|"
                 lvRet = lvRet & .fldQuant.ToString & "|@|"
                 lvRet = lvRet & .fldUnitPriceExclVat.ToString & "|@|"
@@ -373,14 +372,14 @@ Namespace BASE
                 lvRet = lvRet & .fldVat.ToString & "|@|"
                 lvRet = lvRet & .fldTotalPriceInclVat.ToString & "|@|"
                 lvRet = lvRet & .fldTBL_INVVatCodes.ToString & "|@|"
-                lvRet = lvRet & .fldDimension.ToString & "|@|"
+                lvRet = lvRet & .fldDimension & "|@|"
                 lvRet = lvRet & .fldDiscount.ToString & "|@|"
                 lvRet = lvRet & .fldDiscountPerc.ToString & "|@|"
-                lvRet = lvRet & .fldCreditnoteId.ToString & "|@|"
-                lvRet = lvRet & .fldComment.ToString & "|@|"
-                lvRet = lvRet & .fldTBL_CURCD00.ToString & "|@|"
+                lvRet = lvRet & .fldCreditnoteId & "|@|"
+                lvRet = lvRet & .fldComment & "|@|"
+                lvRet = lvRet & .fldTBL_CURCD00 & "|@|"
                 lvRet = lvRet & .fldSOURCEPointerLine.ToString & "|@|"
-                lvRet = lvRet & .fldDummy_193.ToString & "|@|"
+                lvRet = lvRet & .fldDummy_193 & "|@|"
                 ' Every field appends a trailing "|@|", so the last 3 characters are always
                 ' that separator. Removing them leaves exactly 23 fields.
                 lvRet = lvRet.Remove(lvRet.Length - 3)

@@ -89,8 +89,8 @@ Namespace BASE
         End Sub
 
         ''' <summary>
-        ''' Strings are reset to empty rather than Nothing, so Serialize can call ToString on them
-        ''' afterwards. Each assignment raises its own change notification.
+        ''' Strings are reset to empty rather than Nothing. Each assignment raises its own change
+        ''' notification.
         ''' </summary>
         Public Overrides Sub Clear()
             fldARTBrandShortCode = String.Empty
@@ -135,19 +135,19 @@ Namespace BASE
         ''' <summary>
         ''' Fields are joined by "|@|" in a fixed order and the trailing separator is cut off, so
         ''' "AB", 1, 2, "M", 3, "X" gives "AB|@|1|@|2|@|M|@|3|@|X". No field text may contain "|@|"
-        ''' or "|#|", or the parts shift on reading. String fields must not be Nothing, since
-        ''' ToString on Nothing throws.
+        ''' or "|#|", or the parts shift on reading. A string field that is Nothing is written as
+        ''' empty text.
         ''' </summary>
         Public Overridable Function Serialize() As String
 
             Dim lRetStr As String = String.Empty
 
-            lRetStr &= Me.fldARTBrandShortCode.ToString & "|@|"
+            lRetStr &= Me.fldARTBrandShortCode & "|@|"
             lRetStr &= Me.fldPriorityId.ToString & "|@|"
             lRetStr &= Me.fldMaskType.ToString & "|@|"
-            lRetStr &= Me.fldMask.ToString & "|@|"
+            lRetStr &= Me.fldMask & "|@|"
             lRetStr &= Me.fldArticleCategoryId.ToString & "|@|"
-            lRetStr &= Me.fldDummy50.ToString & "|@|"
+            lRetStr &= Me.fldDummy50 & "|@|"
             lRetStr = lRetStr.Remove(lRetStr.Length - 3)
             Return lRetStr
 
@@ -535,20 +535,20 @@ Namespace BASE
         ''' <summary>
         ''' Seven parts are joined by "|@|". fldValue is written with the current culture, so 12.50
         ''' becomes "12.50" or "12,50" depending on it. Deserialize also converts with the current
-        ''' culture, so text must be read under the culture it was written in. String fields must
-        ''' not be Nothing.
+        ''' culture, so text must be read under the culture it was written in. A string field that
+        ''' is Nothing is written as empty text.
         ''' </summary>
         Public Overridable Function Serialize() As String
 
             Dim lRetStr As String = String.Empty
 
-            lRetStr &= Me.fldARTBrandShortCode.ToString & "|@|"
+            lRetStr &= Me.fldARTBrandShortCode & "|@|"
             lRetStr &= Me.fldARTGroupId.ToString & "|@|"
             lRetStr &= Me.fldTBL_CATEG_ID.ToString & "|@|"
             lRetStr &= Me.fldTBL_INVPRGRP_ID.ToString & "|@|"
             lRetStr &= Me.fldType.ToString & "|@|"
             lRetStr &= Me.fldValue.ToString & "|@|"
-            lRetStr &= Me.fldDummy50.ToString & "|@|"
+            lRetStr &= Me.fldDummy50 & "|@|"
             lRetStr = lRetStr.Remove(lRetStr.Length - 3)
             Return lRetStr
 

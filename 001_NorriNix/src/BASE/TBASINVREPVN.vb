@@ -69,7 +69,7 @@ Namespace BASE
     ''' <summary>
     ''' Assigning Nothing gives 0, 0 and DateTime.MinValue to the value fields. Each assignment goes
     ''' through its setter, so Clear raises four change notifications. fldDummy_20 becomes empty
-    ''' rather than Nothing, which keeps Serialize usable after Clear.
+    ''' rather than Nothing.
     ''' </summary>
     Public Overrides Sub Clear()
         fldVersionNr = Nothing
@@ -117,9 +117,9 @@ Namespace BASE
         ' ToString uses the current culture and drops fractional seconds. Reading the value back
         ' needs the same culture and yields a time cut to whole seconds.
         lSerialized = lSerialized & fldCreationDt.ToString & "|@|"
-        ' fldDummy_20 must not be Nothing here, because ToString on it throws. No field may
-        ' contain "|@|" or "|#|", or the text splits in the wrong place.
-        lSerialized = lSerialized & fldDummy_20.ToString & "|@|"
+        ' A Nothing fldDummy_20 is written as empty text. No field may contain "|@|" or "|#|",
+        ' or the text splits in the wrong place.
+        lSerialized = lSerialized & fldDummy_20 & "|@|"
         ' Cuts the "|@|" left after the last field.
         lSerialized = lSerialized.Remove(lSerialized.Length - 3)
         Serialize = lSerialized

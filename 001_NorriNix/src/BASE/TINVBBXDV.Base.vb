@@ -72,7 +72,7 @@ Namespace BASE
         End Property
         ''' <summary>
         ''' Resets through the setters, so each field raises its own notification. Strings become
-        ''' empty rather than Nothing, which keeps Serialize from throwing afterwards.
+        ''' empty rather than Nothing.
         ''' </summary>
         Public Overrides Sub Clear()
             fldBrand = String.Empty
@@ -115,14 +115,14 @@ Namespace BASE
 
         ''' <summary>
         ''' Field order here is the text format, and Deserialize reads the same positions, so both
-        ''' must change together. A string field holding Nothing throws here. No value may contain
-        ''' "|@|" or "|#|", or the fields shift on the way back.
+        ''' must change together. A string field holding Nothing is written as empty text. No value
+        ''' may contain "|@|" or "|#|", or the fields shift on the way back.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Serialize = String.Empty
 
             'Load Data
-            Serialize &= fldBrand.ToString() & "|@|"
+            Serialize &= fldBrand & "|@|"
 
             Serialize &= fldINVPRGRP_ID.ToString() & "|@|"
 
@@ -132,7 +132,7 @@ Namespace BASE
 
             Serialize &= fldBlackboxId.ToString() & "|@|"
 
-            Serialize &= fldDummy_50.ToString() & "|@|"
+            Serialize &= fldDummy_50 & "|@|"
 
             ' Drops the trailing 3-character separator. Example: "B1", 7, 3, 12, 900 and an empty
             ' last field give "B1|@|7|@|3|@|12|@|900|@|", which still splits into six parts.

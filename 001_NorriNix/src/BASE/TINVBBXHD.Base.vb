@@ -51,8 +51,7 @@ Namespace BASE
             End Set
         End Property
         ''' <summary>
-        ''' Strings are reset to empty, not Nothing, because Serialize calls ToString on each one
-        ''' and would throw on Nothing.
+        ''' Strings are reset to empty, not Nothing.
         ''' </summary>
         Public Overrides Sub Clear()
             fldId = 0
@@ -93,11 +92,11 @@ Namespace BASE
             'Load Data
             Serialize &= fldId.ToString() & "|@|"
 
-            Serialize &= fldDescription.ToString() & "|@|"
+            Serialize &= fldDescription & "|@|"
 
-            Serialize &= fldEndpoint.ToString() & "|@|"
+            Serialize &= fldEndpoint & "|@|"
 
-            Serialize &= fldDummy_50.ToString() & "|@|"
+            Serialize &= fldDummy_50 & "|@|"
 
             ' Example: id 5, "Main", "" and "" give "5|@|Main|@||@|" once the trailing separator
             ' is removed, which splits back into four parts.

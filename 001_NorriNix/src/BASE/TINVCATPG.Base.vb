@@ -40,7 +40,7 @@ Namespace BASE
             End Set
         End Property
         ''' <summary>
-        ''' An empty string rather than Nothing keeps the ToString call in Serialize from throwing.
+        ''' The ids go to 0 and fldDummy_20 to an empty string rather than Nothing.
         ''' </summary>
         Public Overrides Sub Clear()
             fldTBL_CATEG_ID = 0
@@ -76,7 +76,7 @@ Namespace BASE
 
             Serialize &= fldTBL_INVPRGRP00_ID.ToString() & "|@|"
 
-            Serialize &= fldDummy_20.ToString() & "|@|"
+            Serialize &= fldDummy_20 & "|@|"
 
             ' Example: 4, 11 and "" give "4|@|11|@|" after the trailing separator is removed.
             ' Split returns three parts, the last one empty.

@@ -103,8 +103,7 @@ Namespace BASE
 
 
     ''' <summary>
-    ''' Numeric fields go to 0 and the string field to empty rather than Nothing, so Serialize does
-    ''' not fail on a cleared entry.
+    ''' Numeric fields go to 0 and the string field to empty rather than Nothing.
     ''' </summary>
     Public Overrides Sub Clear()
 
@@ -161,9 +160,9 @@ Namespace BASE
       lcResult &= Me.fldState.ToString & "|@|"
       lcResult &= Me.fldNewCreditNoteId.ToString & "|@|"
       lcResult &= Me.fldNewCreditNoteLineId.ToString & "|@|"
-      ' ToString on a Nothing string throws NullReferenceException, so the string field must be
-      ' set first. Text containing "|@|" or "|#|" would not read back as one field.
-      lcResult &= Me.fldDummy_84.ToString & "|@|"
+      ' A Nothing string field is written as empty text. Text containing "|@|" or "|#|" would not
+      ' read back as one field.
+      lcResult &= Me.fldDummy_84 & "|@|"
 
       ' The eight appends always leave a trailing separator, so this cut needs no length check.
       lcResult = lcResult.Remove(lcResult.Length - 3)

@@ -147,15 +147,15 @@ Namespace BASE
         Public Overridable Function Serialize() As String
             Dim _ReturnValue As String = String.Empty
 
-            _ReturnValue &= Me.fldPointerTable.ToString + "|@|"
-            _ReturnValue &= Me.fldPointerCd.ToString + "|@|"
+            _ReturnValue &= Me.fldPointerTable + "|@|"
+            _ReturnValue &= Me.fldPointerCd + "|@|"
             _ReturnValue &= Me.fldPointerId.ToString + "|@|"
-            _ReturnValue &= Me.fldBrand.ToString + "|@|"
-            _ReturnValue &= Me.fldSupplierPointerTable.ToString + "|@|"
-            _ReturnValue &= Me.fldSupplierPointerCd.ToString + "|@|"
+            _ReturnValue &= Me.fldBrand + "|@|"
+            _ReturnValue &= Me.fldSupplierPointerTable + "|@|"
+            _ReturnValue &= Me.fldSupplierPointerCd + "|@|"
             _ReturnValue &= Me.fldSupplierPointerId.ToString + "|@|"
             _ReturnValue &= Me.fldFlagset1.ToString + "|@|"
-            _ReturnValue &= Me.fldDummy18.ToString + "|@|"
+            _ReturnValue &= Me.fldDummy18 + "|@|"
 
 
             ' Remove last | element as this is the separator separating each field

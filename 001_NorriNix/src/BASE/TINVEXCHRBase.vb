@@ -97,11 +97,11 @@ Namespace BASE
         Public Overridable Function Serialize() As String
             Dim _ReturnValue As String = String.Empty
 
-            _ReturnValue &= Me.fldCurrency1.ToString + "|@|"
-            _ReturnValue &= Me.fldCurrency2.ToString + "|@|"
+            _ReturnValue &= Me.fldCurrency1 + "|@|"
+            _ReturnValue &= Me.fldCurrency2 + "|@|"
             _ReturnValue &= Me.fldExchangeRate.ToString + "|@|"
             _ReturnValue &= Me.fldStartDateTime.ToString + "|@|"
-            _ReturnValue &= Me.fldDummy20.ToString + "|@|"
+            _ReturnValue &= Me.fldDummy20 + "|@|"
 
             ' Remove last | element as this is the separator separating each field
             _ReturnValue = _ReturnValue.Remove(_ReturnValue.Length - 3)

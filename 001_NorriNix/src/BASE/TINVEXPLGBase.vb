@@ -106,9 +106,9 @@ Namespace BASE
 
 #Region "Methods"
         ''' <summary>
-        ''' Strings are reset to String.Empty, not Nothing, so Serialize can still call ToString on
-        ''' every field. Nothing on the value fields gives 0 for the numbers and DateTime.MinValue
-        ''' for the date. Each assignment raises its own notification, eight in all.
+        ''' Strings are reset to String.Empty, not Nothing. Nothing on the value fields gives 0 for
+        ''' the numbers and DateTime.MinValue for the date. Each assignment raises its own
+        ''' notification, eight in all.
         ''' </summary>
         Public Overrides Sub Clear()
             fldArtBrandShortCode = String.Empty
@@ -157,19 +157,19 @@ Namespace BASE
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim mTINVEXPLGstring As String = String.Empty
-            ' A string field left as Nothing throws NullReferenceException here. Text containing
-            ' "|@|" or "|#|" would split into extra parts when it is read back.
-            mTINVEXPLGstring &= Me.fldArtBrandShortCode.ToString & "|@|"
+            ' A string field left as Nothing is written as empty text. Text containing "|@|" or
+            ' "|#|" would split into extra parts when it is read back.
+            mTINVEXPLGstring &= Me.fldArtBrandShortCode & "|@|"
             mTINVEXPLGstring &= Me.fldVersion.ToString & "|@|"
             mTINVEXPLGstring &= Me.fldTBL_INVPRGRP_ID.ToString & "|@|"
-            mTINVEXPLGstring &= Me.fldRegionCode.ToString & "|@|"
+            mTINVEXPLGstring &= Me.fldRegionCode & "|@|"
             mTINVEXPLGstring &= Me.fldState.ToString & "|@|"
-            mTINVEXPLGstring &= Me.fldTBL_CURCD00.ToString & "|@|"
+            mTINVEXPLGstring &= Me.fldTBL_CURCD00 & "|@|"
             ' DateTime.ToString uses the current culture's general format, which drops fractional
             ' seconds. Deserialize parses with the current culture as well, so both ends must
             ' share a culture.
             mTINVEXPLGstring &= Me.fldDateTimeChange.ToString & "|@|"
-            mTINVEXPLGstring &= Me.fldDummy20.ToString & "|@|"
+            mTINVEXPLGstring &= Me.fldDummy20 & "|@|"
             ' Every field appends a three-character separator, so removing the last three
             ' characters drops only the final one.
             mTINVEXPLGstring = mTINVEXPLGstring.Remove(mTINVEXPLGstring.Length - 3)

@@ -118,8 +118,8 @@ Namespace BASE
 
 #Region "Methods"
         ''' <summary>
-        ''' Strings become String.Empty so that Serialize can call ToString on them. Nothing gives 0
-        ''' for the Long fields and for the price. Each assignment raises its own notification.
+        ''' Strings become String.Empty rather than Nothing. Nothing gives 0 for the Long fields and
+        ''' for the price. Each assignment raises its own notification.
         ''' </summary>
         Public Overrides Sub Clear()
             fldTBL_INVPRCGR00 = Nothing
@@ -170,11 +170,11 @@ Namespace BASE
         Public Overridable Function Serialize() As String
             Dim mTINVGrpprstring As String = String.Empty
             mTINVGrpprstring &= Me.fldTBL_INVPRCGR00.ToString & "|@|"
-            ' A string field left as Nothing throws NullReferenceException here. Text containing
-            ' "|@|" or "|#|" would shift the parts when read back.
-            mTINVGrpprstring &= Me.fldARTCategCD.ToString & "|@|"
-            mTINVGrpprstring &= Me.fldARTPointerTable.ToString & "|@|"
-            mTINVGrpprstring &= Me.fldARTPointerCd.ToString & "|@|"
+            ' A string field left as Nothing is written as empty text. Text containing "|@|" or
+            ' "|#|" would shift the parts when read back.
+            mTINVGrpprstring &= Me.fldARTCategCD & "|@|"
+            mTINVGrpprstring &= Me.fldARTPointerTable & "|@|"
+            mTINVGrpprstring &= Me.fldARTPointerCd & "|@|"
             mTINVGrpprstring &= Me.fldARTPointerId.ToString & "|@|"
             ' Decimal.ToString uses the current culture's decimal separator (12.5 or 12,5), and
             ' Deserialize parses with the current culture. A line written under one culture can
@@ -182,7 +182,7 @@ Namespace BASE
             mTINVGrpprstring &= Me.fldPrice.ToString & "|@|"
             mTINVGrpprstring &= Me.fldTBL_INVCURCD00.ToString & "|@|"
             mTINVGrpprstring &= Me.fldTBL_INVVATCD00.ToString & "|@|"
-            mTINVGrpprstring &= Me.fldDummy_200.ToString & "|@|"
+            mTINVGrpprstring &= Me.fldDummy_200 & "|@|"
             ' Only the trailing separator after the last field is removed.
             mTINVGrpprstring = mTINVGrpprstring.Remove(mTINVGrpprstring.Length - 3)
             Return mTINVGrpprstring

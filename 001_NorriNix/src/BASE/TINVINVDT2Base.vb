@@ -466,8 +466,7 @@ Namespace BASE
 #Region "Methods"
         ''' <summary>
         ''' Resets every field through its setter, so listeners receive one change notification per
-        ''' field, 31 in all. Strings become String.Empty rather than Nothing, which lets Serialize
-        ''' run on a cleared line.
+        ''' field, 31 in all. Strings become String.Empty rather than Nothing.
         ''' </summary>
         Public Overrides Sub Clear()
             ' Assigning Nothing to a value-type property stores its default, so every numeric
@@ -565,20 +564,18 @@ Namespace BASE
         Public Overridable Function Serialize() As String
             Dim vResult As String = String.Empty
 
-            ' Every string field must hold a value rather than Nothing, because calling ToString
-            ' on Nothing throws. A new instance has Nothing strings until Clear or the setters
-            ' give them a value.
+            ' A string field that is Nothing is written as empty text.
             vResult += fldInvoiceId.ToString & "|@|"
             vResult += fldLineId.ToString & "|@|"
             ' A text value that contains "|@|" adds an extra column when split, and every later
             ' column then lands in the wrong field.
-            vResult += fldARTName.ToString & "|@|"
-            vResult += fldARTDescription.ToString & "|@|"
-            vResult += fldCurrency.ToString & "|@|"
-            vResult += fldVatCode.ToString & "|@|"
-            vResult += fldDimension.ToString & "|@|"
-            vResult += fldSOURCEPointerTable.ToString & "|@|"
-            vResult += fldSOURCEPointerCd.ToString & "|@|"
+            vResult += fldARTName & "|@|"
+            vResult += fldARTDescription & "|@|"
+            vResult += fldCurrency & "|@|"
+            vResult += fldVatCode & "|@|"
+            vResult += fldDimension & "|@|"
+            vResult += fldSOURCEPointerTable & "|@|"
+            vResult += fldSOURCEPointerCd & "|@|"
             vResult += fldSOURCECategoryId.ToString & "|@|"
             vResult += fldSOURCEPointerId.ToString & "|@|"
             vResult += fldSOURCEPointerLine.ToString & "|@|"
@@ -592,15 +589,15 @@ Namespace BASE
             vResult += fldTotalInclVat.ToString & "|@|"
             vResult += fldCreditnoteId.ToString & "|@|"
             vResult += fldNetPriceExclVAT.ToString & "|@|"
-            vResult += fldCOO.ToString & "|@|"
-            vResult += fldDummy_1.ToString & "|@|"
-            vResult += fldComment.ToString & "|@|"
-            vResult += fldExported.ToString & "|@|"
+            vResult += fldCOO & "|@|"
+            vResult += fldDummy_1 & "|@|"
+            vResult += fldComment & "|@|"
+            vResult += fldExported & "|@|"
             vResult += fldExportId.ToString & "|@|"
-            vResult += fldBrand.ToString & "|@|"
-            vResult += fldHSCode.ToString & "|@|"
+            vResult += fldBrand & "|@|"
+            vResult += fldHSCode & "|@|"
             vResult += fldQuantFromLocalStock.ToString & "|@|"
-            vResult += fldDummy_160.ToString & "|@|"
+            vResult += fldDummy_160 & "|@|"
 
             ' Drops the separator left after the last value. The 3 is the length of "|@|". An
             ' empty last field still leaves a trailing empty column for Split to find.

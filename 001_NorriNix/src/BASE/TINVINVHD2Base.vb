@@ -327,10 +327,10 @@ Public Class TINVINVHD2Base
     Public Overridable Function Serialize() As String
         Dim retStr As String = String.Empty
         retStr = retStr & Me.fldInvoiceId.ToString() & "|@|"
-        retStr = retStr & Me.fldInvoiceNr.ToString() & "|@|"
+        retStr = retStr & Me.fldInvoiceNr & "|@|"
         retStr = retStr & Me.fldTBL_INVTY00.ToString() & "|@|"
-        retStr = retStr & Me.fldRELCustPointerTable.ToString() & "|@|"
-        retStr = retStr & Me.fldRELCustPointerCd.ToString() & "|@|"
+        retStr = retStr & Me.fldRELCustPointerTable & "|@|"
+        retStr = retStr & Me.fldRELCustPointerCd & "|@|"
         retStr = retStr & Me.fldRELCustPointerId.ToString() & "|@|"
         retStr = retStr & Me.fldTBL_INVST00.ToString() & "|@|"
         retStr = retStr & Me.fldTotalExclVat.ToString() & "|@|"
@@ -340,17 +340,17 @@ Public Class TINVINVHD2Base
         retStr = retStr & Me.fldInvoiceDate.ToString() & "|@|"
         retStr = retStr & Me.fldPaymentDate.ToString() & "|@|"
         retStr = retStr & Me.fldExpireDate.ToString() & "|@|"
-        retStr = retStr & Me.fldExported.ToString() & "|@|"
+        retStr = retStr & Me.fldExported & "|@|"
         retStr = retStr & Me.fldExportId.ToString() & "|@|"
         retStr = retStr & Me.fldExportDateTime.ToString() & "|@|"
         retStr = retStr & Me.fldPaymentType.ToString() & "|@|"
-        retStr = retStr & Me.fldPaymentNotice.ToString() & "|@|"
+        retStr = retStr & Me.fldPaymentNotice & "|@|"
         retStr = retStr & Me.fldTransactionType.ToString() & "|@|"
-        retStr = retStr & Me.fldCurrency.ToString() & "|@|"
+        retStr = retStr & Me.fldCurrency & "|@|"
         retStr = retStr & Me.fldTBL_CATEG_ID.ToString() & "|@|"
         retStr = retStr & Me.fldFlagSet1.ToString() & "|@|"
         retStr = retStr & Me.fldUserId.ToString() & "|@|"
-        retStr = retStr & Me.fldDummy_84.ToString() & "|@|"
+        retStr = retStr & Me.fldDummy_84 & "|@|"
         retStr = retStr.Remove(retStr.Length - 3)
         Return retStr
     End Function

@@ -275,9 +275,8 @@ Namespace BASE
 
         ''' <summary>
         ''' Assigning Nothing gives each value type its default: 0 for Long, Short and Decimal,
-        ''' DateTime.MinValue for dates. Strings are set to String.Empty, not Nothing, so Serialize
-        ''' can run on a cleared record. Each assignment goes through the setter and raises its own
-        ''' change notification.
+        ''' DateTime.MinValue for dates. Strings are set to String.Empty, not Nothing. Each assignment
+        ''' goes through the setter and raises its own change notification.
         ''' </summary>
         Public Overrides Sub Clear()
             fldInvoiceId = Nothing
@@ -358,17 +357,16 @@ Namespace BASE
         ''' <summary>
         ''' Writes all 23 properties in declaration order, joined by "|@|". Deserialize reads them
         ''' back by position, so a field added, removed or reordered must change both methods in
-        ''' step. Every String property must be non-Nothing here, or its .ToString throws
-        ''' NullReferenceException. A text value that contains "|@|" or "|#|" shifts every later
-        ''' part when read back.
+        ''' step. A String property that is Nothing is written as empty text. A text value that
+        ''' contains "|@|" or "|#|" shifts every later part when read back.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim result As String = String.Empty
             result &= Me.fldInvoiceId.ToString & "|@|"
-            result &= Me.fldInvoiceNr.ToString & "|@|"
+            result &= Me.fldInvoiceNr & "|@|"
             result &= Me.fldTBL_INVTY00.ToString & "|@|"
-            result &= Me.fldRELCustPointerTable.ToString & "|@|"
-            result &= Me.fldRELCustPointerCd.ToString & "|@|"
+            result &= Me.fldRELCustPointerTable & "|@|"
+            result &= Me.fldRELCustPointerCd & "|@|"
             result &= Me.fldRELCustPointerId.ToString & "|@|"
             result &= Me.fldTBL_INVST00.ToString & "|@|"
             result &= Me.fldTotalExclVat.ToString & "|@|"
@@ -380,15 +378,15 @@ Namespace BASE
             result &= Me.fldInvoiceDate.ToString & "|@|"
             result &= Me.fldPaymentDate.ToString & "|@|"
             result &= Me.fldExpireDate.ToString & "|@|"
-            result &= Me.fldExported.ToString & "|@|"
+            result &= Me.fldExported & "|@|"
             result &= Me.fldExportId.ToString & "|@|"
             result &= Me.fldExportDateTime.ToString & "|@|"
             result &= Me.fldPaymentType.ToString & "|@|"
-            result &= Me.fldPaymentNotice.ToString & "|@|"
+            result &= Me.fldPaymentNotice & "|@|"
             result &= Me.fldTransactionType.ToString & "|@|"
-            result &= Me.fldTBL_CURCD00.ToString & "|@|"
+            result &= Me.fldTBL_CURCD00 & "|@|"
             result &= Me.fldTBL_CATEG_ID.ToString & "|@|"
-            result &= Me.fldDummy_189.ToString & "|@|"
+            result &= Me.fldDummy_189 & "|@|"
 
             ' Drops the trailing "|@|". A cleared record gives "0|@||@|0|@||@|..." with 22
             ' separators between 23 values.

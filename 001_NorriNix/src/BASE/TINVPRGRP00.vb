@@ -97,16 +97,16 @@ Public Class TINVPRGRP00Base
 
     ''' <summary>
     ''' Field order here must match the indices in Deserialize. A value containing "|@|" or "|#|"
-    ''' would be split apart when read back. String fields must not be Nothing, since ToString on
-    ''' Nothing throws NullReferenceException.
+    ''' would be split apart when read back. A string field that is Nothing is written as empty
+    ''' text.
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim fEntityString As String = String.Empty
         fEntityString = fEntityString & fldId.ToString & "|@|"
-        fEntityString = fEntityString & fldDescription.ToString & "|@|"
+        fEntityString = fEntityString & fldDescription & "|@|"
         fEntityString = fEntityString & fldReserved.ToString & "|@|"
         fEntityString = fEntityString & fldSelectable.ToString & "|@|"
-        fEntityString = fEntityString & fldDummy20.ToString & "|@|"
+        fEntityString = fEntityString & fldDummy20 & "|@|"
         ' Removes the last "|@|", leaving four separators between five fields, e.g.
         ' "7|@|Retail|@|0|@|1|@|X".
         fEntityString = fEntityString.Remove(fEntityString.Length - 3)

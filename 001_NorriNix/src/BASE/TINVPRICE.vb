@@ -110,7 +110,7 @@ Public Class TINVPRICEBase
     End Property
 
     ''' <summary>
-    ''' Strings are reset to empty rather than Nothing, so Serialize can still run after a Clear.
+    ''' Strings are reset to empty rather than Nothing.
     ''' </summary>
     Public Overrides Sub Clear()
         fldTBL_CATEG_ID = 0
@@ -152,23 +152,23 @@ Public Class TINVPRICEBase
 
     ''' <summary>
     ''' Field order here must match the indices in Deserialize. A value containing "|@|" or "|#|"
-    ''' would be split apart when read back. String fields must not be Nothing, since ToString on
-    ''' Nothing throws NullReferenceException.
+    ''' would be split apart when read back. A string field that is Nothing is written as empty
+    ''' text.
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim fEntityString As String = String.Empty
         fEntityString = fEntityString & fldTBL_CATEG_ID.ToString & "|@|"
         fEntityString = fEntityString & fldTBL_INVPRGRP00_ID.ToString & "|@|"
-        fEntityString = fEntityString & fldARTPointerTable.ToString & "|@|"
-        fEntityString = fEntityString & fldARTPointerCd.ToString & "|@|"
+        fEntityString = fEntityString & fldARTPointerTable & "|@|"
+        fEntityString = fEntityString & fldARTPointerCd & "|@|"
         fEntityString = fEntityString & fldARTPointerId.ToString & "|@|"
         ' Decimal.ToString uses the current culture, so 12.5 is written as "12,5" under a culture
         ' with a comma decimal separator. The implicit conversion in Deserialize also uses the
         ' current culture, so writer and reader must share one.
         fEntityString = fEntityString & fldPrice.ToString & "|@|"
-        fEntityString = fEntityString & fldCurrencyCd.ToString & "|@|"
-        fEntityString = fEntityString & fldVatCd.ToString & "|@|"
-        fEntityString = fEntityString & fldDummy_50.ToString & "|@|"
+        fEntityString = fEntityString & fldCurrencyCd & "|@|"
+        fEntityString = fEntityString & fldVatCd & "|@|"
+        fEntityString = fEntityString & fldDummy_50 & "|@|"
         ' Removes the last "|@|", leaving eight separators between nine fields.
         fEntityString = fEntityString.Remove(fEntityString.Length - 3)
         Return fEntityString

@@ -134,16 +134,16 @@ Namespace BASE
 
             Serialize = String.Empty
 
-            Serialize &= fldBrand.ToString & "|@|"
+            Serialize &= fldBrand & "|@|"
             Serialize &= fldTBL_INVPRGRP00_ID.ToString & "|@|"
             Serialize &= fldVersion.ToString & "|@|"
             Serialize &= fldDateTimeReg.ToString & "|@|"
-            Serialize &= fldPassword.ToString & "|@|"
+            Serialize &= fldPassword & "|@|"
             Serialize &= fldCategoryId.ToString & "|@|"
             Serialize &= fldCustomerId.ToString & "|@|"
 
 
-            Serialize &= fldDummy_34.ToString & "|@|"
+            Serialize &= fldDummy_34 & "|@|"
 
             Serialize = Serialize.Remove(Serialize.Length - 3)
 

@@ -252,8 +252,7 @@ Namespace BASE
 #Region "Functions/Subs"
 
         ''' <summary>
-        ''' Serialize calls ToString on every string field, so those fields must not be Nothing.
-        ''' Clear sets them to empty strings and numbers to 0.
+        ''' Clear sets the string fields to empty strings and numbers to 0.
         ''' </summary>
         Public Overrides Sub Clear()
             fldSourceDomainUid = String.Empty
@@ -303,21 +302,21 @@ Namespace BASE
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim tmp As String = String.Empty
-            tmp = tmp & fldSourceDomainUid.ToString & "|@|"
-            tmp = tmp & fldSourcePointerTable.ToString & "|@|"
-            tmp = tmp & fldSourcePointerCd.ToString & "|@|"
+            tmp = tmp & fldSourceDomainUid & "|@|"
+            tmp = tmp & fldSourcePointerTable & "|@|"
+            tmp = tmp & fldSourcePointerCd & "|@|"
             tmp = tmp & fldSourcePointerId.ToString & "|@|"
-            tmp = tmp & fldOwnerDomainUid.ToString & "|@|"
-            tmp = tmp & fldOwnerPointerTable.ToString & "|@|"
-            tmp = tmp & fldOwnerPointerCd.ToString & "|@|"
+            tmp = tmp & fldOwnerDomainUid & "|@|"
+            tmp = tmp & fldOwnerPointerTable & "|@|"
+            tmp = tmp & fldOwnerPointerCd & "|@|"
             tmp = tmp & fldOwnerPointerId.ToString & "|@|"
             ' Guid.ToString gives the hyphenated 36-character form, which New Guid(String) parses
             ' back.
             tmp = tmp & fldUID.ToString & "|@|"
             tmp = tmp & fldStateCd.ToString & "|@|"
-            tmp = tmp & fldRemark.ToString & "|@|"
+            tmp = tmp & fldRemark & "|@|"
             tmp = tmp & fldParamNumber.ToString & "|@|"
-            tmp = tmp & fldDummy200.ToString & "|@|"
+            tmp = tmp & fldDummy200 & "|@|"
             ' Drops the trailing three-character delimiter: "A|@|B|@|" becomes "A|@|B".
             tmp = tmp.Remove(tmp.Length - 3)
             Return tmp

@@ -396,8 +396,8 @@ Public Class TPARPARPABase
 #End Region
 
     ''' <summary>
-    ''' Resets the strings to String.Empty rather than Nothing, because Serialize calls ToString on
-    ''' each field. Every assignment goes through a setter, so this raises 13 change notifications.
+    ''' Resets the strings to String.Empty rather than Nothing. Every assignment goes through a
+    ''' setter, so this raises 13 change notifications.
     ''' </summary>
     Public Overrides Sub Clear()
 
@@ -466,16 +466,16 @@ Public Class TPARPARPABase
         ' back.
         aRes = aRes & Me.fldDomainUid.ToString & "|@|"
         aRes = aRes & Me.fldParameterId.ToString & "|@|"
-        aRes = aRes & Me.fldVariableName.ToString & "|@|"
-        aRes = aRes & Me.fldName.ToString & "|@|"
-        aRes = aRes & Me.fldDescription.ToString & "|@|"
+        aRes = aRes & Me.fldVariableName & "|@|"
+        aRes = aRes & Me.fldName & "|@|"
+        aRes = aRes & Me.fldDescription & "|@|"
         aRes = aRes & Me.fldDataType.ToString & "|@|"
         aRes = aRes & Me.fldDisplayDataType.ToString & "|@|"
         aRes = aRes & Me.fldFlagset1.ToString & "|@|"
         aRes = aRes & Me.fldGroupId.ToString & "|@|"
         aRes = aRes & Me.fldSequence.ToString & "|@|"
         aRes = aRes & Me.fldStateCd.ToString & "|@|"
-        aRes = aRes & Me.fldDummy200.ToString & "|@|"
+        aRes = aRes & Me.fldDummy200 & "|@|"
         ' Removes the final "|@|", which is 3 characters long.
         aRes = aRes.Remove(aRes.Length - 3)
 

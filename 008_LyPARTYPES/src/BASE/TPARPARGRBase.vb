@@ -137,11 +137,11 @@ Public Class TPARPARGRBase
 
         aRes = aRes & Me.fldDomainUid.ToString & "|@|"
         aRes = aRes & Me.fldGroupId.ToString & "|@|"
-        aRes = aRes & Me.fldName.ToString & "|@|"
-        aRes = aRes & Me.fldDescription.ToString & "|@|"
+        aRes = aRes & Me.fldName & "|@|"
+        aRes = aRes & Me.fldDescription & "|@|"
         aRes = aRes & Me.fldStateCd.ToString & "|@|"
         aRes = aRes & Me.fldFlagset1.ToString & "|@|"
-        aRes = aRes & Me.fldDummy_200.ToString & "|@|"
+        aRes = aRes & Me.fldDummy_200 & "|@|"
         aRes = aRes.Remove(aRes.Length - 3)
 
         Return aRes
