@@ -20,6 +20,7 @@ Public Class RecordTests
 
         lBack.FillType(New TPARPARPAStruct With {.fldStateCd = "", .fldDataType = ""})
         Assert.Equal(0S, lBack.fldStateCd)
+        Assert.Equal("", New TPARPARPAExt().Deserialize((New TPARPARPAExt With {.fldName = Nothing}).Serialize()).fldName)
 
         Assert.Empty(New TPARPARGRCollExt().Deserialize(New TPARPARGRCollExt().Serialize()))
 

@@ -25,6 +25,7 @@ Public Class InvoiceTests
         Assert.Equal(2, lLinesBack.Count)
         Assert.Equal(lLines(1).Serialize(), lLineBack.Serialize())
         Assert.Empty(New TINVInvdtCollObsExt().Deserialize(New TINVInvdtCollObsExt().Serialize()))
+        Assert.Equal("", New TINVInvdtExt().Deserialize((New TINVInvdtExt With {.fldARTDescription = Nothing}).Serialize()).fldARTDescription)
         Assert.Equal(1, lObsLines.Count)
         Assert.Equal(2, lObsClone.Count)
     End Sub

@@ -17,6 +17,7 @@ Public Class UIDASTests
             Assert.Equal(lProperty.GetValue(lRecord), lProperty.GetValue(lBack(0)))
         Next
         Assert.Equal(lColl(1).Serialize(), lBack(1).Serialize())
+        Assert.Equal("", New WellaVan.EXT.TGLBUIDASExt().Deserialize((New WellaVan.EXT.TGLBUIDASExt With {.fldRemark = Nothing}).Serialize()).fldRemark)
     End Sub
 
 End Class
