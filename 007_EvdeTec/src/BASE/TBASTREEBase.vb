@@ -135,8 +135,7 @@ Namespace BASE
 
         ''' <summary>
         ''' Resets via the setters, one notification per property. It leaves fldPointerCd and
-        ''' fldDummy20 as String.Empty, which Serialize needs, since ToString on Nothing throws
-        ''' NullReferenceException.
+        ''' fldDummy20 as String.Empty.
         ''' </summary>
         Public Overrides Sub Clear()
 
@@ -190,11 +189,11 @@ Namespace BASE
             Dim oSerializer As String = String.Empty
             oSerializer &= Me.fldId.ToString & "|@|"
             oSerializer &= Me.fldParentId.ToString & "|@|"
-            oSerializer &= Me.fldPointerCd.ToString & "|@|"
+            oSerializer &= Me.fldPointerCd & "|@|"
             oSerializer &= Me.fldPointerId.ToString & "|@|"
             oSerializer &= Me.fldSortNr.ToString & "|@|"
             oSerializer &= Me.fldSystemIndicator.ToString & "|@|"
-            oSerializer &= Me.fldDummy20.ToString & "|@|"
+            oSerializer &= Me.fldDummy20 & "|@|"
             ' Drops the trailing three-character "|@|" left after the last field.
             oSerializer = oSerializer.Remove(oSerializer.Length - 3)
             Return oSerializer
@@ -271,12 +270,12 @@ Namespace BASE
 
 #Region " Clone "
 
-        ''' <summary>
-        ''' MemberwiseClone copies the reference to the inner item list of Collection(Of T), so the
-        ''' clone and the original share items. Adding to one shows in the other.
-        ''' </summary>
         Public Overridable Overloads Function ShallowClone() As System.Collections.ObjectModel.Collection(Of EXT.TBASTreeExt)
-          Return Me.MemberwiseClone()
+            Dim lvTBlobCollClone As New EXT.TBASTreeCollExt
+            For Each lvTBlobItem As EXT.TBASTreeExt In Me
+                lvTBlobCollClone.Add(lvTBlobItem)
+            Next
+            Return lvTBlobCollClone
         End Function
 
         ''' <summary>
@@ -356,11 +355,12 @@ Namespace BASE
 
 #Region " Clone "
 
-        ''' <summary>
-        ''' Shares the inner item list with the original, as in TBASTREECollBase.
-        ''' </summary>
         Public Overridable Overloads Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of EXT.TBASTreeExt)
-            Return Me.MemberwiseClone()
+            Dim lvTBlobCollClone As New EXT.TBASTreeCollObsExt
+            For Each lvTBlobItem As EXT.TBASTreeExt In Me
+                lvTBlobCollClone.Add(lvTBlobItem)
+            Next
+            Return lvTBlobCollClone
         End Function
 
         Public Overridable Overloads Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of EXT.TBASTreeExt)

@@ -74,8 +74,7 @@ Namespace BASE
 #Region " Clone "
 
     ''' <summary>
-    ''' Three change notifications. Every property ends as String.Empty, which Serialize needs,
-    ''' since ToString on Nothing throws.
+    ''' Three change notifications. Every property ends as String.Empty.
     ''' </summary>
     Public Overrides Sub Clear()
 
@@ -115,9 +114,9 @@ Namespace BASE
     ''' </summary>
     Public Overridable Overloads Function Serialize() As String
       Dim oSerializer As String = String.Empty
-      oSerializer &= Me.fldParentPointerCd.ToString & "|@|"
-      oSerializer &= Me.fldPointerCd.ToString & "|@|"
-      oSerializer &= Me.fldDummy20.ToString & "|@|"
+      oSerializer &= Me.fldParentPointerCd & "|@|"
+      oSerializer &= Me.fldPointerCd & "|@|"
+      oSerializer &= Me.fldDummy20 & "|@|"
       ' Drops the trailing "|@|".
       oSerializer = oSerializer.Remove(oSerializer.Length - 3)
       Return oSerializer
@@ -178,11 +177,12 @@ Namespace BASE
 
 #Region " Clone "
 
-    ''' <summary>
-    ''' Shares the inner item list with the original, so changes to one show in the other.
-    ''' </summary>
     Public Overridable Overloads Function ShallowClone() As System.Collections.ObjectModel.Collection(Of EXT.TBASTreeh00Ext)
-      Return Me.MemberwiseClone()
+      Dim lvTBlobCollClone As New EXT.TBASTreeh00CollExt
+      For Each lvTBlobItem As EXT.TBASTreeh00Ext In Me
+        lvTBlobCollClone.Add(lvTBlobItem)
+      Next
+      Return lvTBlobCollClone
     End Function
 
     ''' <summary>
@@ -259,7 +259,11 @@ Namespace BASE
 #Region " Clone "
 
     Public Overridable Overloads Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of EXT.TBASTreeh00Ext)
-      Return Me.MemberwiseClone()
+      Dim lvTBlobCollClone As New EXT.TBASTreeh00CollObsExt
+      For Each lvTBlobItem As EXT.TBASTreeh00Ext In Me
+        lvTBlobCollClone.Add(lvTBlobItem)
+      Next
+      Return lvTBlobCollClone
     End Function
 
     Public Overridable Overloads Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of EXT.TBASTreeh00Ext)

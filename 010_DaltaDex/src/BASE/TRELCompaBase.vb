@@ -285,8 +285,7 @@ Partial Public Class TRELCompaBase
 
     ''' <summary>
     ''' Resets through the setters, so every field raises its notification. Strings become
-    ''' String.Empty rather than Nothing because Serialize calls ToString on each one and would
-    ''' throw on Nothing.
+    ''' String.Empty rather than Nothing.
     ''' </summary>
     Public Overrides Sub Clear()
 
@@ -369,31 +368,31 @@ Partial Public Class TRELCompaBase
         Serialize = String.Empty
 
         Serialize &= fldId.ToString & "|@|"
-        Serialize &= fldStateCd.ToString & "|@|"
-        Serialize &= fldLanguageCd.ToString & "|@|"
-        Serialize &= fldOwnInd.ToString & "|@|"
-        Serialize &= fldName.ToString & "|@|"
-        Serialize &= fldDescription.ToString & "|@|"
-        Serialize &= fldComment.ToString & "|@|"
-        Serialize &= fldCountryIsoCd.ToString & "|@|"
-        Serialize &= fldState.ToString & "|@|"
-        Serialize &= fldPostalCode.ToString & "|@|"
-        Serialize &= fldCityName.ToString & "|@|"
-        Serialize &= fldPostBox.ToString & "|@|"
-        Serialize &= fldAddressLine1.ToString & "|@|"
-        Serialize &= fldAddressLine2.ToString & "|@|"
-        Serialize &= fldAddressLine3.ToString & "|@|"
-        Serialize &= fldRELUid.ToString & "|@|"
-        Serialize &= fldVatCountryCd.ToString & "|@|"
-        Serialize &= fldVatNr.ToString & "|@|"
+        Serialize &= fldStateCd & "|@|"
+        Serialize &= fldLanguageCd & "|@|"
+        Serialize &= fldOwnInd & "|@|"
+        Serialize &= fldName & "|@|"
+        Serialize &= fldDescription & "|@|"
+        Serialize &= fldComment & "|@|"
+        Serialize &= fldCountryIsoCd & "|@|"
+        Serialize &= fldState & "|@|"
+        Serialize &= fldPostalCode & "|@|"
+        Serialize &= fldCityName & "|@|"
+        Serialize &= fldPostBox & "|@|"
+        Serialize &= fldAddressLine1 & "|@|"
+        Serialize &= fldAddressLine2 & "|@|"
+        Serialize &= fldAddressLine3 & "|@|"
+        Serialize &= fldRELUid & "|@|"
+        Serialize &= fldVatCountryCd & "|@|"
+        Serialize &= fldVatNr & "|@|"
         ' Written in the current culture without fractional seconds, so the text must be read
         ' under the same culture, and 09:30:15.400 comes back as 09:30:15.
         Serialize &= fldVatLastValidate.ToString & "|@|"
-        Serialize &= fldLegalForm.ToString & "|@|"
-        Serialize &= fldIban.ToString & "|@|"
-        Serialize &= fldBicSwift.ToString & "|@|"
-        Serialize &= fldDomiciliationNr.ToString & "|@|"
-        Serialize &= fldDummy200.ToString & "|@|"
+        Serialize &= fldLegalForm & "|@|"
+        Serialize &= fldIban & "|@|"
+        Serialize &= fldBicSwift & "|@|"
+        Serialize &= fldDomiciliationNr & "|@|"
+        Serialize &= fldDummy200 & "|@|"
 
         ' Drops the trailing separator, leaving twenty-three separators between twenty-four
         ' fields.
@@ -485,8 +484,7 @@ Partial Public Class TRELCompaBase
 
 
     ''' <summary>
-    ''' Copies every struct field through the setters. Strings are stored as given, so a Nothing
-    ''' string from the struct later makes Serialize throw.
+    ''' Copies every struct field through the setters. Strings are stored as given.
     ''' </summary>
     Public Sub FillType(ByVal pTRELCOMPAStruct As TRELCOMPAStruct)
 

@@ -183,8 +183,7 @@ Partial Public Class TRELDOCARBase
 
     ''' <summary>
     ''' Resets through the setters, so every field raises its notification. Strings become
-    ''' String.Empty rather than Nothing because Serialize calls ToString on each one and would
-    ''' throw NullReferenceException on Nothing.
+    ''' String.Empty rather than Nothing.
     ''' </summary>
     Public Overrides Sub Clear()
 
@@ -250,22 +249,22 @@ Partial Public Class TRELDOCARBase
         Serialize = String.Empty
 
         Serialize &= fldId.ToString & "|@|"
-        Serialize &= fldDocGUID.ToString & "|@|"
-        Serialize &= fldPointerTable.ToString & "|@|"
-        Serialize &= fldPointerCd.ToString & "|@|"
+        Serialize &= fldDocGUID & "|@|"
+        Serialize &= fldPointerTable & "|@|"
+        Serialize &= fldPointerCd & "|@|"
         Serialize &= fldPointerId.ToString & "|@|"
         Serialize &= fldDocType.ToString & "|@|"
-        Serialize &= fldDocumentKey.ToString & "|@|"
+        Serialize &= fldDocumentKey & "|@|"
         ' Date.ToString uses the current culture and drops fractional seconds: 14:05:09.750 is
         ' written and read back as 14:05:09. The text must also be read under the same culture.
         Serialize &= fldDateTimeDocument.ToString & "|@|"
-        Serialize &= fldFileType.ToString & "|@|"
+        Serialize &= fldFileType & "|@|"
         Serialize &= fldStateCd.ToString & "|@|"
-        Serialize &= fldDescription.ToString & "|@|"
-        Serialize &= fldLanguageCd.ToString & "|@|"
+        Serialize &= fldDescription & "|@|"
+        Serialize &= fldLanguageCd & "|@|"
         Serialize &= fldVersion.ToString & "|@|"
         Serialize &= fldFlagSet1.ToString & "|@|"
-        Serialize &= fldDummy200.ToString & "|@|"
+        Serialize &= fldDummy200 & "|@|"
 
         ' Drops the trailing separator, leaving fourteen separators between fifteen fields.
         Serialize = Serialize.Remove(Serialize.Length - 3)
@@ -331,8 +330,7 @@ Partial Public Class TRELDOCARBase
 
 
     ''' <summary>
-    ''' Copies every struct field through the setters. Strings are stored as given, so a Nothing
-    ''' string from the struct later makes Serialize throw.
+    ''' Copies every struct field through the setters. Strings are stored as given.
     ''' </summary>
     Public Sub FillType(ByVal pTRELDOCARStruct As TRELDOCARStruct)
 
@@ -365,12 +363,12 @@ End Class
 Public Class TRELDOCARCollBase
     Inherits ObjectModel.Collection(Of TRELDOCARExt)
 
-    ''' <summary>
-    ''' MemberwiseClone copies the reference to the internal item list, so the copy and the original
-    ''' share one list. Adding or removing through either one changes both.
-    ''' </summary>
     Public Overridable Function ShallowClone() As ObjectModel.Collection(Of TRELDOCARExt)
-        Return CType(Me.MemberwiseClone(), ObjectModel.Collection(Of TRELDOCARExt))
+        Dim retTRELDOCARCollExt As New TRELDOCARCollExt
+        For Each pBaseItem As TRELDOCARExt In Me
+            retTRELDOCARCollExt.Add(pBaseItem)
+        Next
+        Return retTRELDOCARCollExt
     End Function
 
     ''' <summary>
@@ -410,10 +408,10 @@ Public Class TRELDOCARCollBase
     End Function
 
     ''' <summary>
-    ''' Appends to the existing items without clearing them. Empty input still splits into one empty
-    ''' piece, and parsing that piece throws.
+    ''' Appends to the existing items without clearing them. Empty input adds nothing.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As TRELDOCARCollExt
+        If String.IsNullOrEmpty(pString) Then Return CType(Me, TRELDOCARCollExt)
         Dim retW() As String
         Dim pTRELDOCARExt As TRELDOCARExt
 
@@ -437,12 +435,12 @@ End Class
 Public Class TRELDOCARCollObsBase
     Inherits ObjectModel.ObservableCollection(Of TRELDOCARExt)
 
-    ''' <summary>
-    ''' The copy shares the original's internal item list, so changes through either one affect
-    ''' both.
-    ''' </summary>
     Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of TRELDOCARExt)
-        Return CType(Me.MemberwiseClone(), ObjectModel.ObservableCollection(Of TRELDOCARExt))
+        Dim retTRELDOCARCollObsExt As New TRELDOCARCollObsExt
+        For Each pBaseItem As TRELDOCARExt In Me
+            retTRELDOCARCollObsExt.Add(pBaseItem)
+        Next
+        Return retTRELDOCARCollObsExt
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of TRELDOCARExt)
@@ -474,10 +472,11 @@ Public Class TRELDOCARCollObsBase
 
 
     ''' <summary>
-    ''' Appends without clearing and raises one CollectionChanged per record. Empty input gives one
-    ''' empty piece, whose parse throws.
+    ''' Appends without clearing and raises one CollectionChanged per record. Empty input adds
+    ''' nothing.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As TRELDOCARCollObsExt
+        If String.IsNullOrEmpty(pString) Then Return CType(Me, TRELDOCARCollObsExt)
         Dim retW() As String
         Dim pTRELDOCARExt As TRELDOCARExt
 

@@ -13,12 +13,12 @@ Namespace BASE
     <Serializable>
     Public Class TPRPPRPLNCollBase
         Inherits Collection(Of EXT.TPRPPRPLNExt)
-        ''' <summary>
-        ''' MemberwiseClone copies field references only, so the clone refers to the same stored
-        ''' items as this list.
-        ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of EXT.TPRPPRPLNExt)
-            Return DirectCast(Me.MemberwiseClone, Collection(Of EXT.TPRPPRPLNExt))
+            Dim lCollShallowCloned As New EXT.TPRPPRPLNCollExt
+            For Each lObj In Me
+                lCollShallowCloned.Add(lObj)
+            Next
+            Return lCollShallowCloned
         End Function
         ''' <summary>
         ''' Builds a new TPRPPRPLNCollExt and fills it with each item's own DeepClone, keeping the
@@ -72,7 +72,11 @@ Namespace BASE
     Public Class TPRPPRPLNCollObsBase
         Inherits ObservableCollection(Of EXT.TPRPPRPLNExt)
         Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TPRPPRPLNExt)
-            Return DirectCast(Me.MemberwiseClone, ObservableCollection(Of EXT.TPRPPRPLNExt))
+            Dim lCollShallowCloned As New EXT.TPRPPRPLNCollObsExt
+            For Each lObj In Me
+                lCollShallowCloned.Add(lObj)
+            Next
+            Return lCollShallowCloned
         End Function
         Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TPRPPRPLNExt)
             Dim lCollDeepCloned As New EXT.TPRPPRPLNCollObsExt

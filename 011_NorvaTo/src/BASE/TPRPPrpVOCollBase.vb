@@ -11,9 +11,11 @@ Public Class TPRPPRPVOCollBase
 
   ' Shallow Copy: Adresses to referenced objects will be copied
   Public Overridable Function ShallowClone() As ObjectModel.Collection(Of TPRPPRPVOExt)
-    ' MemberwiseClone copies only the collection object, so the clone refers to the same items as
-    ' this one.
-    Return CType(MemberwiseClone(), ObjectModel.Collection(Of TPRPPRPVOExt))
+    Dim TPRPPrpVOColl As New TPRPPRPVOCollExt
+    For Each lTPRPPrpVOExt As TPRPPRPVOExt In Me
+      TPRPPrpVOColl.Add(lTPRPPrpVOExt)
+    Next
+    Return TPRPPrpVOColl
   End Function
 
   ' Deep Copy: The whole objectgraph will be copied as a clone

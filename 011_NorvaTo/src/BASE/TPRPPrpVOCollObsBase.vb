@@ -11,9 +11,11 @@ Public Class TPRPPRPVOCollObsBase
 
   ' Shallow Copy: Adresses to referenced objects will be copied
   Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of TPRPPRPVOExt)
-    ' MemberwiseClone copies only the collection object, so the clone refers to the same items as
-    ' this one.
-    Return CType(MemberwiseClone(), ObjectModel.ObservableCollection(Of TPRPPRPVOExt))
+    Dim TPRPPrpVOCollObs As New TPRPPRPVOCollObsExt
+    For Each lTPRPPrpVOExt As TPRPPRPVOExt In Me
+      TPRPPrpVOCollObs.Add(lTPRPPrpVOExt)
+    Next
+    Return TPRPPrpVOCollObs
   End Function
 
   ' Deep Copy: The whole objectgraph will be copied as a clone
