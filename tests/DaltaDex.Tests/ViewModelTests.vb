@@ -68,7 +68,7 @@ Public Class ViewModelTests
     End Sub
 
     <Fact>
-    Public Sub IbanPartsKeepWhatIsTypedInEach()
+    Public Sub CompanyKeepsItsIbanPartsAndSerializesWithNothingStrings()
         Dim lTRELCompa As New DaltaDex.EXT.TRELCompaExt
 
         lTRELCompa.IbanAccount = "68539007547034"
@@ -79,6 +79,10 @@ Public Class ViewModelTests
         Assert.Equal("BE", lTRELCompa.IbanCountry)
         Assert.Equal("68539007547034", lTRELCompa.IbanAccount)
         Assert.Equal("BE68539007547034", lTRELCompa.fldIban)
+
+        Dim lFromServer As New DaltaDex.EXT.TRELCompaExt
+        lFromServer.FillType(New LyScdN_PELRILIO.TRELCOMPAStruct With {.FldName = "Garage"})
+        Assert.Contains("|@|Garage|@|", lFromServer.Serialize())
     End Sub
 
     <Fact>

@@ -75,6 +75,11 @@ Public Class ScriptTests
     Public Sub EmptyRecordListsAndFileCopyPartsGoThroughTheirForms()
         Dim lRows As New EXT.TBASTreeh01CollObsExt
         Assert.Empty(lRows.Deserialize(New EXT.TBASTreeh01CollObsExt().Serialize()))
+        Dim lRow As New EXT.TBASTreeh01Ext
+        lRow.FillType(New STRUCT.TBASTREEH01Struct With {.fldPointerCd = "C"})
+        Assert.Equal("|@||@||@|C|@|", lRow.Serialize())
+        lRows.ShallowClone().Add(lRow)
+        Assert.Empty(lRows)
         Dim lPart As New TBASFileCopyType With {.FilePath = "a.zip", .PartIdx = 2, .TotalParts = 3, .TotalSize = 5, .PartSize = 2, .PartData = New Byte() {7, 8}}
         Dim lStruct As Object = lPart.FillStructThrift()
         Dim lBack As New TBASFileCopyType

@@ -89,6 +89,9 @@ Public Class PropertyTests
         Dim lGroup As New TPRPPrpgrExt With {.IsTemplate = True, .CanAssign = True}
         Assert.True(lGroup.DeepClone().IsTemplate)
         Assert.True(lGroup.DeepClone().CanAssign)
+        Dim lGroups As New TPRPPrpgrCollExt
+        lGroups.ShallowClone().Add(lGroup)
+        Assert.Empty(lGroups)
     End Sub
 
     <Fact>
@@ -113,6 +116,8 @@ Public Class PropertyTests
         lBack.FillTypeThrift(lStruct)
 
         Assert.Equal(lGroup.Serialize(), lBack.Serialize())
+        lBack.FillType(New NorvaTo.STRUCT.TPRPPRPGRStruct With {.fldId = 1, .fldName = "N"})
+        Assert.Equal("1|@|N|@||@||@|0|@|", lBack.Serialize())
     End Sub
 
 End Class
