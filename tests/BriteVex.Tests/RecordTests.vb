@@ -13,10 +13,15 @@ Public Class RecordTests
         Dim lBack As TARTBARANCollExt = New TARTBARANCollExt().Deserialize(lColl.Serialize())
         Dim lClone = lColl.DeepClone()
         lClone(1).fldBarcode = "changed"
+        Dim lShallow = lColl.ShallowClone()
+        lShallow.RemoveAt(0)
+        Dim lEmptyBack As TARTBARANCollExt = New TARTBARANCollExt().Deserialize(New TARTBARANCollExt().Serialize())
 
         Assert.Equal(2, lBack.Count)
         Assert.Equal("B2|@|5401|@|y|@|d", lBack(1).Serialize())
         Assert.Equal("5401", lColl(1).fldBarcode)
+        Assert.Equal(2, lColl.Count)
+        Assert.Empty(lEmptyBack)
     End Sub
 
     <Fact>
@@ -62,8 +67,10 @@ Public Class RecordTests
             .fldVar3 = 30, .fldVar4 = 40, .fldVar5 = 50, .fldVar6 = 60, .fldVar7 = 70, .fldVar8 = 80, .fldVar9 = 90, .fldVar10 = 100, .fldDummy20 = ""}
 
         Dim lBack As TARTSTATCExt = New TARTSTATCExt().Deserialize(lStat.Serialize())
+        Dim lNoText As New TARTSTATCExt With {.fldBrandShortCode = Nothing, .fldArticleName = Nothing, .fldVar1 = 2, .fldDummy20 = Nothing}
 
         Assert.Equal(lStat.Serialize(), lBack.Serialize())
+        Assert.Equal("|@||@|2|@|0|@|0|@|0|@|0|@|0|@|0|@|0|@|0|@|0|@|", lNoText.Serialize())
     End Sub
 
     <Fact>

@@ -14,11 +14,15 @@ Namespace BASE
 #Region "Clone"
 
     ''' <summary>
-    ''' The copy shares this collection's inner item list, so adding or removing on either one shows
-    ''' in both.
+    ''' The copy is a new list holding the same items, so adding or removing on one does not show in
+    ''' the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of NorriNix.EXT.TINVInvhdExt)
-      Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of EXT.TINVInvhdExt))
+      Dim objTINVInvhdCollObsExt As New NorriNix.EXT.TINVInvhdCollObsExt
+      For Each objTINVInvhdExt As NorriNix.EXT.TINVInvhdExt In Me
+        objTINVInvhdCollObsExt.Add(objTINVInvhdExt)
+      Next
+      Return objTINVInvhdCollObsExt
     End Function
 
     ''' <summary>
@@ -62,6 +66,7 @@ Namespace BASE
     ''' is split on "|#|" into items, and each item is split on "|@|" into fields.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As NorriNix.EXT.TINVInvhdCollObsExt
+      If String.IsNullOrEmpty(pString) Then Return Me
       Dim strArray As String()
       strArray = Split(pString, "|#|")
       Dim objTINVInvhdExt As NorriNix.EXT.TINVInvhdExt
@@ -284,9 +289,9 @@ Namespace BASE
       strResult = strResult & fldActionUserId.ToString & "|@|"
       ' The text fields are written as they are. A value containing "|@|" or "|#|" would split
       ' into extra fields or items when read back.
-      strResult = strResult & fldOldValue.ToString & "|@|"
-      strResult = strResult & fldNewValue.ToString & "|@|"
-      strResult = strResult & fldDummy100.ToString & "|@|"
+      strResult = strResult & fldOldValue & "|@|"
+      strResult = strResult & fldNewValue & "|@|"
+      strResult = strResult & fldDummy100 & "|@|"
       ' Every field is followed by "|@|", so removing the last three characters drops only the
       ' trailing separator. For example, "5|@|7|@|" becomes "5|@|7".
       strResult = strResult.Remove(strResult.Length - 3)
@@ -408,11 +413,15 @@ Namespace BASE
 #Region "Clone"
 
     ''' <summary>
-    ''' The copy shares this collection's inner item list, so adding or removing on either one shows
-    ''' in both. Use DeepClone for an independent list.
+    ''' The copy is a new list holding the same items, so adding or removing on one does not show in
+    ''' the other. Use DeepClone for independent items.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of EXT.TINVLOGACExt)
-      Return DirectCast(Me.MemberwiseClone(), Collection(Of EXT.TINVLOGACExt))
+      Dim objTINVLOGACCollExt As New EXT.TINVLOGACCollExt
+      For Each objTINVLOGACExt As EXT.TINVLOGACExt In Me
+        objTINVLOGACCollExt.Add(objTINVLOGACExt)
+      Next
+      Return objTINVLOGACCollExt
     End Function
 
     ''' <summary>
@@ -454,6 +463,7 @@ Namespace BASE
     ''' contents.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As NorriNix.EXT.TINVLOGACCollExt
+      If String.IsNullOrEmpty(pString) Then Return Me
       Dim strArray As String()
       strArray = Split(pString, "|#|")
       Dim objTINVLOGACExt As EXT.TINVLOGACExt
@@ -479,11 +489,15 @@ Namespace BASE
 #Region "Clone"
 
     ''' <summary>
-    ''' The copy shares this collection's inner item list, so adding or removing on either one shows
-    ''' in both.
+    ''' The copy is a new list holding the same items, so adding or removing on one does not show in
+    ''' the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of NorriNix.EXT.TINVLOGACExt)
-      Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of EXT.TINVLOGACExt))
+      Dim objTINVLOGACCollExt As New EXT.TINVLOGACCollObsExt
+      For Each objTINVLOGACExt As EXT.TINVLOGACExt In Me
+        objTINVLOGACCollExt.Add(objTINVLOGACExt)
+      Next
+      Return objTINVLOGACCollExt
     End Function
 
     ''' <summary>
@@ -525,6 +539,7 @@ Namespace BASE
     ''' contents.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As NorriNix.EXT.TINVLOGACCollObsExt
+      If String.IsNullOrEmpty(pString) Then Return Me
       Dim strArray As String()
       strArray = Split(pString, "|#|")
       Dim objTINVLOGACExt As EXT.TINVLOGACExt
@@ -689,7 +704,7 @@ Namespace BASE
       ' same culture to read the percentage back.
       strResult = strResult & fldPERC.ToString & "|@|"
       strResult = strResult & fldBASE.ToString & "|@|"
-      strResult = strResult & fldDummy_20.ToString & "|@|"
+      strResult = strResult & fldDummy_20 & "|@|"
       ' This drops the trailing "|@|". For example, "1|@|2|@|" becomes "1|@|2".
       strResult = strResult.Remove(strResult.Length - 3)
       Return strResult
@@ -789,11 +804,15 @@ Namespace BASE
 #Region "Clone"
 
     ''' <summary>
-    ''' The copy shares this collection's inner item list, so adding or removing on either one shows
-    ''' in both.
+    ''' The copy is a new list holding the same items, so adding or removing on one does not show in
+    ''' the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of EXT.TINVPRCALExt)
-      Return DirectCast(Me.MemberwiseClone(), Collection(Of EXT.TINVPRCALExt))
+      Dim objTINVPRCALCollExt As New EXT.TINVPRCALCollExt
+      For Each objTINVPRCALExt As EXT.TINVPRCALExt In Me
+        objTINVPRCALCollExt.Add(objTINVPRCALExt)
+      Next
+      Return objTINVPRCALCollExt
     End Function
 
     ''' <summary>
@@ -835,6 +854,7 @@ Namespace BASE
     ''' contents.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As NorriNix.EXT.TINVPRCALCollExt
+      If String.IsNullOrEmpty(pString) Then Return Me
       Dim strArray As String()
       strArray = Split(pString, "|#|")
       Dim objTINVPRCALExt As EXT.TINVPRCALExt

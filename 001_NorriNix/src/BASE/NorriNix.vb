@@ -278,9 +278,8 @@ Namespace BASE
 
         ''' <summary>
         ''' In VB, Nothing on a Long, Integer or Decimal property means zero, so every numeric
-        ''' field becomes 0. String fields become String.Empty rather than Nothing, which
-        ''' Serialize needs because it calls ToString on each one. Each assignment goes through
-        ''' its setter, so Clear raises 23 notifications.
+        ''' field becomes 0. String fields become String.Empty rather than Nothing. Each
+        ''' assignment goes through its setter, so Clear raises 23 notifications.
         ''' </summary>
         Public Overrides Sub Clear()
             fldInvoiceId = Nothing
@@ -360,12 +359,12 @@ Namespace BASE
                 ' fields end up with 22 separators once the trailing one is removed.
                 lvRet = lvRet & .fldInvoiceId.ToString & "|@|"
                 lvRet = lvRet & .fldLineId.ToString & "|@|"
-                lvRet = lvRet & .fldARTPointerTable.ToString & "|@|"
-                lvRet = lvRet & .fldARTPointerCd.ToString & "|@|"
+                lvRet = lvRet & .fldARTPointerTable & "|@|"
+                lvRet = lvRet & .fldARTPointerCd & "|@|"
                 lvRet = lvRet & .fldARTPointerId.ToString & "|@|"
-                lvRet = lvRet & .fldARTDescription.ToString & "|@|"
-                lvRet = lvRet & .fldSOURCEPointerTable.ToString & "|@|"
-                lvRet = lvRet & .fldSOURCEPointerCd.ToString & "|@|"
+                lvRet = lvRet & .fldARTDescription & "|@|"
+                lvRet = lvRet & .fldSOURCEPointerTable & "|@|"
+                lvRet = lvRet & .fldSOURCEPointerCd & "|@|"
                 lvRet = lvRet & .fldSOURCEPointerId.ToString & "|@|"
                 lvRet = lvRet & .fldQuant.ToString & "|@|"
                 lvRet = lvRet & .fldUnitPriceExclVat.ToString & "|@|"
@@ -373,14 +372,14 @@ Namespace BASE
                 lvRet = lvRet & .fldVat.ToString & "|@|"
                 lvRet = lvRet & .fldTotalPriceInclVat.ToString & "|@|"
                 lvRet = lvRet & .fldTBL_INVVatCodes.ToString & "|@|"
-                lvRet = lvRet & .fldDimension.ToString & "|@|"
+                lvRet = lvRet & .fldDimension & "|@|"
                 lvRet = lvRet & .fldDiscount.ToString & "|@|"
                 lvRet = lvRet & .fldDiscountPerc.ToString & "|@|"
-                lvRet = lvRet & .fldCreditnoteId.ToString & "|@|"
-                lvRet = lvRet & .fldComment.ToString & "|@|"
-                lvRet = lvRet & .fldTBL_CURCD00.ToString & "|@|"
+                lvRet = lvRet & .fldCreditnoteId & "|@|"
+                lvRet = lvRet & .fldComment & "|@|"
+                lvRet = lvRet & .fldTBL_CURCD00 & "|@|"
                 lvRet = lvRet & .fldSOURCEPointerLine.ToString & "|@|"
-                lvRet = lvRet & .fldDummy_193.ToString & "|@|"
+                lvRet = lvRet & .fldDummy_193 & "|@|"
                 ' Every field appends a trailing "|@|", so the last 3 characters are always
                 ' that separator. Removing them leaves exactly 23 fields.
                 lvRet = lvRet.Remove(lvRet.Length - 3)
@@ -563,10 +562,13 @@ Namespace BASE
 #Region "Methods"
         'Methods
         Public Overridable Function ShallowClone() As Collection(Of EXT.TINVInvdtExt)
-            ' MemberwiseClone copies the reference to the inner items list, so the clone
-            ' shares that list with this collection. Adding or removing through either one
-            ' changes both.
-            Return CType(MemberwiseClone(), Collection(Of EXT.TINVInvdtExt))
+            ' The clone is a new list holding the same lines, so adding or removing through
+            ' one does not change the other.
+            Dim lvRet As New EXT.TINVInvdtCollExt
+            For Each loopItem As EXT.TINVInvdtExt In Me
+                lvRet.Add(loopItem)
+            Next
+            Return lvRet
         End Function
 
         Public Overridable Function DeepClone() As Collection(Of EXT.TINVInvdtExt)
@@ -605,7 +607,8 @@ Namespace BASE
         Public Function Deserialize(pString As String) As EXT.TINVInvdtCollExt
             ' New lines are appended to those already present, since the collection is not
             ' cleared first. Deserializing into a filled collection keeps the old lines ahead
-            ' of the new ones.
+            ' of the new ones. An empty string, as Serialize gives for no lines, adds none.
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvString() As String = Split(pString, "|#|")
             Dim lvItem As EXT.TINVInvdtExt
             For Each loopItem As String In lvString

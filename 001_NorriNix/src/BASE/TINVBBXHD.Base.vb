@@ -51,8 +51,7 @@ Namespace BASE
             End Set
         End Property
         ''' <summary>
-        ''' Strings are reset to empty, not Nothing, because Serialize calls ToString on each one
-        ''' and would throw on Nothing.
+        ''' Strings are reset to empty, not Nothing.
         ''' </summary>
         Public Overrides Sub Clear()
             fldId = 0
@@ -93,11 +92,11 @@ Namespace BASE
             'Load Data
             Serialize &= fldId.ToString() & "|@|"
 
-            Serialize &= fldDescription.ToString() & "|@|"
+            Serialize &= fldDescription & "|@|"
 
-            Serialize &= fldEndpoint.ToString() & "|@|"
+            Serialize &= fldEndpoint & "|@|"
 
-            Serialize &= fldDummy_50.ToString() & "|@|"
+            Serialize &= fldDummy_50 & "|@|"
 
             ' Example: id 5, "Main", "" and "" give "5|@|Main|@||@|" once the trailing separator
             ' is removed, which splits back into four parts.
@@ -192,11 +191,15 @@ Namespace BASE
         Inherits System.Collections.ObjectModel.Collection(Of EXT.TINVBBXHDExt)
 
         ''' <summary>
-        ''' The clone shares the wrapped item list with this collection, so adding or removing
-        ''' through either one changes both.
+        ''' The clone is a new list holding the same items, so adding or removing through one does
+        ''' not change the other.
         ''' </summary>
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of EXT.TINVBBXHDExt)
-            Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.Collection(Of EXT.TINVBBXHDExt))
+            Dim mydata As New EXT.TINVBBXHDCollExt()
+            For Each rec As EXT.TINVBBXHDExt In Me
+                mydata.Add(rec)
+            Next
+            Return mydata
         End Function
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of EXT.TINVBBXHDExt)
             Dim mydata As New EXT.TINVBBXHDCollExt()
@@ -224,10 +227,11 @@ Namespace BASE
             If Serialize.Length > 3 Then Serialize = Serialize.Remove(Serialize.Length - 3)
         End Function
         ''' <summary>
-        ''' Adds to the existing items. An empty string yields one empty record text, which throws
-        ''' in the record Deserialize rather than giving an empty list.
+        ''' Adds to the existing items. An empty string, the text of an empty collection, adds no
+        ''' records.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TINVBBXHDCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim myarray As String() = Split(pString, "|#|")
 
             Dim buffer As EXT.TINVBBXHDExt
@@ -245,10 +249,14 @@ Namespace BASE
         Inherits ObjectModel.ObservableCollection(Of EXT.TINVBBXHDExt)
 
         ''' <summary>
-        ''' Shares the underlying list, in the same way as the plain collection clone.
+        ''' A new list with the same items, in the same way as the plain collection clone.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TINVBBXHDExt)
-            Return DirectCast(Me.MemberwiseClone(), ObjectModel.ObservableCollection(Of EXT.TINVBBXHDExt))
+            Dim mydata As New EXT.TINVBBXHDCollObsExt()
+            For Each rec As EXT.TINVBBXHDExt In Me
+                mydata.Add(rec)
+            Next
+            Return mydata
         End Function
         Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TINVBBXHDExt)
             Dim mydata As New EXT.TINVBBXHDCollObsExt()
@@ -276,6 +284,7 @@ Namespace BASE
             If Serialize.Length > 3 Then Serialize = Serialize.Remove(Serialize.Length - 3)
         End Function
         Public Function Deserialize(ByVal pString As String) As EXT.TINVBBXHDCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim myarray As String() = Split(pString, "|#|")
 
             Dim buffer As EXT.TINVBBXHDExt

@@ -103,8 +103,7 @@ Namespace BASE
 
 
     ''' <summary>
-    ''' Numeric fields go to 0 and the string field to empty rather than Nothing, so Serialize does
-    ''' not fail on a cleared entry.
+    ''' Numeric fields go to 0 and the string field to empty rather than Nothing.
     ''' </summary>
     Public Overrides Sub Clear()
 
@@ -161,9 +160,9 @@ Namespace BASE
       lcResult &= Me.fldState.ToString & "|@|"
       lcResult &= Me.fldNewCreditNoteId.ToString & "|@|"
       lcResult &= Me.fldNewCreditNoteLineId.ToString & "|@|"
-      ' ToString on a Nothing string throws NullReferenceException, so the string field must be
-      ' set first. Text containing "|@|" or "|#|" would not read back as one field.
-      lcResult &= Me.fldDummy_84.ToString & "|@|"
+      ' A Nothing string field is written as empty text. Text containing "|@|" or "|#|" would not
+      ' read back as one field.
+      lcResult &= Me.fldDummy_84 & "|@|"
 
       ' The eight appends always leave a trailing separator, so this cut needs no length check.
       lcResult = lcResult.Remove(lcResult.Length - 3)
@@ -264,10 +263,14 @@ Namespace BASE
     Inherits ObjectModel.Collection(Of NorriNix.EXT.TINVCNLNKExt)
 
     ''' <summary>
-    ''' The copy shares the underlying item list with this collection.
+    ''' The copy is a new list holding the same items.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObjectModel.Collection(Of NorriNix.EXT.TINVCNLNKExt)
-      Return DirectCast(Me.MemberwiseClone, ObjectModel.Collection(Of NorriNix.EXT.TINVCNLNKExt))
+      Dim lcTClone As New NorriNix.EXT.TINVCNLNKCollExt
+      For Each TObject As NorriNix.EXT.TINVCNLNKExt In Me
+        lcTClone.Add(TObject)
+      Next
+      Return lcTClone
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.Collection(Of NorriNix.EXT.TINVCNLNKExt)
@@ -300,8 +303,8 @@ Namespace BASE
     End Function
 
     Public Function Deserialize(pString As String) As NorriNix.EXT.TINVCNLNKCollExt
-      ' Empty input still yields one empty element. Entry Deserialize then gets a single part and
-      ' throws IndexOutOfRangeException.
+      ' Empty input adds no entries, matching what Serialize gives for an empty collection.
+      If String.IsNullOrEmpty(pString) Then Return CType(Me, NorriNix.EXT.TINVCNLNKCollExt)
       Dim lcResult() As String = Split(pString, "|#|")
 
       Dim lcTINVCNLNKStruct As NorriNix.EXT.TINVCNLNKExt
@@ -320,7 +323,7 @@ Namespace BASE
   End Class
 
   ''' <summary>
-  ''' Observable variant. The ShallowClone copy also keeps subscribed handlers, and each Add in
+  ''' Observable variant. The ShallowClone copy keeps no subscribed handlers, and each Add in
   ''' Deserialize raises a change event.
   ''' </summary>
   <Serializable()> _
@@ -328,7 +331,11 @@ Namespace BASE
     Inherits ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVCNLNKExt)
 
     Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVCNLNKExt)
-      Return DirectCast(Me.MemberwiseClone, ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVCNLNKExt))
+      Dim lcTClone As New NorriNix.EXT.TINVCNLNKCollObsExt
+      For Each TObject As NorriNix.EXT.TINVCNLNKExt In Me
+        lcTClone.Add(TObject)
+      Next
+      Return lcTClone
     End Function
 
     Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of NorriNix.EXT.TINVCNLNKExt)
@@ -363,6 +370,7 @@ Namespace BASE
     Public Function Deserialize(pString As String) As NorriNix.EXT.TINVCNLNKCollObsExt
       ' Entries are split on "|#|" first and fields on "|@|" afterwards, so neither separator may
       ' occur in field text.
+      If String.IsNullOrEmpty(pString) Then Return CType(Me, NorriNix.EXT.TINVCNLNKCollObsExt)
       Dim lcResult() As String = Split(pString, "|#|")
 
       Dim lcTINVCNLNKStruct As NorriNix.EXT.TINVCNLNKExt

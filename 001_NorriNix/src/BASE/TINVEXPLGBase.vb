@@ -106,9 +106,9 @@ Namespace BASE
 
 #Region "Methods"
         ''' <summary>
-        ''' Strings are reset to String.Empty, not Nothing, so Serialize can still call ToString on
-        ''' every field. Nothing on the value fields gives 0 for the numbers and DateTime.MinValue
-        ''' for the date. Each assignment raises its own notification, eight in all.
+        ''' Strings are reset to String.Empty, not Nothing. Nothing on the value fields gives 0 for
+        ''' the numbers and DateTime.MinValue for the date. Each assignment raises its own
+        ''' notification, eight in all.
         ''' </summary>
         Public Overrides Sub Clear()
             fldArtBrandShortCode = String.Empty
@@ -157,19 +157,19 @@ Namespace BASE
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim mTINVEXPLGstring As String = String.Empty
-            ' A string field left as Nothing throws NullReferenceException here. Text containing
-            ' "|@|" or "|#|" would split into extra parts when it is read back.
-            mTINVEXPLGstring &= Me.fldArtBrandShortCode.ToString & "|@|"
+            ' A string field left as Nothing is written as empty text. Text containing "|@|" or
+            ' "|#|" would split into extra parts when it is read back.
+            mTINVEXPLGstring &= Me.fldArtBrandShortCode & "|@|"
             mTINVEXPLGstring &= Me.fldVersion.ToString & "|@|"
             mTINVEXPLGstring &= Me.fldTBL_INVPRGRP_ID.ToString & "|@|"
-            mTINVEXPLGstring &= Me.fldRegionCode.ToString & "|@|"
+            mTINVEXPLGstring &= Me.fldRegionCode & "|@|"
             mTINVEXPLGstring &= Me.fldState.ToString & "|@|"
-            mTINVEXPLGstring &= Me.fldTBL_CURCD00.ToString & "|@|"
+            mTINVEXPLGstring &= Me.fldTBL_CURCD00 & "|@|"
             ' DateTime.ToString uses the current culture's general format, which drops fractional
             ' seconds. Deserialize parses with the current culture as well, so both ends must
             ' share a culture.
             mTINVEXPLGstring &= Me.fldDateTimeChange.ToString & "|@|"
-            mTINVEXPLGstring &= Me.fldDummy20.ToString & "|@|"
+            mTINVEXPLGstring &= Me.fldDummy20 & "|@|"
             ' Every field appends a three-character separator, so removing the last three
             ' characters drops only the final one.
             mTINVEXPLGstring = mTINVEXPLGstring.Remove(mTINVEXPLGstring.Length - 3)
@@ -266,11 +266,14 @@ Namespace BASE
         Inherits Collections.ObjectModel.Collection(Of TINVEXPLGExt)
 
         ''' <summary>
-        ''' MemberwiseClone copies only the collection object, so the clone shares the same
-        ''' underlying item list and the same records.
+        ''' The clone is a new list holding the same records.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collections.ObjectModel.Collection(Of TINVEXPLGExt)
-            Return CType(Me.MemberwiseClone(), Collections.ObjectModel.Collection(Of TINVEXPLGExt))
+            Dim mTINVEXPLGCollExt As New TINVEXPLGCollExt
+            For Each mTINVEXPLGExt As TINVEXPLGExt In Me
+                mTINVEXPLGCollExt.Add(mTINVEXPLGExt)
+            Next
+            Return mTINVEXPLGCollExt
         End Function
 
         ''' <summary>
@@ -313,12 +316,12 @@ Namespace BASE
 
 
         ''' <summary>
-        ''' Appends to the existing items instead of replacing them. An empty pString splits into
-        ''' one empty part, which the record parse then rejects, so at least one record is expected.
-        ''' The result is Me cast to TINVEXPLGCollExt, which throws InvalidCastException when this
+        ''' Appends to the existing items instead of replacing them. An empty pString, the text of an
+        ''' empty collection, adds no records. The result is Me cast to TINVEXPLGCollExt, which throws InvalidCastException when this
         ''' instance is not one.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As TINVEXPLGCollExt
+            If String.IsNullOrEmpty(pString) Then Return CType(Me, TINVEXPLGCollExt)
             Dim mTINVEXPLGCollString As String() = Split(pString, "|#|")
             Dim mTINVEXPLGstring As TINVEXPLGExt
 
@@ -342,10 +345,14 @@ Namespace BASE
         Inherits ObjectModel.ObservableCollection(Of TINVEXPLGExt)
 
         ''' <summary>
-        ''' The clone shares the underlying item list, as in the plain collection.
+        ''' The clone is a new list holding the same records, as in the plain collection.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of TINVEXPLGExt)
-            Return CType(Me.MemberwiseClone(), ObjectModel.ObservableCollection(Of TINVEXPLGExt))
+            Dim mTINVEXPLGCollObsExt As New TINVEXPLGCollObsExt
+            For Each mTINVEXPLGExt As TINVEXPLGExt In Me
+                mTINVEXPLGCollObsExt.Add(mTINVEXPLGExt)
+            Next
+            Return mTINVEXPLGCollObsExt
         End Function
 
         Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of TINVEXPLGExt)
@@ -385,6 +392,7 @@ Namespace BASE
         ''' CollectionChanged.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As TINVEXPLGCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return CType(Me, TINVEXPLGCollObsExt)
             Dim mTINVEXPLGCollString As String() = Split(pString, "|#|")
             Dim mTINVEXPLGstring As TINVEXPLGExt
             For Each mstring As String In mTINVEXPLGCollString

@@ -275,9 +275,8 @@ Namespace BASE
 
         ''' <summary>
         ''' Assigning Nothing gives each value type its default: 0 for Long, Short and Decimal,
-        ''' DateTime.MinValue for dates. Strings are set to String.Empty, not Nothing, so Serialize
-        ''' can run on a cleared record. Each assignment goes through the setter and raises its own
-        ''' change notification.
+        ''' DateTime.MinValue for dates. Strings are set to String.Empty, not Nothing. Each assignment
+        ''' goes through the setter and raises its own change notification.
         ''' </summary>
         Public Overrides Sub Clear()
             fldInvoiceId = Nothing
@@ -358,17 +357,16 @@ Namespace BASE
         ''' <summary>
         ''' Writes all 23 properties in declaration order, joined by "|@|". Deserialize reads them
         ''' back by position, so a field added, removed or reordered must change both methods in
-        ''' step. Every String property must be non-Nothing here, or its .ToString throws
-        ''' NullReferenceException. A text value that contains "|@|" or "|#|" shifts every later
-        ''' part when read back.
+        ''' step. A String property that is Nothing is written as empty text. A text value that
+        ''' contains "|@|" or "|#|" shifts every later part when read back.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim result As String = String.Empty
             result &= Me.fldInvoiceId.ToString & "|@|"
-            result &= Me.fldInvoiceNr.ToString & "|@|"
+            result &= Me.fldInvoiceNr & "|@|"
             result &= Me.fldTBL_INVTY00.ToString & "|@|"
-            result &= Me.fldRELCustPointerTable.ToString & "|@|"
-            result &= Me.fldRELCustPointerCd.ToString & "|@|"
+            result &= Me.fldRELCustPointerTable & "|@|"
+            result &= Me.fldRELCustPointerCd & "|@|"
             result &= Me.fldRELCustPointerId.ToString & "|@|"
             result &= Me.fldTBL_INVST00.ToString & "|@|"
             result &= Me.fldTotalExclVat.ToString & "|@|"
@@ -380,15 +378,15 @@ Namespace BASE
             result &= Me.fldInvoiceDate.ToString & "|@|"
             result &= Me.fldPaymentDate.ToString & "|@|"
             result &= Me.fldExpireDate.ToString & "|@|"
-            result &= Me.fldExported.ToString & "|@|"
+            result &= Me.fldExported & "|@|"
             result &= Me.fldExportId.ToString & "|@|"
             result &= Me.fldExportDateTime.ToString & "|@|"
             result &= Me.fldPaymentType.ToString & "|@|"
-            result &= Me.fldPaymentNotice.ToString & "|@|"
+            result &= Me.fldPaymentNotice & "|@|"
             result &= Me.fldTransactionType.ToString & "|@|"
-            result &= Me.fldTBL_CURCD00.ToString & "|@|"
+            result &= Me.fldTBL_CURCD00 & "|@|"
             result &= Me.fldTBL_CATEG_ID.ToString & "|@|"
-            result &= Me.fldDummy_189.ToString & "|@|"
+            result &= Me.fldDummy_189 & "|@|"
 
             ' Drops the trailing "|@|". A cleared record gives "0|@||@|0|@||@|..." with 22
             ' separators between 23 values.
@@ -570,12 +568,15 @@ Namespace BASE
 #Region "Clone"
 
         ''' <summary>
-        ''' MemberwiseClone copies the reference to the list that Collection wraps. The clone and
-        ''' this collection share one list, so Add or Remove on either shows in both. The items
-        ''' themselves are shared as well.
+        ''' The clone is a new list, so Add or Remove on one does not show in the other. The items
+        ''' themselves are shared.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of EXT.TINVInvhdExt)
-            Return DirectCast(Me.MemberwiseClone(), Collection(Of EXT.TINVInvhdExt))
+            Dim tmpResult As New EXT.TINVInvhdCollExt
+            For Each tmpType As EXT.TINVInvhdExt In Me
+                tmpResult.Add(tmpType)
+            Next
+            Return tmpResult
         End Function
 
         ''' <summary>
@@ -621,10 +622,10 @@ Namespace BASE
 
         ''' <summary>
         ''' Items are appended to whatever the collection already holds; it is not cleared first. An
-        ''' empty string still splits into one empty part, and that item's CLng("") throws. So the
-        ''' text must hold at least one serialized header.
+        ''' empty string, the text of an empty collection, adds no headers.
         ''' </summary>
         Public Function Deserialize(pString As String) As EXT.TINVInvhdCollExt
+            If String.IsNullOrEmpty(pString) Then Return DirectCast(Me, EXT.TINVInvhdCollExt)
             Dim types() As String = Split(pString, "|#|")
             Dim lType As EXT.TINVInvhdExt
             For Each lString As String In types

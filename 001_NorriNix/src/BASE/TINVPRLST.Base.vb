@@ -134,16 +134,16 @@ Namespace BASE
 
             Serialize = String.Empty
 
-            Serialize &= fldBrand.ToString & "|@|"
+            Serialize &= fldBrand & "|@|"
             Serialize &= fldTBL_INVPRGRP00_ID.ToString & "|@|"
             Serialize &= fldVersion.ToString & "|@|"
             Serialize &= fldDateTimeReg.ToString & "|@|"
-            Serialize &= fldPassword.ToString & "|@|"
+            Serialize &= fldPassword & "|@|"
             Serialize &= fldCategoryId.ToString & "|@|"
             Serialize &= fldCustomerId.ToString & "|@|"
 
 
-            Serialize &= fldDummy_34.ToString & "|@|"
+            Serialize &= fldDummy_34 & "|@|"
 
             Serialize = Serialize.Remove(Serialize.Length - 3)
 
@@ -198,7 +198,11 @@ Namespace BASE
 
 
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of EXT.TINVPRLSTExt)
-            ShallowClone = DirectCast(Me.MemberwiseClone, System.Collections.ObjectModel.Collection(Of EXT.TINVPRLSTExt))
+            Dim destination As New EXT.TINVPRLSTCollExt
+            For Each i As EXT.TINVPRLSTExt In Me
+                destination.Add(i)
+            Next
+            ShallowClone = destination
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of EXT.TINVPRLSTExt)
@@ -234,6 +238,7 @@ Namespace BASE
 
         Public Overridable Function Deserialize(ByVal pString As String) As EXT.TINVPRLSTCollExt
 
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim s() As String = Split(pString, "|#|")
             Dim iLyObj As EXT.TINVPRLSTExt
 
@@ -276,7 +281,11 @@ Namespace BASE
         Inherits System.Collections.ObjectModel.ObservableCollection(Of EXT.TINVPRLSTExt)
 
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of EXT.TINVPRLSTExt)
-            ShallowClone = DirectCast(Me.MemberwiseClone, System.Collections.ObjectModel.ObservableCollection(Of EXT.TINVPRLSTExt))
+            Dim destination As New EXT.TINVPRLSTCollObsExt
+            For Each i As EXT.TINVPRLSTExt In Me
+                destination.Add(i)
+            Next
+            ShallowClone = destination
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of EXT.TINVPRLSTExt)
@@ -309,6 +318,7 @@ Namespace BASE
 
         Public Overridable Function Deserialize(ByVal pString As String) As EXT.TINVPRLSTCollObsExt
 
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim s() As String = Split(pString, "|#|")
             Dim iLyObj As EXT.TINVPRLSTExt
 

@@ -223,19 +223,19 @@ Public Class TARTPURCHBase
 
         Dim pString As String = String.Empty
 
-        pString &= Me.fldSupplierPointerTable.ToString + "|@|"
-        pString &= Me.fldSupplierPointerCd.ToString + "|@|"
+        pString &= Me.fldSupplierPointerTable + "|@|"
+        pString &= Me.fldSupplierPointerCd + "|@|"
         pString &= Me.fldSupplierPointerId.ToString + "|@|"
-        pString &= Me.fldArticleName.ToString + "|@|"
-        pString &= Me.fldSupplierArticleName.ToString + "|@|"
+        pString &= Me.fldArticleName + "|@|"
+        pString &= Me.fldSupplierArticleName + "|@|"
         pString &= Me.fldPurchasePrice.ToString + "|@|"
         pString &= Me.fldPurchaseTotalCost.ToString + "|@|"
         pString &= Me.fldDiscountPerc.ToString + "|@|"
         pString &= Me.fldOrderQuantity.ToString + "|@|"
         pString &= Me.fldLastUpdatedDate.ToString + "|@|"
-        pString &= Me.fldCurrencyCd.ToString + "|@|"
-        pString &= Me.fldDiscountCodeSuppl.ToString + "|@|"
-        pString &= Me.fldDummy30.ToString + "|@|"
+        pString &= Me.fldCurrencyCd + "|@|"
+        pString &= Me.fldDiscountCodeSuppl + "|@|"
+        pString &= Me.fldDummy30 + "|@|"
 
         pString = pString.Remove(pString.Length - 3)
 
@@ -364,7 +364,11 @@ Public Class TARTPURCHCollBase
     '~~~	Méthode ShallowClone()
     Public Overridable Function ShallowClone() As Collection(Of TARTPURCHExt)
 
-        Return MemberwiseClone()
+        Dim pTARTPURCHColl As New TARTPURCHCollExt
+        For Each pvTARTPURCH As TARTPURCHExt In Me
+            pTARTPURCHColl.Add(pvTARTPURCH)
+        Next
+        Return pTARTPURCHColl
 
     End Function
 
@@ -411,6 +415,7 @@ Public Class TARTPURCHCollBase
     '~~~   Deserialize()
     Function Deserialize(ByVal pString As String) As TARTPURCHCollExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim sa() As String = Split(pString, "|#|")
         Dim pTARTPURCH As TARTPURCHExt
 
@@ -440,7 +445,11 @@ Public Class TARTPURCHCollObsBase
     '~~~	Méthode ShallowClone()
     Public Overridable Function ShallowClone() As ObservableCollection(Of TARTPURCHExt)
 
-        Return MemberwiseClone()
+        Dim pTARTPURCHColl As New TARTPURCHCollObsExt
+        For Each pvTARTPURCH As TARTPURCHExt In Me
+            pTARTPURCHColl.Add(pvTARTPURCH)
+        Next
+        Return pTARTPURCHColl
 
     End Function
 
@@ -486,6 +495,7 @@ Public Class TARTPURCHCollObsBase
     '~~~   Deserialize()
     Function Deserialize(ByVal pString As String) As TARTPURCHCollObsExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim sa() As String = Split(pString, "|#|")
         Dim pTARTPURCH As TARTPURCHExt
 
@@ -751,20 +761,20 @@ Public Class TARTPURCOBase
         Dim pString As String = String.Empty
 
         pString &= Me.fldState.ToString + "|@|"
-        pString &= Me.fldSupplierPointerTable.ToString + "|@|"
+        pString &= Me.fldSupplierPointerTable + "|@|"
         pString &= Me.fldSupplierPointerId.ToString + "|@|"
-        pString &= Me.fldCustomerPointerTable.ToString + "|@|"
+        pString &= Me.fldCustomerPointerTable + "|@|"
         pString &= Me.fldCustomerPointerId.ToString + "|@|"
-        pString &= Me.fldArticleName.ToString + "|@|"
-        pString &= Me.fldReference.ToString + "|@|"
+        pString &= Me.fldArticleName + "|@|"
+        pString &= Me.fldReference + "|@|"
         pString &= Me.fldPurchasePrice.ToString + "|@|"
         pString &= Me.fldPurchaseTotalCost.ToString + "|@|"
         pString &= Me.fldMaxOrderQuantity.ToString + "|@|"
         pString &= Me.fldConsumedQuantity.ToString + "|@|"
         pString &= Me.fldBeginDatePrice.ToString + "|@|"
         pString &= Me.fldEndDatePrice.ToString + "|@|"
-        pString &= Me.fldCurrencyCd.ToString + "|@|"
-        pString &= Me.fldDummy50.ToString + "|@|"
+        pString &= Me.fldCurrencyCd + "|@|"
+        pString &= Me.fldDummy50 + "|@|"
 
         pString = pString.Remove(pString.Length - 3)
 

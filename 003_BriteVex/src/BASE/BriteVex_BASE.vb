@@ -10,12 +10,15 @@ Namespace BASE
 
 #Region "collection methodes"
         ''' <summary>
-        ''' MemberwiseClone copies the field references, so the clone shares this collection's inner
-        ''' item list and items. Adding to or removing from one is seen in the other. The DirectCast
-        ''' only succeeds because this class derives from ObservableCollection.
+        ''' The clone is a new TARTPackuCollObsExt holding the same items, so adding to or removing
+        ''' from one is not seen in the other.
         ''' </summary>
         Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TARTPackuExt)
-            Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of EXT.TARTPackuExt))
+            Dim lTARTPackuCollObsExt As New EXT.TARTPackuCollObsExt
+            For Each Item As EXT.TARTPackuExt In Me
+                lTARTPackuCollObsExt.Add(Item)
+            Next
+            Return lTARTPackuCollObsExt
         End Function
 
         ''' <summary>
@@ -60,6 +63,7 @@ Namespace BASE
         ''' it stands.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TARTPackuCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lStrings() As String
             lStrings = Split(pString, "|#|")
             Dim lItem As EXT.TARTPackuExt
@@ -248,8 +252,7 @@ Namespace BASE
 
 #Region "Methodes for properties"
         ''' <summary>
-        ''' String fields are reset to String.Empty rather than Nothing, because Serialize calls
-        ''' ToString on each of them and would throw on Nothing.
+        ''' String fields are reset to String.Empty rather than Nothing.
         ''' </summary>
         Public Overrides Sub Clear()
             fldType = 0
@@ -308,13 +311,13 @@ Namespace BASE
         Public Overridable Function Serialize() As String
             Dim lstring As String = String.Empty
             lstring = lstring & Me.fldType.ToString & "|@|"
-            ' String fields must not be Nothing, or ToString throws. They must also not contain
-            ' "|@|" or "|#|", because both are used as separators when the text is read back.
-            lstring = lstring & Me.fldShortcodeBrand.ToString & "|@|"
-            lstring = lstring & Me.fldSupplierPointerTable.ToString & "|@|"
-            lstring = lstring & Me.fldSupplierPointerCd.ToString & "|@|"
+            ' A string field that is Nothing is written as empty text. No field may contain "|@|" or
+            ' "|#|", because both are used as separators when the text is read back.
+            lstring = lstring & Me.fldShortcodeBrand & "|@|"
+            lstring = lstring & Me.fldSupplierPointerTable & "|@|"
+            lstring = lstring & Me.fldSupplierPointerCd & "|@|"
             lstring = lstring & Me.fldSupplierPointerId.ToString & "|@|"
-            lstring = lstring & Me.fldRegionCode.ToString & "|@|"
+            lstring = lstring & Me.fldRegionCode & "|@|"
             ' Decimal.ToString uses the current culture, for example "1,5" versus "1.5". Text
             ' written under one culture parses correctly only under a culture with the same
             ' decimal separator.
@@ -324,7 +327,7 @@ Namespace BASE
             lstring = lstring & Me.fldDiscountFactor.ToString & "|@|"
             lstring = lstring & Me.fldOffsetOfPrice.ToString & "|@|"
             lstring = lstring & Me.fldSaleRuleId.ToString & "|@|"
-            lstring = lstring & Me.fldDummy12.ToString & "|@|"
+            lstring = lstring & Me.fldDummy12 & "|@|"
             ' This removes only the trailing "|@|". A field that is itself empty still leaves an
             ' empty slot between separators.
             lstring = lstring.Remove(lstring.Length - 3)
@@ -523,11 +526,14 @@ Namespace BASE
 
 #Region "collection methodes"
         ''' <summary>
-        ''' The clone shares the inner list and the items with this collection, because
-        ''' MemberwiseClone copies only the references.
+        ''' The clone shares the items with this collection, but not its inner list.
         ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of EXT.TARTPARPRExt)
-            Return DirectCast(Me.MemberwiseClone(), Collection(Of EXT.TARTPARPRExt))
+            Dim lTARTPARPRCollExt As New EXT.TARTPARPRCollExt
+            For Each Item As EXT.TARTPARPRExt In Me
+                lTARTPARPRCollExt.Add(Item)
+            Next
+            Return lTARTPARPRCollExt
         End Function
 
         ''' <summary>
@@ -567,6 +573,7 @@ Namespace BASE
         ''' TARTPARPRExt.Deserialize, so it needs at least 13 fields.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TARTPARPRCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lStrings() As String
             lStrings = Split(pString, "|#|")
             Dim lItem As EXT.TARTPARPRExt

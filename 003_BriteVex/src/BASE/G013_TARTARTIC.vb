@@ -270,21 +270,20 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' Writes 17 values in field order, separated by "|@|". Every string field must be
-        ''' non-Nothing, because calling ToString on Nothing throws. Clear sets them to
-        ''' String.Empty. A value that itself contains "|@|" shifts every later field when the text
-        ''' is read back.
+        ''' Writes 17 values in field order, separated by "|@|". A string field that is Nothing is
+        ''' written as empty text. A value that itself contains "|@|" shifts every later field when
+        ''' the text is read back.
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim pReturn As String = String.Empty
             pReturn &= Me.fldId.ToString & "|@|"
-            pReturn &= Me.fldName.ToString & "|@|"
-            pReturn &= Me.fldDescription1.ToString & "|@|"
-            pReturn &= Me.fldDescription2.ToString & "|@|"
-            pReturn &= Me.fldDescription3.ToString & "|@|"
-            pReturn &= Me.fldStateCd.ToString & "|@|"
-            pReturn &= Me.fldDimCd.ToString & "|@|"
-            pReturn &= Me.fldBarcode.ToString & "|@|"
+            pReturn &= Me.fldName & "|@|"
+            pReturn &= Me.fldDescription1 & "|@|"
+            pReturn &= Me.fldDescription2 & "|@|"
+            pReturn &= Me.fldDescription3 & "|@|"
+            pReturn &= Me.fldStateCd & "|@|"
+            pReturn &= Me.fldDimCd & "|@|"
+            pReturn &= Me.fldBarcode & "|@|"
             pReturn &= Me.fldFlagSet1.ToString & "|@|"
             pReturn &= Me.fldFlagSet2.ToString & "|@|"
             pReturn &= Me.fldFlagSet3.ToString & "|@|"
@@ -295,7 +294,7 @@ Namespace BASE
             ' a culture that parses the same format.
             pReturn &= Me.fldCreationDate.ToString & "|@|"
             pReturn &= Me.fldLastUsedDate.ToString & "|@|"
-            pReturn &= Me.fldDummy184.ToString & "|@|"
+            pReturn &= Me.fldDummy184 & "|@|"
             ' Drops the trailing "|@|". For example, 17 values leave 16 separators between them.
             pReturn = pReturn.Remove(pReturn.Length - 3)
             Return pReturn
@@ -445,11 +444,15 @@ Namespace BASE
         End Sub
 
         ''' <summary>
-        ''' Collection(Of T) wraps an inner list, and MemberwiseClone copies that reference. The
-        ''' clone and the original therefore share one list, and an Add on either shows up in both.
+        ''' The clone is a new collection holding the same records, so an Add on either does not
+        ''' show up in the other.
         ''' </summary>
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of TARTArticExt)
-            Return DirectCast(Me.MemberwiseClone, Collections.ObjectModel.Collection(Of TARTArticExt))
+            Dim pTARTARTICColl As New TARTArticCollExt
+            For Each pTARTARTIC As TARTArticExt In Me
+                pTARTARTICColl.Add(pTARTARTIC)
+            Next
+            Return pTARTARTICColl
         End Function
 
         ''' <summary>
@@ -489,8 +492,8 @@ Namespace BASE
         ''' Appends to the existing items instead of replacing them. Clear first for an exact copy.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As TARTArticCollExt
-            ' An empty input still splits into one empty part, and reading that part as a record
-            ' throws because it has fewer than 17 fields.
+            ' An empty input, as written for an empty collection, adds no record.
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim pArray As String() = Split(pString, "|#|")
             Dim pTARTARTICExt As TARTArticExt
             For Each pStr As String In pArray
@@ -516,10 +519,14 @@ Namespace BASE
         End Sub
 
         ''' <summary>
-        ''' The clone shares the wrapped list with this collection, as in the plain variant.
+        ''' The clone has a list of its own holding the same records, as in the plain variant.
         ''' </summary>
         Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of TARTArticExt)
-            Return DirectCast(Me.MemberwiseClone, Collections.ObjectModel.ObservableCollection(Of TARTArticExt))
+            Dim pTARTARTICColl As New TARTArticCollObsExt
+            For Each pTARTARTIC As TARTArticExt In Me
+                pTARTARTICColl.Add(pTARTARTIC)
+            Next
+            Return pTARTARTICColl
         End Function
 
         Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of TARTArticExt)
@@ -547,6 +554,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As TARTArticCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim pArray As String() = Split(pString, "|#|")
             Dim pTARTARTICExt As TARTArticExt
             For Each pStr As String In pArray
@@ -632,8 +640,7 @@ Namespace BASE
         End Property
 
         ''' <summary>
-        ''' Every field is a string, so after a clear Serialize can run without hitting a Nothing
-        ''' value.
+        ''' Every field is a string, and each is set to String.Empty.
         ''' </summary>
         Public Overrides Sub Clear()
             Me.fldParentPointerTable = String.Empty
@@ -658,15 +665,15 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' All 5 fields must be non-Nothing, and none may contain "|@|".
+        ''' A field that is Nothing is written as empty text. No field may contain "|@|".
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim pReturn As String = String.Empty
-            pReturn &= Me.fldParentPointerTable.ToString & "|@|"
-            pReturn &= Me.fldParentPointerCd.ToString & "|@|"
-            pReturn &= Me.fldPointerTable.ToString & "|@|"
-            pReturn &= Me.fldPointerCd.ToString & "|@|"
-            pReturn &= Me.fldDummy20.ToString & "|@|"
+            pReturn &= Me.fldParentPointerTable & "|@|"
+            pReturn &= Me.fldParentPointerCd & "|@|"
+            pReturn &= Me.fldPointerTable & "|@|"
+            pReturn &= Me.fldPointerCd & "|@|"
+            pReturn &= Me.fldDummy20 & "|@|"
             ' For example, "a|@|b|@|c|@|d|@|e|@|" is 20 characters and becomes
             ' "a|@|b|@|c|@|d|@|e".
             pReturn = pReturn.Remove(pReturn.Length - 3)

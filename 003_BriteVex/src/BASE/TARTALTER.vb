@@ -109,8 +109,7 @@ Namespace BASE
             fldEncryptedId = 0
             ' Nothing for a Date is its default value, the first instant of year 1, not a null.
             fldInsertDate = Nothing
-            ' The text field is cleared to an empty string so that Serialize, which calls ToString
-            ' on it, still has a value after Clear.
+            ' The text field is cleared to an empty string.
             fldDummy20 = String.Empty
 
         End Sub
@@ -161,7 +160,7 @@ Namespace BASE
             lvSerialised &= fldInsertDate.ToString + "|@|"
             ' No field text may contain "|@|" or "|#|", because both are split on when reading
             ' back.
-            lvSerialised &= fldDummy20.ToString + "|@|"
+            lvSerialised &= fldDummy20 + "|@|"
 
             lvSerialised = lvSerialised.Remove(lvSerialised.Length - 3)
 
@@ -276,9 +275,11 @@ Namespace BASE
         ''' </summary>
         ''' <returns>TARTALTERCollBase</returns>
         Public Overridable Function ShallowClone() As Collection(Of TARTAlterExt)
-            ' The shallow copy shares the underlying item list with this collection, so adding or
-            ' removing on either changes both.
-            Return Me.MemberwiseClone()
+            Dim lvStudyAlterCollExt As New TARTAlterCollExt
+            For Each lvTartAlterExtItem As TARTAlterExt In Me
+                lvStudyAlterCollExt.Add(lvTartAlterExtItem)
+            Next
+            Return lvStudyAlterCollExt
         End Function
 
         ''' <summary>
@@ -322,11 +323,10 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As TARTAlterCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvSerialised() As String
             Dim lvTARTAlterExt As TARTAlterExt
 
-            ' An empty input splits into one empty part. That part reaches the item's Deserialize
-            ' and throws there for the missing fields.
             lvSerialised = Split(pString, "|#|")
 
             For Each lvSerialisedItem As String In lvSerialised
@@ -369,9 +369,11 @@ Namespace BASE
         ''' </summary>
         ''' <returns>TARTALTERCollObsBase</returns>
         Public Overridable Function ShallowClone() As ObservableCollection(Of TARTAlterExt)
-            ' The shallow copy shares the item list with this collection and keeps the same event
-            ' subscribers.
-            Return Me.MemberwiseClone()
+            Dim lvTARTAlterCollExt As New TARTAlterCollObsExt
+            For Each lvTARTAlterExtItem As TARTAlterExt In Me
+                lvTARTAlterCollExt.Add(lvTARTAlterExtItem)
+            Next
+            Return lvTARTAlterCollExt
         End Function
 
         ''' <summary>
@@ -408,6 +410,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As TARTAlterCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim lvSerialised() As String
             Dim lvTARTAlterExt As TARTAlterExt
 

@@ -129,8 +129,7 @@ Namespace BASE
         End Property
 
         ''' <summary>
-        ''' Strings are reset to String.Empty rather than Nothing so that Serialize, which calls
-        ''' ToString on every field, still works on a cleared record.
+        ''' Strings are reset to String.Empty rather than Nothing.
         ''' </summary>
         Public Overrides Sub Clear()
             fldId = 0
@@ -179,25 +178,25 @@ Namespace BASE
         End Function
         ''' <summary>
         ''' Field order here is the text format, since Deserialize reads by position, so both lists
-        ''' must change together. String fields must not be Nothing or contain "|@|". Example: Id 7,
-        ''' StateCd 1, other numbers 0 and all strings empty give
+        ''' must change together. A string field that is Nothing is written as empty text. No field
+        ''' may contain "|@|". Example: Id 7, StateCd 1, other numbers 0 and all strings empty give
         ''' "7|@|1|@||@||@||@|0|@|0|@|0|@||@||@||@|0|@|".
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim ret As String = String.Empty
             ret += Me.fldId.ToString() + "|@|"
             ret += Me.fldStateCd.ToString() + "|@|"
-            ret += Me.fldDescription.ToString() + "|@|"
-            ret += Me.fldPointerTable.ToString() + "|@|"
-            ret += Me.fldPointerCd.ToString() + "|@|"
+            ret += Me.fldDescription + "|@|"
+            ret += Me.fldPointerTable + "|@|"
+            ret += Me.fldPointerCd + "|@|"
             ret += Me.fldPointerId.ToString() + "|@|"
             ret += Me.fldTBL_DOCDOCUM.ToString() + "|@|"
             ret += Me.fldTBL_LANLANGC.ToString() + "|@|"
-            ret += Me.fldFileName.ToString() + "|@|"
-            ret += Me.fldFileType.ToString() + "|@|"
-            ret += Me.fldVersion.ToString() + "|@|"
+            ret += Me.fldFileName + "|@|"
+            ret += Me.fldFileType + "|@|"
+            ret += Me.fldVersion + "|@|"
             ret += Me.fldFlagSet1.ToString() + "|@|"
-            ret += Me.fldDummy200.ToString() + "|@|"
+            ret += Me.fldDummy200 + "|@|"
             ' Only the trailing separator is dropped, leaving 12 separators for 13 fields.
             ret = ret.Remove(ret.Length - 3)
             Return ret
@@ -322,7 +321,11 @@ Namespace BASE
         Inherits Collection(Of EXT.TARTDocumExt)
 
         Public Overridable Function ShallowClone() As Collection(Of EXT.TARTDocumExt)
-            Return DirectCast(Me.MemberwiseClone(), Collection(Of EXT.TARTDocumExt))
+            Dim WINGS As New EXT.TARTDocumCollExt
+            For Each WING As EXT.TARTDocumExt In Me
+                WINGS.Add(WING)
+            Next
+            Return WINGS
         End Function
         ''' <summary>
         ''' Returns a TARTDocumCollExt typed as the base collection, with each item copied through
@@ -356,10 +359,10 @@ Namespace BASE
             Return lRet
         End Function
         ''' <summary>
-        ''' Callers must not pass an empty string: Split returns one empty element for it, and the
-        ''' item parser throws on that element.
+        ''' An empty string, as written for an empty list, adds no item.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TARTDocumCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim WINGS() As String = Split(pString, "|#|", , CompareMethod.Binary)
             Dim vWing As EXT.TARTDocumExt    'Variant Wing
             For Each WING As String In WINGS
@@ -378,7 +381,11 @@ Namespace BASE
     Public Class TARTDOCUMCollObsBase
         Inherits ObservableCollection(Of EXT.TARTDocumExt)
         Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TARTDocumExt)
-            Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of EXT.TARTDocumExt))
+            Dim WINGS As New EXT.TARTDocumCollObsExt
+            For Each WING As EXT.TARTDocumExt In Me
+                WINGS.Add(WING)
+            Next
+            Return WINGS
         End Function
         Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TARTDocumExt)
             Dim WINGS As New EXT.TARTDocumCollObsExt()
@@ -402,6 +409,7 @@ Namespace BASE
             Return lRet
         End Function
         Public Function Deserialize(ByVal pString As String) As EXT.TARTDocumCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim WINGS() As String = Split(pString, "|#|", , CompareMethod.Binary)
             Dim vWing As EXT.TARTDocumExt    'Variant Wing
             For Each WING As String In WINGS

@@ -39,8 +39,7 @@ Namespace BASE
 
         Public Overrides Sub Clear()
             fldARTName = String.Empty
-            ' DateTime.MinValue serves as the cleared date. Strings become String.Empty so
-            ' Serialize can call ToString on them.
+            ' DateTime.MinValue serves as the cleared date. Strings become String.Empty.
             fldEndOfLifeDate = System.DateTime.MinValue
             fldDummy20 = String.Empty
         End Sub
@@ -66,9 +65,9 @@ Namespace BASE
         ''' </summary>
         Public Overridable Function Serialize() As String
             Dim ret As String = String.Empty
-            ret += Me.fldARTName.ToString() + "|@|"
+            ret += Me.fldARTName + "|@|"
             ret += Me.fldEndOfLifeDate.ToString() + "|@|"
-            ret += Me.fldDummy20.ToString() + "|@|"
+            ret += Me.fldDummy20 + "|@|"
             ret = ret.Remove(ret.Length - 3)
             Return ret
         End Function
@@ -118,15 +117,18 @@ Namespace BASE
 
     End Class
     ''' <summary>
-    ''' Deserialize appends to the existing items. An empty input string fails because Split yields
-    ''' one empty element, which lacks the date part.
+    ''' Deserialize appends to the existing items. An empty input string adds no item.
     ''' </summary>
     <Serializable()>
     Public Class TARTEOLIFCollBase
         Inherits Collection(Of EXT.TARTEOLIFExt)
 
         Public Overridable Function ShallowClone() As Collection(Of EXT.TARTEOLIFExt)
-            Return DirectCast(Me.MemberwiseClone(), Collection(Of EXT.TARTEOLIFExt))
+            Dim WINGS As New EXT.TARTEOLIFCollExt
+            For Each WING As EXT.TARTEOLIFExt In Me
+                WINGS.Add(WING)
+            Next
+            Return WINGS
         End Function
         Public Overridable Function DeepClone() As Collection(Of EXT.TARTEOLIFExt)
             Dim WINGS As New EXT.TARTEOLIFCollExt()
@@ -151,6 +153,7 @@ Namespace BASE
             Return lRet
         End Function
         Public Function Deserialize(ByVal pString As String) As EXT.TARTEOLIFCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim WINGS() As String = Split(pString, "|#|", , CompareMethod.Binary)
             Dim vWing As EXT.TARTEOLIFExt    'Variant Wing
             For Each WING As String In WINGS
@@ -165,7 +168,11 @@ Namespace BASE
     Public Class TARTEOLIFCollObsBase
         Inherits ObservableCollection(Of EXT.TARTEOLIFExt)
         Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TARTEOLIFExt)
-            Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of EXT.TARTEOLIFExt))
+            Dim WINGS As New EXT.TARTEOLIFCollObsExt
+            For Each WING As EXT.TARTEOLIFExt In Me
+                WINGS.Add(WING)
+            Next
+            Return WINGS
         End Function
         Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TARTEOLIFExt)
             Dim WINGS As New EXT.TARTEOLIFCollObsExt()
@@ -189,6 +196,7 @@ Namespace BASE
             Return lRet
         End Function
         Public Function Deserialize(ByVal pString As String) As EXT.TARTEOLIFCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim WINGS() As String = Split(pString, "|#|", , CompareMethod.Binary)
             Dim vWing As EXT.TARTEOLIFExt    'Variant Wing
             For Each WING As String In WINGS

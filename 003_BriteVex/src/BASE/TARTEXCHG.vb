@@ -66,8 +66,7 @@ Namespace BASE
 		End Property
 
 		''' <summary>
-		''' Strings become empty rather than Nothing, which Serialize relies on. The rate returns to
-		''' 0.
+		''' Strings become empty rather than Nothing. The rate returns to 0.
 		''' </summary>
 		Public Overrides Sub Clear()
 
@@ -100,8 +99,8 @@ Namespace BASE
 		End Function
 
 		''' <summary>
-		''' Field order must match indexes 0 to 4 in Deserialize. String fields must not be Nothing,
-		''' and no value may contain "|@|" or "|#|".
+		''' Field order must match indexes 0 to 4 in Deserialize. A string field that is Nothing is
+		''' written as empty text, and no value may contain "|@|" or "|#|".
 		''' </summary>
 		Public Overridable Function Serialize() As String
 			Dim lsTemp As String = String.Empty
@@ -109,12 +108,12 @@ Namespace BASE
 			' Written in the current culture's default date format, which drops fractions of a
 			' second, and parsed back with the current culture.
 			lsTemp &= Me.fldActiveFromDateTime.ToString() & "|@|"
-			lsTemp &= Me.fldFromCurrencyCd.ToString() & "|@|"
-			lsTemp &= Me.fldToCurrencyCd.ToString() & "|@|"
+			lsTemp &= Me.fldFromCurrencyCd & "|@|"
+			lsTemp &= Me.fldToCurrencyCd & "|@|"
 			' The rate uses the current culture's decimal separator and is parsed back the same
 			' way. Under a comma culture 1.5 is written "1,5", so both ends need the same culture.
 			lsTemp &= Me.fldExchangeRate.ToString() & "|@|"
-			lsTemp &= Me.fldDummy20.ToString() & "|@|"
+			lsTemp &= Me.fldDummy20 & "|@|"
 
 			' Strips the trailing "|@|" that the last field always adds.
 			lsTemp = lsTemp.Remove(lsTemp.Length - 3)
@@ -196,10 +195,14 @@ Namespace BASE
 		Inherits Collection(Of EXT.TARTEXCHGExt)
 
 		''' <summary>
-		''' The clone shares the inner item list with this collection.
+		''' The clone has its own item list holding the same entities.
 		''' </summary>
 		Public Overridable Function ShallowClone() As Collection(Of EXT.TARTEXCHGExt)
-			Return CType(Me.MemberwiseClone, Collection(Of EXT.TARTEXCHGExt))
+			Dim mObj As New EXT.TARTEXCHGCollExt
+			For Each lItem As EXT.TARTEXCHGExt In Me
+				mObj.Add(lItem)
+			Next
+			Return mObj
 		End Function
 		''' <summary>
 		''' Items are copied one by one, so the result and its entities are independent of this
@@ -239,11 +242,11 @@ Namespace BASE
 		End Function
 
 		''' <summary>
-		''' Appends to existing items without clearing. An empty input string yields one empty
-		''' record, whose Deserialize throws.
+		''' Appends to existing items without clearing. An empty input string adds no record.
 		''' </summary>
 		Public Function Deserialize(ByVal pString As String) As EXT.TARTEXCHGCollExt
 
+			If String.IsNullOrEmpty(pString) Then Return Me
 			' Temporaeren Array mit den Record-Separator-Zeichen erzeugen
 			Dim lsSplitArray() As String = Split(pString, "|#|")
 			Dim lvEntity As EXT.TARTEXCHGExt
@@ -265,7 +268,11 @@ Namespace BASE
 		Inherits ObservableCollection(Of EXT.TARTEXCHGExt)
 
 		Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TARTEXCHGExt)
-			Return CType(Me.MemberwiseClone, ObservableCollection(Of EXT.TARTEXCHGExt))
+			Dim mObj As New EXT.TARTEXCHGCollObsExt
+			For Each lItem As EXT.TARTEXCHGExt In Me
+				mObj.Add(lItem)
+			Next
+			Return mObj
 		End Function
 		Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TARTEXCHGExt)
 			Dim mObj As New EXT.TARTEXCHGCollObsExt
@@ -303,6 +310,7 @@ Namespace BASE
 		''' </summary>
 		Public Function Deserialize(ByVal pString As String) As EXT.TARTEXCHGCollObsExt
 
+			If String.IsNullOrEmpty(pString) Then Return Me
 			' Temporaeren Array mit den Record-Separator-Zeichen erzeugen
 			Dim lsSplitArray() As String = Split(pString, "|#|")
 			Dim lvEntity As EXT.TARTEXCHGExt

@@ -76,21 +76,20 @@ Namespace BASE
     End Function
 
     ''' <summary>
-    ''' Every string field must be non-Nothing, since ToString is called on each; Clear sets them to
-    ''' empty. No value may contain "|@|" or "|#|", or Deserialize and the collection split it
-    ''' apart.
+    ''' A string field that is Nothing is written as empty text. No value may contain "|@|" or
+    ''' "|#|", or Deserialize and the collection split it apart.
     ''' </summary>
     Public Overridable Function Serialize() As String
 
         Dim pReturnValue As String = String.Empty
 
-        pReturnValue += fldCurrency1.ToString + "|@|"
-        pReturnValue += fldCurrency2.ToString + "|@|"
+        pReturnValue += fldCurrency1 + "|@|"
+        pReturnValue += fldCurrency2 + "|@|"
         ' Decimal and Date text follow the current culture, and the date text drops any fraction
         ' of a second, so a round trip needs the same culture on both ends.
         pReturnValue += fldExchangeRate.ToString + "|@|"
         pReturnValue += fldStartDateTime.ToString + "|@|"
-        pReturnValue += fldDummy20.ToString + "|@|"
+        pReturnValue += fldDummy20 + "|@|"
 
         ' Drops the separator after the last field, leaving four "|@|" between five fields.
         pReturnValue = pReturnValue.Remove(pReturnValue.Length - 3)
@@ -231,12 +230,16 @@ End Class
 #Region "TARTEXCHR_CurrencyEx_Functions"
 
     ''' <summary>
-    ''' MemberwiseClone shares the backing list of Collection(Of T), so adding or removing through
-    ''' either instance shows in both.
+    ''' The clone has its own backing list holding the same items, so adding or removing through
+    ''' either instance does not show in the other.
     ''' </summary>
     Public Overridable Overloads Function ShallowClone() As Collection(Of EXT.TARTEXCHRExt)
 
-        Return DirectCast(MemberwiseClone(), Collection(Of EXT.TARTEXCHRExt))
+        Dim pNewTARTEXCHRColl As New EXT.TARTEXCHRCollExt
+        For Each pTARTEXCHR As EXT.TARTEXCHRExt In Me
+            pNewTARTEXCHRColl.Add(pTARTEXCHR)
+        Next
+        Return pNewTARTEXCHRColl
 
     End Function
 
@@ -282,12 +285,13 @@ End Class
     End Function
 
     ''' <summary>
-    ''' Appends to the items already present without clearing them. An empty string still splits
-    ''' into one empty part, which throws in the item's Deserialize, so the empty output of
-    ''' Serialize does not read back. Items added before a failing part stay in the collection.
+    ''' Appends to the items already present without clearing them. An empty string, the output of
+    ''' Serialize for an empty collection, adds no item. Items added before a failing part stay in
+    ''' the collection.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As EXT.TARTEXCHRCollExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim pArr() As String = Split(pString, "|#|")
 
         Dim pTARTEXCHR As EXT.TARTEXCHRExt
@@ -319,11 +323,15 @@ End Class
 #Region "TARTEXCHR_CurrencyEx_Functions"
 
     ''' <summary>
-    ''' The clone shares the backing list with the original, as in TARTEXCHRCollBase.
+    ''' The clone has its own backing list, as in TARTEXCHRCollBase.
     ''' </summary>
     Public Overridable Overloads Function ShallowClone() As ObservableCollection(Of EXT.TARTEXCHRExt)
 
-        Return DirectCast(MemberwiseClone(), ObservableCollection(Of EXT.TARTEXCHRExt))
+        Dim pNewTARTEXCHRColl As New EXT.TARTEXCHRCollObsExt
+        For Each pTARTEXCHR As EXT.TARTEXCHRExt In Me
+            pNewTARTEXCHRColl.Add(pTARTEXCHR)
+        Next
+        Return pNewTARTEXCHRColl
 
     End Function
 
@@ -366,6 +374,7 @@ End Class
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As EXT.TARTEXCHRCollObsExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim pArr() As String = Split(pString, "|#|")
 
         Dim pTARTEXCHR As EXT.TARTEXCHRExt

@@ -57,8 +57,8 @@ Namespace BASE
 #End Region
 
         ''' <summary>
-        ''' Fields become empty strings rather than Nothing, which Serialize needs. Each assignment
-        ''' goes through its property, so one change notification is raised per field.
+        ''' Fields become empty strings rather than Nothing. Each assignment goes through its
+        ''' property, so one change notification is raised per field.
         ''' </summary>
         Public Overrides Sub Clear()
             fldType = String.Empty
@@ -89,12 +89,11 @@ Namespace BASE
 
         Public Overridable Function Serialize() As String
             Dim strRet As String = String.Empty
-            ' ToString on a field that is Nothing throws NullReferenceException. Every field must
-            ' be set before this runs, for example by Clear.
-            strRet &= fldType.ToString & "|@|"
-            strRet &= fldImportName.ToString & "|@|"
-            strRet &= fldName.ToString & "|@|"
-            strRet &= fldDummy20.ToString & "|@|"
+            ' A field that is Nothing is written as empty text.
+            strRet &= fldType & "|@|"
+            strRet &= fldImportName & "|@|"
+            strRet &= fldName & "|@|"
+            strRet &= fldDummy20 & "|@|"
             ' Drops only the last separator. Example: "A", "B", "C" and an empty Dummy20 give
             ' "A|@|B|@|C|@|", which splits back into four parts with the last one empty.
             strRet = strRet.Remove(strRet.Length - 3)
@@ -162,7 +161,11 @@ Namespace BASE
         Inherits ObjectModel.Collection(Of EXT.TARTImpchExt)
 
         Public Overridable Function ShallowClone() As ObjectModel.Collection(Of EXT.TARTImpchExt)
-            Return MemberwiseClone()
+            Dim oClone As New EXT.TARTImpchCollExt
+            For Each oItem As EXT.TARTImpchExt In Me
+                oClone.Add(oItem)
+            Next
+            Return oClone
         End Function
 
         Public Overridable Function DeepClone() As ObjectModel.Collection(Of EXT.TARTImpchExt)
@@ -193,10 +196,10 @@ Namespace BASE
         End Function
 
         ''' <summary>
-        ''' New items are appended to the existing ones. An empty string adds one item, and that
-        ''' item's Deserialize then throws because there are too few parts.
+        ''' New items are appended to the existing ones. An empty string adds no item.
         ''' </summary>
         Public Function Deserialize(ByVal pString As String) As EXT.TARTImpchCollExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim strArray() As String = Split(pString, "|#|")
             Dim oItem As EXT.TARTImpchExt
 
@@ -216,7 +219,11 @@ Namespace BASE
         Inherits ObjectModel.ObservableCollection(Of EXT.TARTImpchExt)
 
         Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of EXT.TARTImpchExt)
-            Return MemberwiseClone()
+            Dim oClone As New EXT.TARTImpchCollObsExt
+            For Each oItem As EXT.TARTImpchExt In Me
+                oClone.Add(oItem)
+            Next
+            Return oClone
         End Function
 
         Public Overridable Function DeepClone() As ObjectModel.ObservableCollection(Of EXT.TARTImpchExt)
@@ -247,6 +254,7 @@ Namespace BASE
         End Function
 
         Public Function Deserialize(ByVal pString As String) As EXT.TARTImpchCollObsExt
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim strArray() As String = Split(pString, "|#|")
             Dim oItem As EXT.TARTImpchExt
 

@@ -125,8 +125,7 @@ Public Class TARTPUTIMBase
 
     ''' <summary>
     ''' Resets through the properties, not the fields, so each of the ten fields raises its own
-    ''' notification. Strings become empty rather than Nothing, which keeps Serialize from failing
-    ''' on a null string.
+    ''' notification. Strings become empty rather than Nothing.
     ''' </summary>
     Public Overrides Sub Clear()
         fldBrand = String.Empty
@@ -175,16 +174,16 @@ Public Class TARTPUTIMBase
 
     ''' <summary>
     ''' Joins the ten fields with "|@|" in the fixed order Deserialize reads by index, so adding or
-    ''' reordering a field must change both. String fields must not be Nothing. No value may contain
-    ''' "|@|" or "|#|", or the fields shift on reading.
+    ''' reordering a field must change both. A string field that is Nothing is written as empty
+    ''' text. No value may contain "|@|" or "|#|", or the fields shift on reading.
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim xmlStr As String = String.Empty
-        xmlStr &= fldBrand.ToString & "|@|"
+        xmlStr &= fldBrand & "|@|"
         xmlStr &= fldARTCatId.ToString & "|@|"
 
-        xmlStr &= fldSupplPointerTable.ToString & "|@|"
-        xmlStr &= fldSupplPointerCd.ToString & "|@|"
+        xmlStr &= fldSupplPointerTable & "|@|"
+        xmlStr &= fldSupplPointerCd & "|@|"
         xmlStr &= fldSupplPointerId.ToString & "|@|"
         xmlStr &= fldWeekDay.ToString & "|@|"
         ' TimeSpan text does not depend on culture. For example, 8 h 30 min gives "08:30:00",
@@ -194,7 +193,7 @@ Public Class TARTPUTIMBase
         ' culture. Deserialize parses with the current culture too, so both ends must share it.
         xmlStr &= fldTargetPercentage.ToString & "|@|"
         xmlStr &= fldFlagset1.ToString & "|@|"
-        xmlStr &= fldDummy_100.ToString & "|@|"
+        xmlStr &= fldDummy_100 & "|@|"
         ' Drops the trailing delimiter: "A|@|5|@|...|@|" loses its last three characters. Ten
         ' fields always leave more than three characters.
         xmlStr = xmlStr.Remove(xmlStr.Length - 3)
@@ -296,11 +295,15 @@ Public Class TARTPUTIMCollBase
     Inherits System.Collections.ObjectModel.Collection(Of TARTPUTIMExt)
 
     ''' <summary>
-    ''' MemberwiseClone copies the reference to the wrapped item list, so the clone and this
-    ''' collection share one list. Adding or removing through either shows in both.
+    ''' The clone gets a new item list holding the same items, so adding or removing through either
+    ''' does not show in the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of TARTPUTIMExt)
-        Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.Collection(Of TARTPUTIMExt))
+        Dim cloned As New TARTPUTIMCollExt
+        For Each lvItem As TARTPUTIMExt In Me
+            cloned.Add(lvItem)
+        Next
+        Return cloned
     End Function
 
     Public Overridable Function DeepClone() As System.Collections.ObjectModel.Collection(Of TARTPUTIMExt)
@@ -329,10 +332,11 @@ Public Class TARTPUTIMCollBase
     End Function
 
     ''' <summary>
-    ''' Appends to the items already present instead of replacing them. Split of an empty string
-    ''' gives one empty part, which has too few fields, so pass only non-empty text.
+    ''' Appends to the items already present instead of replacing them. An empty string adds no
+    ''' item.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As TARTPUTIMCollExt
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim aArrString() As String
         Dim aItemTARTPUTIM As TARTPUTIMExt
 
@@ -356,10 +360,14 @@ Public Class TARTPUTIMCollObsBase
     Inherits System.Collections.ObjectModel.ObservableCollection(Of TARTPUTIMExt)
 
     ''' <summary>
-    ''' Shares the wrapped item list with the source, as the plain collection does.
+    ''' Gets a new item list holding the same items, as the plain collection does.
     ''' </summary>
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of TARTPUTIMExt)
-        Return DirectCast(Me.MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of TARTPUTIMExt))
+        Dim cloned As New TARTPUTIMCollObsExt
+        For Each lvItem As TARTPUTIMExt In Me
+            cloned.Add(lvItem)
+        Next
+        Return cloned
     End Function
 
     Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of TARTPUTIMExt)
@@ -386,6 +394,7 @@ Public Class TARTPUTIMCollObsBase
     End Function
 
     Public Function Deserialize(ByVal pString As String) As TARTPUTIMCollObsExt
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim aArrString() As String
         Dim aItemTARTPUTIM As TARTPUTIMExt
 

@@ -55,9 +55,8 @@ Namespace BASE
 #Region "fldEndPoint"
 
         ''' <summary>
-        ''' String fields start as Nothing. Serialize calls ToString on them, so they must be set or
-        ''' Clear must run first. Text containing "|@|" or "|#|" would shift the fields when split
-        ''' again.
+        ''' String fields start as Nothing, which Serialize writes as empty text. Text containing
+        ''' "|@|" or "|#|" would shift the fields when split again.
         ''' </summary>
         Private pvEndPoint As String
 
@@ -115,7 +114,7 @@ Namespace BASE
         ''' <summary> Clear the Type </summary>
         Public Overrides Sub [Clear]()
             ' Assigning Nothing to Int16 or Int64 stores 0. Strings get String.Empty rather than
-            ' Nothing, so Serialize can run right after Clear.
+            ' Nothing.
             Me.fldState = Nothing
             Me.fldEndPointId = Nothing
             Me.fldEndPoint = String.Empty
@@ -158,9 +157,9 @@ Namespace BASE
             ' "2|@|15|@|A|@|B|@|".
             TARTREPEPString &= Me.fldState.ToString() & "|@|"
             TARTREPEPString &= Me.fldEndPointId.ToString() & "|@|"
-            TARTREPEPString &= Me.fldEndPoint.ToString() & "|@|"
-            TARTREPEPString &= Me.fldDescription.ToString() & "|@|"
-            TARTREPEPString &= Me.fldDummy_50.ToString() & "|@|"
+            TARTREPEPString &= Me.fldEndPoint & "|@|"
+            TARTREPEPString &= Me.fldDescription & "|@|"
+            TARTREPEPString &= Me.fldDummy_50 & "|@|"
             ' Five separators were appended, so removing the last three characters always drops
             ' exactly the trailing "|@|".
             TARTREPEPString = TARTREPEPString.Remove(TARTREPEPString.Length - 3)
@@ -268,9 +267,11 @@ Namespace BASE
 
         ''' <summary> Get a ShallowClone </summary>
         Public Overridable Function ShallowClone() As Collection(Of TARTREPEPExt)
-            ' The clone shares the inner item list with this collection, so changes through one
-            ' show in the other.
-            Return DirectCast(Me.MemberwiseClone(), Collection(Of TARTREPEPExt))
+            Dim TARTREPEpColl As New TARTREPEPCollExt
+            For Each TARTREPEp As TARTREPEPExt In Me
+                TARTREPEpColl.Add(TARTREPEp)
+            Next
+            Return TARTREPEpColl
         End Function
 
         ''' <summary> Get a DeepClone </summary>
@@ -312,8 +313,8 @@ Namespace BASE
         ''' <summary> Deserialize the Object </summary>
         Public Function Deserialize(ByVal pString As String) As TARTREPEPCollExt
             Dim TARTREPEpItem As TARTREPEPExt
-            ' Items are appended to existing contents. An empty string still gives one element,
-            ' which is passed to the item Deserialize.
+            ' Items are appended to existing contents. An empty string adds no item.
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim TARTREPEpCollStrings As String() = Split(pString, "|#|")
 
             For Each TARTREPEp As String In TARTREPEpCollStrings
@@ -342,9 +343,11 @@ Namespace BASE
 
         ''' <summary> Get a ShallowClone </summary>
         Public Overridable Function ShallowClone() As ObservableCollection(Of TARTREPEPExt)
-            ' The clone shares the inner item list with this collection, so changes through one
-            ' show in the other.
-            Return DirectCast(Me.MemberwiseClone(), ObservableCollection(Of TARTREPEPExt))
+            Dim TARTREPEpCollObs As New TARTREPEPCollObsExt
+            For Each TARTREPEp As TARTREPEPExt In Me
+                TARTREPEpCollObs.Add(TARTREPEp)
+            Next
+            Return TARTREPEpCollObs
         End Function
 
         ''' <summary> Get a DeepClone </summary>
@@ -386,7 +389,8 @@ Namespace BASE
         Public Function Deserialize(ByVal pString As String) As TARTREPEPCollObsExt
             Dim TARTREPEpItem As TARTREPEPExt
             ' Items are appended to existing contents, and each Add raises CollectionChanged. An
-            ' empty string still gives one element.
+            ' empty string adds no item.
+            If String.IsNullOrEmpty(pString) Then Return Me
             Dim TARTREPEpCollStrings As String() = Split(pString, "|#|")
 
             For Each TARTREPEp As String In TARTREPEpCollStrings

@@ -197,9 +197,8 @@ Public Class TARTVALIDBase
 
 #Region "Clear"
     ''' <summary>
-    ''' Strings are reset to empty rather than Nothing, so Serialize can call ToString on them
-    ''' afterwards. Each assignment goes through its property and raises its own change
-    ''' notification.
+    ''' Strings are reset to empty rather than Nothing. Each assignment goes through its
+    ''' property and raises its own change notification.
     ''' </summary>
     Public Overrides Sub Clear()
 
@@ -282,12 +281,12 @@ Public Class TARTVALIDBase
     ''' <summary>
     ''' Joins the fields in fixed order with |@| and drops the trailing separator, so fields "A", 2
     ''' and 7 would give "A|@|2|@|7". A value containing |@| shifts every later field on
-    ''' Deserialize. Both string fields must not be Nothing, since ToString is called on them.
+    ''' Deserialize. A string field that is Nothing is written as empty text.
     ''' </summary>
     Public Overridable Function Serialize() As String
         Dim SerializedReturn As String = String.Empty
 
-        SerializedReturn += fldBrandShortCode.ToString + "|@|"
+        SerializedReturn += fldBrandShortCode + "|@|"
         SerializedReturn += fldVersionNr.ToString + "|@|"
         SerializedReturn += fldActionId.ToString + "|@|"
         SerializedReturn += fldStatus.ToString + "|@|"
@@ -300,7 +299,7 @@ Public Class TARTVALIDBase
         SerializedReturn += fldSectionGuid.ToString + "|@|"
 
         SerializedReturn += fldUserID.ToString + "|@|"
-        SerializedReturn += fldDummy_50.ToString + "|@|"
+        SerializedReturn += fldDummy_50 + "|@|"
 
         ' The eleven separators make the text at least 33 characters long here, so removing the
         ' last 3 is always in range.
@@ -484,11 +483,15 @@ Public Class TARTVALIDCollBase
 
 #Region "Clone Shallow/deep"
     ''' <summary>
-    ''' The copy shares the inner item list, so adds and removes through either collection are seen
-    ''' by both.
+    ''' The copy has its own inner item list holding the same records, so adds and removes through
+    ''' either collection are not seen by the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.Collection(Of BriteVex.EXT.TARTVALIDExt)
-        Return CType(Me.MemberwiseClone(), System.Collections.ObjectModel.Collection(Of BriteVex.EXT.TARTVALIDExt))
+        Dim myNewObj As New BriteVex.EXT.TARTVALIDCollExt
+        For Each singleObj2 As BriteVex.EXT.TARTVALIDExt In Me
+            myNewObj.Add(singleObj2)
+        Next
+        Return myNewObj
     End Function
 
     ''' <summary>
@@ -534,12 +537,13 @@ Public Class TARTVALIDCollBase
     End Function
 
     ''' <summary>
-    ''' Appends to the existing items instead of replacing them. An empty input splits into one
-    ''' empty part, whose record parse fails, so the text of an empty collection does not read back.
+    ''' Appends to the existing items instead of replacing them. An empty input, the text of an
+    ''' empty collection, adds no record.
     ''' Returning Me as TARTVALIDCollExt works only when this is one.
     ''' </summary>
     Public Function Deserialize(pString As String) As BriteVex.EXT.TARTVALIDCollExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim arrayString() As String = Split(pString, "|#|")
 
         For Each singleString As String In arrayString
@@ -564,7 +568,11 @@ Public Class TARTVALIDCollObsBase
 
 #Region "Clone Shallow/deep"
     Public Overridable Function ShallowClone() As System.Collections.ObjectModel.ObservableCollection(Of BriteVex.EXT.TARTVALIDExt)
-        Return CType(Me.MemberwiseClone(), System.Collections.ObjectModel.ObservableCollection(Of BriteVex.EXT.TARTVALIDExt))
+        Dim myNewObj As New BriteVex.EXT.TARTVALIDCollObsExt
+        For Each singleObj2 As BriteVex.EXT.TARTVALIDExt In Me
+            myNewObj.Add(singleObj2)
+        Next
+        Return myNewObj
     End Function
 
     Public Overridable Function DeepClone() As System.Collections.ObjectModel.ObservableCollection(Of BriteVex.EXT.TARTVALIDExt)
@@ -603,6 +611,7 @@ Public Class TARTVALIDCollObsBase
 
     Public Function Deserialize(pString As String) As BriteVex.EXT.TARTVALIDCollObsExt
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         Dim arrayString() As String = Split(pString, "|#|")
 
         For Each singleString As String In arrayString

@@ -15,12 +15,16 @@ Public Class TPARPARGRCollBase
     Inherits Collection(Of TPARPARGRExt)
 
     ''' <summary>
-    ''' The clone shares the inner item list with this collection. Use DeepClone for independent
-    ''' items.
+    ''' A new list holding the same items, so adding or removing on either does not show in the
+    ''' other. Use DeepClone for independent items.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of TPARPARGRExt)
 
-        Return MemberwiseClone()
+        Dim aRes As New TPARPARGRCollExt
+        For Each aData As TPARPARGRExt In Me
+            aRes.Add(aData)
+        Next
+        Return aRes
 
     End Function
 
@@ -66,6 +70,7 @@ Public Class TPARPARGRCollBase
         Dim aRes As TPARPARGRCollExt
         Dim aResItem As TPARPARGRExt
         Dim aCol As String()
+        If String.IsNullOrEmpty(pString) Then Return Me
         aCol = Split(pString, "|#|")
 
         For Each aStr As String In aCol
@@ -93,7 +98,11 @@ Public Class TPARPARGRCollObsBase
 
     Public Overridable Function ShallowClone() As ObservableCollection(Of TPARPARGRExt)
 
-        Return MemberwiseClone()
+        Dim aRes As New TPARPARGRCollObsExt
+        For Each aData As TPARPARGRExt In Me
+            aRes.Add(aData)
+        Next
+        Return aRes
 
     End Function
 
@@ -134,6 +143,7 @@ Public Class TPARPARGRCollObsBase
         Dim aRes As TPARPARGRCollObsExt
         Dim aResItem As TPARPARGRExt
         Dim aCol As String()
+        If String.IsNullOrEmpty(pString) Then Return Me
         aCol = Split(pString, "|#|")
 
         For Each aStr As String In aCol

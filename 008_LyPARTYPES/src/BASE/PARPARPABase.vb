@@ -16,13 +16,16 @@ Public Class TPARPARPACollBase
     Inherits Collection(Of TPARPARPAExt)
 
     ''' <summary>
-    ''' MemberwiseClone copies the reference to the inner item list, so the clone and this
-    ''' collection share the same items and the same storage. Adding to one shows in the other; use
-    ''' DeepClone for an independent copy.
+    ''' A new list holding the same items, so adding or removing on either does not show in the
+    ''' other. Use DeepClone for independent items.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of TPARPARPAExt)
 
-        Return MemberwiseClone()
+        Dim aRes As New TPARPARPACollExt
+        For Each aData As TPARPARPAExt In Me
+            aRes.Add(aData)
+        Next
+        Return aRes
 
     End Function
 
@@ -76,6 +79,7 @@ Public Class TPARPARPACollBase
         Dim aRes As TPARPARPACollExt
         Dim aResItem As TPARPARPAExt
         Dim aCol As String()
+        If String.IsNullOrEmpty(pString) Then Return Me
         aCol = Split(pString, "|#|")
 
         For Each aStr As String In aCol
@@ -102,12 +106,16 @@ Public Class TPARPARPACollObsBase
     Inherits ObservableCollection(Of TPARPARPAExt)
 
     ''' <summary>
-    ''' The clone shares the inner item list with this collection. Use DeepClone for independent
-    ''' items.
+    ''' A new list holding the same items, so adding or removing on either does not show in the
+    ''' other. Use DeepClone for independent items.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of TPARPARPAExt)
 
-        Return MemberwiseClone()
+        Dim aRes As New TPARPARPACollObsExt
+        For Each aData As TPARPARPAExt In Me
+            aRes.Add(aData)
+        Next
+        Return aRes
 
     End Function
 
@@ -152,6 +160,7 @@ Public Class TPARPARPACollObsBase
         Dim aRes As TPARPARPACollObsExt
         Dim aResItem As TPARPARPAExt
         Dim aCol As String()
+        If String.IsNullOrEmpty(pString) Then Return Me
         aCol = Split(pString, "|#|")
 
         For Each aStr As String In aCol
@@ -387,8 +396,8 @@ Public Class TPARPARPABase
 #End Region
 
     ''' <summary>
-    ''' Resets the strings to String.Empty rather than Nothing, because Serialize calls ToString on
-    ''' each field. Every assignment goes through a setter, so this raises 13 change notifications.
+    ''' Resets the strings to String.Empty rather than Nothing. Every assignment goes through a
+    ''' setter, so this raises 13 change notifications.
     ''' </summary>
     Public Overrides Sub Clear()
 
@@ -436,7 +445,7 @@ Public Class TPARPARPABase
         aRes.fldGroupId = fldGroupId
         aRes.fldSequence = fldSequence
         aRes.fldStateCd = fldStateCd
-        aRes.fldDefaultValue = fldDefaultValue
+        aRes.fldDefaultValue = If(fldDefaultValue Is Nothing, Nothing, CType(fldDefaultValue.Clone(), Byte()))
         aRes.fldDummy200 = fldDummy200
 
         Return aRes
@@ -457,16 +466,16 @@ Public Class TPARPARPABase
         ' back.
         aRes = aRes & Me.fldDomainUid.ToString & "|@|"
         aRes = aRes & Me.fldParameterId.ToString & "|@|"
-        aRes = aRes & Me.fldVariableName.ToString & "|@|"
-        aRes = aRes & Me.fldName.ToString & "|@|"
-        aRes = aRes & Me.fldDescription.ToString & "|@|"
+        aRes = aRes & Me.fldVariableName & "|@|"
+        aRes = aRes & Me.fldName & "|@|"
+        aRes = aRes & Me.fldDescription & "|@|"
         aRes = aRes & Me.fldDataType.ToString & "|@|"
         aRes = aRes & Me.fldDisplayDataType.ToString & "|@|"
         aRes = aRes & Me.fldFlagset1.ToString & "|@|"
         aRes = aRes & Me.fldGroupId.ToString & "|@|"
         aRes = aRes & Me.fldSequence.ToString & "|@|"
         aRes = aRes & Me.fldStateCd.ToString & "|@|"
-        aRes = aRes & Me.fldDummy200.ToString & "|@|"
+        aRes = aRes & Me.fldDummy200 & "|@|"
         ' Removes the final "|@|", which is 3 characters long.
         aRes = aRes.Remove(aRes.Length - 3)
 

@@ -7,11 +7,15 @@ Public Class TPARPARVACollBase
     Inherits Collection(Of TPARPARVAExt)
 
     ''' <summary>
-    ''' The copy is a new wrapper over the same item list, so adding, removing or changing items
-    ''' through either one shows in the other.
+    ''' A new list holding the same items, without this list's handlers, so adding or removing
+    ''' on either does not show in the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As Collection(Of TPARPARVAExt)
-        Return CType(MyBase.MemberwiseClone(), Collection(Of TPARPARVAExt))
+        Dim CollClone As New TPARPARVACollExt
+        For Each Item As TPARPARVAExt In Me
+            CollClone.Add(Item)
+        Next
+        Return CollClone
     End Function
 
     ''' <summary>
@@ -51,11 +55,12 @@ Public Class TPARPARVACollBase
     End Function
     ''' <summary>
     ''' Appends to this collection instead of replacing it, and returns Me. Item text must not
-    ''' contain "|#|". An empty input still adds one item, deserialized from an empty string.
+    ''' contain "|#|". An empty input adds no item.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As TPARPARVACollExt
         Dim tmpColl As String()
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         tmpColl = Split(pString, "|#|")
         For Each item As String In tmpColl
             Dim pTPARPARVAExt As New TPARPARVAExt

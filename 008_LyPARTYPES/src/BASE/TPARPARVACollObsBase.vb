@@ -7,11 +7,15 @@ Public Class TPARPARVACollObsBase
     Inherits ObservableCollection(Of TPARPARVAExt)
 
     ''' <summary>
-    ''' The copy shares the item list and the CollectionChanged handlers already attached to this
-    ''' instance, so a change through either one reaches both.
+    ''' A new list holding the same items, without this list's handlers, so adding or removing
+    ''' on either does not show in the other.
     ''' </summary>
     Public Overridable Function ShallowClone() As ObservableCollection(Of TPARPARVAExt)
-        Return CType(MyBase.MemberwiseClone(), ObservableCollection(Of TPARPARVAExt))
+        Dim CollClone As New TPARPARVACollObsExt
+        For Each Item As TPARPARVAExt In Me
+            CollClone.Add(Item)
+        Next
+        Return CollClone
     End Function
 
     ''' <summary>
@@ -51,11 +55,12 @@ Public Class TPARPARVACollObsBase
     End Function
     ''' <summary>
     ''' Appends to this collection and returns Me. Each added item raises CollectionChanged. An
-    ''' empty input adds one item.
+    ''' empty input adds no item.
     ''' </summary>
     Public Function Deserialize(ByVal pString As String) As TPARPARVACollObsExt
         Dim tmpColl As String()
 
+        If String.IsNullOrEmpty(pString) Then Return Me
         tmpColl = Split(pString, "|#|")
         For Each item As String In tmpColl
             Dim pTPARPARVAExt As New TPARPARVAExt

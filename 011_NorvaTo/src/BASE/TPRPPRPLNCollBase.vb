@@ -13,12 +13,12 @@ Namespace BASE
     <Serializable>
     Public Class TPRPPRPLNCollBase
         Inherits Collection(Of EXT.TPRPPRPLNExt)
-        ''' <summary>
-        ''' MemberwiseClone copies field references only, so the clone refers to the same stored
-        ''' items as this list.
-        ''' </summary>
         Public Overridable Function ShallowClone() As Collection(Of EXT.TPRPPRPLNExt)
-            Return DirectCast(Me.MemberwiseClone, Collection(Of EXT.TPRPPRPLNExt))
+            Dim lCollShallowCloned As New EXT.TPRPPRPLNCollExt
+            For Each lObj In Me
+                lCollShallowCloned.Add(lObj)
+            Next
+            Return lCollShallowCloned
         End Function
         ''' <summary>
         ''' Builds a new TPRPPRPLNCollExt and fills it with each item's own DeepClone, keeping the
@@ -50,10 +50,10 @@ Namespace BASE
         End Function
         ''' <summary>
         ''' Appends to the current items rather than replacing them, and returns Me, which must be a
-        ''' TPRPPRPLNCollExt. An empty string still splits into one part, so at least one item is
-        ''' always added.
+        ''' TPRPPRPLNCollExt. An empty string adds no items.
         ''' </summary>
         Function Deserialize(ByVal pString As String) As EXT.TPRPPRPLNCollExt
+            If pString = String.Empty Then Return Me
             Dim lLines() As String = Split(pString, "|#|")
             Dim lObjTemp As EXT.TPRPPRPLNExt
             For Each item As String In lLines
@@ -72,7 +72,11 @@ Namespace BASE
     Public Class TPRPPRPLNCollObsBase
         Inherits ObservableCollection(Of EXT.TPRPPRPLNExt)
         Public Overridable Function ShallowClone() As ObservableCollection(Of EXT.TPRPPRPLNExt)
-            Return DirectCast(Me.MemberwiseClone, ObservableCollection(Of EXT.TPRPPRPLNExt))
+            Dim lCollShallowCloned As New EXT.TPRPPRPLNCollObsExt
+            For Each lObj In Me
+                lCollShallowCloned.Add(lObj)
+            Next
+            Return lCollShallowCloned
         End Function
         Public Overridable Function DeepClone() As ObservableCollection(Of EXT.TPRPPRPLNExt)
             Dim lCollDeepCloned As New EXT.TPRPPRPLNCollObsExt
@@ -97,6 +101,7 @@ Namespace BASE
             Return lReturnTemp
         End Function
         Function Deserialize(ByVal pString As String) As EXT.TPRPPRPLNCollObsExt
+            If pString = String.Empty Then Return Me
             Dim lLines() As String = Split(pString, "|#|")
             Dim lObjTemp As EXT.TPRPPRPLNExt
             For Each item As String In lLines

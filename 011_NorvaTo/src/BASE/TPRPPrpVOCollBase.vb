@@ -11,9 +11,11 @@ Public Class TPRPPRPVOCollBase
 
   ' Shallow Copy: Adresses to referenced objects will be copied
   Public Overridable Function ShallowClone() As ObjectModel.Collection(Of TPRPPRPVOExt)
-    ' MemberwiseClone copies only the collection object, so the clone refers to the same items as
-    ' this one.
-    Return CType(MemberwiseClone(), ObjectModel.Collection(Of TPRPPRPVOExt))
+    Dim TPRPPrpVOColl As New TPRPPRPVOCollExt
+    For Each lTPRPPrpVOExt As TPRPPRPVOExt In Me
+      TPRPPrpVOColl.Add(lTPRPPrpVOExt)
+    Next
+    Return TPRPPrpVOColl
   End Function
 
   ' Deep Copy: The whole objectgraph will be copied as a clone
@@ -53,8 +55,8 @@ Public Class TPRPPRPVOCollBase
   ''' Deserialize a string back to the collection object
   ''' </summary>
   Public Function Deserialize(ByVal pString As String) As TPRPPrpVOCollExt
-    ' Items are added to the existing ones, not in place of them. An empty string still splits
-    ' into one element, so Deserialize is called once with it.
+    ' Items are added to the existing ones, not in place of them. An empty string adds no items.
+    If String.IsNullOrEmpty(pString) Then Return CType(Me, TPRPPrpVOCollExt)
     Dim lstringColl() As String = Split(pString, "|#|")
     Dim lTPRPPrpVOExt As TPRPPRPVOExt
     For Each lString As String In lstringColl

@@ -11,9 +11,11 @@ Public Class TPRPPRPVOCollObsBase
 
   ' Shallow Copy: Adresses to referenced objects will be copied
   Public Overridable Function ShallowClone() As ObjectModel.ObservableCollection(Of TPRPPRPVOExt)
-    ' MemberwiseClone copies only the collection object, so the clone refers to the same items as
-    ' this one.
-    Return CType(MemberwiseClone(), ObjectModel.ObservableCollection(Of TPRPPRPVOExt))
+    Dim TPRPPrpVOCollObs As New TPRPPRPVOCollObsExt
+    For Each lTPRPPrpVOExt As TPRPPRPVOExt In Me
+      TPRPPrpVOCollObs.Add(lTPRPPrpVOExt)
+    Next
+    Return TPRPPrpVOCollObs
   End Function
 
   ' Deep Copy: The whole objectgraph will be copied as a clone
@@ -54,7 +56,8 @@ Public Class TPRPPRPVOCollObsBase
   ''' </summary>
   Public Function Deserialize(ByVal pString As String) As TPRPPrpVOCollObsExt
     ' Items are added to the existing ones, and each Add raises CollectionChanged. An empty string
-    ' still yields one element.
+    ' adds no items.
+    If String.IsNullOrEmpty(pString) Then Return CType(Me, TPRPPrpVOCollObsExt)
     Dim lstringColl() As String = Split(pString, "|#|")
     Dim lTPRPPrpVOExt As TPRPPRPVOExt
     For Each lString As String In lstringColl
