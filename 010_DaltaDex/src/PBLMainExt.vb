@@ -584,7 +584,7 @@ Partial Public Class PBLMainExt
     Private pvLastCarSearched As String
     Private pvLastCarSearchedUri As String
     ''' <summary>
-    ''' Each Is/IsNot pair in this class is two separate fields. Their setters (PBLMainExt.17) keep
+    ''' Each Is/IsNot pair in this class is two separate fields. Their setters (PBLMainExt.State) keep
     ''' them apart as WINSettings' IsValidPath pair does: setting one flag True sets its partner
     ''' False; setting it False leaves the partner as it is.
     ''' </summary>
