@@ -1,5 +1,0 @@
-Imports BriteVex.ARTICLES.V_CLASSES
-
-Partial Public Class Startup
-
-End Class

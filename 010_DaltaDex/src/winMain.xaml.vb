@@ -1,4 +1,0 @@
-Partial Public Class k
-    Inherits Telerik.Windows.Controls.RadWindow
-
-End Class
