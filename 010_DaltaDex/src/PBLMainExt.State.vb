@@ -387,7 +387,6 @@ Partial Public Class PBLMainExt
             NotifyPropertyChanged("OrderOverViewFilterByWACSReference")
         End Set
     End Property
-    Private pvOrderOverViewFilterByWACSReference As String
 
 #End Region
 
@@ -404,10 +403,10 @@ Partial Public Class PBLMainExt
 
     Public Property TShoppingCartActiveNewWACSReference() As String
         Get
-            Return pvTShoppingCartActiveNewJALTETIAReference
+            Return pvTShoppingCartActiveNewWACSReference
         End Get
         Set(ByVal value As String)
-            pvTShoppingCartActiveNewJALTETIAReference = value
+            pvTShoppingCartActiveNewWACSReference = value
             NotifyPropertyChanged("TShoppingCartActiveNewWACSReference")
         End Set
     End Property
@@ -424,10 +423,10 @@ Partial Public Class PBLMainExt
 
     Public Property TShoppingCartToAddWACSReference() As String
         Get
-            Return pvTShoppingCartToAddJALTETIAReference
+            Return pvTShoppingCartToAddWACSReference
         End Get
         Set(ByVal value As String)
-            pvTShoppingCartToAddJALTETIAReference = value
+            pvTShoppingCartToAddWACSReference = value
             NotifyPropertyChanged("TShoppingCartToAddWACSReference")
         End Set
     End Property
@@ -456,10 +455,10 @@ Partial Public Class PBLMainExt
 
     Public Property IsEditingTShoppingCartActiveWACSReference() As Boolean
         Get
-            Return pvIsEditingTShoppingCartActiveJALTETIAReference
+            Return pvIsEditingTShoppingCartActiveWACSReference
         End Get
         Set(ByVal value As Boolean)
-            pvIsEditingTShoppingCartActiveJALTETIAReference = value
+            pvIsEditingTShoppingCartActiveWACSReference = value
             NotifyPropertyChanged("IsEditingTShoppingCartActiveWACSReference")
             If IsEditingTShoppingCartActiveWACSReference = True Then IsNotEditingTShoppingCartActiveWACSReference = False
         End Set
@@ -467,10 +466,10 @@ Partial Public Class PBLMainExt
 
     Public Property IsNotEditingTShoppingCartActiveWACSReference() As Boolean
         Get
-            Return pvIsNotEditingTShoppingCartActiveJALTETIAReference
+            Return pvIsNotEditingTShoppingCartActiveWACSReference
         End Get
         Set(ByVal value As Boolean)
-            pvIsNotEditingTShoppingCartActiveJALTETIAReference = value
+            pvIsNotEditingTShoppingCartActiveWACSReference = value
             NotifyPropertyChanged("IsNotEditingTShoppingCartActiveWACSReference")
             If IsNotEditingTShoppingCartActiveWACSReference = True Then IsEditingTShoppingCartActiveWACSReference = False
         End Set
@@ -500,10 +499,10 @@ Partial Public Class PBLMainExt
 
     Public Property IsValidTShoppingCartActiveNewWACSReference() As Boolean
         Get
-            Return pvIsValidTShoppingCartActiveJALTETIAReference
+            Return pvIsValidTShoppingCartActiveWACSReference
         End Get
         Set(ByVal value As Boolean)
-            pvIsValidTShoppingCartActiveJALTETIAReference = value
+            pvIsValidTShoppingCartActiveWACSReference = value
             NotifyPropertyChanged("IsValidTShoppingCartActiveNewWACSReference")
             If IsValidTShoppingCartActiveNewWACSReference = True Then IsNotValidTShoppingCartActiveNewWACSReference = False
         End Set
@@ -511,10 +510,10 @@ Partial Public Class PBLMainExt
 
     Public Property IsNotValidTShoppingCartActiveNewWACSReference() As Boolean
         Get
-            Return pvIsNotValidTShoppingCartActiveJALTETIAReference
+            Return pvIsNotValidTShoppingCartActiveWACSReference
         End Get
         Set(ByVal value As Boolean)
-            pvIsNotValidTShoppingCartActiveJALTETIAReference = value
+            pvIsNotValidTShoppingCartActiveWACSReference = value
             NotifyPropertyChanged("IsNotValidTShoppingCartActiveNewWACSReference")
             If IsNotValidTShoppingCartActiveNewWACSReference = True Then IsValidTShoppingCartActiveNewWACSReference = False
         End Set
@@ -544,10 +543,10 @@ Partial Public Class PBLMainExt
 
     Public Property IsNotValidTShoppingCartToAddWACSReference() As Boolean
         Get
-            Return pvIsNotValidTShoppingCartToAddJALTETIAReference
+            Return pvIsNotValidTShoppingCartToAddWACSReference
         End Get
         Set(ByVal value As Boolean)
-            pvIsNotValidTShoppingCartToAddJALTETIAReference = value
+            pvIsNotValidTShoppingCartToAddWACSReference = value
             NotifyPropertyChanged("IsNotValidTShoppingCartToAddWACSReference")
         End Set
     End Property
@@ -564,10 +563,10 @@ Partial Public Class PBLMainExt
 
     Public Property NotValidWACSReferenceMessage() As String
         Get
-            Return pvNotValidJALTETIAReferenceMessage
+            Return pvNotValidWACSReferenceMessage
         End Get
         Set(ByVal value As String)
-            pvNotValidJALTETIAReferenceMessage = value
+            pvNotValidWACSReferenceMessage = value
             NotifyPropertyChanged("NotValidWACSReferenceMessage")
         End Set
     End Property
@@ -675,10 +674,10 @@ Partial Public Class PBLMainExt
 
     Public Property IsWACSCompany() As Boolean
         Get
-            Return pvIsJALTETIACompany
+            Return pvIsWACSCompany
         End Get
         Set(ByVal value As Boolean)
-            pvIsJALTETIACompany = value
+            pvIsWACSCompany = value
             NotifyPropertyChanged("IsWACSCompany")
         End Set
     End Property

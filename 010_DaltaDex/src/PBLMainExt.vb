@@ -530,7 +530,7 @@ Partial Public Class PBLMainExt
     Private pvTOrderCollObs As TOrderCollObsType
     Private pvOrderOverviewFilterSelectedStartDate As Date
     Private pvOrderOverviewFilterSelectedEndDate As Date
-    Private pvOrderOverViewFilterByJALTETIAReference As String
+    Private pvOrderOverViewFilterByWACSReference As String
     Private pvOrderFilterTBrand As TARTTransExt
     Private pvOrderOverViewFilterByArticleName As String
 
@@ -556,7 +556,7 @@ Partial Public Class PBLMainExt
     Private pvCanDownloadPricelists As Boolean
     Private pvCanOrder As Boolean
     Private pvIsEnabledInformex As Boolean
-    Private pvIsJALTETIACompany As Boolean
+    Private pvIsWACSCompany As Boolean
     Private pvIsRenleTorCompany As Boolean
     Private pvOverruleHidePrices As Boolean
 
@@ -633,18 +633,18 @@ Partial Public Class PBLMainExt
     Private pvIsValidTShoppingCartActiveReference As Boolean
     Private pvIsNotValidTShoppingCartActiveReference As Boolean
 
-#Region "JALTETIA"
+#Region "WACS"
 
-    Private pvTShoppingCartToAddJALTETIAReference As String
-    Private pvIsValidTShoppingCartToAddJALTETIAReference As Boolean
-    Private pvIsNotValidTShoppingCartToAddJALTETIAReference As Boolean
-    Private pvTShoppingCartActiveNewJALTETIAReference As String
-    Private pvIsEditingTShoppingCartActiveJALTETIAReference As Boolean
-    Private pvIsNotEditingTShoppingCartActiveJALTETIAReference As Boolean
-    Private pvIsEmptyTShoppingCartActiveNewJALTETIAReference As Boolean
-    Private pvIsNotEmptyTShoppingCartActiveNewJALTETIAReference As Boolean
-    Private pvIsValidTShoppingCartActiveJALTETIAReference As Boolean
-    Private pvIsNotValidTShoppingCartActiveJALTETIAReference As Boolean
+    Private pvTShoppingCartToAddWACSReference As String
+    Private pvIsValidTShoppingCartToAddWACSReference As Boolean
+    Private pvIsNotValidTShoppingCartToAddWACSReference As Boolean
+    Private pvTShoppingCartActiveNewWACSReference As String
+    Private pvIsEditingTShoppingCartActiveWACSReference As Boolean
+    Private pvIsNotEditingTShoppingCartActiveWACSReference As Boolean
+    Private pvIsEmptyTShoppingCartActiveNewWACSReference As Boolean
+    Private pvIsNotEmptyTShoppingCartActiveNewWACSReference As Boolean
+    Private pvIsValidTShoppingCartActiveWACSReference As Boolean
+    Private pvIsNotValidTShoppingCartActiveWACSReference As Boolean
 
 #End Region
 
@@ -663,8 +663,8 @@ Partial Public Class PBLMainExt
 #Region " Statusbar message "
 
     Private pvNotValidReferenceMessage As String
-#Region "JALTETIA"
-    Private pvNotValidJALTETIAReferenceMessage As String
+#Region "WACS"
+    Private pvNotValidWACSReferenceMessage As String
 #End Region
 
     Private pvMaxShoppingCartId As Long
