@@ -15,11 +15,3 @@ Namespace LyBTRCOM
 
 End Namespace
 
-Namespace valnero
-
-    ''' <summary>The same session calls, under the name some callers use.</summary>
-    Public Class Session
-        Inherits LyBTRCOM.Session
-    End Class
-
-End Namespace

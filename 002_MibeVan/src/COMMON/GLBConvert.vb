@@ -8,7 +8,7 @@ Imports WellaVan.ENUMS
 
 Imports MibeVan.EXT
 Imports MibeVan.EXT.BGLBLogExt
-Imports valnero
+Imports LyBTRCOM
 
 Namespace COMMON
 Public Class GLBConvert
