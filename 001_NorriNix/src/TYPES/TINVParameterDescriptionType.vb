@@ -707,7 +707,6 @@ Namespace TYPES
 
       MyBase.AddParameterInfo(oINVParameterInfo.KeyUid, oINVParameterInfo)
 
-      'OM#2873
       oINVParameterInfo = New MNMParameterInfoType()
       ' This is another code without the INV_PAR_ prefix, and it uses mixed case unlike the
       ' others. Keep its spelling and casing as written.
