@@ -95,7 +95,7 @@ Public Class TARTPACKUBase
     End Function
 
     Public Overridable Function Deserialize(ByVal pString As String) As EXT.TARTPackuExt
-        Return CType(CObj(Me), EXT.TARTPackuExt)
+        Return CType(Me, EXT.TARTPackuExt)
     End Function
 
 End Class

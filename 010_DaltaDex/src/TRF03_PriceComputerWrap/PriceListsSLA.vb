@@ -121,7 +121,7 @@ Namespace Global.TRF03_PriceComputerWrap
             Using lFileStream As New FileStream(pFilePath, FileMode.Create, FileAccess.Write)
                 Do
                     lTFileCopyStruct = pGetPart(lPartIdx)
-                    lStatus = CType(lTFileCopyStruct.TGLBReturn, WellaVan.STRUCT.TGLBReturnStruct).ReturnCode
+                    lStatus = lTFileCopyStruct.TGLBReturn.ReturnCode
                     If lStatus <> 0 Then Exit Do
                     If lTFileCopyStruct.PartData IsNot Nothing Then lFileStream.Write(lTFileCopyStruct.PartData, 0, lTFileCopyStruct.PartData.Length)
                     lPartIdx += 1
