@@ -46,6 +46,14 @@ Public Class RecordTests
 
         Assert.IsType(Of TARTBARANStruct)(lStruct)
         Assert.Equal(lRecord.Serialize(), lBack.Serialize())
+
+        Dim lSale As New TARTCSALEExt With {.fldArticleName = "A1", .fldPeriod = "2020-10", .fldCalculatedSale = 12.5D, .fldUserId = 3, .fldOrderCount = 4, .fldDummy_21 = "d"}
+        Dim lSaleStruct As Object = New TARTCSALEStruct
+        lSale.FillStructThrift(lSaleStruct)
+        Dim lSaleBack As New TARTCSALEExt
+        lSaleBack.FillTypeThrift(lSaleStruct)
+
+        Assert.Equal(lSale.Serialize(), lSaleBack.Serialize())
     End Sub
 
     <Fact>

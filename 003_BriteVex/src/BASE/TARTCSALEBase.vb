@@ -308,7 +308,7 @@ Namespace BASE
             me.fldCustRELPointerId = 0
             me.fldAverageNetPrice = decimal.Zero
             me.fldCategoryId = 0
-            me.fldDummy_21 = pTARTCSALEStruct.fldDummy_21
+            me.fldDummy_21 = pTARTCSALEStruct.fldDummy_46
         End Sub
 #End Region
 
