@@ -76,6 +76,15 @@ Public Class PropertyTests
     End Sub
 
     <Fact>
+    Public Sub PropertyInfoTellsBindingsOfItsGroup()
+        Dim lNames As New List(Of String)
+        Dim lInfo As New TPRPPropertyInfoType
+        AddHandler lInfo.PropertyChanged, Sub(s, e) lNames.Add(e.PropertyName)
+        lInfo.GroupId = 20000
+        Assert.Equal({"GroupId"}, lNames)
+    End Sub
+
+    <Fact>
     Public Sub DataTypeDescriptionsComeFromTheResources()
         Assert.Equal("_Boolean", EnumHelper.GetEnumDescription(TPRPPropertyDataTypeEnum.Boolean))
         Assert.Equal("NString", EnumHelper.GetEnumDescription(TPRPPropertyDataTypeEnum.NString))

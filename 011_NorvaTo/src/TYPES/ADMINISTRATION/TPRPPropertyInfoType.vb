@@ -125,7 +125,7 @@ Namespace TYPES.ADMINISTRATION
             End Get
             Set(ByVal value As Long)
                 pvParentGroupId = value
-                MyBase.NotifyPropertyChanged("ParentGroupId")
+                MyBase.NotifyPropertyChanged("GroupId")
             End Set
         End Property
         Public Overridable Property Id() As Long
